@@ -1,0 +1,55 @@
+Partial Class ComunFattureDll
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents pNuovoFile As System.Windows.Forms.Button
+    Friend WithEvents pIndietro As System.Windows.Forms.Button
+    Friend WithEvents NomeFileDs As ComunicazioniAEdll.iDatiX
+    Friend WithEvents PanelDatiDitta As System.Windows.Forms.Panel
+    Friend WithEvents InteVersione As ComunicazioniAEdll.iDatiX
+    Friend WithEvents InteProgressivoInvio As ComunicazioniAEdll.iDatiX
+    Friend WithEvents FrameApri As BrariZa.Frame
+    Friend WithEvents FrameNuovo As BrariZa.Frame
+    Friend WithEvents pConferma As System.Windows.Forms.Button
+    Friend WithEvents pDatiDitta As System.Windows.Forms.Button
+    Friend WithEvents InteCodiceCarica As ComunicazioniAEdll.iDatiX
+    Friend WithEvents InteCodiceFiscaleDichiarante As ComunicazioniAEdll.iDatiX
+    Friend WithEvents ComboCodicecarica As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboAliquota3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboNatura3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboAliquota2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboNatura2 As System.Windows.Forms.ComboBox
+    Friend WithEvents pChiudiRiga As System.Windows.Forms.Button
+    Friend WithEvents LabelMultiLine2 As BrariZa.LabelMultiLine
+    Public WithEvents OptDTRx As System.Windows.Forms.RadioButton
+    Public WithEvents OptDTEx As System.Windows.Forms.RadioButton
+    Friend WithEvents pDatiFatture As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents NomeFileCsvDaTalreDor As System.Windows.Forms.Label
+    Public WithEvents pImportaCsv As System.Windows.Forms.Button
+    Friend WithEvents pOrdinaPerPiva As System.Windows.Forms.Button
+    Friend WithEvents LabelMultiLine6 As BrariZa.LabelMultiLine
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents pLinkAgEntrate1 As System.Windows.Forms.Label
+    Friend WithEvents pLinkAgEntrate2 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents CheckStampo As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelMultiLine7 As BrariZa.LabelMultiLine
+    Public WithEvents CkObbligoDatiSede As System.Windows.Forms.CheckBox
+    Friend WithEvents EsigibilitaIVA3 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents EsigibilitaIVA2 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents EsigibilitaIVA1 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents ComboEsigibilitaIVA3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboEsigibilitaIVA2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboEsigibilitaIVA1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboIdPaese As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboProvincia As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboEsigibilitaIVA4 As System.Windows.Forms.ComboBox
+    Friend WithEvents EsigibilitaIVA4 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents ComboAliquota4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboNatura4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Deducibile4 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents Detraibile4 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents Aliquota4 As ComunicazioniAEdll.iDatiX
+    Friend WithEvents Natura4 As ComunicazioniAEdll.iDatiX
+End Class

@@ -1,0 +1,67 @@
+Imports system.Runtime.InteropServices
+Imports System.Drawing.Printing
+Namespace Mpu
+Module Funzioni
+    ''' <summary>
+    ''' Expects "name/size/bold/italic/underline", for example "Arial/10/True/False/False", which
+    ''' gives Arial 10 pt bold. Fewer than five fields throws. The flags are converted implicitly to
+    ''' Boolean.
+    ''' </summary>
+    Public Function DecodificaFont(ByVal fontX As String) As System.Drawing.Font
+        Dim FontName1 As String
+        Dim FontSize1 As String
+        Dim FontStyle1, FontStyle2 As String
+
+        Dim Split As String() = fontX.ToString.Split(New [Char]() {"/"c})
+        FontName1 = Split(0)
+        FontSize1 = Split(1)
+        FontStyle1 = Split(2)
+        FontStyle2 = Split(3)
+
+        Dim Font1 As New Font(FontName1, FontSize1)
+        ' Each flag is ORed onto the current style, so bold and italic combine.
+        If FontStyle1 Then
+            Font1 = New Font(Font1, Font1.Style Or FontStyle.Bold)
+        End If
+        If FontStyle2 Then
+            Font1 = New Font(Font1, Font1.Style Or FontStyle.Italic)
+        End If
+        Dim Sottolineato As String = Split(4)
+        If Sottolineato Then
+            Font1 = New Font(Font1, Font1.Style Or FontStyle.Underline)
+        End If
+
+        'sottolineato (4)
+        'barrato     (5)
+        ' style       (6)
+
+        Return Font1
+    End Function
+
+    ''' <summary>
+    ''' Older variant that reads only name, size and bold.
+    ''' </summary>
+    Public Function xDecodificaFont(ByVal fontX As String) As System.Drawing.Font
+        Dim FontName1 As String
+        Dim FontSize1 As String
+        Dim FontStyle1 As String
+
+        Dim Split As String() = fontX.ToString.Split(New [Char]() {"/"c})
+        FontName1 = Split(0)
+        FontSize1 = Split(1)
+        FontStyle1 = Split(2)
+
+        Dim Font1 As New Font(FontName1, FontSize1)
+        If FontStyle1 Then
+            Font1 = New Font(FontName1, CSng(FontSize1), FontStyle.Bold)
+        End If
+
+        'sottolineato (4)
+        'barrato     (5)
+        ' style       (6)
+
+        Return Font1
+    End Function
+
+End Module
+End Namespace

@@ -1,0 +1,4 @@
+Partial Class FrmRiconNew
+    Inherits System.Windows.Forms.Form
+
+End Class

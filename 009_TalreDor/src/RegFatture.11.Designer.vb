@@ -1,0 +1,53 @@
+Partial Class RegFatture
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RitACorpo As BrariZa.Rt
+    Friend WithEvents ContoCorpo As BrariZa.Rt
+    Friend WithEvents ImportoCorpo As BrariZa.iDatiText
+    Friend WithEvents DescrizioneCorpo As BrariZa.iDatiText
+    Friend WithEvents CfpCorpo As BrariZa.RtCombo
+    Friend WithEvents PNuovaRigaCorpo As BrariZa.Bottone
+    Friend WithEvents GrigliaRigheCorpo As BrariZa.GrigliaX
+    Friend WithEvents Sc1Corpo As BrariZa.iDatiText
+    Friend WithEvents PrezzoCorpo As BrariZa.iDatiText
+    Friend WithEvents QuantitaCorpo As BrariZa.iDatiText
+    Friend WithEvents Sc3Corpo As BrariZa.iDatiText
+    Friend WithEvents Sc2Corpo As BrariZa.iDatiText
+    Friend WithEvents UMCorpo As BrariZa.iDatiText
+    Friend WithEvents CodPrCliCorpo As BrariZa.iDatiText
+    Friend WithEvents Label1 As BrariZa.Label
+    Friend WithEvents PrezziIvati As BrariZa.iDatiText
+    Friend WithEvents RagSocA As BrariZa.iDatiText
+    Friend WithEvents DescrPagamento As BrariZa.iDatiText
+    Friend WithEvents TipoDocX As BrariZa.Rt
+    Friend WithEvents TipoDoc As BrariZa.iDatiText
+    Friend WithEvents TipoDocCorpo As BrariZa.iDatiText
+    Friend WithEvents LabelDescrArt As BrariZa.LabelMultiLine
+    Friend WithEvents NprotEst As BrariZa.iDatiText
+    Friend WithEvents Label15 As BrariZa.LabelMultiLine
+    Friend WithEvents CodiceRigaCorpo As BrariZa.Rt
+    Friend WithEvents Iban As BrariZa.iDatiText
+    Friend WithEvents DescrAspetto As BrariZa.iDatiText
+    Friend WithEvents Aspetto As BrariZa.Rt
+    Friend WithEvents DescrVettore As BrariZa.iDatiText
+    Friend WithEvents Vettore As BrariZa.Rt
+    Friend WithEvents Porto As BrariZa.Rt
+    Friend WithEvents Trasporto As BrariZa.Rt
+    Friend WithEvents DescrCauTrasp As BrariZa.iDatiText
+    Friend WithEvents CauTrasp As BrariZa.Rt
+    Friend WithEvents Peso As BrariZa.iDatiText
+    Friend WithEvents Colli As BrariZa.iDatiText
+    Friend WithEvents StDataOra As BrariZa.iDatiText
+    Friend WithEvents DataOraInizio As BrariZa.iDatiText
+    Friend WithEvents FrameDatiTrasporto As BrariZa.Frame
+    Friend WithEvents Banca As BrariZa.iDatiText
+    Friend WithEvents Varie2 As BrariZa.iDatiText
+    Friend WithEvents Varie1 As BrariZa.iDatiText
+    Friend WithEvents InserisciDataOra As BrariZa.Bottone
+    Friend WithEvents SolaIva As BrariZa.iDatiText
+    Friend WithEvents Articolo As BrariZa.iDatiText
+    Friend WithEvents Est As BrariZa.iDatiText
+    Friend WithEvents NProt As BrariZa.iDatiText
+    Friend WithEvents RitBCorpo As BrariZa.Rt
+    Friend WithEvents RitCorpo As BrariZa.Rt
+End Class

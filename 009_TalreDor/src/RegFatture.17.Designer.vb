@@ -1,0 +1,51 @@
+Partial Class RegFatture
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CassaPrevCorpo As BrariZa.iDatiText
+    Friend WithEvents Label41 As BrariZa.Label
+    Friend WithEvents Label40 As BrariZa.Label
+    Friend WithEvents TsProt As BrariZa.iDatiText
+    Friend WithEvents InserisciData As BrariZa.Bottone
+    Friend WithEvents PConfermaRigaCorpo As System.Windows.Forms.Button
+    Friend WithEvents PEliminaRigaCorpo As System.Windows.Forms.Button
+    Friend WithEvents FrameTestServipack As BrariZa.Frame
+    Friend WithEvents LabelAvanzamentoServipack As System.Windows.Forms.Label
+    Friend WithEvents pConfermaServipack As BrariZa.Bottone
+    Friend WithEvents pChiudiServipack As BrariZa.Bottone
+    Friend WithEvents CodiceConDB As BrariZa.Rt
+    Friend WithEvents QuantitaX As BrariZa.iDatiText
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents QuantitaUmx As BrariZa.iDatiText
+    Friend WithEvents PesoUmx As BrariZa.iDatiText
+    Friend WithEvents ConvUmx As BrariZa.iDatiText
+    Friend WithEvents Umx As BrariZa.iDatiText
+    Friend WithEvents PanelUmx As System.Windows.Forms.Panel
+    Friend WithEvents VediPrezzi As System.Windows.Forms.Label
+    Friend WithEvents CodPagDaCliente As BrariZa.iDatiText
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents LabelPiva As System.Windows.Forms.Label
+    Friend WithEvents TuttoSaldato As BrariZa.iDatiText
+    Friend WithEvents pVisualizzaXml As System.Windows.Forms.Button
+    Friend WithEvents AllFattCort As BrariZa.iDatiText
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents PanelDtConsPrev As System.Windows.Forms.Panel
+    Friend WithEvents SoloTipoDoc As BrariZa.Rt
+    Friend WithEvents pScaricoUnoCaricoMolti As Button
+    Friend WithEvents CartellaXml As BrariZa.iDatiText
+    Friend WithEvents SfogliaCartellaXml As BrariZa.Bottone
+    Friend WithEvents CodImportazione As BrariZa.Rt
+    Friend WithEvents pChiudiImportazioneFattureX As Button
+    Friend WithEvents SpostoInImportati As BrariZa.iDatiText
+    Friend WithEvents ApriCartellaXml As BrariZa.Bottone
+    Friend WithEvents MagCorpo As BrariZa.iDatiText
+    Friend WithEvents ForzaSaldoOff As System.Windows.Forms.Button
+    Friend WithEvents ArtOffFat As BrariZa.iDatiText
+    Friend WithEvents SaldoOff As BrariZa.iDatiText
+    Friend WithEvents NLOffFat As BrariZa.iDatiText
+    Friend WithEvents RifAmm As BrariZa.iDatiText
+    Friend WithEvents DescrPrezzi As System.Windows.Forms.Label
+    Friend WithEvents VarieUmx As BrariZa.iDatiText
+    Friend WithEvents LabelVarieUmx As System.Windows.Forms.Label
+    Friend WithEvents pVisualizzaLotto As System.Windows.Forms.Button
+    Friend WithEvents LabelEstremiLotto As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,76 @@
+Partial Class zTipiFatture
+    Inherits System.Windows.Forms.Form
+#Region "Codice generato da Progettazione Windows Form"
+
+    Friend WithEvents pStampa As System.Windows.Forms.Button
+    Friend WithEvents Frame8 As BrariZa.Frame
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents EmailMessaggio As BrariZa.iDatiText
+    Friend WithEvents EmailOggetto As BrariZa.iDatiText
+    Friend WithEvents LabelIstruzRiga As BrariZa.LabelMultiLine
+    Friend WithEvents NoFatXml As BrariZa.iDatiText
+    Friend WithEvents Varie5suXml As BrariZa.iDatiText
+    Friend WithEvents NonInseriscoEstremiDuplicazInVarie5 As BrariZa.iDatiText
+    Friend WithEvents pDuplica As System.Windows.Forms.Button
+    Friend WithEvents TipoDocCollegato As BrariZa.Rt
+    Friend WithEvents RiservatoAutofatture As BrariZa.iDatiText
+    Friend WithEvents Frame6 As BrariZa.Frame
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents RiempioDiZeri As BrariZa.iDatiText
+    Friend WithEvents Suffisso As BrariZa.iDatiText
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Prefisso As BrariZa.iDatiText
+    Friend WithEvents NFatAuto As BrariZa.iDatiText
+    Friend WithEvents ScaricoDb As BrariZa.iDatiText
+    Friend WithEvents DtFatAuto As BrariZa.iDatiText
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents NoOrdImp As BrariZa.iDatiText
+    Friend WithEvents Frame2 As BrariZa.Frame
+    Friend WithEvents LabelMultiLine1 As BrariZa.LabelMultiLine
+    Friend WithEvents Ut5 As BrariZa.iDatiText
+    Friend WithEvents Ut4 As BrariZa.iDatiText
+    Friend WithEvents Ut3 As BrariZa.iDatiText
+    Friend WithEvents Ut2 As BrariZa.iDatiText
+    Friend WithEvents Ut1 As BrariZa.iDatiText
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents PermessiUtentiSpecifici As BrariZa.iDatiText
+    Friend WithEvents NoRifCli As BrariZa.iDatiText
+    Friend WithEvents NoEstremiDoc As BrariZa.iDatiText
+    Friend WithEvents Frame4 As BrariZa.Frame
+    Friend WithEvents Label11 As BrariZa.Label
+    Friend WithEvents StampoMittDestVett As BrariZa.iDatiText
+    Friend WithEvents SaldoContoOrd As BrariZa.iDatiText
+    Friend WithEvents EstremiSuRiga As BrariZa.iDatiText
+    Friend WithEvents pDecQsuTutti As System.Windows.Forms.Button
+    Friend WithEvents pDecPsuTutti As System.Windows.Forms.Button
+    Friend WithEvents CreaRigheDaDb As BrariZa.iDatiText
+    Friend WithEvents Frame5 As BrariZa.Frame
+    Friend WithEvents ScrittaDestinazione As BrariZa.iDatiText
+    Friend WithEvents ScrittaScadenzePagamento As BrariZa.iDatiText
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Varie1SuXml As BrariZa.iDatiText
+    Friend WithEvents Varie2SuXml As BrariZa.iDatiText
+    Friend WithEvents Varie3SuXml As BrariZa.iDatiText
+    Friend WithEvents Varie4SuXml As BrariZa.iDatiText
+    Friend WithEvents DocRettScar As BrariZa.iDatiText
+    Friend WithEvents RetInv As BrariZa.iDatiText
+    Friend WithEvents TotPesoAuto As BrariZa.iDatiText
+    Friend WithEvents TotColliAuto As BrariZa.iDatiText
+    Friend WithEvents pSettaTuttoSaldatoSuiDocumenti As System.Windows.Forms.Button
+    Friend WithEvents OptDDT As System.Windows.Forms.RadioButton
+    Friend WithEvents OptORD As System.Windows.Forms.RadioButton
+    Friend WithEvents Frame9 As BrariZa.Frame
+    Friend WithEvents Label13 As BrariZa.Label
+    Friend WithEvents pAzzeraTuttoSaldato As System.Windows.Forms.Button
+    Friend WithEvents PesoAutoSuQuantitaUmx As BrariZa.iDatiText
+    Friend WithEvents AttivoDatiTrasp As BrariZa.iDatiText
+    Friend WithEvents NoTD24 As BrariZa.iDatiText
+    Friend WithEvents ScaricoUnoCaricoMolti As BrariZa.iDatiText
+    Friend WithEvents Mag As BrariZa.Rt
+    Friend WithEvents NoDatiPaSuRifCli As BrariZa.iDatiText
+    Friend WithEvents BinocChiaveRic As BrariZa.iDatiText
+    Friend WithEvents Label14 As BrariZa.Label
+    Friend WithEvents NoChiaveRic_da_Doc_a_Doc As BrariZa.iDatiText
+#End Region 'Codice generato da Progettazione Windows Form
+End Class

@@ -1,0 +1,20 @@
+using System;
+using System.Xml;
+using System.Xml.Linq;
+
+namespace EngineXml
+{
+    /// <summary>
+    /// Keeps only the document and reads no fields.
+    /// </summary>
+    [Serializable]
+    public class SoggettoEmittente
+    {
+        private XmlDocument Document;
+        Extensions.Logger myLogger = new Extensions.Logger();
+        public SoggettoEmittente(XmlDocument doc)
+        {
+            Document = doc;
+        }
+    }
+}

@@ -1,0 +1,7 @@
+namespace Database
+{
+    public static class Database_INIT
+    {
+        public static string connectionstring { get; set; }
+    }
+}
