@@ -9,6 +9,7 @@ using System.Xml;
 using System.ServiceModel.Channels;
 using System.ServiceModel.Description;
 using System.ServiceModel.Dispatcher;
+using ServiziTSInvio.SincronoSingoloDatao730;
 
 namespace ServiziTSInvio
 {
@@ -277,7 +278,7 @@ namespace ServiziTSInvio
     [System.Diagnostics.DebuggerStepThroughAttribute()]
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "http://documentospesap730.sanita.finanze.it")]
-    public class inserimentoDocumentoSpesaResponseMessaggio
+    public class inserimentoDocumentoSpesaResponseMessaggio : messaggio
     {
         private string codiceField;
 
@@ -360,7 +361,7 @@ namespace ServiziTSInvio
 			return base.Channel.Inserimento(request);
 		}
 		
-		public ServiziTSInvio.inserimentoDocumentoSpesaResponse Inserimento(ServiziTSInvio.inserimentoDocumentoSpesaRequest inserimentoDocumentoSpesaRequest)
+		public ServiziTSInvio.inserimentoDocumentoSpesaResponse Inserimento(ServiziTSInvio.SincronoSingoloDatao730.inserimentoDocumentoSpesaRequest inserimentoDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.InserimentoRequest inW = new ServiziTSInvio.InserimentoRequest();
 			inW.inserimentoDocumentoSpesaRequest = inserimentoDocumentoSpesaRequest;
@@ -374,7 +375,7 @@ namespace ServiziTSInvio
 			return base.Channel.InserimentoAsync(request);
 		}
 		
-		public System.Threading.Tasks.Task<ServiziTSInvio.InserimentoResponse> InserimentoAsync(ServiziTSInvio.inserimentoDocumentoSpesaRequest inserimentoDocumentoSpesaRequest)
+		public System.Threading.Tasks.Task<ServiziTSInvio.InserimentoResponse> InserimentoAsync(ServiziTSInvio.SincronoSingoloDatao730.inserimentoDocumentoSpesaRequest inserimentoDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.InserimentoRequest inW = new ServiziTSInvio.InserimentoRequest();
 			inW.inserimentoDocumentoSpesaRequest = inserimentoDocumentoSpesaRequest;
@@ -414,7 +415,7 @@ namespace ServiziTSInvio
 			return base.Channel.Rimborso(request);
 		}
 		
-		public ServiziTSInvio.rimborsoDocumentoSpesaResponse Rimborso(ServiziTSInvio.rimborsoDocumentoSpesaRequest rimborsoDocumentoSpesaRequest)
+		public ServiziTSInvio.SincronoSingoloDatao730.rimborsoDocumentoSpesaResponse Rimborso(ServiziTSInvio.SincronoSingoloDatao730.rimborsoDocumentoSpesaRequest rimborsoDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.RimborsoRequest inW = new ServiziTSInvio.RimborsoRequest();
 			inW.rimborsoDocumentoSpesaRequest = rimborsoDocumentoSpesaRequest;
@@ -428,7 +429,7 @@ namespace ServiziTSInvio
 			return base.Channel.RimborsoAsync(request);
 		}
 		
-		public System.Threading.Tasks.Task<ServiziTSInvio.RimborsoResponse> RimborsoAsync(ServiziTSInvio.rimborsoDocumentoSpesaRequest rimborsoDocumentoSpesaRequest)
+		public System.Threading.Tasks.Task<ServiziTSInvio.RimborsoResponse> RimborsoAsync(ServiziTSInvio.SincronoSingoloDatao730.rimborsoDocumentoSpesaRequest rimborsoDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.RimborsoRequest inW = new ServiziTSInvio.RimborsoRequest();
 			inW.rimborsoDocumentoSpesaRequest = rimborsoDocumentoSpesaRequest;
@@ -441,7 +442,7 @@ namespace ServiziTSInvio
 			return base.Channel.Cancellazione(request);
 		}
 		
-		public ServiziTSInvio.cancellazioneDocumentoSpesaResponse Cancellazione(ServiziTSInvio.cancellazioneDocumentoSpesaRequest cancellazioneDocumentoSpesaRequest)
+		public ServiziTSInvio.SincronoSingoloDatao730.cancellazioneDocumentoSpesaResponse Cancellazione(ServiziTSInvio.SincronoSingoloDatao730.cancellazioneDocumentoSpesaRequest cancellazioneDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.CancellazioneRequest inW = new ServiziTSInvio.CancellazioneRequest();
 			inW.cancellazioneDocumentoSpesaRequest = cancellazioneDocumentoSpesaRequest;
@@ -455,7 +456,7 @@ namespace ServiziTSInvio
 			return base.Channel.CancellazioneAsync(request);
 		}
 		
-		public System.Threading.Tasks.Task<ServiziTSInvio.CancellazioneResponse> CancellazioneAsync(ServiziTSInvio.cancellazioneDocumentoSpesaRequest cancellazioneDocumentoSpesaRequest)
+		public System.Threading.Tasks.Task<ServiziTSInvio.CancellazioneResponse> CancellazioneAsync(ServiziTSInvio.SincronoSingoloDatao730.cancellazioneDocumentoSpesaRequest cancellazioneDocumentoSpesaRequest)
 		{
 			ServiziTSInvio.CancellazioneRequest inW = new ServiziTSInvio.CancellazioneRequest();
 			inW.cancellazioneDocumentoSpesaRequest = cancellazioneDocumentoSpesaRequest;

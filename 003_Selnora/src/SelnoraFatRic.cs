@@ -388,7 +388,7 @@ namespace Selnora
                                                             // root, not from xn1, so every pass reads the same
                                                             // Errore nodes whatever ListaErrori block is
                                                             // current.
-                                                            Dictionary<string, string> element = SelnoraXmlExtensions.dValues(xn1.SelectNodes("//Errore").ToXmlDocument(), "Errore", new string[] { "Codice", "Descrizione", "Suggerimento" });
+                                                            Dictionary<string, string> element = XmlUtils.dValues(xn1.SelectNodes("//Errore").ToXmlDocument(), "Errore", new string[] { "Codice", "Descrizione", "Suggerimento" });
                                                             // The error object is added to the list inside a
                                                             // using block, so it is disposed before the caller
                                                             // reads it; the list keeps the reference regardless.

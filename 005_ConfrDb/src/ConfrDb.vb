@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 Imports Extensions
-Imports JalrorenXml
+Imports WincogeXml
 Imports Microsoft.Win32
 Imports System.CommonExtend
 Imports System.IO
@@ -122,7 +122,7 @@ Public Class ConfrDb
     Private Shared Sub InviaMessaggio(oggetto As ClasseInviaMessaggio)
         ' Send failures are swallowed, so the caller is never told of them.
         Try
-            Using ws = New JalrorenXml.JalrorenWs
+            Using ws = New WincogeXml.WincogeWs
                 ' The version travels inside the message text, after a '§' separator.
                 oggetto.Messaggio += "§" + oggetto.Versione
                 ws.inviaMessaggio(oggetto.Tipo, oggetto.Email, oggetto.PartitaIva, oggetto.Messaggio, oggetto.Licenza, oggetto.Seriale, oggetto.Allegati)
@@ -899,8 +899,7 @@ Public Class ConfrDb
         mylogger.Debug("Verifica archivi", "")
         Dim EsegueFrmNuovaInstallazione As Boolean = False
 
-        Dim gc As New GeneralCls.GeneralCls
-        If gc.DaNoiCloud = True Then
+        If GetSetting("TalreDor", "DaNoi", "Cloud", "") = "SI" Then
             If TestMasterDb() Then
                 Return False
             End If
@@ -1178,13 +1177,12 @@ Public Class ConfrDb
         Dim EsegueFrmNuovaInstallazione As Boolean = False
         ' This local hides the DirArchivi field, which this method leaves unchanged.
         Dim DirArchivi As String = String.Empty
-        Dim gc As New GeneralCls.GeneralCls
         mylogger.Debug("=== START: Verifica archivi / orchestrazione installazione ===", "")
 
         '------- 1. Scenario Cloud: se Master risponde non fare nulla -------
         Try
             mylogger.Debug("Verifica scenario Cloud (DaNoiCloud)", "")
-            If gc.DaNoiCloud = True Then
+            If GetSetting("TalreDor", "DaNoi", "Cloud", "") = "SI" Then
                 mylogger.Debug("Scenario Cloud → TestMasterDb()", "")
                 If TestMasterDb() Then
                     mylogger.Debug("TestMasterDb=OK in Cloud → no nuova installazione (Return False).", "")

@@ -273,10 +273,6 @@ Partial Public Class FrmNewInstaller
         End Try
     End Sub
 
-    Private Declare Auto Function SHBrowseForFolder Lib "shell32.dll" (ByRef lpbi As BROWSEINFO) As IntPtr
-    Private Declare Auto Function SHGetPathFromIDList Lib "shell32.dll" (ByVal pidl As IntPtr, ByVal pszPath As StringBuilder) As Boolean
-    Private Declare Sub CoTaskMemFree Lib "shell32.dll" (ByVal pidl As IntPtr)
-
     Private Sub UpdateStepIndicators()
         ' Aggiorna gli indicatori di step (1, 2, 3)
         If currentStep >= 1 Then

@@ -5,7 +5,6 @@ Imports MdbSQL
 Imports MdbSQL.MDB
 Imports System.Management
 Imports System.Threading
-Imports GeneralCls.CopiaRipristinaFrm
 Imports BrariZa.TreeView
 Imports System.Net.Mail
 Imports System.Net
@@ -692,6 +691,91 @@ DataErrata:
         CentriDiCosto = 9
         Ricon = 12
         FattureXML = 20
+
+        ' Altri nomi dei tipi sopra, come li chiamano le funzioni (il messaggio accanto alla
+        ' chiamata dice quale licenza chiede).
+        ' Un pacchetto STANDARD, SILVER, GOLD o FULL (LicenzaValida(Standard) li accetta tutti).
+        Micro = Standard
+        GestioneAziende = Standard
+        FatturazioneFatture = Standard
+        FatturazioneDdt = Standard
+        ContabilitaFul = Standard
+        Coge = Standard
+        contabilità = Standard
+        LiceneaCoge = Standard
+        LicenzaPrima = Standard
+        LicenzaNesima = Standard
+        software_box = Standard
+        QualsiasiLicenza = Standard
+        Limitata = Standard
+        Bronze = Standard
+        Professional = Standard
+        nProfessional = Standard
+        nSemiEnterprise = Standard
+        Azienda = Standard
+        OnlyTest = Standard
+        GDR = Standard
+        Scheda = Standard
+        LiteIva = Standard
+        FullIva = Standard
+        PIAN2 = Standard
+        PIAN4 = Standard
+        PIAN6 = Standard
+        Fatture = Standard
+        FattureMov = Standard
+        ' Limite di inserimento senza licenza (SegnalaOltre100Articoli: "Per inserire nuove operazioni").
+        HM = Standard
+        Rel4 = Standard
+        StampaRegistri = Standard
+        gTLS_N_MovContabili = Standard
+        WinCoge_prec100 = Standard
+        GM_RIAL = Standard
+        Acq_Ven = Standard
+        livello100 = Standard
+        livello110 = Silver
+        liOrdSettimanaliOverMX = Silver  ' "licenza SILVER o FULL"
+        livello120 = Gold
+        ePRODUZIONE = Gold               ' "licenza GOLD o FULL"
+        ClienteBusiness = Gold           ' "licenza GOLD o superiore"
+        nFull = Full
+        Platinum = Full
+        PacchettoFull = Full
+        TuttoIncluso = Full
+        ' Licenza opzionale XPdf (A2): esportazioni pdf/excel/csv senza limiti.
+        XPDF = PDF
+        PdfXtremeLic_Or_FullLic = PDF
+        Demo = PDF
+        EsportaSuExcel = PDF
+        MedicoCentro = PDF
+        liLavoroBasic = PDF
+        Premium = PDF
+        SoloStampePdf = PDF
+        TipoPRO = PDF
+        uMpuWebReport = PDF
+        base = PDF
+        ' A3: certificazione dei compensi / CU certificazione unica.
+        A3 = COMPENSI
+        A3CU = COMPENSI
+        nCertificazioneUnica = COMPENSI
+        CertifCompensi = COMPENSI
+        CespitiAmmortizzabili = CESPITI  ' A5
+        Tkt_Agenti = AGENTI              ' A6
+        RIBA = WinRiba                   ' A7
+        livello9 = CentriDiCosto         ' A9
+        Commesse = CentriDiCosto
+        ArRiconc = Ricon                 ' AR Riconciliazione
+        Opzionale1 = LIQIVA              ' B1 Comunicazione liquidazioni iva
+        Opzionale2 = ComunicazioniAE     ' B2 ComunicazioniAE
+        ComunFatture = ComunicazioniAE
+        ComunicazioneLiquidazioniIva = ComunicazioniAE
+        ' B4 FattureXml: emissione e importazione delle fatture elettroniche.
+        FattElettron_Emissione_1_2_3_4_pa = FattureXML
+        FattElettron_Emissione_da5a30_PA = FattureXML
+        FattElettron_Emissione_Oltre30_PA = FattureXML
+        Fatture100Art = FattureXML
+        immsina = FattureXML
+        ' Righe con numero di lotto: nessun tipo di chiave la apre.
+        EsecuzProgrammate = 99
     End Enum
 
     Public Function LicenzaValida(ByVal NLicenza As String, ByVal TipoL As TipiLic) As Boolean
@@ -839,13 +923,17 @@ DataErrata:
 
     Public Function LicenzeScadenza(ByVal InferioreAdt As Date) As String
         LicenzeScadenza = ""
-        For Each T As Int32 In TipiLic.GetValues(GetType(TipiLic))
+        Dim Visti As New List(Of Int32)
+        For Each F As Reflection.FieldInfo In GetType(TipiLic).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static)
+            Dim T As Int32 = F.GetValue(Nothing)
+            If Visti.Contains(T) Then Continue For ' altro nome di un tipo già visto
+            Visti.Add(T)
             Dim a As String = LicenzaLeggeTipo(T)
             If a <> "" Then
                 Dim adt As DateTime
                 adt = LicenzaScad(a)
                 If InferioreAdt >= adt Then
-                    LicenzeScadenza = LicenzeScadenza & "Licenza " & TipiLic.GetName(GetType(TipiLic), T).ToString & "   scade il " & adt.Date & vbCrLf
+                    LicenzeScadenza = LicenzeScadenza & "Licenza " & F.Name & "   scade il " & adt.Date & vbCrLf
                 End If
             End If
         Next
@@ -853,7 +941,8 @@ DataErrata:
         Return LicenzeScadenza
     End Function
 
-    Public Function LicenzaValida(ByVal Tipo As TipiLic) As Boolean
+    ''' <summary>Senza argomento: la licenza delle esportazioni (XPdf) che passa a EsportaCSV.</summary>
+    Public Function LicenzaValida(Optional ByVal Tipo As TipiLic = TipiLic.PDF) As Boolean
         Dim RsValida As Boolean = False
         Select Case Tipo
             Case TipiLic.Full

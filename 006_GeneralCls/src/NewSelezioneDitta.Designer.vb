@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class NewSelezioneDitta
+Partial Class SelezioneDitta
     Inherits System.Windows.Forms.Form
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
@@ -23,7 +23,7 @@ Partial Class NewSelezioneDitta
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(NewSelezioneDitta))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SelezioneDitta))
         Me.ListDitte = New System.Windows.Forms.ListBox()
         Me.btApriLaDittaSelezionata = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()

@@ -3,7 +3,7 @@ Imports MdbSQL
 Imports System.IO
 Imports System.Windows.Forms
 
-Public Class NewSelezioneDitta
+Public Class SelezioneDitta
     Inherits Form
     ''' <summary>
     ''' WithEvents lets the upgrade progress reach Label1 and Label8 through Confr_Avanzamento.

@@ -27,6 +27,7 @@ Public Class InfoLic
         ARCDOC = 4
 
         CESPITI = 5
+        Modulo = COMPENSI
 
     End Enum
     Private _Ge As Object

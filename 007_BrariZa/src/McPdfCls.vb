@@ -1,8 +1,8 @@
 Imports MdbSQL.Extensions
 Imports Vintasoft.Twain
-Imports McPdf
-Imports McPdf.text
-Imports McPdf.text.pdf
+Imports McPdf = iTextSharp
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
 Imports System.IO
 
 ''' <summary>

@@ -102,13 +102,14 @@ Public MustInherit Class RoundedRectangle
     End Function
 
     ''' <summary>
-    ''' zTred picks radius 5 for rounded corners, or 1 for nearly square ones.
+    ''' zTred picks radius 5 for rounded corners, or 1 for nearly square ones. Callers pass halved pen
+    ''' widths, so the coordinates are rounded here.
     ''' </summary>
-    Public Shared Function Create(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal zTred As Boolean) As Drawing2D.GraphicsPath
+    Public Shared Function Create(ByVal x As Double, ByVal y As Double, ByVal width As Double, ByVal height As Double, ByVal zTred As Boolean) As Drawing2D.GraphicsPath
         If zTred = True Then
-            Return Create(x, y, width, height, 5)
+            Return Create(CInt(x), CInt(y), CInt(width), CInt(height), 5)
         Else
-            Return Create(x, y, width, height, 1)
+            Return Create(CInt(x), CInt(y), CInt(width), CInt(height), 1)
         End If
 
     End Function

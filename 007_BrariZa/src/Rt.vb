@@ -368,6 +368,7 @@ Public Class Rt
             _INIfile = value
         End Set
     End Property
+    <System.ComponentModel.Category(".Mc")> Public Property zTabella As String
     Private _St As Object = Nothing
     <System.ComponentModel.Category(".Mc")> _
     Public Property zSt() As Object

@@ -29,6 +29,7 @@ Public Class iDatiText
     Private _NomeCampoField As String
     Private _Value As Object = ""
     Private _LunLabel As Integer = 100
+    Public Enum zLunLabelClass : predefinita = 100 : End Enum
     Public _NumDecimali As Integer = 2
     Private _Dimensioni As Integer
     Private _RsData As String = ""

@@ -8,6 +8,8 @@ Public Enum WizardPageStyle
     Welcome                ' Welcome page.
     Finish                 ' Finish page.
     Custom                 ' Custom page.
+    Interior = Standard
+    Senza = Custom
 End Enum
 
 Public Class TestDesignProperty

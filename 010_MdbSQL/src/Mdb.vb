@@ -103,7 +103,7 @@ Public Class Mdb
         Return Me.Trans
     End Function
 
-    Public Function Delete(ByVal Tabella As String, ByVal NomeCampo() As Object) As Integer
+    Public Function Delete(ByVal Tabella As String, ByVal ParamArray NomeCampo() As Object) As Integer
         Dim Where As String = ""
 
         Dim RsTmp As New Recordset
@@ -120,7 +120,7 @@ Public Class Mdb
 
         Delete = New System.Data.SqlClient.SqlCommand(Sql, Me.Cn, Me.Trans).ExecuteNonQuery()
     End Function
-    Public Function RicTabN(ByVal Tabella As String, ByVal CampoRitorno As String, ByVal NomeCampo() As Object)
+    Public Function RicTabN(ByVal Tabella As String, ByVal CampoRitorno As String, ByVal ParamArray NomeCampo() As Object)
         Dim Where As String = ""
         Dim I As Integer
 
@@ -224,7 +224,7 @@ Public Class Mdb
         Return Nothing
     End Function
 
-    Public Function Esiste(ByVal Tabella As String, ByVal NomeCampo() As Object) As Boolean
+    Public Function Esiste(ByVal Tabella As String, ByVal ParamArray NomeCampo() As Object) As Boolean
         Dim Sql As String = ""
         Dim I As Integer
 
@@ -372,12 +372,16 @@ Public Class Mdb
         Return Val
     End Function
 
-    Public Function PrimoValore(ByVal Tabella As String, ByVal CampoRitorno As String, Optional ByVal NomeCampo() As Object = Nothing)
+    Public Function UltimoValore(ByVal Tabella As String, ByVal CampoRitorno As String, ByVal ParamArray NomeCampo() As Object)
+        Return UltimoValore(Tabella, CampoRitorno, NomeCampo, False)
+    End Function
+
+    Public Function PrimoValore(ByVal Tabella As String, ByVal CampoRitorno As String, ByVal ParamArray NomeCampo() As Object)
         Return UltimoValore(Tabella, CampoRitorno, NomeCampo, True)
     End Function
 
 
-    Public Sub UpDtTabN(ByVal Tabella As String, ByVal NomeCampoDaAggiornare As String, ByVal ValoreCampoDaAggiornare As Object, ByVal NomeCampo() As Object)
+    Public Sub UpDtTabN(ByVal Tabella As String, ByVal NomeCampoDaAggiornare As String, ByVal ValoreCampoDaAggiornare As Object, ByVal ParamArray NomeCampo() As Object)
         Static CreatetempTableCounter As Integer
         Dim I As Integer
         CreatetempTableCounter += 1

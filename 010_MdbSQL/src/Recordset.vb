@@ -1404,7 +1404,7 @@ Crea:
 
                 Select Case Tipo
                     Case "IDATITEXT"
-                        Dim Obj As iDatiText = TryCast(c, iDatiText)
+                        Dim Obj = TryCast(c, Object)   ' iDatiText
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name
@@ -1412,7 +1412,7 @@ Crea:
                             End If
                         End If
                     Case "RT"
-                        Dim Obj As Rt = TryCast(c, Rt)
+                        Dim Obj = TryCast(c, Object)   ' Rt
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name
@@ -1420,7 +1420,7 @@ Crea:
                             End If
                         End If
                     Case "RTCOMBO"
-                        Dim Obj As RtCombo = TryCast(c, RtCombo)
+                        Dim Obj = TryCast(c, Object)   ' RtCombo
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name

@@ -1,5 +1,4 @@
 using Extensions;
-using GeneralCls;
 using Microsoft.VisualBasic;
 using Microsoft.Win32;
 using System;
@@ -251,9 +250,9 @@ namespace Utility
         /// </summary>
         public static string MasterCs()
         {
-            GeneralCls.GeneralCls gen = new GeneralCls.GeneralCls();
             var a_File = DirTxtLegge() + @"\db.ini";
-            if (gen.DaNoiCloud())
+            // The GeneralCls.DaNoiCloud setting, read here since Utility cannot reference GeneralCls.
+            if (Interaction.GetSetting("TalreDor", "DaNoi", "Cloud", "") == "SI")
             {
                 a_File = DirTxtLegge() + @"\dbcloud.ini";
             }
@@ -676,7 +675,7 @@ namespace Utility
                     {
                         // Takes the second comma-separated part of the relative path as the user
                         // name, so it relies on Domain coming before Name.
-                        string sUserName = groupPath.RelativePath.Split(',')[1].Replace("Name=", "").Replace('\u0022', "");
+                        string sUserName = groupPath.RelativePath.Split(',')[1].Replace("Name=", "").Replace("\u0022", "");
                         userNames.Add(sUserName);
                     }
                 }

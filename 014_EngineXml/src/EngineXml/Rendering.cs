@@ -146,7 +146,7 @@ namespace EngineXml
                     {
                         iXML2.scritta = scritta;
                         iXML2.filenameoriginale = FileNameOriginale;
-                        byte[] array2 = iXML2.oHtml(tipostampa, toggle: true);
+                        byte[] array2 = iXML2.oHtml(tipostampa, seeCli: true);
                         if (array2.Length != 0)
                         {
                             result = array2.ToString2();
