@@ -3,7 +3,6 @@ using System.Security.Cryptography;
 using System.Windows.Forms;
 using FrmBenvenuto.Properties;
 using FrmBenvenuto.WebService;
-using Guna.UI2.WinForms;
 
 namespace FrmBenvenuto {
     internal static class Program {
