@@ -44,6 +44,7 @@ namespace ServiziTSInvio
     public class InserimentoRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public inserimentoDocumentoSpesaRequest inserimentoDocumentoSpesaRequest;
     }
 
@@ -53,6 +54,7 @@ namespace ServiziTSInvio
     public class InserimentoResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public inserimentoDocumentoSpesaResponse inserimentoDocumentoSpesaResponse;
     }
 
@@ -62,6 +64,7 @@ namespace ServiziTSInvio
     public class VariazioneRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public variazioneDocumentoSpesaRequest variazioneDocumentoSpesaRequest;
     }
 
@@ -71,6 +74,7 @@ namespace ServiziTSInvio
     public class VariazioneResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public variazioneDocumentoSpesaResponse variazioneDocumentoSpesaResponse;
     }
 
@@ -80,6 +84,7 @@ namespace ServiziTSInvio
     public class RimborsoRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public rimborsoDocumentoSpesaRequest rimborsoDocumentoSpesaRequest;
     }
 
@@ -89,6 +94,7 @@ namespace ServiziTSInvio
     public class RimborsoResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public rimborsoDocumentoSpesaResponse rimborsoDocumentoSpesaResponse;
     }
 
@@ -98,6 +104,7 @@ namespace ServiziTSInvio
     public class CancellazioneRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public cancellazioneDocumentoSpesaRequest cancellazioneDocumentoSpesaRequest;
     }
 
@@ -107,6 +114,7 @@ namespace ServiziTSInvio
     public class CancellazioneResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://documentospesap730.sanita.finanze.it", Order = 0)]
+        [System.Xml.Serialization.XmlElementAttribute(Namespace = "http://documentospesap730.sanita.finanze.it")]
         public cancellazioneDocumentoSpesaResponse cancellazioneDocumentoSpesaResponse;
     }
 }

@@ -81,6 +81,7 @@ namespace ServiziTSInvio.EsitoSpesa
     public class EsitoInviiRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://esitoinviidatispesa730.sanita.finanze.it", Order = 0)]
+        [XmlElement(Namespace = "http://esitoinviidatispesa730.sanita.finanze.it")]
         public datiInput datiInput;
     }
 
@@ -90,6 +91,7 @@ namespace ServiziTSInvio.EsitoSpesa
     public class EsitoInviiResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Namespace = "http://esitoinviidatispesa730.sanita.finanze.it", Order = 0)]
+        [XmlElement(Namespace = "http://esitoinviidatispesa730.sanita.finanze.it")]
         public datiOutput datiOutput;
     }
 

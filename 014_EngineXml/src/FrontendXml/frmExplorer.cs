@@ -1546,8 +1546,8 @@ namespace FrontendXml
         void addDrives(TreeNode root)
         {
             // The system drive is marked with "dskwin", which ShowFiles uses as its default
-            // selection.
-            string os = Path.GetPathRoot(Environment.SystemDirectory);
+            // selection; where there is no system directory (Mono) it is the root "/".
+            string os = Path.GetPathRoot(Environment.SystemDirectory.Length > 0 ? Environment.SystemDirectory : "/");
             DriveInfo[] drives = DriveInfo.GetDrives();
             foreach (DriveInfo item in drives)
             {
