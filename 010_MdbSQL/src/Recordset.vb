@@ -342,6 +342,14 @@ Public Class Recordset
             Return Me.Fields.Item(Index)
         End Get
     End Property
+    ''' <summary>
+    ''' Item is the name some callers use for Field.
+    ''' </summary>
+    Public ReadOnly Property Item(ByVal Nome As String) As Field
+        Get
+            Return Field(Nome)
+        End Get
+    End Property
     Public Sub Edit()
         ' Nella versione access era usato per prepapre il record in aggiornamento nella versione sql  non viene utilizzato
 
