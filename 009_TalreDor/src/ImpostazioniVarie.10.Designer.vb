@@ -283,7 +283,7 @@ Partial Class ImpostazioniVarie
         Me.McTabPage2.Controls.Add(Me.Frame2)
         Me.McTabPage2.Controls.Add(Me.PSalvaImpostazioni)
         Me.McTabPage2.Controls.Add(Me.McTab2)
-        Me.McTabPage2.Location = New System.Drawing.Point(2, 22)
+        Me.McTabPage2.Location = New System.Drawing.Point(2, 75)
         Me.McTabPage2.Name = "McTabPage2"
         Me.McTabPage2.Size = New System.Drawing.Size(958, 593)
         Me.McTabPage2.TabIndex = 1

@@ -213,6 +213,7 @@ Partial Class zCodiciRiga
         Me.FrameRigaList.SuspendLayout()
         Me.PanelPrPerQ.SuspendLayout()
         Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
         'TabControl1
         Me.TabControl1.Controls.Add(Me.TabNuovoApri)
         Me.TabControl1.Controls.Add(Me.TabInserimentoDati)
