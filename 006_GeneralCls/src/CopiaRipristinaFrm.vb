@@ -346,7 +346,7 @@ Public Class CopiaRipristinaFrm
                     Try
                         ' A file that cannot be copied is reported, and the rest are still copied.
                         locFile.CopyTo(tempPath, True)
-                        GrantAccess(tempPath)
+                        Utility.Util.GrantAccess(tempPath)
                     Catch ex As Exception
                         MsgBox("Impossibile copiare il file:" & vbCrLf & locFile.Name & vbCrLf & vbCrLf & ex.Message)
                     End Try
@@ -476,7 +476,7 @@ Public Class CopiaRipristinaFrm
 
 
         'SE è STATA ESEGUITA UNA DUMP tools CONFR IN FORMATO SQLSERVER IL DB è memorizzatoin un file di estensioone .RAW
-        Dim Lista() As String = Directory.GetDirectories(ArchiviDest, "*.dit")
+        Dim Lista() As String = Directory.GetDirectories(ArchiviDest, "*.DIT")
         ' Only the server name goes into the log, not the rest of the connection string.
         info = info & vbCrLf & "Connessione : " & New SqlConnectionStringBuilder(StrConn).DataSource
         Dim Cn As New SqlConnection()
@@ -491,7 +491,7 @@ Public Class CopiaRipristinaFrm
         For i As Integer = 0 To Lista.Length - 1
             ' Only top-level folders matching *.dit count as companies, and each one is handled in
             ' turn.
-            sOldDir = Lista(i).Split("\")
+            sOldDir = Lista(i).Split("\"c, "/"c)
             ' Ditta keeps its ".DIT" extension. Mid(Ditta, 1, Len(Ditta) - 4) drops it, e.g.
             ' "ABCSRL.DIT" gives "ABCSRL" for the messages and the .ArcDoc folder.
             Ditta = sOldDir(sOldDir.Length - 1) 'contiene il nome del file da elaborare

@@ -15,6 +15,8 @@ Public Class McPdfCls
     Public Reader As PdfReader
     Public Document As New Document()
     Public Writer As PdfWriter
+    ' The PDF library flushes the output file on close but leaves it open, so it is closed here.
+    Private Fs As FileStream
 
     Private Cb As PdfContentByte
     'Canvas
@@ -29,7 +31,7 @@ Public Class McPdfCls
 #Region "Apertura e chiusura dei file"
     Sub ApreScrittura(ByVal NomeFile As String)
         'crea un nuovo pdf
-        Writer = PdfWriter.GetInstance(Document, New FileStream(NomeFile, FileMode.Create))
+        Fs = New FileStream(NomeFile, FileMode.Create) : Writer = PdfWriter.GetInstance(Document, Fs)
         Writer.Info.Put(New PdfName("Producer"), New PdfString("McPdf"))
         Document.Open()
         Document.SetPageSize(PageSize.A4)
@@ -49,7 +51,7 @@ Public Class McPdfCls
         ' Only one of Writer and Reader is set, depending on which method opened the file, so each
         ' close is guarded on its own.
         Try
-            Writer.Close()
+            Writer.Close() : Fs.Close()
         Catch ex As Exception
         End Try
         Try
@@ -144,7 +146,7 @@ Public Class McPdfCls
         ' step 2:
         ' we create a writer that listens to the document
         ' and directs a PDF-stream to a file
-        Dim destWriter As PdfWriter = PdfWriter.GetInstance(destDocument, New FileStream(FileDestinazione, FileMode.Create))
+        Dim DestFs As New FileStream(FileDestinazione, FileMode.Create), destWriter As PdfWriter = PdfWriter.GetInstance(destDocument, DestFs)
         destWriter.Info.Put(New PdfName("Producer"), New PdfString("McPdf"))
 
         ' step 3: we open the document
@@ -158,7 +160,7 @@ Public Class McPdfCls
 
         ' step 5: we close the document
         destDocument.Close()
-        destWriter.Close()
+        destWriter.Close() : DestFs.Close()
         srcReader.Close()
 
     End Sub
@@ -172,7 +174,7 @@ Public Class McPdfCls
                     & "ArcDoc2TmpMerge.pdf")
 
         Dim doc As Document = New Document(PageSize.A4)
-        Dim tmpWriter As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(Temp, FileMode.Create))
+        Dim TmpFs As New FileStream(Temp, FileMode.Create), tmpWriter As PdfWriter = PdfWriter.GetInstance(doc, TmpFs)
         tmpWriter.Info.Put(New PdfName("Producer"), New PdfString("McPdf"))
 
         doc.Open()
@@ -229,7 +231,7 @@ Public Class McPdfCls
 
         Next
         doc.Close()
-        tmpWriter.Close()
+        tmpWriter.Close() : TmpFs.Close()
         ' DestFile is Nothing unless the destination existed when the merge started.
         If File.Exists(FileDestinazione) Then
 
@@ -249,7 +251,7 @@ Public Class McPdfCls
         Temp = (Environ$("Temp") & "\" _
                     & "ArcDoc2TmpDelete.pdf")
         Dim doc As Document = New Document(PageSize.A4)
-        Dim tmpWriter As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(Temp, FileMode.Create))
+        Dim TmpFs As New FileStream(Temp, FileMode.Create), tmpWriter As PdfWriter = PdfWriter.GetInstance(doc, TmpFs)
         tmpWriter.Info.Put(New PdfName("Producer"), New PdfString("McPdf"))
 
         doc.Open()
@@ -271,7 +273,7 @@ Public Class McPdfCls
         Next
         If NonVi = False Then
             doc.Close()
-            tmpWriter.Close()
+            tmpWriter.Close() : TmpFs.Close()
         End If
         srcReader.Close()
         If NonVi = False Then

@@ -741,6 +741,7 @@ Public Class Rt
     Private Sub T1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.LostFocus
         Value = T1.Text
         Me.OnLostFocus(Nothing)
+        RaiseEvent zLostFocus()
     End Sub
     Private Sub T1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles T1.TextChanged
         If Not Me.DesignMode Then

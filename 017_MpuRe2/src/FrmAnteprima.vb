@@ -40,6 +40,89 @@ Partial Public Class FrmAnteprima
         AddHandler Load, AddressOf FrmAnteprima_Load
     End Sub
 
+    ''' <summary>
+    ''' A table report from StampaTabella comes ready in ReportPerTabella1. Otherwise the layout is read
+    ''' from the MPU Report table by Tipo and modello, or without a DbDitta taken from StrReportSenzaSQL,
+    ''' and Ds is joined to it. The report is shown in Pc1 and its tool bar gets the export and e-mail menus.
+    ''' </summary>
+    Private Sub FrmAnteprima_Load(sender As Object, e As EventArgs)
+        If ReportPerTabella1 IsNot Nothing Then
+            Fr = ReportPerTabella1
+        Else
+            Fr = New Report
+            If DbDitta IsNot Nothing Then
+                db.Open(En, DbDitta.MpuStrConn)
+                Dim Cmd As New SqlClient.SqlCommand("SELECT Report FROM Report WHERE Tipo=@Tipo and Modello=@Modello", db.Cn)
+                Cmd.Parameters.AddWithValue("@Tipo", Tipo)
+                Cmd.Parameters.AddWithValue("@Modello", modello)
+                Dim Layout As String = Cmd.ExecuteScalar()
+                db.mClose()
+                Fr.LoadFromString(Layout)
+            Else
+                Fr.LoadFromString(StrReportSenzaSQL)
+            End If
+            ' Tables and fields that the layout names but the print left out are added empty, before
+            ' the data is registered, so that every source and column of the layout exists.
+            Varie.AggiungeTabelleInDs(Fr, Ds)
+            Varie.AggiungeCampiInDs(Fr.SaveToString, Ds)
+            Fr.RegisterData(Ds, "Dati")
+            For Each Source As FastReport.Data.DataSourceBase In Fr.Dictionary.DataSources
+                Source.Enabled = True
+            Next
+            For Each Relazione As FastReport.Data.Relation In Fr.Dictionary.Relations
+                Relazione.Enabled = True
+            Next
+            ' nPrimaPagina is written by Mpu.Apri in the level-0 row.
+            If Ds.Tables.Count > 0 AndAlso Ds.Tables(0).Columns.Contains("nPrimaPagina") AndAlso Ds.Tables(0).Rows.Count > 0 Then
+                Fr.InitialPageNumber = Ds.Tables(0).Rows(0).Item("nPrimaPagina")
+            End If
+        End If
+
+        Fr.Preview = Pc1
+        Fr.Show()
+        Modifica.Visible = Ge.DaNoi
+        Modifica.BringToFront()
+        PrintNew.BringToFront()
+        ' Saving from the preview is not offered: MenuClick leaves btnSave without effect.
+        Pc1.ToolBar.Items.Item("btnSave").Visible = False
+        AddHandler Pc1.ToolBar.Items.Item("btnSave").Click, AddressOf MenuClick
+        AddHandler Pc1.ToolBar.Items.Item("btnPrint").Click, AddressOf StampaClick
+
+        Dim Esporta As New DevComponents.DotNetBar.ButtonItem("Esporta")
+        Esporta.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Esporta.AutoExpandOnClick = True
+        Pc1.ToolBar.Items.Add(Esporta)
+        Dim Oggetti As New List(Of FastReport.Utils.ObjectInfo)()
+        FastReport.Utils.RegisteredObjects.Objects.EnumItems(Oggetti)
+        For Each i In Oggetti
+            If i.[Object] IsNot Nothing AndAlso i.[Object].IsSubclassOf(GetType(ExportBase)) Then
+                Dim Voce As New DevComponents.DotNetBar.ButtonItem(FastReport.Utils.Res.TryGet(i.Text) + "...")
+                Voce.Tag = i
+                AddHandler Voce.Click, AddressOf Export_Click
+                Esporta.SubItems.Add(Voce)
+            End If
+        Next
+
+        Dim Email As New DevComponents.DotNetBar.ButtonItem("Email")
+        Email.AutoExpandOnClick = True
+        Pc1.ToolBar.Items.Add(Email)
+        Dim VoceEmail As New DevComponents.DotNetBar.ButtonItem("Email", "Invia con il server di posta...")
+        AddHandler VoceEmail.Click, AddressOf Email_Click
+        Email.SubItems.Add(VoceEmail)
+        Dim VoceMapi As New DevComponents.DotNetBar.ButtonItem("EmailMapi", "Invia con MAPI...")
+        AddHandler VoceMapi.Click, AddressOf EmailMapi_Click
+        Email.SubItems.Add(VoceMapi)
+        Dim VoceDesktop As New DevComponents.DotNetBar.ButtonItem("EmailDesktop", "Apri nel programma di posta...")
+        AddHandler VoceDesktop.Click, AddressOf EmailDesktop_Click
+        Email.SubItems.Add(VoceDesktop)
+
+        ' Mpu.FineStampa with StampoEChiudo: the report goes to the printer and the preview closes.
+        If StampaEchiudo Then
+            PrintNew_Click(PrintNew, EventArgs.Empty)
+            BeginInvoke(New MethodInvoker(AddressOf Close))
+        End If
+    End Sub
+
     Private Sub StampaClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 

@@ -665,9 +665,9 @@ SaltaCicloFor2:
             ' Decimals are measured in their "###,###,###.00" form. For example, 1234.5 becomes
             ' "1.234,50" or "1,234.50", which is 8 characters.
             If R(C).GetType Is GetType(Decimal) Then
-                If Mx < Format(R(C), "###,###,###.00").Length Then
-                    Dim x = Format(R(C), "###,###,###.00")
-                    Mx = Format(R(C), "###,###,###.00").Length
+                If Mx < Strings.Format(R(C), "###,###,###.00").Length Then
+                    Dim x = Strings.Format(R(C), "###,###,###.00")
+                    Mx = Strings.Format(R(C), "###,###,###.00").Length
                 End If
             Else
                 If Mx < R(C).ToString.Length Then Mx = R(C).ToString.Length
@@ -712,7 +712,7 @@ SaltaCicloFor2:
                 End If
 
 
-                RET = Format(Valore, Maschera)
+                RET = Strings.Format(Valore, Maschera)
             ' Dates become dd/MM/yy. For example, 5 March 2024 gives "05/03/24" and 1999 gives the
             ' year part 99.
             Case "DATETIME"

@@ -397,7 +397,7 @@ Public Class MpuAnteprimaN
                 End If
                 Dim Mese As String = Month(Valore).ToString
                 If Len(Mese) = 1 Then Mese = "0" & Mese
-                Dim Giorno As String = Day(Valore).ToString
+                Dim Giorno As String = DateAndTime.Day(Valore).ToString
                 If Len(Giorno) = 1 Then Giorno = "0" & Giorno
                 ' Two-digit year, e.g. 5 March 2007 gives "05/03/07".
                 Return Giorno & "/" & Mese & "/" & Anno.ToString("00")
