@@ -1,6 +1,9 @@
 Imports BrariZa
 Imports Xunit
 
+' The controls are WinForms ones: one test at a time, on one thread.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class ControlliTests
 
     <Fact>

@@ -1,0 +1,44 @@
+Imports System.Data.SqlClient
+Imports BrariZa
+Imports Xunit
+
+' Rt and GrigliaX read through MdbSQL from the SQL Server stand-in that tests/run starts.
+Public Class DatiTests
+
+    Private Shared Function ApreDb() As MdbSQL.Mdb
+        Using C As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Password=x")
+            C.Open()
+            Call New SqlCommand("IF DB_ID('BrariZaTest') IS NULL CREATE DATABASE BrariZaTest", C).ExecuteNonQuery()
+        End Using
+        Dim Db As New MdbSQL.Mdb
+        Db.Open(New MdbSQL.Mengine, "Data Source=127.0.0.1;Initial Catalog=BrariZaTest;User ID=sa;Password=x")
+        Db.Execute("IF OBJECT_ID('Clienti') IS NOT NULL DROP TABLE Clienti")
+        Db.Execute("CREATE TABLE Clienti (ID int IDENTITY(1,1) PRIMARY KEY, Cod nvarchar(10), Descrizione nvarchar(50), Saldo decimal(18,2))")
+        Db.Execute("INSERT INTO Clienti (Cod, Descrizione, Saldo) VALUES ('A1', 'Alfa', 10.5), ('B2', 'Beta', 0), ('C3', 'Gamma', 3)")
+        Return Db
+    End Function
+
+    <Fact>
+    Public Sub Dati_RtRisolveIlCodice_GrigliaXTrovaLaRiga()
+        Dim Db = ApreDb(), F As New Form
+        Dim R As New Rt With {.zTipo = GetType(String), .zRecordSource = "select * from Clienti", .zNomeCampoIngresso = "Cod", .zNomeCampoDescr = "Descrizione", .Db = Db}
+        Dim G As New GrigliaX With {.Db = Db, .ZRecordSource = "select * from Clienti"}
+        F.Controls.AddRange({R, G})
+        F.Show()
+        Dim Trovato As Long
+        AddHandler R.Trovato, Sub(ID, Descr, Cod) Trovato = ID
+        R.Value = "B2"
+        Assert.Equal(2, Trovato)
+        Assert.Equal("Beta", R.Controls("Label2").Text)
+
+        G.McRefresh1()
+        G.PosizionaNew("C3", "Cod")
+        Dim Griglia = CType(G.Controls.Find("G1", True)(0), DataGridView)
+        Assert.Equal(3, Griglia.CurrentRow.Cells("ID").Value)
+        Assert.Equal(13.5D, G.Totale("Saldo"))
+        G.Filtra("mm")
+        Assert.Equal(1, Griglia.Rows.Count)
+        F.Close()
+    End Sub
+
+End Class
