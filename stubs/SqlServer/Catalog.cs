@@ -167,16 +167,16 @@ CREATE OR REPLACE FUNCTION standin.tcharindex(a text, b text, st int DEFAULT 1) 
            ELSE strpos(lower(substr(b, greatest(st,1))), lower(a)) + greatest(st,1) - 1 END$$;
 CREATE OR REPLACE FUNCTION standin.tstuff(s text, st int, n int, r text) RETURNS citext LANGUAGE sql IMMUTABLE AS
   $$SELECT CASE WHEN s IS NULL OR st < 1 OR st > length(s) + 1 THEN NULL ELSE overlay(s placing coalesce(r,'') from st for n) END::citext$$;
-CREATE OR REPLACE FUNCTION standin.tstr(x numeric, len int DEFAULT 10, dec int DEFAULT 0) RETURNS citext LANGUAGE plpgsql IMMUTABLE AS $$
+CREATE OR REPLACE FUNCTION standin.tstr(x numeric, ln int DEFAULT 10, dc int DEFAULT 0) RETURNS citext LANGUAGE plpgsql IMMUTABLE AS $$
 DECLARE s text;
 BEGIN
   IF x IS NULL THEN RETURN NULL; END IF;
-  s := round(x, greatest(dec,0))::text;
-  IF length(s) > len THEN
+  s := round(x, greatest(dc,0))::text;
+  IF length(s) > ln THEN
     s := round(x, 0)::text;
-    IF length(s) > len THEN RETURN repeat('*', len)::citext; END IF;
+    IF length(s) > ln THEN RETURN repeat('*', ln)::citext; END IF;
   END IF;
-  RETURN lpad(s, len)::citext;
+  RETURN lpad(s, ln)::citext;
 END $$;
 CREATE OR REPLACE FUNCTION standin.tquotename(s text, q text DEFAULT '[') RETURNS citext LANGUAGE sql IMMUTABLE AS
   $$SELECT CASE WHEN q IN ('[',']') THEN '[' || replace(s, ']', ']]') || ']' WHEN q = '''' THEN '''' || replace(s, '''', '''''') || ''''
@@ -192,7 +192,7 @@ CREATE OR REPLACE FUNCTION standin.tpart(p text) RETURNS text LANGUAGE sql IMMUT
     WHEN 'ss' THEN 'second' WHEN 's' THEN 'second' WHEN 'second' THEN 'second' WHEN 'ms' THEN 'millisecond' WHEN 'millisecond' THEN 'millisecond' ELSE lower(p) END$$;
 CREATE OR REPLACE FUNCTION standin.tdatepart(p text, d timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE standin.tpart(p) WHEN 'dow' THEN extract(dow from d)::int + 1 WHEN 'second' THEN floor(extract(second from d))::int
-    WHEN 'millisecond' THEN (extract(milliseconds from d)::int % 1000) ELSE extract(standin.tpart(p) from d)::int END$$;
+    WHEN 'millisecond' THEN (extract(milliseconds from d)::int % 1000) ELSE date_part(standin.tpart(p), d)::int END$$;
 CREATE OR REPLACE FUNCTION standin.tdateadd(p text, n numeric, d timestamp) RETURNS timestamp LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE standin.tpart(p) WHEN 'year' THEN d + trunc(n) * interval '1 year' WHEN 'quarter' THEN d + trunc(n) * interval '3 month'
     WHEN 'month' THEN d + trunc(n) * interval '1 month' WHEN 'week' THEN d + trunc(n) * interval '7 day'
@@ -256,7 +256,7 @@ BEGIN
   RETURN parts || cur;
 END $$;
 CREATE OR REPLACE FUNCTION standin.object_id(n text, t text DEFAULT NULL) RETURNS int LANGUAGE plpgsql STABLE AS $$
-DECLARE p text[]; obj text; db text; r int; k char;
+DECLARE p text[]; obj text; dbs text; r int; k char;
 BEGIN
   IF n IS NULL THEN RETURN NULL; END IF;
   p := standin.splitname(n);
@@ -266,13 +266,13 @@ BEGIN
     SELECT c.oid::int, c.relkind INTO r, k FROM pg_class c WHERE c.relnamespace = pg_my_temp_schema() AND c.relname = obj AND c.relkind IN ('r','p','v');
     RETURN r;
   END IF;
-  db := CASE WHEN array_length(p,1) >= 3 AND p[array_length(p,1)-2] <> '' THEN lower(p[array_length(p,1)-2]) ELSE current_schema() END;
+  dbs := CASE WHEN array_length(p,1) >= 3 AND p[array_length(p,1)-2] <> '' THEN lower(p[array_length(p,1)-2]) ELSE current_schema() END;
   IF t IN ('', 'V') THEN
-    SELECT 1073741824 + v.id INTO r FROM standin.views v WHERE v.db = db AND v.name = obj;
+    SELECT 1073741824 + v.id INTO r FROM standin.views v WHERE v.db = dbs AND v.name = obj;
     IF r IS NOT NULL THEN RETURN r; END IF;
   END IF;
   SELECT c.oid::int, c.relkind INTO r, k FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace
-    WHERE s.nspname = db AND c.relname = obj AND c.relkind IN ('r','p','v','S');
+    WHERE s.nspname = dbs AND c.relname = obj AND c.relkind IN ('r','p','v','S');
   IF r IS NULL OR (t = 'U' AND k NOT IN ('r','p')) OR (t = 'V' AND k <> 'v') THEN RETURN NULL; END IF;
   RETURN r;
 END $$;
@@ -285,7 +285,7 @@ DECLARE o int; d text; l int;
 BEGIN
   o := standin.object_id(tb);
   IF o IS NULL OR o >= 1073741824 THEN RETURN NULL; END IF;
-  SELECT standin.coldecl(o::oid, a.attnum) INTO d FROM pg_attribute a WHERE a.attrelid = o::oid AND a.attname = lower(standin.splitname(col)[1]) AND a.attnum > 0 AND NOT a.attisdropped;
+  SELECT standin.coldecl(o::oid, a.attnum) INTO d FROM pg_attribute a WHERE a.attrelid = o::oid AND a.attname = lower((standin.splitname(col))[1]) AND a.attnum > 0 AND NOT a.attisdropped;
   IF d IS NULL THEN RETURN NULL; END IF;
   d := lower(d);
   IF d ~ '^n?(var)?char\(max\)' OR d ~ '^varbinary\(max\)' THEN RETURN -1; END IF;
@@ -347,7 +347,7 @@ CREATE OR REPLACE VIEW standin_is.columns AS
   SELECT standin.db_name() AS table_catalog, 'dbo'::citext AS table_schema, standin.objname(c.oid)::citext AS table_name,
          standin.colname(c.oid, a.attnum)::citext AS column_name,
          (row_number() OVER (PARTITION BY c.oid ORDER BY a.attnum))::int AS ordinal_position,
-         (SELECT pg_get_expr(d.adbin, d.adrelid) FROM pg_attrdef d WHERE d.adrelid = c.oid AND d.adnum = a.attnum)::citext AS column_default,
+         nullif(split_part(col_description(c.oid, a.attnum), E'\t', 3), '')::citext AS column_default,
          (CASE WHEN a.attnotnull THEN 'NO' ELSE 'YES' END)::citext AS is_nullable,
          (t).data_type::citext AS data_type, (t).char_max AS character_maximum_length,
          (CASE WHEN (t).char_max > 0 AND (t).data_type IN ('nvarchar','nchar','ntext') THEN 2 * (t).char_max ELSE (t).char_max END) AS character_octet_length,

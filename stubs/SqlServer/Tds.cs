@@ -109,6 +109,7 @@ sealed class OutCol
     public string Name = "";
     public SqlType Type;
     public bool Nullable = true, Identity, Key, Expression = true;
+    public bool Open;          // an expression whose size only its values tell (kept out of the catalog)
     public int Table;          // 1-based index into the TABNAME list, 0 for expressions
     public string BaseName;    // the table column it comes from
 }
@@ -169,7 +170,7 @@ sealed class TokenWriter
             U32(0);
             int flags = (c.Nullable ? 1 : 0) | (c.Expression ? 0 : 0x08) | (c.Identity ? 0x10 : 0);
             U16(flags);
-            TypeInfo(c.Type);
+            if (!c.Nullable && FixedToken(c.Type) is byte ft) B(ft); else TypeInfo(c.Type);
             BVar(c.Name);
         }
     }
@@ -195,6 +196,13 @@ sealed class TokenWriter
             case ST.Guid: B(0x24); B(16); break;
         }
     }
+
+    /// <summary>A NOT NULL column of these types goes out in the fixed-length form (no length byte), as the client expects.</summary>
+    static byte? FixedToken(SqlType t) => t.T switch
+    {
+        ST.Int => 0x38, ST.SmallInt => 0x34, ST.TinyInt => 0x30, ST.BigInt => 0x7F, ST.Bit => 0x32,
+        ST.Float => 0x3E, ST.Real => 0x3B, ST.DateTime => 0x3D, _ => null
+    };
 
     static int DecLen(int prec) => prec <= 9 ? 5 : prec <= 19 ? 9 : prec <= 28 ? 13 : 17;
 
@@ -225,7 +233,20 @@ sealed class TokenWriter
     public void Row(IList<OutCol> cols, object[] vals)
     {
         B(0xD1);
-        for (int i = 0; i < cols.Count; i++) Value(cols[i].Type, vals[i]);
+        for (int i = 0; i < cols.Count; i++)
+        {
+            if (!cols[i].Nullable && FixedToken(cols[i].Type) != null)
+            {
+                int start = (int)ms.Length;
+                Value(cols[i].Type, vals[i]);
+                // drop the length byte just written
+                var buf = ms.GetBuffer();
+                int end = (int)ms.Length;
+                Array.Copy(buf, start + 1, buf, start, end - start - 1);
+                ms.SetLength(end - 1);
+            }
+            else Value(cols[i].Type, vals[i]);
+        }
     }
 
     void Plp(byte[] data)
@@ -338,6 +359,7 @@ sealed class TokenWriter
     {
         string s => s,
         DateTime d => d.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture),
+        DateOnly d => d.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture),
         bool b => b ? "1" : "0",
         IFormattable f => f.ToString(null, CultureInfo.InvariantCulture),
         _ => v.ToString()
@@ -383,8 +405,11 @@ sealed class PacketIO
         return (type, status0, data.ToArray());
     }
 
+    public static readonly bool Trace = Environment.GetEnvironmentVariable("STANDIN_TRACE") == "1";
+
     public void Send(byte type, byte[] payload)
     {
+        if (Trace) Program.Log("send " + Convert.ToHexString(payload.AsSpan(0, Math.Min(payload.Length, 600))));
         int max = PacketSize - 8;
         int off = 0;
         var buf = new byte[PacketSize];
@@ -419,6 +444,7 @@ sealed class TdsReader
     public TdsReader(byte[] data, int pos = 0) { d = data; P = pos; }
     public bool Eof => P >= d.Length;
     public byte B() => d[P++];
+    public byte PeekByte() => d[P];
     public int U16() { int v = d[P] | (d[P + 1] << 8); P += 2; return v; }
     public int I32() { int v = BinaryPrimitives.ReadInt32LittleEndian(d.AsSpan(P)); P += 4; return v; }
     public uint U32() { uint v = BinaryPrimitives.ReadUInt32LittleEndian(d.AsSpan(P)); P += 4; return v; }
