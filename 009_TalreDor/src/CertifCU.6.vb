@@ -300,7 +300,7 @@ Partial Public Class CertifCU
     ''' </summary>
     Function DataLunga(ByVal Dt As Date) As String
         Dim Anno As String, Giorno As String, Mese As String
-        Giorno = Format(Day(Dt), "00")
+        Giorno = Format(DateAndTime.Day(Dt), "00")
         Mese = Format(Month(Dt), "00")
         Anno = Format(Year(Dt), "0000")
         Return Giorno + "/" + Mese + "/" + Anno

@@ -235,7 +235,7 @@ Avanti:
         End Try
         ' The file is opened before the report is saved.
         If AproFile.Value = True Then
-            Execute(NomeFileS)
+            GeneralCls.GeneralCls.Execute(NomeFileS)
         End If
         CC(Report, "")
         CC(Report, "FILECONAD creato in " + vbCrLf + NomeFileS)

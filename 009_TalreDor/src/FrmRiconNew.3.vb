@@ -76,7 +76,7 @@ Partial Public Class FrmRiconNew
                 Dim DtReg As Date = Campi(1)
                 AggiornaPrimaUltimaDtReg(DtReg, PrimaDtReg, UltimaDtReg)
 
-                Dim Importo As Decimal = ToDecimal(Campi(5))
+                Dim Importo As Decimal = CommonExtend.ToDecimal(Campi(5))
                 TipoMovimento = Campi(3)
                 Dim CodiceAbi As String = ""
                 Dim CodiceCab As String = ""

@@ -579,7 +579,7 @@ esci:
         tabRs.Open(GrigliaRicon.Db, SqlSrc)
         Dim licenzaAttiva = Ge.LicenzaValida()
         Cursor = Cursors.WaitCursor
-        tabRs.EsportaCSV("", "Titolo Ricon", True, licenzaAttiva)
+        tabRs.EsportaCSV("", "Titolo Ricon", True, licenzaAttiva, True)
         Cursor = Cursors.Default
         tabRs.Dispose()
 

@@ -209,7 +209,7 @@ Partial Public Class FrmRiconNew
 
             Dim rs As New Recordset
             rs.Open(db, "Select * from Ricon order by id", False, "", Nothing, False, False, Nothing, 30)
-            If Not rs.NoMatch() Then
+            If Not rs.NoMatch Then
                 MsgBox("Le nuove operazioni verranno accodate a quelle precedentemente importate.",
                        vbInformation)
             End If

@@ -415,4 +415,42 @@ Partial Module FunzioniComuni
         InsertInto = Mid(InsertInto, 1, Len(InsertInto) - 1) & ")"
     End Function
 
+    ''' <summary>
+    ''' The settings of a document type that decide what its documents do, one per line, for the
+    ''' label beside the type: kind and party, warehouse movement, VAT register, linked type and,
+    ''' with a year other than 0, the last protocol number used in that year. "" for no type.
+    ''' </summary>
+    Public Function SettaLabelImpostazioniTipoDoc(ByVal TipoDoc As String, ByVal Anno As Integer, ByVal db As MdbSQL.Mdb) As String
+        If TipoDoc = "" Then Return ""
+        Dim Cfp As String = db.RicTabN("TipiFatture", "Cfp", "Cod", TipoDoc)
+        SettaLabelImpostazioniTipoDoc = "Tipologia " & db.RicTabN("TipiFatture", "TipologiaDoc", "Cod", TipoDoc)
+        If Cfp = "C" Then SettaLabelImpostazioniTipoDoc &= " clienti"
+        If Cfp = "F" Then SettaLabelImpostazioniTipoDoc &= " fornitori"
+        Dim CS As String = db.RicTabN("TipiFatture", "CS", "Cod", TipoDoc)
+        If CS <> "" Then
+            SettaLabelImpostazioniTipoDoc &= vbLf & If(CS = "C", "Carico", "Scarico") & " magazzino " & db.RicTabN("TipiFatture", "Mag", "Cod", TipoDoc)
+        End If
+        Dim Riva As String = db.RicTabN("TipiFatture", "Riva", "Cod", TipoDoc)
+        If Riva <> "" Then SettaLabelImpostazioniTipoDoc &= vbLf & "Registro iva " & Riva
+        Dim TipoDocCollegato As String = db.RicTabN("TipiFatture", "TipoDocCollegato", "Cod", TipoDoc)
+        If TipoDocCollegato <> "" Then SettaLabelImpostazioniTipoDoc &= vbLf & "Tipo documento collegato " & TipoDocCollegato
+        If Anno <> 0 Then
+            SettaLabelImpostazioniTipoDoc &= vbLf & "Ultimo n.prot. " & Anno.ToString & ": " & db.UltimoValore("Articoli", "NProt", "Anno", Anno, "TipoDoc", TipoDoc).ToString
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Sets DaData and AaData to the first and the last date of the documents of TipoDoc, or of
+    ''' all documents when TipoDoc is "" (both 01/01/1980 when there is none).
+    ''' </summary>
+    Public Sub LeggePrimaEdUltimaDataTipodoc(ByVal TipoDoc As String, ByRef DaData As Date, ByRef AaData As Date, ByVal db As MdbSQL.Mdb)
+        If TipoDoc = "" Then
+            DaData = db.PrimoValore("Q_MovimentiPerTipoDoc", "Dt")
+            AaData = db.UltimoValore("Q_MovimentiPerTipoDoc", "Dt", New Object() {}, False)
+        Else
+            DaData = db.PrimoValore("Q_MovimentiPerTipoDoc", "Dt", "TipoDoc", TipoDoc)
+            AaData = db.UltimoValore("Q_MovimentiPerTipoDoc", "Dt", "TipoDoc", TipoDoc)
+        End If
+    End Sub
+
 End Module

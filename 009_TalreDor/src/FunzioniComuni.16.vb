@@ -138,7 +138,7 @@ Partial Module FunzioniComuni
     Public Sub TotaliImponibileEdIva(ByVal Articolo As Long, ByRef Imponibile() As Decimal, ByRef Iva() As Decimal, ByRef CodIva() As String, ByRef DescrIva() As String, ByRef TotImp As Decimal, ByRef TotIva As Decimal, ByVal db As MdbSQL.Mdb)
         Dim rs As New MdbSQL.Recordset
         rs.Open(db, "select * from moviva where " & Ge.Cw("articolo", "=", Articolo))
-        Do Until rs.NoMatch()
+        Do Until rs.NoMatch
             ' Rows at positions 0 to 5 fill slots 1 to 6, and slot 0 is never written. Each extra
             ' row shows one warning but is still counted in the totals.
             If rs.AbsolutePosition() <= 5 Then
@@ -177,7 +177,7 @@ Partial Module FunzioniComuni
         Sql &= " where " & Ge.Cw("articolo", "=", Articolo)
         Sql &= " GROUP BY RitA, RitB"
         rs.Open(db, Sql)
-        Do Until rs.NoMatch()
+        Do Until rs.NoMatch
             ' The flag turns True when the code already sits in a slot. A new slot is taken only
             ' while it stays False.
             NonTrovatoRitA = False
@@ -249,7 +249,7 @@ Partial Module FunzioniComuni
 
         rs.Open(db, "select * from Scadenze where " & Ge.Cw("articolo", "=", Articolo))
         i = 0
-        Do Until rs.NoMatch()
+        Do Until rs.NoMatch
             i += 1
             DataScad(i) = rs.Field("datascad").Value
             Importoscad(i) = rs.Field("importo").Value

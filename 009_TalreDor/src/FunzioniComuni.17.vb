@@ -519,4 +519,38 @@ Fine:
 
     End Function
 
+    ''' <summary>
+    ''' From the Articolo of the order a document line was taken from (ArtOrdFat on Fatture_R), the
+    ''' order's references. An ArtOrdFat of 0 returns "" without querying. SaldoOrd tells that the
+    ''' line closed what was left of the order.
+    ''' </summary>
+    Public Function RestEstremiOrdineScaricato(ByVal ArtOrdFat As Long, ByVal SaldoOrd As Boolean, ByVal db As MDB) As String
+        If ArtOrdFat = 0 Then Return ""
+        If db.RicTabN("Articoli", "Articolo", "Articolo", ArtOrdFat) = 0 Then Return "Errore: manca ArtOrdFat " & ArtOrdFat.ToString
+        RestEstremiOrdineScaricato = "Scaricato ordine " & EstremiInStringa(db.RicTabN("Articoli", "TipoDoc", "Articolo", ArtOrdFat),
+                                                                        db.RicTabN("Articoli", "NProt", "Articolo", ArtOrdFat),
+                                                                        db.RicTabN("Articoli", "Est", "Articolo", ArtOrdFat),
+                                                                        db.RicTabN("Articoli", "NDoc", "Articolo", ArtOrdFat),
+                                                                        db.RicTabN("Articoli", "DtDoc", "Articolo", ArtOrdFat))
+        If SaldoOrd Then RestEstremiOrdineScaricato &= " a saldo"
+    End Function
+
+    ''' <summary>
+    ''' From ArtLottoScar and NlLottoScar of a line that takes goods from a lot, the lot and the
+    ''' references of the document that loaded it (the Fatture_R line with that Articolo and Nl).
+    ''' An ArtLottoScar of 0 returns "" without querying.
+    ''' </summary>
+    Public Function RestEstremiLottoScaricato(ByVal ArtLottoScar As Long, ByVal NlLottoScar As Long, ByVal db As MDB) As String
+        If ArtLottoScar = 0 Then Return ""
+        Dim Lotto As String = db.RicTabN("Fatture_R", "Lotto", "Articolo", ArtLottoScar, "Nl", NlLottoScar)
+        Dim DtScad As Date = db.RicTabN("Fatture_R", "DtScad", "Articolo", ArtLottoScar, "Nl", NlLottoScar)
+        RestEstremiLottoScaricato = "Scaricato lotto " & Lotto
+        If DtScad <> Ge.Dt010180() Then RestEstremiLottoScaricato &= " scad. " & Ge.DtToString(DtScad)
+        RestEstremiLottoScaricato &= " caricato con " & EstremiInStringa(db.RicTabN("Articoli", "TipoDoc", "Articolo", ArtLottoScar),
+                                                                       db.RicTabN("Articoli", "NProt", "Articolo", ArtLottoScar),
+                                                                       db.RicTabN("Articoli", "Est", "Articolo", ArtLottoScar),
+                                                                       db.RicTabN("Articoli", "NDoc", "Articolo", ArtLottoScar),
+                                                                       db.RicTabN("Articoli", "DtDoc", "Articolo", ArtLottoScar))
+    End Function
+
 End Module

@@ -487,4 +487,33 @@ Partial Module FunzioniComuni
 
 #End Region
 
+    ''' <summary>
+    ''' Creates the session table NomeTabella (#Name), dropping a previous one of this connection.
+    ''' With no Sql it is an empty copy of the permanent table Name, ready for AddNew; otherwise Sql
+    ''' ("Select ... into #Name from ...") creates and fills it.
+    ''' </summary>
+    Public Sub CreaTabellaLocale(ByVal db As MdbSQL.Mdb, ByVal NomeTabella As String, Optional ByVal Sql As String = "")
+        If Sql = "" Then
+            db.CreaTabellaTmpDaTabella(NomeTabella.TrimStart("#"c))
+        Else
+            Dim Drop As New SqlClient.SqlCommand("IF OBJECT_ID(@Nome) IS NOT NULL DROP TABLE " & NomeTabella, db.Cn, db.Trans)
+            Drop.Parameters.AddWithValue("@Nome", "tempdb.." & NomeTabella)
+            Drop.ExecuteNonQuery()
+            Call New SqlClient.SqlCommand(Sql, db.Cn, db.Trans).ExecuteNonQuery()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The query of a view as stored in the database, without its "CREATE VIEW name AS" head, so
+    ''' that a grid can run it against a session copy of the table. "" when the view does not exist.
+    ''' </summary>
+    Public Function EstraeStringaSqlDaVista(ByVal db As MdbSQL.Mdb, ByVal NomeVista As String) As String
+        Dim Cmd As New SqlClient.SqlCommand("SELECT OBJECT_DEFINITION(OBJECT_ID(@Vista))", db.Cn, db.Trans)
+        Cmd.Parameters.AddWithValue("@Vista", NomeVista)
+        Dim Definizione As Object = Cmd.ExecuteScalar()
+        If Definizione Is Nothing OrElse Definizione Is DBNull.Value Then Return ""
+        Return System.Text.RegularExpressions.Regex.Replace(CStr(Definizione), "^\s*CREATE\s+VIEW\s+\S+\s+AS\s+", "",
+                                                            System.Text.RegularExpressions.RegexOptions.IgnoreCase).Trim()
+    End Function
+
 End Module

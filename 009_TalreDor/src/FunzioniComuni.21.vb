@@ -14,13 +14,13 @@ Partial Module FunzioniComuni
                               ByVal RivaSplitPayment As Boolean, ByVal db As Mdb) As String
         Dim MsgErr As String = ""
         Dim Rs1, Rs2 As New Recordset
-        Dim TipoDocumento As String = RsArticoli!Quadro
+        Dim TipoDocumento As String = RsArticoli!Quadro.Value
         Dim RsAna As New Recordset
         ' Counterparty record keyed by CFP and conto of the journal entry.
-        RsAna.Open(db, "Select * from anagrafiche where " + Ge.Cw("CFP", RsArticoli!CFP) + " and " + Ge.Cw("COD", RsArticoli!conto))
+        RsAna.Open(db, "Select * from anagrafiche where " + Ge.Cw("CFP", RsArticoli!CFP.Value) + " and " + Ge.Cw("COD", RsArticoli!conto.Value))
         Dim rsInifile As New Recordset
         rsInifile.Open(db, "SELECT * FROM INIfile order by sezione,nome")
-        Dim NumeroFattura As String = RsArticoli!articolo.ToString
+        Dim NumeroFattura As String = RsArticoli!articolo.Value.ToString
         ' INFO TRASMISSIONE
         Dim IdTrasmittente_IdPaese As String = "IT"
         ' The transmitter code falls back to the company fiscal code.
@@ -28,14 +28,14 @@ Partial Module FunzioniComuni
         If IdTrasmittente_IdCodice = "" Then
             IdTrasmittente_IdCodice = Ge.ReadINIfileNew(rsInifile, "DatiDitta", "codfisc", "")
         End If
-        Dim CodiceDestinatario As String = RsAna!CodDestFatXml
+        Dim CodiceDestinatario As String = RsAna!CodDestFatXml.Value
         Dim ContattoTelefonico As String = ""
         Dim EmailMittente As String = ""
         Dim CodiceTipoPredef As String = Ge.ReadINIfileNew(rsInifile, "DatiDitta", "CodiceTipoPredef", "")
-        Dim PecDest As String = RsAna!PecFatXml
+        Dim PecDest As String = RsAna!PecFatXml.Value
         Dim versCodice As String = "FPR12"
         ' Public-administration counterparties use format FPA12, everyone else FPR12.
-        If RsAna!PA = True Then
+        If RsAna!PA.Value = True Then
             versCodice = "FPA12"
         End If
         ' Both messages build up in MsgErr. Generation continues so all problems are reported
@@ -121,20 +121,20 @@ Partial Module FunzioniComuni
 
             ' CESSIONARIO COMMITTENTE PER FATTURA VENDITA TD01
 
-            CedentePrest_RiferimentoAmministrazione = RsAna!CodForn
-            CessComm_IdPaese = RsAna!IdPaese
-            CessComm_IdCodice = RsAna!Piva
-            CessComm_IdFisc = RsAna!CodFisc
-            CessComm_Denom = RsAna!RagSoc1 & " " & RsAna!RagSoc2
-            CessComm_Indir = RsAna!Indirizzo
-            CessComm_Cap = RsAna!Cap
-            CessComm_Com = RsAna!Localita
-            CessComm_Prov = RsAna!Prov
-            CessComm_Naz = RsAna!IdNazione
+            CedentePrest_RiferimentoAmministrazione = RsAna!CodForn.Value
+            CessComm_IdPaese = RsAna!IdPaese.Value
+            CessComm_IdCodice = RsAna!Piva.Value
+            CessComm_IdFisc = RsAna!CodFisc.Value
+            CessComm_Denom = RsAna!RagSoc1.Value & " " & RsAna!RagSoc2.Value
+            CessComm_Indir = RsAna!Indirizzo.Value
+            CessComm_Cap = RsAna!Cap.Value
+            CessComm_Com = RsAna!Localita.Value
+            CessComm_Prov = RsAna!Prov.Value
+            CessComm_Naz = RsAna!IdNazione.Value
 
             ' Buyer nation falls back from IdNazione to IdPaese to "IT".
             If CessComm_Naz = "" Then
-                CessComm_Naz = RsAna!IdPaese
+                CessComm_Naz = RsAna!IdPaese.Value
                 If CessComm_Naz = "" Then
                     CessComm_Naz = "IT"
                 End If
@@ -143,18 +143,18 @@ Partial Module FunzioniComuni
             CedentePrest_EmailMittente = Ge.ReadINIfileNew(rsInifile, "DatiDitta", "EmailMittente", "")
         Else
             ' CEDENTE PER FATTURA ACQUISTO
-            CedentePrest_IdPaese = RsAna!IdPaese
-            CedentePrest_IdCodice = RsAna!Piva
-            CedentePrest_CodiceFiscale = RsAna!CodFisc
-            CedentePrest_Denominazione = RsAna!RagSoc1 & " " & RsAna!RagSoc2
+            CedentePrest_IdPaese = RsAna!IdPaese.Value
+            CedentePrest_IdCodice = RsAna!Piva.Value
+            CedentePrest_CodiceFiscale = RsAna!CodFisc.Value
+            CedentePrest_Denominazione = RsAna!RagSoc1.Value & " " & RsAna!RagSoc2.Value
             CedentePrest_RegimeFiscale = "RF01"
-            CedentePrest_Indirizzo = RsAna!Indirizzo
-            CedentePrest_CAP = RsAna!Cap
-            CedentePrest_Comune = RsAna!Localita
-            CedentePrest_Provincia = RsAna!Prov
-            CedentePrest_Nazione = RsAna!IdNazione
+            CedentePrest_Indirizzo = RsAna!Indirizzo.Value
+            CedentePrest_CAP = RsAna!Cap.Value
+            CedentePrest_Comune = RsAna!Localita.Value
+            CedentePrest_Provincia = RsAna!Prov.Value
+            CedentePrest_Nazione = RsAna!IdNazione.Value
             If CedentePrest_Nazione = "" Then
-                CedentePrest_Nazione = RsAna!IdPaese
+                CedentePrest_Nazione = RsAna!IdPaese.Value
                 If CedentePrest_Nazione = "" Then
                     CedentePrest_Nazione = "IT"
                 End If
@@ -235,12 +235,12 @@ Partial Module FunzioniComuni
         ' the VAT code of each slot.
         Dim TotImp(6), TotIva(6) As Decimal, Ven1(6), Ven2(6) As String
         Dim Importo_1_imp, Importo_2_iva, Importo_3_imp_iva As Decimal
-        TotaliImponibileEdIva(RsArticoli!Articolo, TotImp, TotIva, Ven1, Ven2, Importo_1_imp, Importo_2_iva, db)
+        TotaliImponibileEdIva(RsArticoli!Articolo.Value, TotImp, TotIva, Ven1, Ven2, Importo_1_imp, Importo_2_iva, db)
         ' Taxable plus VAT, e.g. 1000 + 220 = 1220. Withholdings are not subtracted.
         Dim TotaleDocumento As Decimal = Importo_1_imp + Importo_2_iva
 
         Dim TipoRit(2), CausRit(2) As String, ImpRit(2) As Decimal
-        TotaliRitenute(RsArticoli!Articolo, TipoRit, CausRit, ImpRit, db)
+        TotaliRitenute(RsArticoli!Articolo.Value, TipoRit, CausRit, ImpRit, db)
         If ImpRit(1) <> 0 Or ImpRit(2) <> 0 Then
             Importo_3_imp_iva -= ImpRit(1) + ImpRit(2)
         End If
@@ -273,31 +273,31 @@ Partial Module FunzioniComuni
         Dim TrovatoInadg_r As Boolean = False
         ' If ADG_R already holds an INTENTO row for this document, the customer's default letter
         ' of intent is not used here.
-        Rs2.Open(db, "select * from ADG_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " and " + Ge.Cw("ADG_TipoDato1", "INTENTO"))
+        Rs2.Open(db, "select * from ADG_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " and " + Ge.Cw("ADG_TipoDato1", "INTENTO"))
         If Rs2.NoMatch = False Then
             TrovatoInadg_r = True
         End If
         Rs2.Dispose()
         If TrovatoInadg_r = False Then
-            NumeroLetteraIntento = RsAna!Lintento
-            DataLetteraIntento = RsAna!DtLintento
+            NumeroLetteraIntento = RsAna!Lintento.Value
+            DataLetteraIntento = RsAna!DtLintento.Value
         End If
 
         Dim EstremiFatturaAccompagnatoria As String = ""
         If Not (RsFatture Is Nothing) Then
-            If RsFatture!PaCausale <> "" Then
-                EstremiFatturaAccompagnatoria = RsFatture!PaCausale
+            If RsFatture!PaCausale.Value <> "" Then
+                EstremiFatturaAccompagnatoria = RsFatture!PaCausale.Value
             End If
         End If
 
         Dim Divisa = "EUR"
-        Dim DataDocumento As Date = RsArticoli!DtDoc
-        Dim NumeroDocumento As String = RsArticoli!NDoc
+        Dim DataDocumento As Date = RsArticoli!DtDoc.Value
+        Dim NumeroDocumento As String = RsArticoli!NDoc.Value
         Dim ImportoTotaleDocumento As Decimal = TotaleDocumento
         If Not (RsFatture Is Nothing) Then
             ' A non-zero total stored on the invoice overrides the computed one.
-            If RsFatture!PaImportoTotDoc <> 0 Then
-                ImportoTotaleDocumento = RsFatture!PaImportoTotDoc
+            If RsFatture!PaImportoTotDoc.Value <> 0 Then
+                ImportoTotaleDocumento = RsFatture!PaImportoTotDoc.Value
             End If
         End If
 
@@ -306,13 +306,13 @@ Partial Module FunzioniComuni
         If Not (RsFatture Is Nothing) Then
             ' The sign picks the kind and the amount is always sent positive, e.g. -15 gives MG
             ' 15. Zero emits neither.
-            If RsFatture!PaImportoSc > 0 Then
+            If RsFatture!PaImportoSc.Value > 0 Then
                 TipoScontoMaggiorazione = "SC"
-                ImportoScontoMaggiorazione = RsFatture!PaImportoSc
+                ImportoScontoMaggiorazione = RsFatture!PaImportoSc.Value
             End If
-            If RsFatture!PaImportoSc < 0 Then
+            If RsFatture!PaImportoSc.Value < 0 Then
                 TipoScontoMaggiorazione = "MG"
-                ImportoScontoMaggiorazione = RsFatture!PaImportoSc * -1
+                ImportoScontoMaggiorazione = RsFatture!PaImportoSc.Value * -1
             End If
         End If
 
@@ -327,7 +327,7 @@ Partial Module FunzioniComuni
                 ' The empty Then branch is deliberate. Before the cutoff, an Enasarco withholding
                 ' is left out of DatiRitenuta because it travels on the first line as cassa
                 ' previdenziale instead.
-                If RsArticoli!DtDoc < DataDocCambioRiferimentoEnasarcoNelCodice AndAlso db.RicTabN("Ritenute", "Enasarco", "Cod", TipoRit(1)) = True Then
+                If RsArticoli!DtDoc.Value < DataDocCambioRiferimentoEnasarcoNelCodice AndAlso db.RicTabN("Ritenute", "Enasarco", "Cod", TipoRit(1)) = True Then
                 Else
                     DatiRitenuta1_Importo_1_ammontare = ImpRit(1)
                     DatiRitenuta1_Importo_2_percentuale = db.RicTabN("Ritenute", "Perc", "Cod", TipoRit(1))
@@ -346,7 +346,7 @@ Partial Module FunzioniComuni
         Dim DatiRitenuta2_Importo_4_causale As String = ""
         If ImpRit(2) <> 0 Then
             If db.RicTabN("Ritenute", "SplitPay", "Cod", TipoRit(2)) = False Then
-                If RsArticoli!DtDoc < DataDocCambioRiferimentoEnasarcoNelCodice AndAlso db.RicTabN("Ritenute", "Enasarco", "Cod", TipoRit(2)) = True Then
+                If RsArticoli!DtDoc.Value < DataDocCambioRiferimentoEnasarcoNelCodice AndAlso db.RicTabN("Ritenute", "Enasarco", "Cod", TipoRit(2)) = True Then
                 Else
                     DatiRitenuta2_Importo_1_ammontare = ImpRit(2)
                     DatiRitenuta2_Importo_2_percentuale = db.RicTabN("Ritenute", "Perc", "Cod", TipoRit(2))
@@ -367,12 +367,12 @@ Partial Module FunzioniComuni
             ' Any row whose description contains "Bollo Virtuale", case-insensitive, counts.
             ' Amounts are summed, the last matching row's VAT code is kept, and that code must
             ' have a zero rate.
-            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " order By posi")
+            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " order By posi")
             Do Until Rs1.NoMatch
-                If InStr(Rs1!Descrizione.toupper, "Bollo Virtuale".ToUpper) <> 0 Then
-                    ImportoBolloVirtuale += Rs1!Importo
+                If InStr(Rs1!Descrizione.Value.toupper, "Bollo Virtuale".ToUpper) <> 0 Then
+                    ImportoBolloVirtuale += Rs1!Importo.Value
                     BolloVirtuale = "SI"
-                    AliquotaIvaBolloVirtuale = Rs1!CodIva
+                    AliquotaIvaBolloVirtuale = Rs1!CodIva.Value
                     If CInt(db.RicTabN("codiciiva", "Perc", "cod", AliquotaIvaBolloVirtuale)) <> 0 Then
                         MsgErr += vbCrLf + vbCrLf + "Sulla riga con il BOLLO VIRTUALE è necessario inserire un codice iva con aliquota=0 (zero)"
                     End If
@@ -391,19 +391,19 @@ Partial Module FunzioniComuni
         If Not (RsFatture Is Nothing) Then
             ' The last row with a TipoCassa wins. A second one only raises a warning box and does
             ' not stop the build.
-            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " order By posi")
+            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " order By posi")
             Do Until Rs1.NoMatch
-                If Rs1!CodiceRiga <> "" Then
-                    Dim TipoCassa_DueBisDue As String = db.RicTabN("CodiciRiga", "TipoCassa", "Cod", Rs1!CodiceRiga)
+                If Rs1!CodiceRiga.Value <> "" Then
+                    Dim TipoCassa_DueBisDue As String = db.RicTabN("CodiciRiga", "TipoCassa", "Cod", Rs1!CodiceRiga.Value)
                     If TipoCassa_DueBisDue <> "" Then
                         If AccontoAnticipo_CodiceTipoDue <> "" Then
                             MsgBox("Sulla fattura c'è più di una cassa previdenziale", MsgBoxStyle.Exclamation)
                         End If
                         AccontoAnticipo_CodiceTipoDue = TipoCassa_DueBisDue
-                        AccontoAnticipo_PercDue = db.RicTabN("CodiciRiga", "PrezzoCalcolatoInPerc", "Cod", Rs1!CodiceRiga)
-                        AccontoAnticipo_importoDue = Rs1!Importo
-                        AccontoAnticipo_aliquotaIvaDue = db.RicTabN("codiciiva", "Perc", "cod", Rs1!CodIva)
-                        AliquotaIvaCassaPrevid = SettaNatura(Rs1!CodIva, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                        AccontoAnticipo_PercDue = db.RicTabN("CodiciRiga", "PrezzoCalcolatoInPerc", "Cod", Rs1!CodiceRiga.Value)
+                        AccontoAnticipo_importoDue = Rs1!Importo.Value
+                        AccontoAnticipo_aliquotaIvaDue = db.RicTabN("codiciiva", "Perc", "cod", Rs1!CodIva.Value)
+                        AliquotaIvaCassaPrevid = SettaNatura(Rs1!CodIva.Value, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                     End If
                 End If
                 Rs1.MoveNext()
@@ -424,16 +424,16 @@ Partial Module FunzioniComuni
         Dim CodCIG As String
 
         If Not (RsFatture Is Nothing) Then
-            IdDocum = RsFatture!PAOrdine
-            DataDocumento_dati_ordine = RsFatture!PADataOrdine
-            CodCUP = RsFatture!PACup
-            CodCIG = RsFatture!PACig
-            CodCommessaConvenzione = RsFatture!PACommessa
+            IdDocum = RsFatture!PAOrdine.Value
+            DataDocumento_dati_ordine = RsFatture!PADataOrdine.Value
+            CodCUP = RsFatture!PACup.Value
+            CodCIG = RsFatture!PACig.Value
+            CodCommessaConvenzione = RsFatture!PACommessa.Value
             StringaXml += DatiOrdineAcquisto(IdDocum, DataDocumento_dati_ordine, CodCUP, CodCIG, CodCommessaConvenzione)
 
             ' contratto e fatture collegate
-            Dim ID_TD10 As String = RsFatture!IdDocumentoFatColl
-            Dim Data_TD10 As Date = RsFatture!DataFatColl
+            Dim ID_TD10 As String = RsFatture!IdDocumentoFatColl.Value
+            Dim Data_TD10 As Date = RsFatture!DataFatColl.Value
             StringaXml += DatiFattureCollegate(ID_TD10, Data_TD10, "", "")
 
             Dim Contratto_IDDocumento_8_6 As String = ""
@@ -466,11 +466,11 @@ Partial Module FunzioniComuni
                     Dim ArrData(0) As Date
                     Dim TrovatoDdt As Boolean
                     i = 0
-                    Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " order By posi")
+                    Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " order By posi")
                     Do Until Rs1.NoMatch
-                        If Rs1!ArtDdtFat <> 0 Then
-                            Dim NumeroPrimaNota As String = db.RicTabN("Articoli", "NDoc", "Articolo", Rs1!ArtDdtFat)
-                            Dim DataPrimaNota As String = db.RicTabN("Articoli", "DtDoc", "Articolo", Rs1!ArtDdtFat)
+                        If Rs1!ArtDdtFat.Value <> 0 Then
+                            Dim NumeroPrimaNota As String = db.RicTabN("Articoli", "NDoc", "Articolo", Rs1!ArtDdtFat.Value)
+                            Dim DataPrimaNota As String = db.RicTabN("Articoli", "DtDoc", "Articolo", Rs1!ArtDdtFat.Value)
                             TrovatoDdt = False
                             ' Duplicates are detected by DDT number only. A second row pointing to
                             ' the same number keeps the first date found.
@@ -537,27 +537,27 @@ Partial Module FunzioniComuni
         If Not (RsFatture Is Nothing) Then
             ' ricerco il codice iva dell'ultimo dettaglio con importo diverso da zero
             CodIvaBollo = ""
-            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " order By posi")
+            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " order By posi")
             Do Until Rs1.NoMatch
-                If Rs1!Importo <> 0 Then
-                    If Rs1!CodIva <> "" Then
-                        CodIvaBollo = Rs1!CodIva
+                If Rs1!Importo.Value <> 0 Then
+                    If Rs1!CodIva.Value <> "" Then
+                        CodIvaBollo = Rs1!CodIva.Value
                     End If
                 End If
                 Rs1.MoveNext()
             Loop
             Rs1.Dispose()
 
-            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo) + " order By posi")
+            Rs1.Open(db, "select * from FATTURE_R where " + Ge.Cw("articolo", "=", RsArticoli!Articolo.Value) + " order By posi")
             Do Until Rs1.NoMatch
 
-                If ((Rs1!Importo = 0 And (Rs1!ArtDdtFat + Rs1!ArtOrdFat) <> 0 And Rs1!descrizione = "") OrElse _
-                    (db.RicTabN("CodiciRiga", "TipoCassa", "Cod", Rs1!CodiceRiga) <> "")) = False Then
+                If ((Rs1!Importo.Value = 0 And (Rs1!ArtDdtFat.Value + Rs1!ArtOrdFat.Value) <> 0 And Rs1!descrizione.Value = "") OrElse _
+                    (db.RicTabN("CodiciRiga", "TipoCassa", "Cod", Rs1!CodiceRiga.Value) <> "")) = False Then
 
                     ' tipo cessione/prestazione
-                    Linea_3_1_CodiceTipo = db.RicTabN("CodiciRiga", "CodTipo", "Cod", Rs1!CodiceRiga)
+                    Linea_3_1_CodiceTipo = db.RicTabN("CodiciRiga", "CodTipo", "Cod", Rs1!CodiceRiga.Value)
                     ' cod art.
-                    Linea_3_2_CodiceValore = db.RicTabN("CodiciRiga", "CodValore", "Cod", Rs1!CodiceRiga)
+                    Linea_3_2_CodiceValore = db.RicTabN("CodiciRiga", "CodValore", "Cod", Rs1!CodiceRiga.Value)
                     ' descrizione
                     Linea_3_3_Descrizione = ""
 
@@ -565,81 +565,81 @@ Partial Module FunzioniComuni
                     ' CodiceValore, with CodiceTipo "Cod." or the configured default. Otherwise
                     ' the code is prefixed to the description.
                     If Linea_3_1_CodiceTipo = "" And Linea_3_2_CodiceValore = "" Then
-                        If Rs1!CodiceRiga <> "" Then
+                        If Rs1!CodiceRiga.Value <> "" Then
                             If CodiceTipoPredef = "" Then
                                 Linea_3_1_CodiceTipo = "Cod."
                             Else
                                 Linea_3_1_CodiceTipo = CodiceTipoPredef
                             End If
 
-                            Linea_3_2_CodiceValore = Rs1!CodiceRiga
-                            Linea_3_3_Descrizione = Rs1!Descrizione
+                            Linea_3_2_CodiceValore = Rs1!CodiceRiga.Value
+                            Linea_3_3_Descrizione = Rs1!Descrizione.Value
                         Else
                             Linea_3_1_CodiceTipo = ""
                             Linea_3_2_CodiceValore = ""
-                            Linea_3_3_Descrizione = Rs1!Descrizione
+                            Linea_3_3_Descrizione = Rs1!Descrizione.Value
                         End If
                     Else
-                        Linea_3_3_Descrizione = Rs1!CodiceRiga + " - " + Rs1!Descrizione
+                        Linea_3_3_Descrizione = Rs1!CodiceRiga.Value + " - " + Rs1!Descrizione.Value
                     End If
                     ' Description is never sent empty; "X" is used when nothing else is available.
                     If Linea_3_3_Descrizione = "" Then
                         Linea_3_3_Descrizione = "X"
                     End If
-                    If Rs1!CodPrCli <> "" Then
-                        Linea_3_3_Descrizione = Linea_3_3_Descrizione + vbCrLf + "Rif.cli." + Rs1!CodPrCli
+                    If Rs1!CodPrCli.Value <> "" Then
+                        Linea_3_3_Descrizione = Linea_3_3_Descrizione + vbCrLf + "Rif.cli." + Rs1!CodPrCli.Value
                     End If
 
-                    Linea_3_4_Quantita = Rs1!Quantita
+                    Linea_3_4_Quantita = Rs1!Quantita.Value
                     ' A negative quantity is only reported. The line is still emitted.
                     If Linea_3_4_Quantita < 0 Then
                         MsgErr += vbCrLf + vbCrLf + "Non è ammessa quantità " + Linea_3_4_Quantita.ToString + " negativa nel dettaglio merce o servizi" + vbCrLf + "(riga " + Linea_3_3_Descrizione + ")"
                     End If
-                    Linea_3_1_QuantitaUm = Rs1!um
-                    Linea_3_5_PrezzoUnitario = Rs1!Prezzo
+                    Linea_3_1_QuantitaUm = Rs1!um.Value
+                    Linea_3_5_PrezzoUnitario = Rs1!Prezzo.Value
                     ' sconto 1
                     Linea_4_SpeseAbbuoni = ""
                     ' Same sign rule per line discount: positive gives SC, negative gives MG with
                     ' the sign removed.
-                    If Rs1!Sc1 > 0 Then
+                    If Rs1!Sc1.Value > 0 Then
                         Linea_4_SpeseAbbuoni = "SC"
-                        Linea_4_Percc1 = Rs1!Sc1
+                        Linea_4_Percc1 = Rs1!Sc1.Value
                     End If
-                    If Rs1!Sc1 < 0 Then
+                    If Rs1!Sc1.Value < 0 Then
                         Linea_4_SpeseAbbuoni = "MG"
-                        Linea_4_Percc1 = Rs1!Sc1 * -1
+                        Linea_4_Percc1 = Rs1!Sc1.Value * -1
                     End If
 
                     ' sconto 2
                     Linea_4_Importo1 = 0
                     Linea_4_SpeseAbbuoni_sconto2 = ""
-                    If Rs1!Sc2 > 0 Then
+                    If Rs1!Sc2.Value > 0 Then
                         Linea_4_SpeseAbbuoni_sconto2 = "SC"
-                        Linea_4_Percc2 = Rs1!Sc2
+                        Linea_4_Percc2 = Rs1!Sc2.Value
                     End If
-                    If Rs1!Sc2 < 0 Then
+                    If Rs1!Sc2.Value < 0 Then
                         Linea_4_SpeseAbbuoni_sconto2 = "MG"
-                        Linea_4_Percc2 = Rs1!Sc2 * -1
+                        Linea_4_Percc2 = Rs1!Sc2.Value * -1
                     End If
 
                     ' sconto3
                     Linea_4_Importo2 = 0
                     Linea_4_SpeseAbbuoni_sconto3 = ""
-                    If Rs1!Sc3 > 0 Then
+                    If Rs1!Sc3.Value > 0 Then
                         Linea_4_SpeseAbbuoni_sconto3 = "SC"
-                        Linea_4_Percc3 = Rs1!Sc3
+                        Linea_4_Percc3 = Rs1!Sc3.Value
                     End If
-                    If Rs1!Sc3 < 0 Then
+                    If Rs1!Sc3.Value < 0 Then
                         Linea_4_SpeseAbbuoni_sconto3 = "MG"
-                        Linea_4_Percc3 = Rs1!Sc3 * -1
+                        Linea_4_Percc3 = Rs1!Sc3.Value * -1
                     End If
 
                     ' indicatore tipo abbuoni  per attivare AH8
                     Linea_wrk_Importo = 0
 
-                    Linea_5_Importo = Rs1!Importo
+                    Linea_5_Importo = Rs1!Importo.Value
 
-                    Dim Linea_5_CodiceIva As String = Rs1!CodIva
+                    Dim Linea_5_CodiceIva As String = Rs1!CodIva.Value
                     ' An empty VAT code, or a zero amount, takes the code of the last non-zero row
                     ' (CodIvaBollo). This way descriptive rows still carry a rate or Natura
                     ' consistent with the document.
@@ -650,7 +650,7 @@ Partial Module FunzioniComuni
                         Linea_5_CodiceIva = CodIvaBollo
                     End If
                     Linea_5_2_AliquotaIva = db.RicTabN("codiciiva", "Perc", "cod", Linea_5_CodiceIva)
-                    Linea_5_2_Natura = SettaNatura(Linea_5_CodiceIva, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                    Linea_5_2_Natura = SettaNatura(Linea_5_CodiceIva, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                     ' Rate and Natura must exclude each other: a non-zero rate needs no Natura,
                     ' and a zero rate needs one.
                     If Linea_5_2_AliquotaIva <> 0 And Linea_5_2_Natura <> "" Then
@@ -696,20 +696,20 @@ Partial Module FunzioniComuni
                         Dim DatiRiga_RiferimentoTesto3 As String = ""
                         Dim DatiRiga_RiferimentoNumero3 As Decimal = 0
                         Dim DatiRiga_RiferimentoData3 As Date = Ge.Dt010180()
-                        Rs2.Open(db, "select * from ADG_R where " + Ge.Cw("IdRigaFattura", "=", Rs1!ID))
+                        Rs2.Open(db, "select * from ADG_R where " + Ge.Cw("IdRigaFattura", "=", Rs1!ID.Value))
                         If Rs2.NoMatch = False Then
-                            DatiRiga_TipoDato = Rs2!ADG_TipoDato1
-                            DatiRiga_RiferimentoTesto = Rs2!ADG_RiferimentoTesto1
-                            DatiRiga_RiferimentoNumero = Rs2!ADG_RiferimentoNumero1
-                            DatiRiga_RiferimentoData = Rs2!ADG_RiferimentoData1
-                            DatiRiga_TipoDato2 = Rs2!ADG_TipoDato2
-                            DatiRiga_RiferimentoTesto2 = Rs2!ADG_RiferimentoTesto2
-                            DatiRiga_RiferimentoNumero2 = Rs2!ADG_RiferimentoNumero2
-                            DatiRiga_RiferimentoData2 = Rs2!ADG_RiferimentoData2
-                            DatiRiga_TipoDato3 = Rs2!ADG_TipoDato3
-                            DatiRiga_RiferimentoTesto3 = Rs2!ADG_RiferimentoTesto3
-                            DatiRiga_RiferimentoNumero3 = Rs2!ADG_RiferimentoNumero3
-                            DatiRiga_RiferimentoData3 = Rs2!ADG_RiferimentoData3
+                            DatiRiga_TipoDato = Rs2!ADG_TipoDato1.Value
+                            DatiRiga_RiferimentoTesto = Rs2!ADG_RiferimentoTesto1.Value
+                            DatiRiga_RiferimentoNumero = Rs2!ADG_RiferimentoNumero1.Value
+                            DatiRiga_RiferimentoData = Rs2!ADG_RiferimentoData1.Value
+                            DatiRiga_TipoDato2 = Rs2!ADG_TipoDato2.Value
+                            DatiRiga_RiferimentoTesto2 = Rs2!ADG_RiferimentoTesto2.Value
+                            DatiRiga_RiferimentoNumero2 = Rs2!ADG_RiferimentoNumero2.Value
+                            DatiRiga_RiferimentoData2 = Rs2!ADG_RiferimentoData2.Value
+                            DatiRiga_TipoDato3 = Rs2!ADG_TipoDato3.Value
+                            DatiRiga_RiferimentoTesto3 = Rs2!ADG_RiferimentoTesto3.Value
+                            DatiRiga_RiferimentoNumero3 = Rs2!ADG_RiferimentoNumero3.Value
+                            DatiRiga_RiferimentoData3 = Rs2!ADG_RiferimentoData3.Value
                         End If
                         Rs2.Dispose()
 
@@ -722,7 +722,7 @@ Partial Module FunzioniComuni
                         ' Clearing CodTipoCassaPrevidenziale and NumeroLetteraIntento afterwards
                         ' makes each appear at most once. The letter also needs Natura N3.5.
                         If Linea_3_4_Quantita <> 0 Then
-                            If RsArticoli!DtDoc < DataDocCambioRiferimentoEnasarcoNelCodice Then
+                            If RsArticoli!DtDoc.Value < DataDocCambioRiferimentoEnasarcoNelCodice Then
                                 If CodTipoCassaPrevidenziale <> "" Then
                                     TipoCassaPrevid = CodTipoCassaPrevidenziale
                                     DescTipoCassaPrevid = DescrTipoCassaPrevidenziale
@@ -740,7 +740,7 @@ Partial Module FunzioniComuni
                             End If
                         End If
 
-                        Cod_RifAmm = Rs1!RifAmm
+                        Cod_RifAmm = Rs1!RifAmm.Value
                         ' Incremented only for lines actually emitted, so NumeroLinea stays
                         ' contiguous across rows, payment lines and varie.
                         Linea_7_NumLinea += 1
@@ -764,7 +764,7 @@ Partial Module FunzioniComuni
             Linea_5_2_Natura = ""
             For conta = 1 To 6
                 If TotImp(conta) <> 0 Or TotIva(conta) <> 0 Then
-                    Linea_5_2_Natura = SettaNatura(Ven1(conta), DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                    Linea_5_2_Natura = SettaNatura(Ven1(conta), DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                     Linea_5_2_AliquotaIva = db.RicTabN("codiciiva", "Perc", "cod", Ven1(conta))
 
                     Linea_3_5_PrezzoUnitario = TotImp(conta)
@@ -787,11 +787,11 @@ Partial Module FunzioniComuni
             Dim ScadenzePaga_Note As String = ""
             Dim ScadenzePaga_Banca As String = ""
             Dim Der_Rata As String = ""
-            ScadenzePagamento(RsArticoli!Articolo, ScadenzePaga_Data, ScadenzePaga_Importo, ScadenzePaga_Codic, ScadenzePaga_CodiceModPag, ScadenzePaga_Note, ScadenzePaga_Banca, Der_Rata, db)
+            ScadenzePagamento(RsArticoli!Articolo.Value, ScadenzePaga_Data, ScadenzePaga_Importo, ScadenzePaga_Codic, ScadenzePaga_CodiceModPag, ScadenzePaga_Note, ScadenzePaga_Banca, Der_Rata, db)
             If Not escludoDescrittive Then
                 ' causale pagamento da riga
-                If RsFatture!DescrPagamento <> "" Then
-                    Linea_3_3_Descrizione = "Pagamento: " + RsFatture!DescrPagamento
+                If RsFatture!DescrPagamento.Value <> "" Then
+                    Linea_3_3_Descrizione = "Pagamento: " + RsFatture!DescrPagamento.Value
                     Linea_3_1_CodiceTipo = ""
                     Linea_3_2_CodiceValore = ""
                     Linea_3_4_Quantita = 0
@@ -808,7 +808,7 @@ Partial Module FunzioniComuni
                     Linea_wrk_Importo = 0
                     Linea_5_Importo = 0
                     Linea_5_2_AliquotaIva = db.RicTabN("codiciiva", "Perc", "cod", CodIvaBollo)
-                    Linea_5_2_Natura = SettaNatura(CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                    Linea_5_2_Natura = SettaNatura(CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                     Linea_7_NumLinea += 1
                     StringaXml += DettaglioLinee(Linea_7_NumLinea, Linea_3_1_CodiceTipo, Linea_3_2_CodiceValore, Linea_3_3_Descrizione, Linea_3_4_Quantita, _
                     Linea_3_1_QuantitaUm, Linea_3_5_PrezzoUnitario, Linea_4_SpeseAbbuoni, Linea_4_Percc1, Linea_4_Importo1, Linea_4_SpeseAbbuoni_sconto2, _
@@ -819,7 +819,7 @@ Partial Module FunzioniComuni
 
                 ' scadenze del pagamento da dettaglio
 
-                If RsFatture!StScadPag = True AndAlso RsFatture!StScadPag = True Then
+                If RsFatture!StScadPag.Value = True AndAlso RsFatture!StScadPag.Value = True Then
                     If Der_Rata <> "" Then
                         Linea_3_3_Descrizione = "Scadenze pagamento: " + Der_Rata
                         Linea_3_1_CodiceTipo = ""
@@ -838,7 +838,7 @@ Partial Module FunzioniComuni
                         Linea_wrk_Importo = 0
                         Linea_5_Importo = 0
                         Linea_5_2_AliquotaIva = db.RicTabN("codiciiva", "Perc", "cod", CodIvaBollo)
-                        Linea_5_2_Natura = SettaNatura(CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                        Linea_5_2_Natura = SettaNatura(CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                         Linea_7_NumLinea += 1
                         StringaXml += DettaglioLinee(Linea_7_NumLinea, Linea_3_1_CodiceTipo, Linea_3_2_CodiceValore, Linea_3_3_Descrizione, Linea_3_4_Quantita, _
                         Linea_3_1_QuantitaUm, Linea_3_5_PrezzoUnitario, Linea_4_SpeseAbbuoni, Linea_4_Percc1, Linea_4_Importo1, Linea_4_SpeseAbbuoni_sconto2, _
@@ -853,23 +853,23 @@ Partial Module FunzioniComuni
         If Not (RsFatture Is Nothing) Then
             ' The five "varie" entries are appended after all other lines, so they always come
             ' last.
-            InserisceVarie(1, RsFatture!varie1, RsFatture!TipoDoc, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc, Linea_7_NumLinea, StringaXml, MsgErr, db)
-            InserisceVarie(2, RsFatture!varie2, RsFatture!TipoDoc, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc, Linea_7_NumLinea, StringaXml, MsgErr, db)
-            InserisceVarie(3, RsFatture!varie3, RsFatture!TipoDoc, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc, Linea_7_NumLinea, StringaXml, MsgErr, db)
-            InserisceVarie(4, RsFatture!varie4, RsFatture!TipoDoc, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc, Linea_7_NumLinea, StringaXml, MsgErr, db)
-            InserisceVarie(5, RsFatture!varie5, RsFatture!TipoDoc, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc, Linea_7_NumLinea, StringaXml, MsgErr, db)
+            InserisceVarie(1, RsFatture!varie1.Value, RsFatture!TipoDoc.Value, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc.Value, Linea_7_NumLinea, StringaXml, MsgErr, db)
+            InserisceVarie(2, RsFatture!varie2.Value, RsFatture!TipoDoc.Value, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc.Value, Linea_7_NumLinea, StringaXml, MsgErr, db)
+            InserisceVarie(3, RsFatture!varie3.Value, RsFatture!TipoDoc.Value, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc.Value, Linea_7_NumLinea, StringaXml, MsgErr, db)
+            InserisceVarie(4, RsFatture!varie4.Value, RsFatture!TipoDoc.Value, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc.Value, Linea_7_NumLinea, StringaXml, MsgErr, db)
+            InserisceVarie(5, RsFatture!varie5.Value, RsFatture!TipoDoc.Value, CodIvaBollo, DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!dtdoc.Value, Linea_7_NumLinea, StringaXml, MsgErr, db)
         End If
 
         ' RIEPILOGHI PER ALIQUOTA IVA
         For Contatore = 1 To 6
             ' A slot with a VAT code but zero totals still gets a summary.
             If TotImp(Contatore) <> 0 Or TotIva(Contatore) <> 0 Or Ven1(Contatore) <> "" Then
-                Dim Iva_natura As String = SettaNatura(Ven1(Contatore), DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc, MsgErr, db)
+                Dim Iva_natura As String = SettaNatura(Ven1(Contatore), DataDocCambioRiferimentoEnasarcoNelCodice, RsArticoli!DtDoc.Value, MsgErr, db)
                 Dim Iva_AliquotaIva As Decimal = db.RicTabN("codiciiva", "Perc", "cod", Ven1(Contatore))
                 Dim Iva_ImponibileImporto As Decimal = TotImp(Contatore)
                 Dim Iva_Imposta As Decimal = TotIva(Contatore)
                 Dim Iva_EsigibilitaIva As String = "I"
-                Dim Iva_splitPayment As Boolean = RsArticoli!EP
+                Dim Iva_splitPayment As Boolean = RsArticoli!EP.Value
                 ' When both flags are set, the warning is shown and "D" wins because it is
                 ' assigned last.
                 If RivaSplitPayment = True And Iva_splitPayment Then
@@ -882,7 +882,7 @@ Partial Module FunzioniComuni
                     Iva_EsigibilitaIva = "D"
                 End If
 
-                If RsArticoli!DtDoc > DataDocCambioRiferimentoEnasarcoNelCodice Then
+                If RsArticoli!DtDoc.Value > DataDocCambioRiferimentoEnasarcoNelCodice Then
                     If Iva_natura = "N6" OrElse Iva_natura = "N3" OrElse Iva_natura = "N2" Then
                         If Iva_natura.Contains(".") = False Then
                             MsgErr += vbCrLf + vbCrLf + "il campo Natura " + Iva_natura + " non è più ammesso"
@@ -932,7 +932,7 @@ Partial Module FunzioniComuni
             ' DatiPagamento is written only when StScadPag is set and at least one of the 50
             ' installments has a non-zero amount. Installments are counted first so TP02 (single)
             ' or TP01 (several) can be chosen before emitting.
-            If RsFatture!StScadPag = True Then
+            If RsFatture!StScadPag.Value = True Then
                 ' DATI PAGAMENTO
                 Dim NumeroRate As Integer = 0
                 For cont As Integer = 1 To 50
@@ -950,12 +950,12 @@ Partial Module FunzioniComuni
                     Dim DettaglioPagamento_2_3_GiorniRitardoPagamento As Date = Ge.Dt010180()
                     Dim DettaglioPagamento_2_2_AliquotaScontoAntic As Integer = 0
 
-                    Dim Iban As String = RsFatture!Iban
+                    Dim Iban As String = RsFatture!Iban.Value
                     Dim Abi As String = ""
                     Dim Cab As String = ""
                     ' EstraiIbanBic overwrites Iban, Abi and Cab from the IBAN stored on the
                     ' invoice.
-                    EstraiIbanBic(RsFatture!Iban, Iban, Abi, Cab)
+                    EstraiIbanBic(RsFatture!Iban.Value, Iban, Abi, Cab)
 
                     StringaXml += "<DatiPagamento>" + vbCrLf
 
@@ -1013,7 +1013,7 @@ Partial Module FunzioniComuni
         End If
         If Not (RsFatture Is Nothing) Then
             Dim xArcDoc As New BrariZa.ArcDoc
-            xArcDoc.Init(DbDitta.DirArcDoc, Ge, "EmissioneFatture", 0, RsFatture!id, ByteFattXmlNelDB, db)
+            xArcDoc.Init(DbDitta.DirArcDoc, Ge, "EmissioneFatture", 0, RsFatture!id.Value, ByteFattXmlNelDB, db)
             If xArcDoc.EsisteNomePdf Then
                 ' No is the default button, so the archived PDF is attached only on an explicit
                 ' Yes.

@@ -3,7 +3,6 @@ Imports System.IO
 Imports CertificazioneUnica
 
 Partial Module FunzioniComuni
-    Public Const HubSdiBaseUrlDefault As String = "https://api.fatture.example"
 
     Public Function X_SostCarNonAmmessi(ByVal Text As String) As String
         X_SostCarNonAmmessi = Text

@@ -92,7 +92,7 @@ Partial Module FunzioniComuni
 
 
         ' The lookup by type and code decides whether the row is added or updated.
-        rs.Find("Cfp", Cfp, "Cod", StringaCampi(1))      ' Recupero
+        rs.Find(New Object() {"Cfp", Cfp, "Cod", StringaCampi(1)})      ' Recupero
         If rs.NoMatch Then      ' Aggiunge nuovo record
             rs.AddNew()
             Nuovo = True

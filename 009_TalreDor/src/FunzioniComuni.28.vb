@@ -318,7 +318,7 @@ Partial Module FunzioniComuni
         Dim rs As New MdbSQL.Recordset()
 
         rs.Open(db, "select * from CategorieMag where " & Ge.Cw("CodPadre", "=", CodPadre) & " order by posi")
-        Do While Not rs.NoMatch()
+        Do While Not rs.NoMatch
             CodFiglio = rs.Field("CodFiglio").Value
             ' Each child goes into the first empty slot. Once all 21 slots are used, further
             ' children are not stored, although they are still recursed into.
@@ -353,6 +353,19 @@ Partial Module FunzioniComuni
 
         CaricaScrittaLotto = TestoScritta
 
+    End Function
+    ''' <summary>
+    ''' The lot of a document line, found again on Fatture_R by the line's Nl: a line that loads goods
+    ''' holds its own lot, a line that takes goods from a lot points at the loading line through
+    ''' NlLottoScar. "" when the line has no lot.
+    ''' </summary>
+    Public Function LeggeLotto(ByVal Rs As MdbSQL.Recordset, ByVal db As MdbSQL.Mdb) As String
+        Dim Nl As Long = Rs.Field("Nl").Value
+        LeggeLotto = db.RicTabN("Fatture_R", "Lotto", "Nl", Nl)
+        If LeggeLotto = "" Then
+            Dim NlLottoScar As Long = db.RicTabN("Fatture_R", "NlLottoScar", "Nl", Nl)
+            If NlLottoScar <> 0 Then LeggeLotto = db.RicTabN("Fatture_R", "Lotto", "Nl", NlLottoScar)
+        End If
     End Function
     Public Sub AggiornaFrmRiconNew(ByVal Articolo As Long, ByVal db As MdbSQL.Mdb)
         Dim ID As Long

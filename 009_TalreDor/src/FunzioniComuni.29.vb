@@ -249,6 +249,63 @@ Fine:
         Return input.Substring(0, maxLength) & "..."
     End Function
 
+    ''' <summary>
+    ''' Records an operation of the user with the vendor's tracking service (WincogeWs.Track2): key,
+    ''' company, text and kind of operation, with the licence, VAT number, version and computer. The
+    ''' call runs on a background thread, so a slow or unreachable service never holds up the form,
+    ''' and a failure is only logged.
+    ''' </summary>
+    Public Sub Track(ByVal Chiave As String, ByVal DbDitta As GeneralCls.DbDitta, ByVal Descrizione As String,
+                     Optional ByVal Operazione As Utility.OperazioneTracciatura = Utility.OperazioneTracciatura.AccessoNonSpecificato)
+        Dim Dati As New AsyncTrackClass With {.Chiave = Chiave, .NomeDitta = DbDitta.NomeDitta, .Descrizione = Descrizione, .Operazione = Operazione}
+        Dim Invio As New Threading.Thread(Sub() TrackInvia(Dati))
+        Invio.IsBackground = True
+        Invio.Start()
+    End Sub
+
+    Private Sub TrackInvia(ByVal Dati As AsyncTrackClass)
+        Try
+            Dim Versione As String = If(Utility.LOGGERINIT.Version Is Nothing, "", Utility.LOGGERINIT.Version.ToStringVer())
+            Dim DatiPc As String = "*PC=" & Environment.MachineName & ",UTENTE=" & Environment.UserName
+            WincogeXml.WincogeWs.Track2(Dati.Chiave, Dati.Descrizione, Utility.Util.FirstMLicense(), Dati.NomeDitta,
+                                        GetSetting("TalreDor", "Licenze", "PartitaIva", ""), Versione, DatiPc, CInt(Dati.Operazione).ToString)
+        Catch ex As Exception
+            myLogger.Error(ex, "Track " & Dati.Descrizione)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The bytes of an image in its own format (an image read from a JPEG file stays JPEG), for a
+    ''' varbinary column.
+    ''' </summary>
+    Public Function ImageToByte(ByVal Img As System.Drawing.Image) As Byte()
+        Return CType(New System.Drawing.ImageConverter().ConvertTo(Img, GetType(Byte())), Byte())
+    End Function
+
+    ''' <summary>
+    ''' Once the grid of a row frame holds its first row, the frame is moved to Top, where it opens
+    ''' from then on.
+    ''' </summary>
+    Public Sub ApriGrigliaOggCon(ByVal Frame As Control, ByVal Top As Integer)
+        Frame.Top = Top
+    End Sub
+
+    ''' <summary>
+    ''' Runs a program with its arguments and waits for it to end. Returns False only when starting
+    ''' or waiting throws (the program is missing); the exit code is not checked.
+    ''' </summary>
+    Public Function Esegue(ByVal FileName As String, ByVal Argomenti As String) As Boolean
+        Try
+            Using Prc As Process = Process.Start(FileName, Argomenti)
+                Prc.WaitForExit()
+            End Using
+            Return True
+        Catch ex As Exception
+            myLogger.Error(ex, "Esegue " & FileName)
+            Return False
+        End Try
+    End Function
+
     Public Class AsyncTrackClass
         Public Property Chiave As String = String.Empty
         Public Property NomeDitta As String = String.Empty

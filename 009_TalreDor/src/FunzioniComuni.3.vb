@@ -135,7 +135,7 @@ Partial Module FunzioniComuni
         StringaSconti = StrSco
     End Function
 
-    Public Sub StDittaAnnoVecchio(SCRITTA As String, db As MdbSQL.Mdb, St As Mpu.Mpu)
+    Public Sub StDittaAnnoVecchio(SCRITTA As String, db As MdbSQL.Mdb, St As MpuRe2.Mpu)
         Dim str As String
 
         str = "Ditta " + DbDitta.NomeDitta + " " + SCRITTA
@@ -514,5 +514,27 @@ Partial Module FunzioniComuni
         Loop
         Rs.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' For a payment line of an account statement (Articolo and Posi of the movement), the
+    ''' references of the invoices it paid, read from Pagamenti through ArticoloFattPagata, one per
+    ''' line. "" when Anche is False or the line paid no invoice.
+    ''' </summary>
+    Public Function EvidenziaEstremiFatturePagate(ByVal RsMov As MdbSQL.Recordset, ByVal Anche As Boolean, ByVal db As MdbSQL.Mdb) As String
+        EvidenziaEstremiFatturePagate = ""
+        If Not Anche Then Exit Function
+        Dim Pagate As New DataTable
+        Dim Cmd As New SqlClient.SqlCommand("select ArticoloFattPagata from pagamenti where Articolo=@Articolo and Posi=@Posi and ArticoloFattPagata<>0 order by ID", db.Cn, db.Trans)
+        Cmd.Parameters.AddWithValue("@Articolo", RsMov.Field("Articolo").Value)
+        Cmd.Parameters.AddWithValue("@Posi", RsMov.Field("Posi").Value)
+        Call New SqlClient.SqlDataAdapter(Cmd).Fill(Pagate)
+        For Each R As DataRow In Pagate.Rows
+            Dim ArtFat As Long = R("ArticoloFattPagata")
+            EvidenziaEstremiFatturePagate &= vbCrLf & "n. " & db.RicTabN("Articoli", "NDoc", "Articolo", ArtFat) &
+                " del " & Ge.DtToString(db.RicTabN("Articoli", "DtDoc", "Articolo", ArtFat)) &
+                " n.prot." & db.RicTabN("Articoli", "NProt", "Articolo", ArtFat).ToString &
+                " reg.iva " & db.RicTabN("Articoli", "Riva", "Articolo", ArtFat)
+        Next
+    End Function
 
 End Module

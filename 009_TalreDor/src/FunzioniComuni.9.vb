@@ -21,12 +21,12 @@ Partial Module FunzioniComuni
 
         TotAnticipi = 0
 
-        db.CreaTabellaTmp("#TmpAnticipi", New Mdb.TabTemp() {New Mdb.TabTemp("Articolo", GetType(Long)),
-                                                             New Mdb.TabTemp("ImportoPagato", GetType(Decimal)),
-                                                             New Mdb.TabTemp("Posi", GetType(Long)),
-                                                             New Mdb.TabTemp("AntFatt", GetType(Boolean)),
-                                                             New Mdb.TabTemp("Saldo", GetType(Boolean)),
-                                                             New Mdb.TabTemp("AspRiga", GetType(Long))})
+        db.CreaTabellaTmp("#TmpAnticipi", New Mdb.TabTemp() {New Mdb.TabTemp("Articolo", GetType(Long), 0),
+                                                             New Mdb.TabTemp("ImportoPagato", GetType(Decimal), 0),
+                                                             New Mdb.TabTemp("Posi", GetType(Long), 0),
+                                                             New Mdb.TabTemp("AntFatt", GetType(Boolean), 0),
+                                                             New Mdb.TabTemp("Saldo", GetType(Boolean), 0),
+                                                             New Mdb.TabTemp("AspRiga", GetType(Long), 0)})
 
         Dim RsTmpAnticipi As New Recordset
 

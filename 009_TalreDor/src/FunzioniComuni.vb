@@ -12,7 +12,17 @@ Partial Module FunzioniComuni
     Public Const HubSdiBaseUrlDefault As String = "https://api.hubsdi.example"
     Private Const HubSdiApiKeyEmbedded As String = "<API_KEY>"
 
-    Private myLogger As Logger = LOGGERINIT.myLogger
+    ''' <summary>
+    ''' The e-invoice service of the company, DatiDitta/Partner in the INI table: 2 Selnora, 10 the
+    ''' WinCoge SDI hub (its REST API), 13 Unipol (SFTP).
+    ''' </summary>
+    Public Enum PartnerSdi
+        SelnoraFE = 2
+        HubSdiApi = 10
+        Unipol = 13
+    End Enum
+
+    Public myLogger As Logger = LOGGERINIT.myLogger
 
     Public DbDitta As New GeneralCls.DbDitta
     Private Ge As New GeneralCls.GeneralCls

@@ -141,7 +141,7 @@ Public Class ImportazMassivaFattXml
         End If
 
         ' verifica se cartella delle fatt. elett diversa da quella normalmente utilizzata de talredor
-        If Not VerificaSeCartellaFattElettDiversa(Cartella.Value, , RegistrazioniIva.TipoRiva) Then
+        If Not VerificaSeCartellaFattElettDiversa(Cartella.Value, "", RegistrazioniIva.TipoRiva) Then
             ' Set before Close so FormClosing saves the folder for the current register type.
             ChiusoDaCodice = True
             Me.Close()
@@ -185,7 +185,7 @@ Public Class ImportazMassivaFattXml
             MsgBox("Selezionare una cartella")
             Exit Sub
         End If
-        Ge.SfogliaFile(Cartella.Value, , "*", True)
+        Ge.SfogliaFile(Cartella.Value, "", "*", True)
     End Sub
 
     Private Sub OptDataRegUgualeDataFat_CheckedChanged(sender As Object, e As EventArgs) Handles OptDataRegUgualeDataFat.CheckedChanged

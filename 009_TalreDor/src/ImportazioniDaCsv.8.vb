@@ -107,7 +107,7 @@ Partial Public Class ImportazioniDaCsv
 
                 ' An existing code under the same Cfp is reported and skipped, and the return
                 ' value also stays True.
-                rs.Find("Cfp", Cfp, "Cod", sValore)
+                rs.Find(New Object() {"Cfp", Cfp, "Cod", sValore})
                 If rs.NoMatch = True Then
                     rs.AddNew()
 

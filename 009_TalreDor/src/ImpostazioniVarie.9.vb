@@ -246,7 +246,7 @@ Partial Public Class ImpostazioniVarie
                         End Select
                         If Ge.EsisteFile(PercFileXmlFattureElettroniche) Then
                             ' qui li sposto nel db ma non sposto i files di arcdoc
-                            cc.SalvaFileXmlNelDB(RsArticoli.Field("Articolo").Value, PercFileXmlFattureElettroniche, NomeFileBase, db)
+                            FunzioniComuni.SalvaFileXmlNelDB(RsArticoli.Field("Articolo").Value, PercFileXmlFattureElettroniche, NomeFileBase, db)
                             CntByteFattXml = CntByteFattXml + 1
                             db.UpDtTabN("Articoli", "NomeFileXml", NomeFileXml, "articolo", RsArticoli.Field("Articolo").Value)
 
@@ -307,7 +307,7 @@ Partial Public Class ImpostazioniVarie
     End Sub
 
     Private Sub pAggiornaByteImmagini_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pAggiornaByteImmagini.Click
-        If Not cc.AggiornaByteImmagini(db) Then
+        If Not FunzioniComuni.AggiornaByteImmagini(db) Then
             MsgBox("impossibile eseguire AggiornaByteImmagini", MsgBoxStyle.Critical)
         Else
             MsgBox("importazione immagini eseguita", MsgBoxStyle.Information)

@@ -72,7 +72,7 @@ Partial Public Class InvioRicezione
                     Try
                         Using rspQ As Net.HttpWebResponse = CType(reqQ.GetResponse(), Net.HttpWebResponse)
                             stQ = CInt(rspQ.StatusCode)
-                            Using srQ As New IO.StreamReader(rspQ.GetResponseStream(), Text.Encoding.UTF8)
+                            Using srQ As New IO.StreamReader(rspQ.GetResponseStream(), System.Text.Encoding.UTF8)
                                 bodQ = srQ.ReadToEnd()
                             End Using
                         End Using
@@ -83,7 +83,7 @@ Partial Public Class InvioRicezione
                         Dim errRspQ As Net.HttpWebResponse = CType(exQ.Response, Net.HttpWebResponse)
                         If errRspQ IsNot Nothing Then
                             stQ = CInt(errRspQ.StatusCode)
-                            Using srQ As New IO.StreamReader(errRspQ.GetResponseStream(), Text.Encoding.UTF8)
+                            Using srQ As New IO.StreamReader(errRspQ.GetResponseStream(), System.Text.Encoding.UTF8)
                                 bodQ = srQ.ReadToEnd()
                             End Using
                         Else
@@ -340,7 +340,7 @@ NoNcItems:
                     Try
                         Using rspQ As Net.HttpWebResponse = CType(reqQ.GetResponse(), Net.HttpWebResponse)
                             stQ = CInt(rspQ.StatusCode)
-                            Using srQ As New IO.StreamReader(rspQ.GetResponseStream(), Text.Encoding.UTF8)
+                            Using srQ As New IO.StreamReader(rspQ.GetResponseStream(), System.Text.Encoding.UTF8)
                                 bodQ = srQ.ReadToEnd()
                             End Using
                         End Using
@@ -348,7 +348,7 @@ NoNcItems:
                         Dim errRspQ As Net.HttpWebResponse = CType(exQ.Response, Net.HttpWebResponse)
                         If errRspQ IsNot Nothing Then
                             stQ = CInt(errRspQ.StatusCode)
-                            Using srQ As New IO.StreamReader(errRspQ.GetResponseStream(), Text.Encoding.UTF8)
+                            Using srQ As New IO.StreamReader(errRspQ.GetResponseStream(), System.Text.Encoding.UTF8)
                                 bodQ = srQ.ReadToEnd()
                             End Using
                         Else

@@ -293,7 +293,7 @@ Public Class MovimentiPerLotto
         ' Outgoing movements are listed in date order, then by document type and protocol number.
         RichiestaSql = RichiestaSql & " order by DT,fatture_r.TipoDoc,NPROT"
         RsLottoScar.Open(db, RichiestaSql, False, "", Nothing, False, False, Nothing, 30)
-        While Not RsLottoScar.NoMatch()
+        While Not RsLottoScar.NoMatch
             'istanzio Treenode
             livello = livello + 1
             Keyx(livello) = SettaKeyX(RsLottoScar)

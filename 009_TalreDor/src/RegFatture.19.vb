@@ -53,7 +53,7 @@ Partial Public Class RegFatture
         Dim mo As New EngineXml.MAPIobjects
 
         Dim OpenSSL As Boolean = (Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0)
-        Dim stampaFat As String = Database.Database_INIFILE.readValue("DatiDitta", "StampaFE", Nothing) ' Condizione per tutte le fatture emesse in formato elettronico
+        Dim stampaFat As String = Database.Database_INIFILE.readValue("DatiDitta", "StampaFE", Nothing).Valore ' Condizione per tutte le fatture emesse in formato elettronico
 
         ' An empty name from CreaFileXmlFatturaElettronica means no file was produced, and nothing
         ' is displayed.

@@ -380,7 +380,7 @@ FineImportazione:
         Else
             MsgBox("Importazione definitiva:" & Chr(10) & "Verificare il file " & LogFatture & Chr(10) & "contenente del lavoro effettuato ed eventuali errori", vbInformation)
         End If
-        Execute(LogFatture)
+        GeneralCls.GeneralCls.Execute(LogFatture)
         LabelAvanzamentoImportaz.Text = ""
         ' Reset only after the report is written and shown, so it stays 2 for the whole import.
         OperazAutomInCorso = 0

@@ -29,7 +29,7 @@ Partial Public Class RegFatture
             MsgBox("selezionare una  cartella", MsgBoxStyle.Information)
             Return
         End If
-        If Not EsisteCartella(CartellaXml.Value) Then
+        If Not Ge.EsisteCartella(CartellaXml.Value) Then
             MsgBox("La cartella selezionata non esiste", MsgBoxStyle.Exclamation)
             Return
         End If
@@ -40,7 +40,7 @@ Partial Public Class RegFatture
             Return
         End If
         ' The folder is saved for next time only after it has passed the checks above.
-        WriteINIfile(db, Name, "CartellaXmlImportazioneFatture", CartellaXml.Value)
+        Ge.WriteINIfile(db, Name, "CartellaXmlImportazioneFatture", CartellaXml.Value)
         Me.Cursor = Cursors.WaitCursor
         ' The single transaction covers supplier records, rows and due dates for all files.
         ' Rolling it back undoes the suppliers too.
@@ -301,7 +301,7 @@ Partial Public Class RegFatture
                                 Iban.Value = fesmp.fatturaElettronicaBody.DatiPagamento(0).dettaglioPagamento(0).IBAN
 
                                 DescrPagamento.Value = ModPag & " " & db.RicTabN("Pa_ModoPagamento", "descrizione", "cod", ModPag) & _
-                                               " scadenza " & DtToString(dascad)
+                                               " scadenza " & Ge.DtToString(dascad)
                                 Dim tiposcad = ""
                                 ' MP05 maps to due type "04", MP12 to "03", and every other method
                                 ' to "01".
@@ -326,7 +326,7 @@ Partial Public Class RegFatture
                                     img = img & vbCrLf & "*****" & Infodoc & psgns & " impossibile inserire la scadenza "
                                     FunzEliminaRigaScad()
                                 Else
-                                    img = img & vbCrLf & "scadenza: " & DtToString(dascad)
+                                    img = img & vbCrLf & "scadenza: " & Ge.DtToString(dascad)
                                     If psgns <> "" Then
                                         img = img & vbCrLf & Infodoc & psgns
                                     End If

@@ -163,7 +163,7 @@ Partial Public Class RegFatture
 
 
         ' Looks up by the raw CSV column 1, not by CodClifor as padded above.
-        Rs.Find("Cfp", "C", "Cod", StringaCampi(1))
+        Rs.Find(New Object() {"Cfp", "C", "Cod", StringaCampi(1)})
         If Rs.NoMatch = True Then
             Rs.AddNew()
             ClienteNuovo = True
@@ -306,12 +306,12 @@ Fine:
         GeneralCls.GeneralCls.VisitaUrl("https://www.gestionale.example/Prezzi")
     End Sub
 
-    Private Sub pChiudiEltero_Click(sender As Object, e As EventArgs) Handles pChiudiEltero.Click
+    Private Sub pChiudiEltero_Click(sender As Object, e As EventArgs) Handles pChiudiEltero.Click, pChiudiServipack.Click
         ChiudeTabelle()
         VideataIniziale(1)
     End Sub
 
-    Private Sub pConfermaEltero_Click(sender As Object, e As EventArgs) Handles pConfermaEltero.Click
+    Private Sub pConfermaEltero_Click(sender As Object, e As EventArgs) Handles pConfermaEltero.Click, pConfermaServipack.Click
         Dim StrCmd, CurrFornitore, DataMovimento As String
         Dim PosMean, FaseMean As Integer
         Dim CodDb, CodFiglio, Descrizione, UM, QtaDb, Fornitore As Object

@@ -45,16 +45,16 @@ Partial Public Class RegFatture
         Dim RsTesta As New Recordset
 
         NProtLungNumerico = "Select * from OrdSett "
-        NProtLungNumerico &= " WHERE " & Cw("cfp", "=", CfpCreaDdt.Value)
+        NProtLungNumerico &= " WHERE " & Ge.Cw("cfp", "=", CfpCreaDdt.Value)
         ' se non è stato specificato il conto c'è per tutti i conti
         If ContoCreaDdt.Value <> "" Then
-            NProtLungNumerico &= " And " & Cw("conto", "=", ContoCreaDdt.Value)
+            NProtLungNumerico &= " And " & Ge.Cw("conto", "=", ContoCreaDdt.Value)
         End If
         NProtLungNumerico &= " order by conto,coddest"
         RsTesta.Open(db, NProtLungNumerico, False, "", Nothing, False, True, Nothing, 30)
         Do Until RsTesta.NoMatch
             ' se è chiuso non esegue
-            If (RsTesta("ChiusoDal").Value <> Dt010180() And RsTesta("ChiusoAal").Value <> Dt010180()) AndAlso _
+            If (RsTesta("ChiusoDal").Value <> Ge.Dt010180() And RsTesta("ChiusoAal").Value <> Ge.Dt010180()) AndAlso _
                     (DtCreaDdt.Value >= RsTesta("ChiusoDal").Value _
                     And DtCreaDdt.Value <= RsTesta("ChiusoAal").Value) Then
                 ' non crea il ddt 
@@ -87,9 +87,9 @@ Partial Public Class RegFatture
             RigaScritta = False
             Dim RsCorpo As New Recordset
             NProtLungNumerico = "Select * from OrdSett_r "
-            NProtLungNumerico &= " WHERE " & Cw("cfp", "=", CfpCreaDdt.Value) & " And " _
-                    & Cw("conto", "=", RsTesta("Conto").Value)
-            NProtLungNumerico &= " And " & Cw("CodDest", RsTesta("CodDest").Value)
+            NProtLungNumerico &= " WHERE " & Ge.Cw("cfp", "=", CfpCreaDdt.Value) & " And " _
+                    & Ge.Cw("conto", "=", RsTesta("Conto").Value)
+            NProtLungNumerico &= " And " & Ge.Cw("CodDest", RsTesta("CodDest").Value)
             NProtLungNumerico &= " order by CodiceRiga"
             RsCorpo.Open(db, NProtLungNumerico, False, "", Nothing, False, True, Nothing, 30)
             While Not RsCorpo.NoMatch
@@ -376,7 +376,7 @@ NonInserireRigaCorpo:
         Else
             CC(ResLog, "SCARICO DISTINTA BASE DEFINITIVO ")
         End If
-        CC(ResLog, "Tipo documento " + TipoDocCollegato.Value + " data " + DtToString(ScaricoDBData.Value))
+        CC(ResLog, "Tipo documento " + TipoDocCollegato.Value + " data " + Ge.DtToString(ScaricoDBData.Value))
 
         LabelAvanzamScaricoDB.Text = "Scarico Distinta Base in corso ... "
         LabelAvanzamScaricoDB.Refresh()
@@ -389,7 +389,7 @@ NonInserireRigaCorpo:
         NProtLungNumerico = NProtLungNumerico & " From Fatture INNER Join "
         NProtLungNumerico = NProtLungNumerico & " Articoli ON Fatture.Articolo = Articoli.Articolo RIGHT OUTER Join "
         NProtLungNumerico = NProtLungNumerico & " Fatture_R ON Fatture.Articolo = Fatture_R.Articolo "
-        NProtLungNumerico = NProtLungNumerico & " WHERE " & Cw("Fatture.TipoDoc", "=", TipoDocCollegato.Value) & " and " & Cw("Dt", "=", ScaricoDBData.Value)
+        NProtLungNumerico = NProtLungNumerico & " WHERE " & Ge.Cw("Fatture.TipoDoc", "=", TipoDocCollegato.Value) & " and " & Ge.Cw("Dt", "=", ScaricoDBData.Value)
         NProtLungNumerico = NProtLungNumerico & " order By nprot,est,Fatture_r.posi"
         Rs.Open(db, NProtLungNumerico, False, "", Nothing, False, True, Nothing, 30)
         ' When nothing matches, the transaction opened above is rolled back and the cursor
@@ -399,7 +399,7 @@ NonInserireRigaCorpo:
             db.TransactionRollback()
             Me.Cursor = Cursors.Default
 
-            MsgBox("In data " + DtToString(ScaricoDBData.Value) + " non esiste alcun documento di tipo " + TipoDocCollegato.Value, MsgBoxStyle.Information)
+            MsgBox("In data " + Ge.DtToString(ScaricoDBData.Value) + " non esiste alcun documento di tipo " + TipoDocCollegato.Value, MsgBoxStyle.Information)
             Exit Sub
         End If
         ' All rows go into one single internal document, created once before the loop.
@@ -583,8 +583,8 @@ NonInserireRigaCorpo:
         DtScad = db.RicTabN("fatture_r", "DtScad", "nl", NLlottoScar.Value)
         LabelEstremiLotto.Text = "Lotto " & LottoProd
         ' The expiry date is shown only when it differs from Dt010180().
-        If DtScad <> Dt010180() Then
-            LabelEstremiLotto.Text = LabelEstremiLotto.Text & " data scad. " & DtToString(DtScad)
+        If DtScad <> Ge.Dt010180() Then
+            LabelEstremiLotto.Text = LabelEstremiLotto.Text & " data scad. " & Ge.DtToString(DtScad)
         End If
     End Sub
 

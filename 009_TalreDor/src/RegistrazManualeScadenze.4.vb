@@ -299,7 +299,7 @@ Partial Public Class RegistrazManualeScadenze
         Dim TipoPag(50) As String
         Dim DtScad As String = String.Empty
         Dim Avvisa As Boolean
-        Dim TaPagRig As New Recordset
+        Dim TaPagRig As New MdbSQL.Recordset
         Dim Cont As Integer
         Dim Perc As Decimal
         Dim NumScad As Integer

@@ -113,8 +113,6 @@ Partial Public Class RegistrazManualeScadenze
     Friend WithEvents ArcDoc1 As BrariZa.ArcDoc
     Friend WithEvents InfoLicN1 As BrariZa.InfoLicN
 
-    Dim NuovaRiga As Boolean
-    Dim NuovaRigaScad As Boolean
     ''' <summary>
     ''' Until it is assigned, DataR holds DateTime.MinValue, not an empty value, so an unset date
     ''' cannot be told apart from a real one by checking for Nothing.

@@ -49,7 +49,7 @@ Partial Public Class RegistrazioneCorrispettivi
             EliminaRgistrazioniCorrelate()
 
             EliminaDtIncasso_e_PercPag(ArticoloX.Value, db)
-            db.Execute("UPDATE #TmpAnticipi SET ANTFATT=FALSE where " & Cw("Articolo", "=", TaInte.Field("Articolo").Value), True)
+            db.Execute("UPDATE #TmpAnticipi SET ANTFATT=FALSE where " & Ge.Cw("Articolo", "=", TaInte.Field("Articolo").Value), True)
             ScaricaAnticipi(Articolo.Value, db)
 
             ArcDoc1.Elimina()
@@ -107,16 +107,16 @@ Partial Public Class RegistrazioneCorrispettivi
         Dim Sql As String
 
         Sql = "update movimenti set "
-        Sql = Sql & Cw("CFPControp", CFPInte.Value) & "," & Cw("ContoControp", ContoInte.Value)
+        Sql = Sql & Ge.Cw("CFPControp", CFPInte.Value) & "," & Ge.Cw("ContoControp", ContoInte.Value)
         Sql = Sql & " where ( tiporiga=0 or tiporiga=4 or tiporiga=3 )"
-        Sql = Sql & " and " & Cw("Articolo", "=", TaInte.Field("Articolo").Value)
+        Sql = Sql & " and " & Ge.Cw("Articolo", "=", TaInte.Field("Articolo").Value)
 
         db.Execute(Sql, True)
 
         Sql = "update movimenti set "
-        Sql = Sql & Cw("CFP", CFPInte.Value) & "," & Cw("Conto", ContoInte.Value)
+        Sql = Sql & Ge.Cw("CFP", CFPInte.Value) & "," & Ge.Cw("Conto", ContoInte.Value)
         Sql = Sql & " where (tiporiga=5 or tiporiga=6) "
-        Sql = Sql & " and " & Cw("Articolo", "=", TaInte.Field("Articolo").Value)
+        Sql = Sql & " and " & Ge.Cw("Articolo", "=", TaInte.Field("Articolo").Value)
 
         db.Execute(Sql, True)
 
@@ -154,7 +154,7 @@ Partial Public Class RegistrazioneCorrispettivi
             ' table into Id + 10000, so Id 57 becomes 10057.
             Sql = Sql & " Select " & ArticoloRevChargeAutofattura.Value.ToString() & ", Anno, Posi, TotLordo, Imponibile, Iva, Ivaind, Descrizione, CodIva, RevCh,  0   "
             Sql = Sql & " From MovIva As MovIva_1 "
-            Sql = Sql & " where " & Cw("Articolo", "=", Articolo.Value)
+            Sql = Sql & " where " & Ge.Cw("Articolo", "=", Articolo.Value)
 
             db.Execute(Sql, True)
 
@@ -164,16 +164,16 @@ Partial Public Class RegistrazioneCorrispettivi
             Sql = Sql & " (Articolo, Anno, Posi, CFP, Conto, ImpoDare, ImpoAvere, Descrizione, TipoRiga, CFPControp, ContoControp, DiversiControp, PosiRigaIva, Rit, AntFatt, Ant, ArtPagRit, PosiPagRit,  nl) "
             Sql = Sql & " Select " & ArticoloRevChargeAutofattura.Value.ToString() & ", Anno, Posi, CFP, Conto, ImpoDare, ImpoAvere, Descrizione, TipoRiga, CFPControp, ContoControp, DiversiControp, PosiRigaIva, Rit, AntFatt, Ant, ArtPagRit, PosiPagRit,  0 "
             Sql = Sql & " From Movimenti As Movimenti_1 "
-            Sql = Sql & " where " & Cw("Articolo", "=", Articolo.Value)
+            Sql = Sql & " where " & Ge.Cw("Articolo", "=", Articolo.Value)
 
             db.Execute(Sql, True)
 
             Dim TaIva As New Recordset
             ' Only reverse-charge IVA rows survive. Every other IVA row is deleted, together with
             ' the movement rows tied to it through PosiRigaIva.
-            TaIva.Open(db, "Select top 99999 * from MovIva where " & Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " And " & Cw("RevCh", "=", False))
+            TaIva.Open(db, "Select top 99999 * from MovIva where " & Ge.Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " And " & Ge.Cw("RevCh", "=", False))
             While Not TaIva.NoMatch
-                db.Execute("delete from movimenti WHERE " & Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " and " & Cw("PosiRigaIva", "=", TaIva.Field("Posi").Value), True)
+                db.Execute("delete from movimenti WHERE " & Ge.Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " and " & Ge.Cw("PosiRigaIva", "=", TaIva.Field("Posi").Value), True)
                 TaIva.Delete()
                 TaIva.MoveNext()
             End While
@@ -183,11 +183,11 @@ Partial Public Class RegistrazioneCorrispettivi
 
             ' Dare and avere are swapped, so the self-invoice posts the mirror of the source
             ' entries.
-            db.Execute("update movimenti Set impodare=impoavere, impoavere=impodare WHERE " & Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value), True)
+            db.Execute("update movimenti Set impodare=impoavere, impoavere=impodare WHERE " & Ge.Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value), True)
 
             ' The copied total row (type 4) and the customer or supplier rows (types 5 and 6) are
             ' dropped. They are rebuilt below from the surviving IVA rows.
-            db.Execute("delete from movimenti where " & Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " AND ( tiporiga = 4 Or tiporiga = 5  or tiporiga=6  ) ", True)
+            db.Execute("delete from movimenti where " & Ge.Cw("Articolo", "=", ArticoloRevChargeAutofattura.Value) & " AND ( tiporiga = 4 Or tiporiga = 5  or tiporiga=6  ) ", True)
 
             Dim TaMov As New Recordset
             Dim ConMovIva As Boolean
@@ -200,7 +200,7 @@ Partial Public Class RegistrazioneCorrispettivi
             TaMov.Open(db, "select * from movimenti order by posi")
             ConMovIva = False
 
-            TaIva.Open(db, "Select top 99999 * from MovIva where " & Cw("Articolo", "= ", ArticoloRevChargeAutofattura.Value))
+            TaIva.Open(db, "Select top 99999 * from MovIva where " & Ge.Cw("Articolo", "= ", ArticoloRevChargeAutofattura.Value))
             While Not TaIva.NoMatch
                 ConMovIva = True
 
@@ -334,7 +334,7 @@ Partial Public Class RegistrazioneCorrispettivi
 
                 ' These are the self-invoice line rows, already swapped once. Swapping them again
                 ' below puts them back on the sides of the source registration.
-                SqlRiga = "Select * from MOVIMENTI  where " & Cw("ARTICOLO", "= ", ArticoloRevChargeAutofattura.Value)
+                SqlRiga = "Select * from MOVIMENTI  where " & Ge.Cw("ARTICOLO", "= ", ArticoloRevChargeAutofattura.Value)
                 SqlRiga = SqlRiga & " And TIPORIGA = 0 order by POSI"
 
 

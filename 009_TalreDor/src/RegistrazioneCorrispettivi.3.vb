@@ -14,7 +14,7 @@ Partial Public Class RegistrazioneCorrispettivi
     Private Sub RegistrazioneCorrispettivi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         McHelp1.zCaption = "clicca qui per istruzioni su " & Text
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
-        SettaDbSuTuttiGliRt(Me, db)
+        Ge.SettaDbSuTuttiGliRt(Me, db)
         GrigliaRigheIva.Db = db
         GrigliaRigheMov.Db = db
         GrigliaRigheScad.Db = db
@@ -31,7 +31,7 @@ Partial Public Class RegistrazioneCorrispettivi
 
         ' A missing or empty setting makes Val return 0, so the control total stays disabled
         ' unless the INI holds a nonzero value.
-        ObbligoTotFatDiControllo.Value = Val(ReadINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo", ""))
+        ObbligoTotFatDiControllo.Value = Val(Ge.ReadINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo", ""))
         If ObbligoTotFatDiControllo.Value = True Then
             TotDiControllo.Enabled = True
         Else
@@ -40,12 +40,12 @@ Partial Public Class RegistrazioneCorrispettivi
 
         Mese.zRecordSource = "Select * from mesi where tipo='M' "
         InfoLicN1.Visible = False
-        If Not LicenzaValida(GeneralCls.GeneralCls.TipiLic.Coge) Then
+        If Not Ge.LicenzaValida(GeneralCls.GeneralCls.TipiLic.Coge) Then
             VisualizzInfoLicSeNonCeNessunaLicenza(InfoLicN1)
         End If
 
         ' Any nonzero value turns this on; a missing or empty entry gives 0 and leaves it off.
-        ByteFattXmlNelDB = Val(ReadINIfile(db, "Varie", "ByteFattXmlNelDB", "")) <> 0
+        ByteFattXmlNelDB = Val(Ge.ReadINIfile(db, "Varie", "ByteFattXmlNelDB", "")) <> 0
 
     End Sub
     Private Sub RegistrazioneCorrispettivi_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -292,9 +292,9 @@ Partial Public Class RegistrazioneCorrispettivi
 
         ' The protocol and registration lookups use the same query, limited to the chosen register
         ' and year.
-        NprotX.zRecordSource = "select * from zarticoliiva where " & Cw("riva", "=", RIvaX.Value) & " and " & Cw("anno", "=", AnnoX.Value)
+        NprotX.zRecordSource = "select * from zarticoliiva where " & Ge.Cw("riva", "=", RIvaX.Value) & " and " & Ge.Cw("anno", "=", AnnoX.Value)
         ArticoloX.zTitolo = "Ricerca per N.registrazione del registro iva " + db.RicTabN("registriiva", "descrizione", "cod", RIvaX.Value)
-        ArticoloX.zRecordSource = "select * from zarticoliiva where " & Cw("riva", "=", RIvaX.Value) & " and " & Cw("anno", "=", AnnoX.Value)
+        ArticoloX.zRecordSource = "select * from zarticoliiva where " & Ge.Cw("riva", "=", RIvaX.Value) & " and " & Ge.Cw("anno", "=", AnnoX.Value)
 
         ' Fills the registration, protocol and external protocol fields with the latest entry for
         ' this register and year.

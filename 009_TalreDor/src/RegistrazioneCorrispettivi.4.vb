@@ -269,7 +269,7 @@ Partial Public Class RegistrazioneCorrispettivi
                 PNuovaRigaScad.Enabled = False
             End If
 
-            LabelPagamenti.zText = "PAGAMENTI REGISTRATI:" & Chr(10) & VerficaSeFatturaPagataNuovo(Articolo.Value, NotaVar.Value, db)
+            LabelPagamenti.zText = "PAGAMENTI REGISTRATI:" & Chr(10) & VerficaSeFatturaPagataNuovo(Articolo.Value, NotaVar.Value, db, 0, 0)
 
             ' NotaVar and CausaleArt can be changed only on new entries.
             NotaVar.Enabled = False

@@ -208,7 +208,7 @@ Partial Public Class RegistrazioniIva
                 strSql += " And TIPORIGA = 0 order by POSI"
                 Rs.Open(db, strSql)
                 Dim DareAvere As Decimal = 0
-                Do While Not Rs.NoMatch()
+                Do While Not Rs.NoMatch
                     RiGm.AddNew()   'registrazione NON iva
                     RiGm.Field("articolo").Value = ArticoloRevChargeCosto.Value
                     RiGm.Field("anno").Value = Anno.Value

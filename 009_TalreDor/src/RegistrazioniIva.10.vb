@@ -82,7 +82,7 @@ Partial Public Class RegistrazioniIva
         Dim NomeFileSenzaDirectory As String
         ' Only the registration lookup uses the ParseAccent form of the name. The folder checks
         ' below use the name as given.
-        NomeFileSenzaDirectory = ParseAccent(System.IO.Path.GetFileName(zzNomeFileXmlOriginale))
+        NomeFileSenzaDirectory = CommonExtend.ParseAccent(System.IO.Path.GetFileName(zzNomeFileXmlOriginale))
 
         '1) Controllo se la fattura è già registrata
         If db.Esiste("Articoli", "NomeFileXml", NomeFileSenzaDirectory) Then

@@ -116,7 +116,7 @@ Partial Public Class RegistrazioniIva
         Select Case TipoRiva
             Case "03" ' fatture emesse
                 If Not ImportazMassiva Then
-                    If NonDataRegAuto Then Data.Value = Dt010180()
+                    If NonDataRegAuto Then Data.Value = Ge.Dt010180()
                 Else
                     Data.Value = DataReg
                 End If

@@ -18,7 +18,7 @@ Partial Public Class RegistrazioniIva
        ContoR2.Value, CdCR2.Value, CassaPrevR2.Value, _
        ImportoR3.Value, cfpR3.Value, _
        ContoR3.Value, CdCR3.Value, CassaPrevR3.Value, RitR1A.Value, ImpRitR1A.Value, ContoRitR1A.Value, RitR1B.Value, ImpRitR1B.Value, ContoRitR1B.Value, _
-       Variazione.Value, TipoRiva, NotaVar.Value, CompetenzaPrev.Value, CFPInte.Value, ContoInte.Value, DescrizioneMov.Value, ep.Value, Posi.Value, TaRigheMov, TaRigheIva, _
+       0D, "", TipoRiva, NotaVar.Value, CFPInte.Value, ContoInte.Value, DescrizioneMov.Value, ep.Value, Posi.Value, TaRigheMov, TaRigheIva, _
         db, CType(TaInte.Field("aRTICOLO").Value, Long))
 
 
@@ -142,7 +142,7 @@ Partial Public Class RegistrazioniIva
         Dim CodR As String = ""
 
         Dim rtIva As New Recordset
-        rtIva.Open(db, "Select * from Righi_r where " & Cw("codiva", "=", CodIva.Value) & " and " & Cw("tiporiva", "=", TipoRiva))
+        rtIva.Open(db, "Select * from Righi_r where " & Ge.Cw("codiva", "=", CodIva.Value) & " and " & Ge.Cw("tiporiva", "=", TipoRiva))
         Do Until rtIva.NoMatch
             CodR &= " " & rtIva.Field("Cod").Value
             rtIva.MoveNext()

@@ -15,7 +15,7 @@ Partial Public Class RegistrazioniIva
     Private Function CreaFileXmlFatturaElettronica(Articolo As Long) As String
         Dim NomeFileConPercorso As String = ""
         Dim Rec As New MDBsql.Recordset
-        Rec.Open(db, "Select * from articoli where " & Cw("Articolo", "=", Articolo))
+        Rec.Open(db, "Select * from articoli where " & Ge.Cw("Articolo", "=", Articolo))
         If Rec.NoMatch Then
             MsgBox("Selezionare una fattura nella casella 'n.protocollo' (articoli)")
             Rec.Dispose()
@@ -61,7 +61,7 @@ Partial Public Class RegistrazioniIva
 
         ' The XML text comes back in RiferimentoTemp. The return value is the list of application
         ' checks, and it is empty when none fail.
-        AutoFatt = Legge_e_Crea_XML(ByteFattXmlNelDB, Nothing, Rec, RiferimentoTemp, 0, , db)
+        AutoFatt = Legge_e_Crea_XML(ByteFattXmlNelDB, Nothing, Rec, RiferimentoTemp, 0, False, db)
 
 
         ' Validate returns the schema errors as text, empty when the XML matches the XSD.
@@ -93,7 +93,7 @@ Partial Public Class RegistrazioniIva
                       "Controllo formale fattura elettronica (ver. 2.0)") = MsgBoxResult.Yes Then
                 Dim NomeFileErrori As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) + "\ControlloFatturaElettronica.txt"
                 IO.File.WriteAllText(NomeFileErrori, ElencoErrori)
-                GeneralCls.Execute(NomeFileErrori)
+                GeneralCls.GeneralCls.Execute(NomeFileErrori)
             End If
             Rec.Dispose()
             Return NomeFileConPercorso
@@ -124,7 +124,7 @@ Partial Public Class RegistrazioniIva
         OutputType = XmlEnums.FormatoStampa.Stampa
         Dim outlook As New MAPIobjects
         ' Any non-zero numeric value of OpenSSL under Varie turns this flag on.
-        Dim firmatapereamente As Boolean = Val(ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
+        Dim firmatapereamente As Boolean = Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
         FrontendXml.FrontEnd.ShowInvoice(Me, TipoDitta, NomeFileConPercorso, OutputType, MdiParent, firmatapereamente, True, NomeDitta, "", outlook)
         Rec.Dispose()
         CreaFileXmlFatturaElettronica = NomeFileConPercorso
@@ -299,10 +299,10 @@ Partial Public Class RegistrazioniIva
     ''' The setting is saved on every change as a number through Val.
     ''' </summary>
     Private Sub NonSegnaloSeMancaTipoTrasmDatFatt_zChange(Valore As Object, ValorePrec As Object) Handles NonSegnaloSeMancaTipoTrasmDatFatt.zChange
-        WriteINIfile(db, "RegistrazioniIva", "NonSegnaloSeMancaTipoTrasmDatFatt", Val(NonSegnaloSeMancaTipoTrasmDatFatt.Value))
+        Ge.WriteINIfile(db, "RegistrazioniIva", "NonSegnaloSeMancaTipoTrasmDatFatt", Val(NonSegnaloSeMancaTipoTrasmDatFatt.Value))
     End Sub
     Private Sub ImpostoAutomaticamenteTipoTrasmDatFatt_zChange(Valore As Object, ValorePrec As Object) Handles ImpostoAutomaticamenteTipoTrasmDatFatt.zChange
-        WriteINIfile(db, "RegistrazioniIva", "ImpostoAutomaticamenteTipoTrasmDatFatt", Val(ImpostoAutomaticamenteTipoTrasmDatFatt.Value))
+        Ge.WriteINIfile(db, "RegistrazioniIva", "ImpostoAutomaticamenteTipoTrasmDatFatt", Val(ImpostoAutomaticamenteTipoTrasmDatFatt.Value))
     End Sub
     ''' <summary>
     ''' attiva o disattiva obbligo inserimento totole fattura (FE)
@@ -311,7 +311,7 @@ Partial Public Class RegistrazioniIva
     ''' <param name="ValorePrec"></param>
     Private Sub ObbligoTotFatDiControllo_zChange(Valore As Object, ValorePrec As Object) Handles ObbligoTotFatDiControllo.zChange
         ' The setting is saved and TotDiControllo is enabled at once, without waiting for zLeave.
-        WriteINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo", Val(ObbligoTotFatDiControllo.Value))
+        Ge.WriteINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo", Val(ObbligoTotFatDiControllo.Value))
 
         If ObbligoTotFatDiControllo.Value = True Then
             TotDiControllo.Enabled = True
@@ -321,7 +321,7 @@ Partial Public Class RegistrazioniIva
         End If
     End Sub
     Private Sub LabelMultiLineInfoFatXml_McClick()
-        GeneralCls.VisitaUrl("https://www.gestionale-contabile.example/Prezzi")
+        GeneralCls.GeneralCls.VisitaUrl("https://www.gestionale-contabile.example/Prezzi")
     End Sub
     ''' <summary>
     ''' When NotaVar is "1" the total is negated before the payments are subtracted. Example: 100
@@ -368,7 +368,7 @@ Partial Public Class RegistrazioniIva
         ' With no self-invoice data present, OrElse skips the dialog. A date equal to Dt010180()
         ' counts as empty. Otherwise the user must confirm, and the default is No.
         If Not (NDocRevChargeAutofattura.Value <> "" Or
-            DtDocRevChargeAutofattura.Value <> Dt010180() Or
+            DtDocRevChargeAutofattura.Value <> Ge.Dt010180() Or
             QuadroRevChargeAutofattura.Value <> "" Or
             NomeFileXmlRevChargeAutofattura.Value <> "") OrElse
                 MsgBox("Attenzione: dati autofattura già presenti." + vbCrLf + "Sei sicuro di collegare una altra autofattura?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then

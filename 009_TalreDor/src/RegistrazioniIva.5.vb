@@ -307,7 +307,7 @@ Partial Public Class RegistrazioniIva
                 PNuovaRigaScad.Enabled = False
             End If
 
-            LabelPagamenti.zText = "PAGAMENTI REGISTRATI:" & vbLf & VerficaSeFatturaPagataNuovo(Articolo.Value, NotaVar.Value, db)
+            LabelPagamenti.zText = "PAGAMENTI REGISTRATI:" & vbLf & VerficaSeFatturaPagataNuovo(Articolo.Value, NotaVar.Value, db, 0, 0)
 
             pVisualizzaXmlRevChargeAutofattura.Visible = False
             pCollegaTD16.Visible = False

@@ -125,7 +125,7 @@ Partial Public Class RegistrazioniIva
 
         ' The booking lookup uses the ParseAccent form of the name, while the folder checks below
         ' use the name unchanged.
-        WNomeFileXml = ParseAccent(Path.GetFileName(zzNomeFileXmlOriginale))
+        WNomeFileXml = CommonExtend.ParseAccent(Path.GetFileName(zzNomeFileXmlOriginale))
 
         If db.Esiste("Articoli", "NomeFileXml", WNomeFileXml) Then
             CC(StringaReport, "- Esiste già una registrazione collegata al file ")

@@ -107,7 +107,7 @@ Partial Public Class RegistrazioniPagSenzaScad
         Dim MenFatt As String = ""
         ' Any licence message is shown even when saving is still allowed. The form exits only when
         ' the limit is exceeded.
-        Dim Oltre100 As Boolean = SegnalaOltre100Articoli(db, Me.Name, GeneralCls.GeneralCls.TipiLic.professional, "", , , MenFatt)
+        Dim Oltre100 As Boolean = SegnalaOltre100Articoli(db, Me.Name, GeneralCls.GeneralCls.TipiLic.professional, "", "", False, MenFatt)
         If MenFatt <> "" Then MsgBox(MenFatt, MsgBoxStyle.Information)
         If Oltre100 Then Exit Sub
 
@@ -163,7 +163,7 @@ Partial Public Class RegistrazioniPagSenzaScad
 
         End If
 
-        ArcDoc1.Init(DbDitta.DirArcDoc, Ge, "RegistrazioniPagSenzaScad", , TaInte.Field("id").Value, ByteFattXmlNelDB, db)
+        ArcDoc1.Init(DbDitta.DirArcDoc, Ge, "RegistrazioniPagSenzaScad", 0, TaInte.Field("id").Value, ByteFattXmlNelDB, db)
 
 
         TabInserimentoDati.zEnabled = True

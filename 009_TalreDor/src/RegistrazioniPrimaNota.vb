@@ -128,7 +128,6 @@ Partial Public Class RegistrazioniPrimaNota
     Friend WithEvents pInserisciSaldo As System.Windows.Forms.Button
     Friend WithEvents ForzaAfrticolo As System.Windows.Forms.Button
 
-    Dim NuovaRiga As Boolean
     Dim DataR As DateTime
     Dim ByteFattXmlNelDB As Boolean
     ''' <summary>

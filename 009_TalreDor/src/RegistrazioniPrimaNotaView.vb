@@ -95,7 +95,7 @@ Partial Public Class RegistrazioniPrimaNota
         If SalvoRegistrazionePreimpostata.Checked = True Then
             ' The template is replaced wholesale: old CausaliArt_r rows for this causale go first,
             ' so a shorter entry leaves no stale lines.
-            db.Execute("Delete from CausaliArt_r where " & db.Cw("Cod", "=", CausaleArt.Value), True)
+            db.Execute("Delete from CausaliArt_r where " & Ge.Cw("Cod", "=", CausaleArt.Value), True)
 
             Dim TaRigheMovPreim As New MdbSQL.Recordset
             TaRigheMovPreim.Open(db, "select * from CausaliArt_r", False, "", Nothing, False, False, Nothing, 30)
@@ -140,8 +140,8 @@ Partial Public Class RegistrazioniPrimaNota
         'qui si può risettare il numero dell'articolo se manipolato dopo la pr inma assegnazione perchè slittato l'oridne dei motnati 
         'esempio inserisce per errore una rtt invoce di una ft e gli attribuisce 1000, poi se ne rende conto e la cambia in ft, Il programma
         'riassegna 1001 alla ft, quin di risetta gli articoli coerenti nelle tabelle accessorie movimenti, pagamenti
-        db.Execute("update movimenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & db.Cw("Articolo", TaInte.Field("Articolo").Value), True)
-        db.Execute("update pagamenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & db.Cw("Articolo", TaInte.Field("Articolo").Value), True)
+        db.Execute("update movimenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Ge.Cw("Articolo", TaInte.Field("Articolo").Value), True)
+        db.Execute("update pagamenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Ge.Cw("Articolo", TaInte.Field("Articolo").Value), True)
 
         TaInte.AggiornaDati(Me)
 
@@ -220,7 +220,7 @@ Partial Public Class RegistrazioniPrimaNota
             If TaInte.Field("TipoArtCorrelato").Value = "PagRiten" Then
                 ' Invoices that pointed to this withholding payment are detached by resetting
                 ' ArtPagRit and PosiPagRit before the entry itself is deleted.
-                db.Execute("update movimenti set ArtPagRit=0 , PosiPagRit=0 where " & db.Cw("ArtPagRit", "=", ArticoloX.Value), True)
+                db.Execute("update movimenti set ArtPagRit=0 , PosiPagRit=0 where " & Ge.Cw("ArtPagRit", "=", ArticoloX.Value), True)
                 MsgBox("La registrazione si riferisce al versamento di ritenute:" + vbLf + "vengono eliminati anche i riferimenti sulle relative fatture", MsgBoxStyle.Information)
             End If
 
@@ -485,7 +485,7 @@ Partial Public Class RegistrazioniPrimaNota
         StoCaricandoRegPreImp = True
 
         Descrizione.Value = db.RicTabN("causaliart", "DescrizionePreImp", "cod", CausaleArt.Value)
-        Dim Sql As String = "select * from CausaliArt_r where " & db.Cw("Cod", CausaleArt.Value) + " order by posi"
+        Dim Sql As String = "select * from CausaliArt_r where " & Ge.Cw("Cod", CausaleArt.Value) + " order by posi"
         TaRigheMovPreim = New MdbSQL.Recordset
         TaRigheMovPreim.Open(db, Sql, False, "", Nothing, False, False, Nothing, 30)
 

@@ -43,7 +43,7 @@ Partial Public Class ResistrazioniPagamento
         If My.Forms.FrmRiconNew.Visible = False Then
             APX.Value = "A" 'pagamento acquisto
         Else
-            If ToDecimal(My.Forms.FrmRiconNew.LbImporto.Text) < 0 Then
+            If CommonExtend.ToDecimal(My.Forms.FrmRiconNew.LbImporto.Text) < 0 Then
                 APX.Value = "P"
             Else
                 APX.Value = "A"

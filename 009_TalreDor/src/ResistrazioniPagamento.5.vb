@@ -20,7 +20,7 @@ Partial Public Class ResistrazioniPagamento
         If RigaAperta(FrameRigaPagamento, TaRighePag, "scadenza selezionata aperta", True) Then Exit Sub
 
         rs = New Recordset
-        rs.Open(db, "select * from SCADENZE where " & Cw("id", "=", ID), False, "", Nothing, False, False, Nothing, 30)
+        rs.Open(db, "select * from SCADENZE where " & Ge.Cw("id", "=", ID), False, "", Nothing, False, False, Nothing, 30)
 
         'scelta articolo/frame/grigliaRighePag
         If db.RicTabN("ANNI", "RegimeDiCassa", "ANNO", Anno.Value) Then
@@ -122,7 +122,7 @@ Partial Public Class ResistrazioniPagamento
         NuovaRigaPagamento = False
         FrameRigaPagamento.zCaption = "modifica pagamento"
         Rs = New Recordset
-        Rs.Open(db, "select * from SCADENZE where " & Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), False, "", Nothing, False, False, Nothing, 30)
+        Rs.Open(db, "select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), False, "", Nothing, False, False, Nothing, 30)
         Dim DaCapoConto As String = db.RicTabN("anagrafiche", "descrizione1", "cfp", Rs.Field("cfp").Value, "cod", Rs.Field("conto").Value)
         Nomey.Text = Rs.Field("Conto").Value + " " + DaCapoConto
         Descrizioney.Text = Rs.Field("descrizione").Value
@@ -142,7 +142,7 @@ Partial Public Class ResistrazioniPagamento
         ' Payments recorded under the current registration's Articolo are left out, so the row
         ' being edited is not counted twice. For example, a due date of 1000 with 300 paid in
         ' earlier registrations leaves a residual of 700.
-        rsLett.Open(db, "select * from PAGAMENTI where " & Cw("NLSCADENZA", "=", NlScadenza) & " and " & Cw("Articolo", "<>", TaInte.Field("Articolo").Value), False, "", Nothing, False, False, Nothing, 30)
+        rsLett.Open(db, "select * from PAGAMENTI where " & Ge.Cw("NLSCADENZA", "=", NlScadenza) & " and " & Ge.Cw("Articolo", "<>", TaInte.Field("Articolo").Value), False, "", Nothing, False, False, Nothing, 30)
         Do Until rsLett.NoMatch
             Pagato += rsLett.Field("importoPagato").Value
             rsLett.MoveNext()
@@ -352,7 +352,7 @@ Partial Public Class ResistrazioniPagamento
         TaRighePag.Refresh()
         While Not TaRighePag.NoMatch
             rs = New Recordset
-            rs.Open(db, "select * from SCADENZE where " & Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), False, "", Nothing, False, False, Nothing, 30)
+            rs.Open(db, "select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), False, "", Nothing, False, False, Nothing, 30)
             ' The settled flag chosen on the payment row is copied onto the due date itself.
             rs.Field("SALDO").Value = TaRighePag.Field("SALDO").Value
             rs.Update()
@@ -361,12 +361,12 @@ Partial Public Class ResistrazioniPagamento
                 Messaggio = "Fattura " & db.RicTabN("Articoli", "TipoDoc", "Articolo", rs.Field("Articolo").Value)
                 Messaggio += " n.prot. " & db.RicTabN("Articoli", "Nprot", "Articolo", rs.Field("Articolo").Value).ToString & db.RicTabN("Articoli", "Est", "Articolo", rs.Field("Articolo").Value)
                 Dim DtFatt As Date = db.RicTabN("Articoli", "Dt", "Articolo", rs.Field("Articolo").Value)
-                Messaggio += " data reg. " & DtToString(DtFatt)
-                Dim DtIncFatt01 As Date = Dt010180()
-                Dim DtIncFatt02 As Date = Dt010180()
-                Dim DtIncFatt03 As Date = Dt010180()
-                Dim DtIncFatt04 As Date = Dt010180()
-                Dim DtIncFatt05 As Date = Dt010180()
+                Messaggio += " data reg. " & Ge.DtToString(DtFatt)
+                Dim DtIncFatt01 As Date = Ge.Dt010180()
+                Dim DtIncFatt02 As Date = Ge.Dt010180()
+                Dim DtIncFatt03 As Date = Ge.Dt010180()
+                Dim DtIncFatt04 As Date = Ge.Dt010180()
+                Dim DtIncFatt05 As Date = Ge.Dt010180()
                 Dim P1 As Decimal = 0
                 Dim P2 As Decimal = 0
                 Dim P3 As Decimal = 0
@@ -376,7 +376,7 @@ Partial Public Class ResistrazioniPagamento
                 ' The invoice is updated automatically only when all five collection dates still
                 ' equal Dt010180(). If any date is already set, the user is warned and the dates
                 ' are left alone.
-                If DtIncFatt01 <> Dt010180() Or DtIncFatt02 <> Dt010180() Or DtIncFatt03 <> Dt010180() Or DtIncFatt04 <> Dt010180() Or DtIncFatt05 <> Dt010180() Then
+                If DtIncFatt01 <> Ge.Dt010180() Or DtIncFatt02 <> Ge.Dt010180() Or DtIncFatt03 <> Ge.Dt010180() Or DtIncFatt04 <> Ge.Dt010180() Or DtIncFatt05 <> Ge.Dt010180() Then
                     IvaPerCassa = "IVA per cassa: la data posticipo IVA è già inserita" & vbCrLf & "è necessario verificare/correggere/inserire manualmente la data incasso sulla fattura"
                     MsgBox(IvaPerCassa, MsgBoxStyle.Critical, Messaggio)
                 ElseIf TaRighePag.Field("SALDO").Value = False Then
@@ -404,10 +404,10 @@ Partial Public Class ResistrazioniPagamento
         ' These updates must run before TaInte.AggiornaDati, because the where clause reads
         ' TaInte's Articolo while it still holds the value the movement and payment rows were
         ' saved under.
-        db.Execute("update movimenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Cw("Articolo", TaInte.Field("Articolo").Value), True)
+        db.Execute("update movimenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Ge.Cw("Articolo", TaInte.Field("Articolo").Value), True)
         ' Payment rows are moved to the same Articolo and Anno as the movements, so that every row
         ' of the registration carries a matching reference.
-        db.Execute("update Pagamenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Cw("Articolo", TaInte.Field("Articolo").Value), True)
+        db.Execute("update Pagamenti set Articolo=" & Articolo.Value.ToString & ", Anno=" & Anno.Value.ToString & " where " & Ge.Cw("Articolo", TaInte.Field("Articolo").Value), True)
 
         TaInte.AggiornaDati(Me)
         DiversiX_Sql(Articolo.Value, TaInte.Field("CfpD").Value, TaInte.Field("ContoD").Value, TaInte.Field("CfpA").Value, TaInte.Field("ContoA").Value, db)

@@ -16,7 +16,7 @@ Partial Public Class ResistrazioniPagamento
             While Not TaRighePag.NoMatch
                 If TaRighePag.Field("SALDO").Value = False Then
                     Dim rsScad As New Recordset
-                    rsScad.Open(db, "Select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), NoUpd:=False)
+                    rsScad.Open(db, "Select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value))
                     If rsScad.Field("SALDO").Value = True Then
                         MsgBox("non è possibile eliminare un pagamento In acconto su scadenze che sono saldate")
                         rsScad.Dispose()
@@ -38,7 +38,7 @@ Partial Public Class ResistrazioniPagamento
             TaRighePag.Refresh()
             While Not TaRighePag.NoMatch
                 Dim RsScad As New Recordset
-                RsScad.Open(db, "Select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value), NoUpd:=False)
+                RsScad.Open(db, "Select * from SCADENZE where " & Ge.Cw("NL", "=", TaRighePag.Field("NLSCADENZA").Value))
                 ' Only rows that settled an instalment reopen it; part payments leave SALDO as it
                 ' is.
                 If TaRighePag.Field("SALDO").Value = True Then

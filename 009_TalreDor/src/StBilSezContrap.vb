@@ -17,7 +17,7 @@ Public Class StBilSezContrap
     Dim Nprog As Integer
     Dim NProgD As Integer
     Dim NprogA As Integer
-    Private Shared mylogger As Extensions.Logger = Utility.LOGGERINIT.myLogger()
+    Private Shared mylogger As Extensions.Logger = Utility.LOGGERINIT.myLogger
 
     Public Sub New()
 

@@ -755,7 +755,7 @@ NextCesp:
     Private Sub Stampa()
         Me.Cursor = Cursors.WaitCursor
 
-        Dim MpuX As Mpu.Mpu = New Mpu.Mpu
+        Dim MpuX As MpuRe2.Mpu = New MpuRe2.Mpu
         Dim Mpux1 As MpuRe2.Mpu = New MpuRe2.Mpu
         Dim title As String
 

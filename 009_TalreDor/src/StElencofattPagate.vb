@@ -59,7 +59,7 @@ Public Class StElencofattPagate
     Private Sub pTutti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pTutti.Click
         ' Codes are limited to the current CFP value, so "tutti" covers only that group.
         DaConto.Value = db.PrimoValore("Anagrafiche", "Cod", "CFP", CFP.Value)
-        AaConto.Value = db.UltimoValore("Anagrafiche", "Cod", "CFP", CFP.Value, False)
+        AaConto.Value = db.UltimoValore("Anagrafiche", "Cod", "CFP", CFP.Value)
     End Sub
 
 

@@ -306,7 +306,7 @@ Public Class StMovimentiPerTipoDoc
             ' Document break test. The key is TipoDoc, Nprot and Est joined with no separator:
             ' "FT", 12 and "A" give "FT12A". It depends on the ORDER BY above keeping all lines of
             ' one document together.
-            If TipoDocPrec <> RsArt.get_Field("TipoDoc").Value & RsArt.get_Field("Nprot").Value.ToString & RsArt.get_Field("Est").Value Then
+            If TipoDocPrec <> RsArt.Field("TipoDoc").Value & RsArt.Field("Nprot").Value.ToString & RsArt.Field("Est").Value Then
                 If TipoDocPrec <> "" And DocumentoIntestato = True Then
                     ChiudeDocumento(RsTmpGrRsMovimentiPerTipoDoc, ContaDoc)
                 End If
@@ -318,14 +318,14 @@ Public Class StMovimentiPerTipoDoc
                 ' TipoDocPrec is not updated for a skipped document, so each of its later lines
                 ' fails the key test again and is skipped too.
                 If SoloCodDest.Value <> "" Then
-                    If RsArt.get_Field("CODDEST").Value <> SoloCodDest.Value Then
+                    If RsArt.Field("CODDEST").Value <> SoloCodDest.Value Then
                         GoTo proxriga
                     End If
                 End If
 
                 ' The codes 0 to 5 map to the messages below. Any other value shows "non
                 ' previsto". The cases are string literals compared against an Integer.
-                Dim GiaFatturato As Integer = FunzioniComuni.VerficaSeDocumentoFatturato(RsArt.get_Field("articolo").Value, RsArt.get_Field("TipologiaDoc").Value, db, False)
+                Dim GiaFatturato As Integer = FunzioniComuni.VerficaSeDocumentoFatturato(RsArt.Field("articolo").Value, RsArt.Field("TipologiaDoc").Value, db, False)
 
                 Dim C As String
 
@@ -348,14 +348,14 @@ Public Class StMovimentiPerTipoDoc
 
                 ' Only code 3 gets the list of invoices appended.
                 If GiaFatturato <> 0 And GiaFatturato = 3 Then
-                    C = C & FunzioniComuni.RestituisceSuQualiFattureDocumentoFatturato(RsArt.get_Field("articolo").Value, RsArt.get_Field("TipologiaDoc").Value, db)
+                    C = C & FunzioniComuni.RestituisceSuQualiFattureDocumentoFatturato(RsArt.Field("articolo").Value, RsArt.Field("TipologiaDoc").Value, db)
                 End If
 
                 ' With the "only to invoice or unload" option on, a document flagged fatturo is
                 ' dropped when fully invoiced (2) or invoiced with grouping (3). Partly invoiced
                 ' documents (1, 4) stay in the list.
                 If SoloDocumentiDaScaricare.Value = True Then
-                    If RsArt.get_Field("fatturo").Value = True Then
+                    If RsArt.Field("fatturo").Value = True Then
                         If GiaFatturato = 2 Or GiaFatturato = 3 Then
                             GoTo proxriga
                         End If
@@ -368,7 +368,7 @@ Public Class StMovimentiPerTipoDoc
 
                 ' Set only after the header is written. A skipped document never becomes the
                 ' current key, which is what makes all its lines take the skip branch.
-                TipoDocPrec = RsArt.get_Field("TipoDoc").Value & RsArt.get_Field("Nprot").Value.ToString & RsArt.get_Field("Est").Value
+                TipoDocPrec = RsArt.Field("TipoDoc").Value & RsArt.Field("Nprot").Value.ToString & RsArt.Field("Est").Value
 
                 ContaDoc = 0.0
             End If
@@ -379,7 +379,7 @@ Public Class StMovimentiPerTipoDoc
             ' and Rimanenza equals Quantita.
             If AncheEstremiScarichi.Value = True Then
 
-                EstremiDocumento = LeggeEstremiDdtOrdiniLotti(RsArt, RsArt.get_Field("TipologiaDoc").Value, ScaricoRest)
+                EstremiDocumento = LeggeEstremiDdtOrdiniLotti(RsArt, RsArt.Field("TipologiaDoc").Value, ScaricoRest)
 
             End If
 
@@ -388,7 +388,7 @@ Public Class StMovimentiPerTipoDoc
             ' Rows with NOTAVAR "1" are negated in price, amount and every total. A line amount of
             ' 13.50 counts as -13.50.
             Dim VarXNota As Integer = 1
-            If RsArt.get_Field("NOTAVAR").Value = "1" Then
+            If RsArt.Field("NOTAVAR").Value = "1" Then
                 VarXNota = -1
             End If
 
@@ -396,31 +396,31 @@ Public Class StMovimentiPerTipoDoc
             Dim ImportoP As Decimal = 0
             If OptValPrezzoDocumento.Checked Then
 
-                PrezzoP = RsArt.get_Field("Prezzo").Value
-                ImportoP = RsArt.get_Field("Importo").Value
+                PrezzoP = RsArt.Field("Prezzo").Value
+                ImportoP = RsArt.Field("Importo").Value
             Else
 
 
                 ' Costs are read as of Now, not the document date, so this valuation uses today's
                 ' costs for every period. The amount becomes Quantita times the chosen price: 3 ×
                 ' 4.50 = 13.50.
-                FunzioniComuni.LeggeCosti(RsArt.get_Field("Codiceriga").Value, Now, DecP, UMc, ImpC, PuMC, UMvC, PUUvC, PuMvC, db)
+                FunzioniComuni.LeggeCosti(RsArt.Field("Codiceriga").Value, Now, DecP, UMc, ImpC, PuMC, UMvC, PUUvC, PuMvC, db)
 
                 If OptValPrezzoUltimoAcq.Checked Then
                     PrezzoP = ImpC
-                    ImportoP = RsArt.get_Field("Quantita").Value * PrezzoP
+                    ImportoP = RsArt.Field("Quantita").Value * PrezzoP
                 End If
                 If OptValPrezzoMedioAcq.Checked Then
                     PrezzoP = PuMC
-                    ImportoP = RsArt.get_Field("Quantita").Value * PrezzoP
+                    ImportoP = RsArt.Field("Quantita").Value * PrezzoP
                 End If
                 If OptValPrezzoUltimoVend.Checked Then
                     PrezzoP = PUUvC
-                    ImportoP = RsArt.get_Field("Quantita").Value * PrezzoP
+                    ImportoP = RsArt.Field("Quantita").Value * PrezzoP
                 End If
                 If OptValPrezzoMedioVend.Checked Then
                     PrezzoP = PuMvC
-                    ImportoP = RsArt.get_Field("Quantita").Value * PrezzoP
+                    ImportoP = RsArt.Field("Quantita").Value * PrezzoP
                 End If
 
             End If
@@ -433,35 +433,35 @@ Public Class StMovimentiPerTipoDoc
             If OptDettaglioRighe.Checked Then
 
                 RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("codiceriga").Value = RsArt.get_Field("Codiceriga").Value
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value = RsArt.get_Field("Descrizione").Value
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("um").Value = RsArt.get_Field("um").Value
+                RsTmpGrRsMovimentiPerTipoDoc.Field("codiceriga").Value = RsArt.Field("Codiceriga").Value
+                RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value = RsArt.Field("Descrizione").Value
+                RsTmpGrRsMovimentiPerTipoDoc.Field("um").Value = RsArt.Field("um").Value
                 If NomeLotto <> "" Then
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value = RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value _
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value = RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value _
                     & vbCrLf & "Lotto" & NomeLotto
                 End If
 
                 If AncheEstremiScarichi.Value = True Then
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = EstremiDocumento
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = EstremiDocumento
                 End If
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("Quantita").Value = RsArt.get_Field("Quantita").Value
+                RsTmpGrRsMovimentiPerTipoDoc.Field("Quantita").Value = RsArt.Field("Quantita").Value
 
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("Scarico").Value = ScaricoRest
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("Rimanenza").Value = RsArt.get_Field("Quantita").Value - ScaricoRest
+                RsTmpGrRsMovimentiPerTipoDoc.Field("Scarico").Value = ScaricoRest
+                RsTmpGrRsMovimentiPerTipoDoc.Field("Rimanenza").Value = RsArt.Field("Quantita").Value - ScaricoRest
 
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("Prezzo").Value = PrezzoP * VarXNota
+                RsTmpGrRsMovimentiPerTipoDoc.Field("Prezzo").Value = PrezzoP * VarXNota
 
                 If OptValPrezzoDocumento.Checked Then
                     ' Only document-price rows show discounts, and at most the first 10 characters
                     ' of the discount string are kept.
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = Mid(StringaSconti(RsArt, db), 1, 10)
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = Mid(StringaSconti(RsArt, db), 1, 10)
                 Else
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = ""
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = ""
                 End If
 
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("Importo").Value = ImportoP * VarXNota
+                RsTmpGrRsMovimentiPerTipoDoc.Field("Importo").Value = ImportoP * VarXNota
 
-                RsTmpGrRsMovimentiPerTipoDoc.get_Field("nreg").Value = RsArt.get_Field("articolo").Value
+                RsTmpGrRsMovimentiPerTipoDoc.Field("nreg").Value = RsArt.Field("articolo").Value
                 RsTmpGrRsMovimentiPerTipoDoc.Update()
 
             End If
@@ -486,9 +486,9 @@ proxriga:
             RsTmpGrRsMovimentiPerTipoDoc.Update()
             RsTmpGrRsMovimentiPerTipoDoc.AddNew()
 
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = "Tot."
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("importo").Value = TotImporto
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("AspRiga").Value = 2
+            RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+            RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
+            RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
             RsTmpGrRsMovimentiPerTipoDoc.Update()
         End If
 
@@ -500,38 +500,38 @@ proxriga:
     ''' Nprot followed by Est.
     ''' </summary>
     Private Sub IntestaDocumento(ByVal RsMovimentiPerTipoDoc As Recordset, ByVal RsTmpGrRsMovimentiPerTipoDoc As Recordset, ByVal GF As String)
-        Dim RagSoc1 As String = db.RicTabN("Anagrafiche", "Descrizione1", "cfp", RsMovimentiPerTipoDoc.get_Field("cfp").Value, "cod", RsMovimentiPerTipoDoc.get_Field("conto").Value)
+        Dim RagSoc1 As String = db.RicTabN("Anagrafiche", "Descrizione1", "cfp", RsMovimentiPerTipoDoc.Field("cfp").Value, "cod", RsMovimentiPerTipoDoc.Field("conto").Value)
 
         Dim EstremiDocumento As String
-        EstremiDocumento = db.RicTabN("TipiFatture", "Descrizione", "cod", RsMovimentiPerTipoDoc.get_Field("tipodoc").Value)
-        EstremiDocumento = EstremiDocumento & vbCrLf & RsMovimentiPerTipoDoc.get_Field("conto").Value & " " & RagSoc1
+        EstremiDocumento = db.RicTabN("TipiFatture", "Descrizione", "cod", RsMovimentiPerTipoDoc.Field("tipodoc").Value)
+        EstremiDocumento = EstremiDocumento & vbCrLf & RsMovimentiPerTipoDoc.Field("conto").Value & " " & RagSoc1
         EstremiDocumento = EstremiDocumento & vbCrLf & " " & FunzioniComuni.N_e_DT_Doc3(RsMovimentiPerTipoDoc)
-        If RsMovimentiPerTipoDoc.get_Field("CODDEST").Value <> "" Or RsMovimentiPerTipoDoc.get_Field("RAGSOCB").Value <> "" Then
+        If RsMovimentiPerTipoDoc.Field("CODDEST").Value <> "" Or RsMovimentiPerTipoDoc.Field("RAGSOCB").Value <> "" Then
             EstremiDocumento = EstremiDocumento & vbCrLf & "Dest. " _
-            & RsMovimentiPerTipoDoc.get_Field("CODDEST").Value & " " _
-            & RsMovimentiPerTipoDoc.get_Field("RAGSOCB").Value
+            & RsMovimentiPerTipoDoc.Field("CODDEST").Value & " " _
+            & RsMovimentiPerTipoDoc.Field("RAGSOCB").Value
         End If
 
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("tipo").Value = RsMovimentiPerTipoDoc.get_Field("TipoDoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("tipo").Value = RsMovimentiPerTipoDoc.Field("TipoDoc").Value
         ' Only the date part is stored; the time is dropped.
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("dt").Value = RsMovimentiPerTipoDoc.get_Field("Dt").Value.date
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("NProt").Value = RsMovimentiPerTipoDoc.get_Field("NProt").Value.ToString & RsMovimentiPerTipoDoc.get_Field("est").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("dt").Value = RsMovimentiPerTipoDoc.Field("Dt").Value.date
+        RsTmpGrRsMovimentiPerTipoDoc.Field("NProt").Value = RsMovimentiPerTipoDoc.Field("NProt").Value.ToString & RsMovimentiPerTipoDoc.Field("est").Value
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = EstremiDocumento
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("ndoc").Value = RsMovimentiPerTipoDoc.get_Field("ndoc").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("dtdoc").Value = RsMovimentiPerTipoDoc.get_Field("dtdoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = EstremiDocumento
+        RsTmpGrRsMovimentiPerTipoDoc.Field("ndoc").Value = RsMovimentiPerTipoDoc.Field("ndoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("dtdoc").Value = RsMovimentiPerTipoDoc.Field("dtdoc").Value
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("cfp").Value = RsMovimentiPerTipoDoc.get_Field("cfp").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("conto").Value = RsMovimentiPerTipoDoc.get_Field("conto").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("DescrConto").Value = RagSoc1
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("coddest").Value = RsMovimentiPerTipoDoc.get_Field("coddest").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("cautrasp").Value = RsMovimentiPerTipoDoc.get_Field("cautrasp").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("cfp").Value = RsMovimentiPerTipoDoc.Field("cfp").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("conto").Value = RsMovimentiPerTipoDoc.Field("conto").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("DescrConto").Value = RagSoc1
+        RsTmpGrRsMovimentiPerTipoDoc.Field("coddest").Value = RsMovimentiPerTipoDoc.Field("coddest").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("cautrasp").Value = RsMovimentiPerTipoDoc.Field("cautrasp").Value
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("nreg").Value = RsMovimentiPerTipoDoc.get_Field("articolo").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("nreg").Value = RsMovimentiPerTipoDoc.Field("articolo").Value
 
         If OptDettaglioRighe.Checked Then
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("AspRiga").Value = 2
+            RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
         End If
         RsTmpGrRsMovimentiPerTipoDoc.Update()
 
@@ -539,7 +539,7 @@ proxriga:
         If GF <> "" And AncheEstremiScarichi.Value = True Then
             RsTmpGrRsMovimentiPerTipoDoc.AddNew()
 
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = GF
+            RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = GF
             RsTmpGrRsMovimentiPerTipoDoc.Update()
         End If
 
@@ -551,8 +551,8 @@ proxriga:
     Private Sub ChiudeDocumento(ByVal RsTmpGrRsMovimentiPerTipoDoc As Recordset, ByVal TotImporto As Decimal)
         If OptDettaglioRighe.Checked Then
             RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = "Tot."
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("importo").Value = TotImporto
+            RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+            RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
             RsTmpGrRsMovimentiPerTipoDoc.Update()
         End If
     End Sub
@@ -568,7 +568,7 @@ proxriga:
         Dim C As String = ""
         Dim E As String = ""
 
-        E = FunzioniComuni.RestEstremiDdtFatturato(TaRigheCorpo.get_Field("ArtDdtFat").Value, TaRigheCorpo.get_Field("SaldoDdt").Value, db, False)
+        E = FunzioniComuni.RestEstremiDdtFatturato(TaRigheCorpo.Field("ArtDdtFat").Value, TaRigheCorpo.Field("SaldoDdt").Value, db, False)
         If E <> "" Then
             If C <> "" Then
                 C = C & vbCrLf
@@ -576,7 +576,7 @@ proxriga:
             C = C & "- " & E
         End If
 
-        E = FunzioniComuni.RestEstremiOrdineScaricato(TaRigheCorpo.get_Field("ArtOrdFat").Value, TaRigheCorpo.get_Field("SaldoOrd").Value, db)
+        E = FunzioniComuni.RestEstremiOrdineScaricato(TaRigheCorpo.Field("ArtOrdFat").Value, TaRigheCorpo.Field("SaldoOrd").Value, db)
         If E <> "" Then
             If C <> "" Then
                 C = C & vbCrLf
@@ -584,7 +584,7 @@ proxriga:
             C = C & "- " & E
         End If
 
-        E = FunzioniComuni.RestEstremiLottoScaricato(TaRigheCorpo.get_Field("ArtLottoScar").Value, TaRigheCorpo.get_Field("NlLottoScar").Value, db)
+        E = FunzioniComuni.RestEstremiLottoScaricato(TaRigheCorpo.Field("ArtLottoScar").Value, TaRigheCorpo.Field("NlLottoScar").Value, db)
         If E <> "" Then
             If C <> "" Then
                 C = C & vbCrLf
@@ -592,14 +592,14 @@ proxriga:
             C = C & "- " & E
         End If
 
-        If FunzioniComuni.RigaGiaFatturata(TaRigheCorpo.get_Field("Articolo").Value, TaRigheCorpo.get_Field("Nl").Value, False, TipologiaDoc, db, E, ScaricoRest, False) <> 0 Then
+        If FunzioniComuni.RigaGiaFatturata(TaRigheCorpo.Field("Articolo").Value, TaRigheCorpo.Field("Nl").Value, False, TipologiaDoc, db, E, ScaricoRest, False) <> 0 Then
             If C <> "" Then
                 C = C & vbCrLf
             End If
             C = C & E
         End If
 
-        If FunzioniComuni.LottoGiaScaricato(TaRigheCorpo.get_Field("Articolo").Value, TaRigheCorpo.get_Field("Nl").Value, TaRigheCorpo.get_Field("Quantita").Value, False, db, E) <> 0 Then
+        If FunzioniComuni.LottoGiaScaricato(TaRigheCorpo.Field("Articolo").Value, TaRigheCorpo.Field("Nl").Value, TaRigheCorpo.Field("Quantita").Value, False, db, E) <> 0 Then
             If C <> "" Then
                 C = C & vbCrLf
             End If
@@ -789,7 +789,7 @@ proxriga:
 
             'la funz. rilegge ogni volta i dati e la cosa rallenta un pò, ma l'uso dei cicli for è difficoltoso per via
             'dei parametri errori che possono essere richiesti, poi il tempo di elaborazione ho visto che è poco
-            Dim GiaFatturato As Integer = FunzioniComuni.VerficaSeDocumentoFatturato(RsArt.get_Field("articolo").Value, RsArt.get_Field("TipologiaDoc").Value, db, False)
+            Dim GiaFatturato As Integer = FunzioniComuni.VerficaSeDocumentoFatturato(RsArt.Field("articolo").Value, RsArt.Field("TipologiaDoc").Value, db, False)
 
             Dim C As String
 
@@ -811,13 +811,13 @@ proxriga:
             End Select
 
             If GiaFatturato = 3 Then
-                C = C & FunzioniComuni.RestituisceSuQualiFattureDocumentoFatturato(RsArt.get_Field("articolo").Value, RsArt.get_Field("TipologiaDoc").Value, db)
+                C = C & FunzioniComuni.RestituisceSuQualiFattureDocumentoFatturato(RsArt.Field("articolo").Value, RsArt.Field("TipologiaDoc").Value, db)
             End If
 
             ' Same rule as the row-based path: fatturo documents with code 2 or 3 are skipped
             ' before any row is written for them.
             If SoloDocumentiDaScaricare.Value = True Then
-                If RsArt.get_Field("fatturo").Value = True Then
+                If RsArt.Field("fatturo").Value = True Then
                     If GiaFatturato = 2 Or GiaFatturato = 3 Then
                         GoTo proxriga
                     End If
@@ -834,7 +834,7 @@ proxriga:
 
             Dim RsRiarg As New Recordset
             C2 = "Select * from Fatture_r "
-            C2 = C2 & " where " & Ge.Cw("Articolo", "=", RsArt.get_Field("Articolo").Value)
+            C2 = C2 & " where " & Ge.Cw("Articolo", "=", RsArt.Field("Articolo").Value)
 
             C2 = C2 & " ORDER BY Posi"
 
@@ -850,7 +850,7 @@ proxriga:
 
                     ' Line references are read from the Fatture_r row, while the typology comes
                     ' from the document header.
-                    EstremiDocumento = LeggeEstremiDdtOrdiniLotti(RsRiarg, RsArt.get_Field("TipologiaDoc").Value, ScaricoRest)
+                    EstremiDocumento = LeggeEstremiDdtOrdiniLotti(RsRiarg, RsArt.Field("TipologiaDoc").Value, ScaricoRest)
 
                 End If
 
@@ -858,7 +858,7 @@ proxriga:
 
                 ' The sign comes from the document header (RsArt), not from the line.
                 Dim VarXNota As Integer = 1
-                If RsArt.get_Field("NOTAVAR").Value = "1" Then
+                If RsArt.Field("NOTAVAR").Value = "1" Then
                     VarXNota = -1
                 End If
 
@@ -866,30 +866,30 @@ proxriga:
                 Dim ImportoP As Decimal = 0
                 If OptValPrezzoDocumento.Checked Then
 
-                    PrezzoP = RsRiarg.get_Field("Prezzo").Value
-                    ImportoP = RsRiarg.get_Field("Importo").Value
+                    PrezzoP = RsRiarg.Field("Prezzo").Value
+                    ImportoP = RsRiarg.Field("Importo").Value
                 Else
 
 
                     ' As in the row-based path, costs are read as of Now. The amount is recomputed
                     ' as Quantita times the chosen price.
-                    FunzioniComuni.LeggeCosti(RsRiarg.get_Field("Codiceriga").Value, Now, DecP, UMc, ImpC, PuMC, UMvC, PUUvC, PuMvC, db)
+                    FunzioniComuni.LeggeCosti(RsRiarg.Field("Codiceriga").Value, Now, DecP, UMc, ImpC, PuMC, UMvC, PUUvC, PuMvC, db)
 
                     If OptValPrezzoUltimoAcq.Checked Then
                         PrezzoP = ImpC
-                        ImportoP = RsRiarg.get_Field("Quantita").Value * PrezzoP
+                        ImportoP = RsRiarg.Field("Quantita").Value * PrezzoP
                     End If
                     If OptValPrezzoMedioAcq.Checked Then
                         PrezzoP = PuMC
-                        ImportoP = RsRiarg.get_Field("Quantita").Value * PrezzoP
+                        ImportoP = RsRiarg.Field("Quantita").Value * PrezzoP
                     End If
                     If OptValPrezzoUltimoVend.Checked Then
                         PrezzoP = PUUvC
-                        ImportoP = RsRiarg.get_Field("Quantita").Value * PrezzoP
+                        ImportoP = RsRiarg.Field("Quantita").Value * PrezzoP
                     End If
                     If OptValPrezzoMedioVend.Checked Then
                         PrezzoP = PuMvC
-                        ImportoP = RsRiarg.get_Field("Quantita").Value * PrezzoP
+                        ImportoP = RsRiarg.Field("Quantita").Value * PrezzoP
                     End If
 
                 End If
@@ -900,33 +900,33 @@ proxriga:
                 If OptDettaglioRighe.Checked Then
 
                     RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("codiceriga").Value = RsRiarg.get_Field("Codiceriga").Value
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value = RsRiarg.get_Field("Descrizione").Value
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("um").Value = RsRiarg.get_Field("um").Value
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("codiceriga").Value = RsRiarg.Field("Codiceriga").Value
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value = RsRiarg.Field("Descrizione").Value
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("um").Value = RsRiarg.Field("um").Value
                     If NomeLotto <> "" Then
-                        RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value = RsTmpGrRsMovimentiPerTipoDoc.get_Field("descrizione").Value _
+                        RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value = RsTmpGrRsMovimentiPerTipoDoc.Field("descrizione").Value _
                         & vbCrLf & "Lotto" & NomeLotto
                     End If
 
                     If AncheEstremiScarichi.Value = True Then
-                        RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = EstremiDocumento
+                        RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = EstremiDocumento
                     End If
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("Quantita").Value = RsRiarg.get_Field("Quantita").Value
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("Quantita").Value = RsRiarg.Field("Quantita").Value
 
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("Scarico").Value = ScaricoRest
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("Rimanenza").Value = RsRiarg.get_Field("Quantita").Value - ScaricoRest
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("Scarico").Value = ScaricoRest
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("Rimanenza").Value = RsRiarg.Field("Quantita").Value - ScaricoRest
 
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("Prezzo").Value = PrezzoP * VarXNota
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("Prezzo").Value = PrezzoP * VarXNota
 
                     If OptValPrezzoDocumento.Checked Then
-                        RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = Mid(StringaSconti(RsRiarg, db), 1, 10)
+                        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = Mid(StringaSconti(RsRiarg, db), 1, 10)
                     Else
-                        RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = ""
+                        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = ""
                     End If
 
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("Importo").Value = ImportoP * VarXNota
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("Importo").Value = ImportoP * VarXNota
 
-                    RsTmpGrRsMovimentiPerTipoDoc.get_Field("nreg").Value = RsRiarg.get_Field("articolo").Value
+                    RsTmpGrRsMovimentiPerTipoDoc.Field("nreg").Value = RsRiarg.Field("articolo").Value
                     RsTmpGrRsMovimentiPerTipoDoc.Update()
 
                 End If
@@ -958,9 +958,9 @@ proxriga:
         RsTmpGrRsMovimentiPerTipoDoc.Update()
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = "Tot."
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("importo").Value = TotImpFattura
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("AspRiga").Value = 2
+        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+        RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImpFattura
+        RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
         RsTmpGrRsMovimentiPerTipoDoc.Update()
 
     End Sub
@@ -971,46 +971,46 @@ proxriga:
     ''' </summary>
     Private Sub IntestaDocumentoNuovo(ByVal RsDocumenti As Recordset, ByVal RsTmpGrRsMovimentiPerTipoDoc As Recordset, ByVal GF As String, ByVal TotImporto As Decimal)
         Dim RagSoc1 As String = db.RicTabN("Anagrafiche", "Descrizione1", _
-                                           "cfp", RsDocumenti.get_Field("cfp").Value, _
-                                           "cod", RsDocumenti.get_Field("conto").Value)
+                                           "cfp", RsDocumenti.Field("cfp").Value, _
+                                           "cod", RsDocumenti.Field("conto").Value)
 
         Dim EstremiDocumento As String
         EstremiDocumento = db.RicTabN("TipiFatture", "Descrizione", _
-                                      "cod", RsDocumenti.get_Field("tipodoc").Value)
+                                      "cod", RsDocumenti.Field("tipodoc").Value)
         EstremiDocumento = EstremiDocumento & _
-        vbCrLf & RsDocumenti.get_Field("conto").Value & " " & RagSoc1
+        vbCrLf & RsDocumenti.Field("conto").Value & " " & RagSoc1
         EstremiDocumento = EstremiDocumento & vbCrLf & " " & FunzioniComuni.N_e_DT_Doc3(RsDocumenti)
-        If RsDocumenti.get_Field("CODDEST").Value <> "" Or RsDocumenti.get_Field("RAGSOCB").Value <> "" Then
+        If RsDocumenti.Field("CODDEST").Value <> "" Or RsDocumenti.Field("RAGSOCB").Value <> "" Then
             EstremiDocumento = EstremiDocumento & vbCrLf & "Dest. " _
-            & RsDocumenti.get_Field("CODDEST").Value & " " _
-            & RsDocumenti.get_Field("RAGSOCB").Value
+            & RsDocumenti.Field("CODDEST").Value & " " _
+            & RsDocumenti.Field("RAGSOCB").Value
         End If
 
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("tipo").Value = RsDocumenti.get_Field("TipoDoc").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("dt").Value = RsDocumenti.get_Field("Dt").Value.date
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("NProt").Value = RsDocumenti.get_Field("NProt").Value.ToString & RsDocumenti.get_Field("est").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("tipo").Value = RsDocumenti.Field("TipoDoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("dt").Value = RsDocumenti.Field("Dt").Value.date
+        RsTmpGrRsMovimentiPerTipoDoc.Field("NProt").Value = RsDocumenti.Field("NProt").Value.ToString & RsDocumenti.Field("est").Value
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = EstremiDocumento
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("ndoc").Value = RsDocumenti.get_Field("ndoc").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("dtdoc").Value = RsDocumenti.get_Field("dtdoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = EstremiDocumento
+        RsTmpGrRsMovimentiPerTipoDoc.Field("ndoc").Value = RsDocumenti.Field("ndoc").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("dtdoc").Value = RsDocumenti.Field("dtdoc").Value
 
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("cfp").Value = RsDocumenti.get_Field("cfp").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("conto").Value = RsDocumenti.get_Field("conto").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("DescrConto").Value = RagSoc1
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("coddest").Value = RsDocumenti.get_Field("coddest").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("cautrasp").Value = RsDocumenti.get_Field("cautrasp").Value
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("importo").Value = TotImporto
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("nreg").Value = RsDocumenti.get_Field("articolo").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("cfp").Value = RsDocumenti.Field("cfp").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("conto").Value = RsDocumenti.Field("conto").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("DescrConto").Value = RagSoc1
+        RsTmpGrRsMovimentiPerTipoDoc.Field("coddest").Value = RsDocumenti.Field("coddest").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("cautrasp").Value = RsDocumenti.Field("cautrasp").Value
+        RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
+        RsTmpGrRsMovimentiPerTipoDoc.Field("nreg").Value = RsDocumenti.Field("articolo").Value
         If OptDettaglioRighe.Checked Then
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("AspRiga").Value = 2
+            RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
         End If
         RsTmpGrRsMovimentiPerTipoDoc.Update()
 
         If GF <> "" And AncheEstremiScarichi.Value = True Then
             RsTmpGrRsMovimentiPerTipoDoc.AddNew()
 
-            RsTmpGrRsMovimentiPerTipoDoc.get_Field("EstremiDocumento").Value = GF
+            RsTmpGrRsMovimentiPerTipoDoc.Field("EstremiDocumento").Value = GF
             RsTmpGrRsMovimentiPerTipoDoc.Update()
         End If
 
@@ -1022,8 +1022,8 @@ proxriga:
     Private Sub ChiudeDocumentoNuovo(ByVal RsTmpGrRsMovimentiPerTipoDoc As Recordset, ByVal TotImporto As Decimal)
 
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("sconti").Value = "Tot."
-        RsTmpGrRsMovimentiPerTipoDoc.get_Field("importo").Value = TotImporto
+        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+        RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
         RsTmpGrRsMovimentiPerTipoDoc.Update()
 
     End Sub

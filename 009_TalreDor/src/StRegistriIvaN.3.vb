@@ -122,7 +122,7 @@ Partial Public Class StRegistriIvaN
             ' The proposed period follows the last MESETRIM stored in LiqIva for the year: none
             ' gives "01", "05" gives "06", and after "12" it proposes "Z" (year totals). A value
             ' not listed below is left as it is.
-            StrMeseTrim = db.UltimoValore("LiqIva", "MESETRIM", "ANNO", AnnoX.Value, False)
+            StrMeseTrim = db.UltimoValore("LiqIva", "MESETRIM", "ANNO", AnnoX.Value)
             Select Case StrMeseTrim
                 Case ""
                     StrMeseTrim = "01"
@@ -157,7 +157,7 @@ Partial Public Class StRegistriIvaN
             ' PercInteressi defaults to 0 for monthly settlement and 1 for quarterly.
             PercInteressi.Value = 1
             MeseTrim.zRecordSource = "Select * from mesi where (Tipo <> 'M') AND (Tipo <> 'G') "
-            StrMeseTrim = db.UltimoValore("LiqIva", "MESETRIM", "ANNO", AnnoX.Value, False)
+            StrMeseTrim = db.UltimoValore("LiqIva", "MESETRIM", "ANNO", AnnoX.Value)
 
             MeseTrim.McRefresh()
             Select Case StrMeseTrim

@@ -336,7 +336,7 @@ Partial Public Class StRegistriIvaN
                             End If
                             PrimaRigaMovimenti = False
 
-                            RsAnagrafiche.Find("cfp", Rmovimenti("cfp").Value, "cod", Rmovimenti("conto").Value)
+                            RsAnagrafiche.Find(New Object() {"cfp", Rmovimenti("cfp").Value, "cod", Rmovimenti("conto").Value})
                             'rigamoviva
                             Ritenuta = Rmovimenti("conto").Value + " " + RsAnagrafiche("descrizione1").Value.ToString.ToLower
                             ' Caps the text at 255 characters: 248 characters plus " ecc..." (7
@@ -427,9 +427,9 @@ lNonStampareProtocLoAlCui:
         If Ok = True Then
             ' Receipt registers are split into taxable amount and VAT only after all their lines
             ' are stored.
-            If TipoRiva = "02" Then ScorporaCorrispettivi02(Riva)
+            If TipoRiva = "02" Then ScorporaCorrispettivi02(Riva, False)
             If TipoRiva = "07" Then
-                Dim Descrivente2 As String = ScorporaCorrispettivi07(Riva)
+                Dim Descrivente2 As String = ScorporaCorrispettivi07(Riva, False)
                 St.NuovaRiga()
                 St.StCampo("descrizioneventilazione", Descrivente2)
                 St.FineRiga()

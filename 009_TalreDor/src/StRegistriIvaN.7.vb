@@ -182,7 +182,7 @@ Partial Public Class StRegistriIvaN
         ' For accounts with cfp "P", descrizione1 is printed instead of the company name, and no
         ' address or tax codes are added.
         If RsArticoli("cfp").Value <> "P" Then      'soggetto tercerista
-            RsAnagrafiche.Find("cfp", RsArticoli("cfp").Value, "cod", RsArticoli("conto").Value)
+            RsAnagrafiche.Find(New Object() {"cfp", RsArticoli("cfp").Value, "cod", RsArticoli("conto").Value})
             RagSocConto &= " " & RsAnagrafiche("ragsoc1").Value
             If StampoIndirizzo.Value = True Then      'aggiunge anagrafica e indirizzo completo ed eventuali codici fiscali della ditta fornitrice
                 Dim Str2 As String = ""
@@ -213,7 +213,7 @@ Partial Public Class StRegistriIvaN
                 RagSocConto &= vbNewLine & CodFiscPiva
             End If
         Else
-            RsAnagrafiche.Find("cfp", RsArticoli("cfp").Value, "cod", RsArticoli("conto").Value)
+            RsAnagrafiche.Find(New Object() {"cfp", RsArticoli("cfp").Value, "cod", RsArticoli("conto").Value})
             RagSocConto &= " " & RsAnagrafiche("descrizione1").Value
         End If
         St.NuovaRiga()

@@ -185,7 +185,7 @@ Partial Public Class Start
         ' Elevated relaunches skip the duplicate-session check because the launching process exits
         ' only after Process.Start returns, so it can still be counted as a running instance.
         If Not (Environment.GetCommandLineArgs.Contains("/elevated") Or Environment.GetCommandLineArgs.Contains("/elevatedinstaller")) Then
-            If PrevInstance(Me) Then
+            If GeneralCls.GeneralCls.PrevInstance() Then
                 ' DefaultButton2 makes "No" the default, so pressing Enter ends this new session
                 ' with exit code 1.
                 If MsgBox("Il programma è già aperto!" & vbCrLf & _
@@ -201,7 +201,7 @@ Partial Public Class Start
             ' are ignored.
             If Utility.Util.DirTxtLegge() = "" And Utility.Util.FrmBenvenutoLegge() = "" Then
                 Process.Start("TalreDorBenvenuto.exe")
-                Me.Close()
+                Environment.Exit(0)
             End If
         Catch ex As Exception
 
@@ -409,7 +409,7 @@ Partial Public Class Start
 
 #Region "Click sul menu"
 
-    Private Sub MenuzzAnagrafiche_Click(sender As Object, e As EventArgs)
+    Private Sub MenuzzAnagrafiche_Click(sender As Object, e As EventArgs) Handles MenuzzAnagrafiche.Click
         ApreForm(zzAnagrafiche, Me, True, True)
     End Sub
 
@@ -417,7 +417,7 @@ Partial Public Class Start
 
 #Region "Gestisce il pannello sinistro,"
     '2017
-    Sub Riduci_Click(sender As Object, e As EventArgs)
+    Sub Riduci_Click(sender As Object, e As EventArgs) Handles Riduci.Click
         If ProgrammaCespiti Then
             PanelSx.Dock = DockStyle.Left
             ' Collapsing leaves the panel just as wide as the expand button, and the menu is moved
@@ -434,7 +434,7 @@ Partial Public Class Start
     End Sub
 
     '2017
-    Private Sub Ingrandisci_Click(sender As Object, e As EventArgs)
+    Private Sub Ingrandisci_Click(sender As Object, e As EventArgs) Handles Ingrandisci.Click
         ' In fixed-asset mode, McHelp1 is not made visible again when the panel expands.
         If ProgrammaCespiti Then
             PanelSx.Width = PanelSxWidthLargo

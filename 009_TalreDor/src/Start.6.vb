@@ -11,7 +11,7 @@ Imports System.Web.UI
 Partial Public Class Start
     Inherits System.Windows.Forms.Form
 
-    Shared myLogger As Logger
+    Shared myLogger As Logger = Utility.LOGGERINIT.myLogger
 
     Friend WithEvents ImportazioneDaJalroRenVecchioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
@@ -78,7 +78,7 @@ Partial Public Class Start
     End Sub
 
     Private Sub ImportazioneAnagraficheToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportazioneAnagraficheToolStripMenuItem.Click
-        If VerifSeCiSonoAltriFormAperti(ImportazioneDaJalroRenVecchioToolStripMenuItem.Text) Then
+        If VerifSeCiSonoAltriFormAperti(ImportazioneDaWinCogeVecchioToolStripMenuItem.Text) Then
             Exit Sub
         End If
         Call ApreForm(ImportazioniDaCsv, Me, True, True)

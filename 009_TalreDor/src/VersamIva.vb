@@ -100,7 +100,7 @@ Public Class VersamIva
         rsVersamIVA.Refresh()
         ' A new row still has Idx 0 here, so the id is read back from db to position the grid on
         ' it.
-        If Idx.Value = 0 Then Idx.Value = db.UltimoValore("VersamIVA")
+        If Idx.Value = 0 Then Idx.Value = db.UltimoValore("VersamIVA", "ID")
         GrigliaVersamIVA.McRefresh1()
         GrigliaVersamIVA.Posiziona(Idx.Value)
 

@@ -249,8 +249,8 @@ Public Class WinRiba
         ' vbDefaultButton2 makes No the default answer.
         If MsgBox("CONFERMA DISPOSIZIONE DI INCASSO RIBA", vbDefaultButton2 + vbYesNo + vbQuestion) = vbNo Then Exit Sub
 
-        If GiaStampSuGiornale(Dt.Value, AnnoX.Value, , Me.Text, db) Then Exit Sub
-        If Not ControlliAllaConfermaDelleRegistrazioniN(, Dt, Dt, AnnoX.Value, Causale, db, Me) Then
+        If GiaStampSuGiornale(Dt.Value, AnnoX.Value, False, Me.Text, db) Then Exit Sub
+        If Not ControlliAllaConfermaDelleRegistrazioniN(False, Dt, Dt, AnnoX.Value, Causale, db, Me) Then
             Exit Sub
         End If
         If Cartella.Text = "" Then
@@ -314,7 +314,7 @@ Public Class WinRiba
         Dim nart As Long = db.UltimoValore("Articoli", "Articolo")
         nart = nart + 1
         Dim nprot As Long
-        nprot = FunzioniComuni.AssegnaNProt(AnnoX.Value, , , db)
+        nprot = FunzioniComuni.AssegnaNProt(AnnoX.Value, "", "", db)
         Dim posi As Integer
 
         'creazione registrazione contabile
@@ -627,7 +627,7 @@ Public Class WinRiba
         TaMovimenti.Update()
 
         'contropartite automatiche
-        CreaContropAutomaticheNuovo(TaMovimenti)
+        CreaContropAutomaticheNuovo(TaMovimenti, True)
 
         'art correlato
         Dim CfpD As String

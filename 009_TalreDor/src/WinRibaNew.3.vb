@@ -13,14 +13,14 @@ Partial Public Class WinRibaNew
     Private Sub WinRibaNew_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         McHelp1.zCaption = "clicca qui per istruzioni su " & Text
         db.Open(EN, DbDitta.StrConn, Start, Me)
-        SettaDbSuTuttiGliRt(Me, db)
+        Ge.SettaDbSuTuttiGliRt(Me, db)
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
 
         InfoLicN1.Visible = False
         ' The licence checks only show a notice; the form still loads either way.
-        If Not LicenzaValida(TipiLic.PIAN2) And Not LicenzaValida(TipiLic.PIAN4) And Not LicenzaValida(TipiLic.PIAN6) Then
+        If Not Ge.LicenzaValida(TipiLic.PIAN2) And Not Ge.LicenzaValida(TipiLic.PIAN4) And Not Ge.LicenzaValida(TipiLic.PIAN6) Then
             VisualizzInfoLicSeNonCeNessunaLicenza(InfoLicN1)
-        ElseIf Not LicenzaValida(TipiLic.RIBA) Then
+        ElseIf Not Ge.LicenzaValida(TipiLic.RIBA) Then
             InfoLicN1.zText = "Per utilizzare la funzione per generare le disposizioni di incasso occorre"
             InfoLicN1.zText &= vbCrLf & "la licenza opzionale 'A7 WinRiba'"
             InfoLicN1.zText &= vbCrLf & "oppure il pacchetto FULL"
@@ -31,9 +31,9 @@ Partial Public Class WinRibaNew
         DtCreaz.Value = Now
         SettaDalAlScad("", DaDataSc.Value, AaDataSc.Value, db)
 
-        AllegoDistinta.Value = Val(ReadINIfile(db, "WinRiba", "AllegoDistinta"))
+        AllegoDistinta.Value = Val(Ge.ReadINIfile(db, "WinRiba", "AllegoDistinta"))
         ' Any nonzero value in the setting counts as true.
-        ByteFattXmlNelDB = Val(ReadINIfile(db, "Varie", "ByteFattXmlNelDB")) <> 0
+        ByteFattXmlNelDB = Val(Ge.ReadINIfile(db, "Varie", "ByteFattXmlNelDB")) <> 0
 
 
         FrameRiga.Visible = False
@@ -56,21 +56,21 @@ Partial Public Class WinRibaNew
     Private Sub OptCambiate()
 
         If OptRiba.Checked Then
-            Banca.Value = ReadINIfile(db, "WinRiba", "BancaRiba")
-            Cartella.Text = ReadINIfile(db, "WinRiba", "CartellaRiba")
-            ContoBanca.Value = ReadINIfile(db, "WinRiba", "ContoBancaRiba")
-            Causale.Value = ReadINIfile(db, "WinRiba", "CausaleRiba")
+            Banca.Value = Ge.ReadINIfile(db, "WinRiba", "BancaRiba")
+            Cartella.Text = Ge.ReadINIfile(db, "WinRiba", "CartellaRiba")
+            ContoBanca.Value = Ge.ReadINIfile(db, "WinRiba", "ContoBancaRiba")
+            Causale.Value = Ge.ReadINIfile(db, "WinRiba", "CausaleRiba")
             ' The next batch number is the last one stored on the bank plus one. Riba and
             ' transfers keep separate counters per bank.
             nDistinta.Value = db.RicTabN("banche", "NUltDistRiba", "cod", Banca.Value) + 1
         End If
         If OptBonif.Checked Then
-            Banca.Value = ReadINIfile(db, "WinRiba", "BancaBonif")
-            Cartella.Text = ReadINIfile(db, "WinRiba", "CartellaBonif")
+            Banca.Value = Ge.ReadINIfile(db, "WinRiba", "BancaBonif")
+            Cartella.Text = Ge.ReadINIfile(db, "WinRiba", "CartellaBonif")
             ' For transfers the bank ledger account comes from the bank record. For Riba it comes
             ' from the saved settings.
             ContoBanca.Value = db.RicTabN("BANCHE", "Conto", "COD", Banca.Value)
-            Causale.Value = ReadINIfile(db, "WinRiba", "CausaleBonif")
+            Causale.Value = Ge.ReadINIfile(db, "WinRiba", "CausaleBonif")
             nDistinta.Value = db.RicTabN("banche", "NUltDistBonif", "cod", Banca.Value) + 1
         End If
 
@@ -87,8 +87,8 @@ Partial Public Class WinRibaNew
 
     Private Sub Banca_Trovato_1(ID As Long, Descr As String, CampoIngresso As String) Handles Banca.Trovato
         ' The chosen bank is remembered separately for each order type.
-        If OptRiba.Checked Then WriteINIfile(db, "WinRiba", "BancaRiba", Banca.Value)
-        If OptBonif.Checked Then WriteINIfile(db, "WinRiba", "BancaBonif", Banca.Value)
+        If OptRiba.Checked Then Ge.WriteINIfile(db, "WinRiba", "BancaRiba", Banca.Value)
+        If OptBonif.Checked Then Ge.WriteINIfile(db, "WinRiba", "BancaBonif", Banca.Value)
     End Sub
 
     Private Sub pAvanti1_Click(sender As System.Object, e As System.EventArgs) Handles pAvanti1.Click
@@ -155,9 +155,9 @@ Partial Public Class WinRibaNew
         Dim rsdef As New Recordset
         ' A static snapshot is read, so updating Scadenze inside the loop does not disturb the
         ' iteration.
-        rsSeleziona.Open(db, GrigliaRiba.ZRecordSource, False, "", , , , , ADOPENSTATIC)
+        rsSeleziona.Open(db, GrigliaRiba.ZRecordSource, False, "")
         Do Until rsSeleziona.NoMatch
-            rsdef.Open(db, "Select * from Scadenze where " & Cw("id", "=", rsSeleziona.Field("ID").Value))
+            rsdef.Open(db, "Select * from Scadenze where " & Ge.Cw("id", "=", rsSeleziona.Field("ID").Value))
             rsdef.Field("Selezionato").Value = "X"
             rsdef.Update()
             rsdef.Dispose()
@@ -174,9 +174,9 @@ Partial Public Class WinRibaNew
         Cursor = Cursors.WaitCursor
         Dim rsSeleziona As New Recordset
         Dim rsdef As New Recordset
-        rsSeleziona.Open(db, GrigliaRiba.ZRecordSource, False, "", , , , , ADOPENSTATIC)
+        rsSeleziona.Open(db, GrigliaRiba.ZRecordSource, False, "")
         Do Until rsSeleziona.NoMatch
-            rsdef.Open(db, "Select * from Scadenze where " & Cw("id", "=", rsSeleziona.Field("ID").Value))
+            rsdef.Open(db, "Select * from Scadenze where " & Ge.Cw("id", "=", rsSeleziona.Field("ID").Value))
             rsdef.Field("Selezionato").Value = ""
             rsdef.Update()
             rsdef.Dispose()
@@ -193,8 +193,8 @@ Partial Public Class WinRibaNew
         Cursor = Cursors.WaitCursor
         Dim rs As New Recordset
         Dim rsdef As New Recordset
-        rs.Open(db, "Select * from R_zScadenzePerDistintaRiba where " & Cw("id", "=", ID))
-        rsdef.Open(db, "Select * from Scadenze where " & Cw("id", "=", ID))
+        rs.Open(db, "Select * from R_zScadenzePerDistintaRiba where " & Ge.Cw("id", "=", ID))
+        rsdef.Open(db, "Select * from Scadenze where " & Ge.Cw("id", "=", ID))
         If Not rsdef.NoMatch Then
             ' Each click toggles the mark. Only that grid row is redrawn, but the total is
             ' recomputed from the whole table.
@@ -221,7 +221,7 @@ Partial Public Class WinRibaNew
         TotImporto1.Value = 0
         ' This sums every row in Scadenze marked "X", not only the rows the grid shows. The total
         ' is right only because pAvanti1 clears all marks before the grid is filled.
-        rsArr.Open(db, "select * from scadenze where " & Cw("Selezionato", "=", "X"))
+        rsArr.Open(db, "select * from scadenze where " & Ge.Cw("Selezionato", "=", "X"))
 
         Do Until rsArr.NoMatch
             TotImporto1.Value += rsArr.Field("importo").Value
@@ -249,11 +249,11 @@ Partial Public Class WinRibaNew
         ' PRENDE DAL RECORDSET QUELLO CHE è VISUALIZZATO NELLA GRIGLIA
 
         Dim rsTmpRB As New Recordset
-        rsTmpRB.Open(db, "select * from TmpRiba where 1=1", False, "", , , , , ADOPENDYNAMIC)
+        rsTmpRB.Open(db, "select * from TmpRiba where 1=1", False, "")
         Dim rsRS As New Recordset
         Dim q As String = ""
         q = "select * from R_zScadenzePerDistintaRiba "
-        q &= Wherex() & " AND " & Cw("SELEZIONATO", "=", "X")
+        q &= Wherex() & " AND " & Ge.Cw("SELEZIONATO", "=", "X")
         ' The sort must start with the same fields the grouping key below is built from. Grouping
         ' only compares each row with the previous one, so rows of one group have to arrive
         ' consecutively or the group is split into several entries.
@@ -278,7 +278,7 @@ Partial Public Class WinRibaNew
                     BancaX = rsRS.Field("BancaAnag").Value
                 End If
 
-                Dim Note As String = "fat. " + rsRS.Field("ndoc").Value + " del " + DtToString(rsRS.Field("dtdoc").Value)
+                Dim Note As String = "fat. " + rsRS.Field("ndoc").Value + " del " + Ge.DtToString(rsRS.Field("dtdoc").Value)
 
                 ' A single item passes nl and nreg as numbers and empty joined strings. A grouped
                 ' entry (below) passes 0 and the "_"-joined lists instead.
@@ -416,7 +416,7 @@ Partial Public Class WinRibaNew
                 End If
 
                 FNreg &= rsRS.Field("nreg").Value.ToString
-                Note = Note & "N." & rsRS.Field("Ndoc").Value & " del " & DtToString(rsRS.Field("DtDoc").Value) & " "
+                Note = Note & "N." & rsRS.Field("Ndoc").Value & " del " & Ge.DtToString(rsRS.Field("DtDoc").Value) & " "
                 ' The amount is the residual still open, summed over the group. Items of 100 with
                 ' 30 already paid and 50 with nothing paid give 120.
                 ImportoX += rsRS.Field("Importo").Value - rsRS.Field("GiaPagato").Value

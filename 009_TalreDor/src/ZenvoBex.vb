@@ -12,7 +12,7 @@ Public Class ZenvoBex
     Dim EN As New Mengine
     Dim db As New Mdb
 
-    Dim Ge As New GeneralCls
+    Dim Ge As New GeneralCls.GeneralCls
 
     Private Shared mylogger As Extensions.Logger = Utility.LOGGERINIT.myLogger
 
@@ -628,9 +628,9 @@ nessera431:
                     ' Values are rounded, then written as integers with implied decimals. Example:
                     ' quantity 12.5 becomes 1250, written "0001250" in 7 digits. Net price 1.235
                     ' becomes 1235, written "000001235" in 9 digits.
-                    Qta = Arrotonda(Qta, 2)
-                    PrezzoNetto = Arrotonda(PrezzoNetto, 3)
-                    ImportoTotRiga = Arrotonda(ImportoTotRiga, 3)
+                    Qta = Arrotonda(Qta, 2, 3)
+                    PrezzoNetto = Arrotonda(PrezzoNetto, 3, 3)
+                    ImportoTotRiga = Arrotonda(ImportoTotRiga, 3, 3)
 
 
                     ' If every padded field comes back at its requested width, this record is 128
@@ -688,11 +688,11 @@ nessera431:
                     Dim SImp As String = ""
                     ' Format follows the current culture, which may give a decimal comma. The
                     ' Replace forces a point, so 12.5 becomes "12.500" and is then padded to 10.
-                    SQty = Format(Arrotonda(Qta, 3), "0.000")
+                    SQty = Format(Arrotonda(Qta, 3, 3), "0.000")
                     SQty = SQty.Replace(",", ".")
-                    SPNet = Format(Arrotonda(PrezzoNetto, 4), "0.0000")
+                    SPNet = Format(Arrotonda(PrezzoNetto, 4, 3), "0.0000")
                     SPNet = SPNet.Replace(",", ".")
-                    SImp = Format(Arrotonda(ImportoTotRiga, 2), "0.00")
+                    SImp = Format(Arrotonda(ImportoTotRiga, 2, 3), "0.00")
                     SImp = SImp.Replace(",", ".")
 
 

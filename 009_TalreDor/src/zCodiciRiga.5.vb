@@ -52,7 +52,7 @@ Partial Public Class zCodiciRiga
         'Sostituisce la funzione ValorizzazioneDbRecursive
 
         RsDb = New MdbSQL.Recordset
-        RsDb.Open(db, "select * from db_r where " & Cw("CodPadre", "=", TaInte.Field("cod").Value) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
+        RsDb.Open(db, "select * from db_r where " & Ge.Cw("CodPadre", "=", TaInte.Field("cod").Value) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
 
         ' DB is "SI" when the child has a bill of its own and "NO" otherwise. Only the first level
         ' is listed here.
@@ -270,7 +270,7 @@ Partial Public Class zCodiciRiga
 
 
         RsDb = New MdbSQL.Recordset
-        RsDb.Open(db, "Select * from db_r where " & Cw("CodPadre", "=", cod) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
+        RsDb.Open(db, "Select * from db_r where " & Ge.Cw("CodPadre", "=", cod) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
 
         While Not RsDb.NoMatch
 
@@ -446,7 +446,7 @@ Partial Public Class zCodiciRiga
 
         Rs1 = New Recordset
 
-        Rs1.Open(db, "Select * from CodiciRiga where " & Cw("Cod", "=", Rt1.Value), True, "", Nothing, False, False, Nothing, 30)
+        Rs1.Open(db, "Select * from CodiciRiga where " & Ge.Cw("Cod", "=", Rt1.Value), True, "", Nothing, False, False, Nothing, 30)
 
         Cod.Value = Rs1.Field("COD").Value
         Descrizione.Value = Rs1.Field("DESCRIZIONE").Value
@@ -484,7 +484,7 @@ Partial Public Class zCodiciRiga
         Rs1.Dispose()
 
         Rs2 = New Recordset
-        Rs2.Open(db, "Select * from DB_R  where " & Cw("CodPadre", "=", Rt1.Value) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
+        Rs2.Open(db, "Select * from DB_R  where " & Ge.Cw("CodPadre", "=", Rt1.Value) & " order by posi", False, "", Nothing, False, False, Nothing, 30)
 
         If Not Rs2.NoMatch Then
             ' The message only informs the user, and its result is not used.
@@ -612,7 +612,7 @@ Partial Public Class zCodiciRiga
         End If
 
         ' The list code lookup is limited to lists of the same kind as the grid.
-        CodList.zRecordSource = "Select * from zListini where " & Cw("cfp", CFpListini)
+        CodList.zRecordSource = "Select * from zListini where " & Ge.Cw("cfp", CFpListini)
 
 
         WsSql = WsSql + " From dbo.Listini_r LEFT OUTER Join "
@@ -621,8 +621,8 @@ Partial Public Class zCodiciRiga
         WsSql = WsSql + " dbo.Listini ON dbo.Listini_r.CFP = dbo.Listini.Cfp And dbo.Listini_r.Cod = dbo.Listini.Cod "
 
         ' Only rows for the current item and the selected list kind are shown.
-        WsSql = WsSql + " where " & Cw("Listini_r.Codiceriga", "=", TaInte.Field("Cod").Value)
-        WsSql = WsSql + " And " & Cw("Listini_r.cfp", "=", CFpListini)
+        WsSql = WsSql + " where " & Ge.Cw("Listini_r.Codiceriga", "=", TaInte.Field("Cod").Value)
+        WsSql = WsSql + " And " & Ge.Cw("Listini_r.cfp", "=", CFpListini)
 
         GrigliaListini_r.ZRecordSource = WsSql
         GrigliaListini_r.ZOrderBy = "Posi"
