@@ -9,8 +9,6 @@ Partial Public Class ComunFattureDll
     Private Const Versione As String = "1.1"
     Private CampiRiga As New Collection
 
-    Private Property xml As McXML
-
     Private Sub SettaTabQuandoSiPremeNuovoApri()
         ' The New/Open page is disabled while a document is being edited. VideataIniziale enables
         ' it again.

@@ -357,9 +357,10 @@ Partial Public Class ComunFattureDll
             ta.Rows.Remove(dr(i))
         Next
 
-        ' The old column set is cleared so the grid builds its columns again from the trimmed
-        ' table.
+        ' The old column set is cleared and the grid unbound, so it builds its columns again from
+        ' the trimmed table (rebound to the same Bs, Mono generates no columns otherwise).
         GrRighe.Columns.Clear()
+        GrRighe.DataSource = Nothing
 
         Me.Bs.DataSource = ta
         ' After rebinding, the grid is repositioned on the row being edited, matched by its Riga

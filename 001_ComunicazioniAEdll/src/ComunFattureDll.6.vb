@@ -92,7 +92,7 @@ Partial Public Class ComunFattureDll
     End Sub
     Private Sub Stampa(ByVal NomeFileDs As String, ByVal NomeFileXML As String)
         Dim Mp As New MpuRe2.Mpu
-        Mp.Apri(, "StTrasmDatiFatture", "base", False, 1, "StTrasmDatiFatture", 1)
+        Mp.Apri(Nothing, "StTrasmDatiFatture", "base", False, 1, "StTrasmDatiFatture", 1)
         Mp.NuovaRiga()
         Mp.NuovaRiga()
         If OptDTRx.Checked Then Mp.StCampo("FattRicevuteEmesse", "Fatture ricevute")

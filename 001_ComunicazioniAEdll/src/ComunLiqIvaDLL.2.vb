@@ -39,7 +39,7 @@ Partial Public Class ComunLiqIvaDLL
     Public WithEvents L1Metodo As BrariZa.iDatiText
     Public WithEvents L2Metodo As BrariZa.iDatiText
 
-    Private Sub ComunicazPeriodicaIva_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ComunicazPeriodicaIva_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CartComunLiqIva.Value = GetSetting("TalreDor", "Cartelle", "CartComunLiqIva", "")
         ' Val of an empty or missing setting returns 0, so the first run shows 1; a stored 41
         ' shows 42. The stored value is the last number used, and the field shows the next one.

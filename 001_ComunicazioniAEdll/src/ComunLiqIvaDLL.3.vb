@@ -115,12 +115,13 @@ recordX:
             ' Applied to the whole line before splitting, so every field loses its ampersands and
             ' grows by two characters for each one replaced.
             Riga = Riga.Replace("&", " e ")
-            LeggeRigaCSV = Riga.Split(";")
+            Dim Campi As String() = Riga.Split(";")
+            LeggeRigaCSV = Campi
 
-            For Ik = 0 To LeggeRigaCSV.Length - 1
+            For Ik = 0 To Campi.Length - 1
                 ' The split runs before quotes are stripped, so a semicolon inside a quoted field
                 ' still splits it, and every double quote is removed, not only the enclosing ones.
-                LeggeRigaCSV(Ik) = LeggeRigaCSV(Ik).Replace("""", "")
+                Campi(Ik) = Campi(Ik).Replace("""", "")
             Next
         End If
 

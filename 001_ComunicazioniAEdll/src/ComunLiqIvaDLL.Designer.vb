@@ -1458,7 +1458,7 @@ Partial Class ComunLiqIvaDLL
         Me.L2Subfornitura.zMaxDecimali = -1
         Me.L2Subfornitura.zMaxLength = 16
         Me.L2Subfornitura.zMultiLine = False
-        Me.L2Subfornitura.zNomeCampoField = "iv:"
+        Me.L2Subfornitura.zNomeCampoField = "iv:Subfornitura"
         Me.L2Subfornitura.zNumDecimali = 2
         Me.L2Subfornitura.zPriorita = 0
         Me.L2Subfornitura.zRsData = ""

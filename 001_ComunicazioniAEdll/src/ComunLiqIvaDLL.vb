@@ -29,7 +29,7 @@ Partial Public Class ComunLiqIvaDLL
     ''' <summary>
     ''' This field is declared without WithEvents, so no Handles clause can bind to events of Ge.
     ''' </summary>
-    Private Ge As GeneralCls.GeneralCls
+    Private Ge As New GeneralCls.GeneralCls
 
     ''' <summary>
     ''' Handlers attached by the host must match the ChiudiEventHandler signature. If no host
