@@ -346,7 +346,7 @@ CREATE OR REPLACE VIEW standin_is.views AS
 CREATE OR REPLACE VIEW standin_is.columns AS
   SELECT standin.db_name() AS table_catalog, 'dbo'::citext AS table_schema, standin.objname(c.oid)::citext AS table_name,
          standin.colname(c.oid, a.attnum)::citext AS column_name,
-         (row_number() OVER (PARTITION BY c.oid ORDER BY a.attnum))::int AS ordinal_position,
+         (SELECT count(*) FROM pg_attribute p WHERE p.attrelid = c.oid AND p.attnum > 0 AND p.attnum <= a.attnum AND NOT p.attisdropped)::int AS ordinal_position,
          nullif(split_part(col_description(c.oid, a.attnum), E'\t', 3), '')::citext AS column_default,
          (CASE WHEN a.attnotnull THEN 'NO' ELSE 'YES' END)::citext AS is_nullable,
          (t).data_type::citext AS data_type, (t).char_max AS character_maximum_length,

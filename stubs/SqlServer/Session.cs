@@ -206,6 +206,7 @@ sealed partial class Session
     {
         SqlError se = e as SqlError ?? Program.MapError(e);
         Program.Log($"spid {Spid} error {se.Number}: {se.Message}");
+        if (PacketIO.Trace && e is not SqlError && e is not Npgsql.PostgresException) Program.Log(e.ToString());
         Flush(true);
         w.Message(true, se.Number, se.Class, se.Message, Program.HostName);
         pending = (inRpc ? (byte)0xFF : (byte)0xFD, 0x02, 0, 0);

@@ -570,12 +570,14 @@ sealed class TdsReader
                 }
             case 0x63: case 0x23: case 0x22:
                 {
+                    // ntext/text/image (sp_executesql sends a statement over 4000 characters as ntext):
+                    // max length and collation, then the value's length (-1 for NULL) and the value.
                     I32(); if (t != 0x22) Bytes(5);
-                    int ptr = B();
-                    if (ptr == 0) p.Value = null;
+                    int n = I32();
+                    if (n == -1) p.Value = null;
                     else
                     {
-                        Bytes(ptr); Bytes(8); int n = I32(); var raw = Bytes(n);
+                        var raw = Bytes(n);
                         p.Value = t == 0x63 ? Encoding.Unicode.GetString(raw) : t == 0x23 ? Encoding.Latin1.GetString(raw) : raw;
                     }
                     p.Type = t == 0x22 ? new SqlType(ST.VarBinary, -1) : new SqlType(ST.NVarChar, -1); break;
