@@ -327,16 +327,16 @@ Partial Class ComunFattureDll
         '
         Me.pNuovoFile.Location = New System.Drawing.Point(15, 22)
         Me.pNuovoFile.Name = "pNuovoFile"
-        Me.pNuovoFile.Size = New System.Drawing.Size(180, 35)
+        Me.pNuovoFile.Size = New System.Drawing.Size(220, 35)
         Me.pNuovoFile.TabIndex = 9
-        Me.pNuovoFile.Text = "Nuovo invio (inserimento manuale)"
+        Me.pNuovoFile.Text = "Nuovo invio"
         Me.pNuovoFile.UseVisualStyleBackColor = True
         '
         'pImportaCsv
         '
         Me.pImportaCsv.Location = New System.Drawing.Point(15, 62)
         Me.pImportaCsv.Name = "pImportaCsv"
-        Me.pImportaCsv.Size = New System.Drawing.Size(180, 35)
+        Me.pImportaCsv.Size = New System.Drawing.Size(220, 35)
         Me.pImportaCsv.TabIndex = 10
         Me.pImportaCsv.Text = "Importa file csv"
         Me.pImportaCsv.UseVisualStyleBackColor = True
@@ -345,9 +345,9 @@ Partial Class ComunFattureDll
         '
         Me.Button1.Location = New System.Drawing.Point(15, 102)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(180, 35)
+        Me.Button1.Size = New System.Drawing.Size(220, 35)
         Me.Button1.TabIndex = 11
-        Me.Button1.Text = "Importa tutti i file csv di una cartella"
+        Me.Button1.Text = "Importa i csv di una cartella"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'LabelIstruzioniCSV
@@ -355,14 +355,16 @@ Partial Class ComunFattureDll
         Me.LabelIstruzioniCSV.Cursor = System.Windows.Forms.Cursors.Hand
         Me.LabelIstruzioniCSV.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelIstruzioniCSV.ForeColor = System.Drawing.Color.Blue
-        Me.LabelIstruzioniCSV.Location = New System.Drawing.Point(210, 72)
+        Me.LabelIstruzioniCSV.AutoSize = True
+        Me.LabelIstruzioniCSV.Location = New System.Drawing.Point(245, 72)
         Me.LabelIstruzioniCSV.Name = "LabelIstruzioniCSV"
-        Me.LabelIstruzioniCSV.Size = New System.Drawing.Size(190, 17)
+        Me.LabelIstruzioniCSV.Size = New System.Drawing.Size(160, 17)
         Me.LabelIstruzioniCSV.TabIndex = 12
         Me.LabelIstruzioniCSV.Text = "Istruzioni per il file csv"
         '
         'Label11
         '
+        Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(15, 145)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(200, 13)
@@ -417,6 +419,7 @@ Partial Class ComunFattureDll
         '
         'Label10
         '
+        Me.Label10.AutoSize = True
         Me.Label10.Location = New System.Drawing.Point(10, 20)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(400, 13)
@@ -429,13 +432,13 @@ Partial Class ComunFattureDll
         Me.GrdFiles.AllowUserToDeleteRows = False
         Me.GrdFiles.BackgroundColor = System.Drawing.SystemColors.Window
         Me.GrdFiles.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.GrdFiles.Location = New System.Drawing.Point(10, 38)
+        Me.GrdFiles.Location = New System.Drawing.Point(10, 42)
         Me.GrdFiles.MultiSelect = False
         Me.GrdFiles.Name = "GrdFiles"
         Me.GrdFiles.ReadOnly = True
         Me.GrdFiles.RowHeadersVisible = False
         Me.GrdFiles.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.GrdFiles.Size = New System.Drawing.Size(410, 272)
+        Me.GrdFiles.Size = New System.Drawing.Size(410, 268)
         Me.GrdFiles.TabIndex = 19
         '
         'FrameApri
@@ -455,7 +458,7 @@ Partial Class ComunFattureDll
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(400, 28)
         Me.Label15.TabIndex = 21
-        Me.Label15.Text = "IdFile assegnato dal sistema al file da annullare e partita iva del dichiarante"
+        Me.Label15.Text = "IdFile del file da annullare e partita iva del dichiarante"
         '
         'IdFileAnnullamento
         '
@@ -512,10 +515,11 @@ Partial Class ComunFattureDll
         Me.LabelMultiLine2.TabIndex = 26
         Me.LabelMultiLine2.zBackColor = System.Drawing.SystemColors.Control
         Me.LabelMultiLine2.zDimensione = BrariZa.Varie.Dimensioni.Normale
-        Me.LabelMultiLine2.zText = "Scegliere 'Fatture emesse' o 'Fatture ricevute', poi creare un nuovo invio, importarlo da un file csv oppure aprire un invio salvato."
+        Me.LabelMultiLine2.zText = "Scegliere 'Fatture emesse' o 'Fatture ricevute', poi creare un nuovo invio," & vbCrLf & "importarlo da un file csv oppure aprire un invio salvato."
         '
         'Label12
         '
+        Me.Label12.AutoSize = True
         Me.Label12.Location = New System.Drawing.Point(440, 365)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(200, 13)
@@ -527,6 +531,7 @@ Partial Class ComunFattureDll
         Me.pLinkAgEntrate1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.pLinkAgEntrate1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.pLinkAgEntrate1.ForeColor = System.Drawing.Color.Blue
+        Me.pLinkAgEntrate1.AutoSize = True
         Me.pLinkAgEntrate1.Location = New System.Drawing.Point(440, 383)
         Me.pLinkAgEntrate1.Name = "pLinkAgEntrate1"
         Me.pLinkAgEntrate1.Size = New System.Drawing.Size(430, 17)
@@ -538,6 +543,7 @@ Partial Class ComunFattureDll
         Me.pLinkAgEntrate2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.pLinkAgEntrate2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.pLinkAgEntrate2.ForeColor = System.Drawing.Color.Blue
+        Me.pLinkAgEntrate2.AutoSize = True
         Me.pLinkAgEntrate2.Location = New System.Drawing.Point(440, 403)
         Me.pLinkAgEntrate2.Name = "pLinkAgEntrate2"
         Me.pLinkAgEntrate2.Size = New System.Drawing.Size(430, 17)
@@ -876,6 +882,7 @@ Partial Class ComunFattureDll
         '
         'Label9
         '
+        Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(8, 5)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(400, 13)
@@ -1227,6 +1234,7 @@ Partial Class ComunFattureDll
         '
         'Label1
         '
+        Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(5, 185)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(90, 13)
@@ -1235,6 +1243,7 @@ Partial Class ComunFattureDll
         '
         'Label2
         '
+        Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(130, 185)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(90, 13)
@@ -1243,6 +1252,7 @@ Partial Class ComunFattureDll
         '
         'Label3
         '
+        Me.Label3.AutoSize = True
         Me.Label3.Location = New System.Drawing.Point(230, 185)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(90, 13)
@@ -1251,6 +1261,7 @@ Partial Class ComunFattureDll
         '
         'Label4
         '
+        Me.Label4.AutoSize = True
         Me.Label4.Location = New System.Drawing.Point(330, 185)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(90, 13)
@@ -1259,6 +1270,7 @@ Partial Class ComunFattureDll
         '
         'Label5
         '
+        Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(455, 185)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(90, 13)
@@ -1267,6 +1279,7 @@ Partial Class ComunFattureDll
         '
         'Label6
         '
+        Me.Label6.AutoSize = True
         Me.Label6.Location = New System.Drawing.Point(555, 185)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(90, 13)
@@ -1275,6 +1288,7 @@ Partial Class ComunFattureDll
         '
         'Label14
         '
+        Me.Label14.AutoSize = True
         Me.Label14.Location = New System.Drawing.Point(640, 185)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(90, 13)
@@ -1964,6 +1978,7 @@ Partial Class ComunFattureDll
         '
         'Label8
         '
+        Me.Label8.AutoSize = True
         Me.Label8.Location = New System.Drawing.Point(480, 9)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(380, 13)
@@ -2064,6 +2079,7 @@ Partial Class ComunFattureDll
         '
         'Label7
         '
+        Me.Label7.AutoSize = True
         Me.Label7.Location = New System.Drawing.Point(620, 45)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(240, 13)
@@ -2082,7 +2098,6 @@ Partial Class ComunFattureDll
         Me.McTab2.TabIndex = 139
         Me.McTab2.zAlign = System.Windows.Forms.TabAlignment.Top
         Me.McTab2.zColoreLabel = System.Drawing.Color.Blue
-        Me.McTab2.zFontCaption = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
         Me.McTab2.zPages.AddRange(New BrariZa.McTabPage() {Me.TabDatiDitta, Me.TabDatiFatture})
         '
         'TabDati
@@ -2115,7 +2130,6 @@ Partial Class ComunFattureDll
         Me.McTab1.TabIndex = 141
         Me.McTab1.zAlign = System.Windows.Forms.TabAlignment.Top
         Me.McTab1.zColoreLabel = System.Drawing.Color.Blue
-        Me.McTab1.zFontCaption = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
         Me.McTab1.zPages.AddRange(New BrariZa.McTabPage() {Me.TabNuovoApri, Me.TabDati})
         '
         'ComunFattureDll

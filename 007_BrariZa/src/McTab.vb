@@ -102,13 +102,14 @@ Public Class McTab
         End Get
         Set(ByVal value As Font)
             _FontCaption = value
-            Dim lb As New Label
-            lb.Text = "XXX"
             Dim SizeXXX As SizeF 'l'altezza X x width
 
             ' A throwaway Label's Graphics is used because the control's own may not exist yet
-            ' when the designer sets this.
-            SizeXXX = lb.CreateGraphics.MeasureString("XXXX", value)
+            ' when the designer sets this. Both are disposed, or the hidden window lives on.
+            Using lb As New Label, g As Graphics = lb.CreateGraphics
+                lb.Text = "XXX"
+                SizeXXX = g.MeasureString("XXXX", value)
+            End Using
             AltezzaCaption = SizeXXX.Height
             Me.Refresh()
         End Set
