@@ -158,7 +158,7 @@ Partial Public Class InvioRicezione
             RighePerPagina.Enabled = False
             LeggiSubitoXml.Visible = False
             pLeggeSuSelnoraFattureEmesse.Visible = False
-            LeggoRicevuteConsegnaUnipolDaDirLocale.Visible = False
+            LeggoRicevuteConsegnaWeldefenDaDirLocale.Visible = False
         End If
 
         ' PartnerScelto is read here, after the service and limit calls above. The panel, the

@@ -25,7 +25,7 @@ Partial Public Class InvioRicezione
                     SftpClientManager = New SftpClientManager(UnipolSftpIP, 22, UnipolUserName, UnipolPassword, "/in/prod/FattAtt_A_SDI/", "/out/prod/FattAtt_DA_SDI")
                 End If
 
-                If Not LeggoRicevuteConsegnaUnipolDaDirLocale.Checked Then
+                If Not LeggoRicevuteConsegnaWeldefenDaDirLocale.Checked Then
                     ' When no receipts are found, the invoice loop is skipped, but the report is
                     ' still built and saved.
                     If Not SftpClientManager.VerificaSeCiSonoFileEsitiUnipol() Then
@@ -165,7 +165,7 @@ FineRoutine:
                 FatturaSendAck = SelnoraFatInv.refreshInvoice()
             Case FunzioniComuni.PartnerSdi.Unipol
                 ' The local variable shadows the checkbox field, so the field is read through Me.
-                Dim LeggoRicevuteConsegnaUnipolDaDirLocale As Boolean = Me.LeggoRicevuteConsegnaUnipolDaDirLocale.Checked
+                Dim LeggoRicevuteConsegnaUnipolDaDirLocale As Boolean = Me.LeggoRicevuteConsegnaWeldefenDaDirLocale.Checked
 
                 Dim UnipolUserName As String = Ge.ReadINIfile(db, "DatiDitta", "SftpUserName", "")
                 Dim UnipolPassword As String = Ge.ReadINIfile(db, "DatiDitta", "SftpPassword", "")

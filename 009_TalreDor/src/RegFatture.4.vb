@@ -78,7 +78,7 @@ Partial Public Class RegFatture
             pBarcode.Visible = False
         End If
         If Not Ge.DaNoi Then
-            FrameTestEltero.Visible = False
+            FrameTestServipack.Visible = False
         End If
         Tai.Dispose()
         ' Elapsed milliseconds become seconds. For example, 1250 ms is shown as 1.25.
