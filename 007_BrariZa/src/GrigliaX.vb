@@ -320,6 +320,10 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             Dim Scr2 = G1.ScrollBars
             If _OrderBy <> "" Then
                 'controllo se esiste la colonna in griglia 'OrderBy'
+                ' Column names match ignoring case, as under .NET (Mono's lookup is case-sensitive).
+                For Each c As DataGridViewColumn In G1.Columns
+                    If String.Compare(c.Name, _OrderBy, True) = 0 Then _OrderBy = c.Name
+                Next
                 If G1.Columns.Contains(_OrderBy) = False Then
                     MsgBox("Su RT è impostato 'orderBy'=" & _OrderBy & " ma la colonna non esiste nella griglia")
                 End If

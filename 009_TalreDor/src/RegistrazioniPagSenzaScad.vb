@@ -143,7 +143,7 @@ Partial Public Class RegistrazioniPagSenzaScad
     Private DataR As Date
     Private TipoRiva As String
     Private APxxx As String
-    Private RegPagAPriva As String
+    Private RegPagAPriva As String = ""
     Private ByteFattXmlNelDB As Boolean
 
     ''' <summary>

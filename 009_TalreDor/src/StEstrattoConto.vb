@@ -23,11 +23,11 @@ Public Class StEstrattoConto
         ' Any non-zero value means header images come from the ByteFiles table. Zero or an empty
         ' setting means they are .bmp and .jpg files in the company directory.
         ByteFilesImmaginiNelDb = Val(Ge.ReadINIfile(db, "Varie", "ByteFilesImmaginiNelDb", "")) <> 0
+        ComboImmagini.Items.Clear()
+        ' The empty first entry stands for "no header image" in both modes; index 0 falls back to
+        ' this entry.
+        ComboImmagini.Items.Add("")
         If ByteFilesImmaginiNelDb = False Then
-            ComboImmagini.Items.Clear()
-            ' The empty first entry stands for "no header image". In file mode, index 0 falls back
-            ' to this entry.
-            ComboImmagini.Items.Add("")
             Dim dirDitta As String = FunzioniComuni.DbDitta.DirDittaCorrente
             Dim files() As String = IO.Directory.GetFiles(dirDitta, "*.bmp")
             For Each file As String In files

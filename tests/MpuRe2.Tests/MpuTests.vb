@@ -35,8 +35,8 @@ Public Class MpuTests
         Dim Reader As New iTextSharp.text.pdf.PdfReader(Pdf)
         Dim Testo As String = Text.Encoding.GetEncoding(1252).GetString(Reader.GetPageContent(1))
         Reader.Close()
-        Assert.Contains("Rossi Mario 12.5", Testo)
-        Assert.Contains("Bianchi Anna 12.5", Testo)
+        Assert.Contains("Rossi Mario " & 12.5D.ToString(), Testo)
+        Assert.Contains("Bianchi Anna " & 12.5D.ToString(), Testo)
         Assert.Contains("Pagina 7", Testo)
     End Sub
 End Class
