@@ -1245,20 +1245,20 @@ Public Class ConfrDb
                         End If
                     End If
 
-                    If Not IO.File.Exists(Path.Combine(DirArchivi, "DittaEsempio.Dit\JalroRen.mdf")) Then
-                        mylogger.Debug("File mancante: DittaEsempio.Dit\JalroRen.mdf", "")
+                    If Not IO.File.Exists(Path.Combine(DirArchivi, "DittaEsempio.DIT\JalroRen.mdf")) Then
+                        mylogger.Debug("File mancante: DittaEsempio.DIT\JalroRen.mdf", "")
                         EsegueFrmNuovaInstallazione = True
                     End If
-                    If Not IO.File.Exists(Path.Combine(DirArchivi, "DittaEsempio.Dit\JalroRen.ldf")) Then
-                        mylogger.Debug("File mancante: DittaEsempio.Dit\JalroRen.ldf", "")
+                    If Not IO.File.Exists(Path.Combine(DirArchivi, "DittaEsempio.DIT\JalroRen.ldf")) Then
+                        mylogger.Debug("File mancante: DittaEsempio.DIT\JalroRen.ldf", "")
                         EsegueFrmNuovaInstallazione = True
                     End If
-                    If Not IO.File.Exists(Path.Combine(DirArchivi, "TalreDor\mpu.mdf")) Then
-                        mylogger.Debug("File mancante: TalreDor\mpu.mdf", "")
+                    If Not IO.File.Exists(Path.Combine(DirArchivi, "TalreDor\MPU.mdf")) Then
+                        mylogger.Debug("File mancante: TalreDor\MPU.mdf", "")
                         EsegueFrmNuovaInstallazione = True
                     End If
-                    If Not IO.File.Exists(Path.Combine(DirArchivi, "TalreDor\mpu.ldf")) Then
-                        mylogger.Debug("File mancante: TalreDor\mpu.ldf", "")
+                    If Not IO.File.Exists(Path.Combine(DirArchivi, "TalreDor\MPU.ldf")) Then
+                        mylogger.Debug("File mancante: TalreDor\MPU.ldf", "")
                         EsegueFrmNuovaInstallazione = True
                     End If
                     If Not IO.File.Exists(Path.Combine(DirArchivi, "Db.ini")) Then

@@ -18,7 +18,9 @@ Partial Public Class FrmNewInstaller
     Private currentStep As Integer = 1
     Private isInstalling As Boolean = False
     Dim pippo As String = "c:\calvelin"
-    Private installPath As String = "C:\CALVELIN"
+    ' The proposed archive folder is CALVELIN at the root of the program's drive (C:\CALVELIN on Windows).
+    Private Shared ReadOnly CartellaPredefinita As String = Path.Combine(Path.GetPathRoot(Application.StartupPath), "CALVELIN")
+    Private installPath As String = CartellaPredefinita
     Private installingProcessIds As New List(Of Integer)
     Private cancelledByUser As Boolean = False
     Private animationStep As Integer = 0
@@ -173,10 +175,10 @@ Partial Public Class FrmNewInstaller
                 installPath = dirLetto
             Else
                 ' Fallback se Db.ini non è raggiungibile
-                installPath = "C:\CALVELIN"
+                installPath = CartellaPredefinita
             End If
         Catch
-            installPath = "C:\CALVELIN"
+            installPath = CartellaPredefinita
         End Try
 
         ' Imposta il percorso nel campo testo

@@ -52,12 +52,12 @@ Public Class ImportaDaAccessFrm
         For X As Integer = 0 To FileIt.Length - 1
             ' A three-character extension pattern also matches longer extensions such as ".DITX",
             ' so only folders whose last four characters are ".DIT" are imported.
-            If Mid(FileIt(X).ToString.ToUpper, Len(FileIt(X).ToString) - 3, 4) = ".DIT" Then
-                NomeDbOrig = DirArchivi & "\" & FileIt(X).ToString & "\WinCoge.accdb"
+            If Mid(FileIt(X).Name.ToUpper, Len(FileIt(X).Name) - 3, 4) = ".DIT" Then
+                NomeDbOrig = DirArchivi & "\" & FileIt(X).Name & "\WinCoge.accdb"
                 StrConn = GetSetting("TalreDor", "Cartelle", "DbGenerico")
                 ' Each folder name, including ".DIT", becomes the name of its database.
-                StrConnDbDest = StrConn & ";Initial Catalog=" & FileIt(X).ToString
-                ApreDb(DirArchivi, FileIt(X).ToString)
+                StrConnDbDest = StrConn & ";Initial Catalog=" & FileIt(X).Name
+                ApreDb(DirArchivi, FileIt(X).Name)
                 VerificaTabelle()
                 DbDest.Close()
             End If

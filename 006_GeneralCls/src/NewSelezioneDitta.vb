@@ -119,8 +119,8 @@ Public Class SelezioneDitta
                 For i = 0 To dirs.Length - 1
                     ' Checks again, case-insensitively, that the last four characters are ".DIT".
                     ' For example, "Rossi.dit" is listed as "Rossi".
-                    If Mid(dirs(i).ToString.ToUpper, Len(dirs(i).ToString) - 3, 4) = ".DIT" Then
-                        ListDitte.Items.Add(Mid(dirs(i).ToString, 1, InStr(dirs(i).ToString.ToUpper, ".DIT") - 1))
+                    If Mid(dirs(i).Name.ToUpper, Len(dirs(i).Name) - 3, 4) = ".DIT" Then
+                        ListDitte.Items.Add(Mid(dirs(i).Name, 1, InStr(dirs(i).Name.ToUpper, ".DIT") - 1))
                     End If
                 Next
 
@@ -167,6 +167,7 @@ Public Class SelezioneDitta
         DbDitta.DirArcDoc = DirArchivi & "\" & SoloNomeDitta & ".ArcDoc"
         ' The catalog name is the listed name plus ".DIT", which matches the folder name.
         DbDitta.StrConn = DbDitta.DB & ";Initial Catalog=" & DbDitta.NomeDitta & ".DIT"
+        Database.Database_INIT.connectionstring = DbDitta.StrConn
         SaveSetting("TalreDor", "Cartelle", "StrConn", SoloNomeDitta)
         DbDitta.MpuStrConn = DbDitta.DB & ";Initial Catalog=MPU"
         SoloNomeDitta = CStr(ListDitte.SelectedItems(0))

@@ -176,12 +176,12 @@ Partial Module FunzioniComuni
             End If
 
             Record.AddNew()
-            Record.Fields("Cod").Value = NewCod
-            Record.Fields("CFP").Value = NewCfp
-            Record.Fields("Conto").Value = db.PrimoValore("anagrafiche", "Cod", "cfp", "P", "contoriepcf", NewCfp)
-            Record.Fields("Pagamento").Value = PagamentoNuoviCliFor
+            Record.Field("Cod").Value = NewCod
+            Record.Field("CFP").Value = NewCfp
+            Record.Field("Conto").Value = db.PrimoValore("anagrafiche", "Cod", "cfp", "P", "contoriepcf", NewCfp)
+            Record.Field("Pagamento").Value = PagamentoNuoviCliFor
         Else
-            Dim EsisteGrupIva As Boolean = db.RicTabN("anagrafiche", "GruppoIva", "cod", Record.Fields("Cod").Value, "cfp", Record.Fields("CFP").Value)
+            Dim EsisteGrupIva As Boolean = db.RicTabN("anagrafiche", "GruppoIva", "cod", Record.Field("Cod").Value, "cfp", Record.Field("CFP").Value)
             Dim aus As String = ""
             ' Several records share the P.IVA. None is updated and the code is returned empty, so
             ' the user must pick the record.
@@ -199,7 +199,7 @@ Partial Module FunzioniComuni
                 ' Members of a VAT group share the P.IVA, so an existing record may belong to
                 ' another member. Only a record that is not a group is updated automatically.
                 If Not EsisteGrupIva Then
-                    aus = "La partita iva " + NewIdPaese + " " + NewPIva + " è già presente In anagrafica sul codice " + Record.Fields("Cod").Value + " : vengono aggiornati i dati anagrafci"
+                    aus = "La partita iva " + NewIdPaese + " " + NewPIva + " è già presente In anagrafica sul codice " + Record.Field("Cod").Value + " : vengono aggiornati i dati anagrafci"
                     CC(StringaReport, aus)
                 Else
                     aus = "Si tratta di un 'Gruppo IVA' del quale la p.iva " & NewIdPaese & " " & NewPIva & " è già presente in anagrafica: bisogna verificare ed eventualmente creare un nuovo soggetto con un altro codice fiscale"
@@ -212,16 +212,16 @@ Partial Module FunzioniComuni
                 ' NewCod takes the existing code, so ContoInteValue reports the record that was
                 ' updated.
                 Record.Edit()
-                NewCod = Record.Fields("Cod").Value
+                NewCod = Record.Field("Cod").Value
             End If
         End If
 
         ' From here on the same writes apply to a new record and to an existing one. Existing data
         ' is overwritten with the invoice values, even empty ones. For TipoRiva "01" this sets
         ' Telef, Fax, Email and CodForn to "".
-        Record.Fields("IdPaese").Value = NewIdPaese
+        Record.Field("IdPaese").Value = NewIdPaese
         ' P.IVA is cut to the column length. Mid does not fail when the text is shorter.
-        Record.Fields("PIva").Value = Mid(NewPIva, 1, Record.Fields("PIva").Lun)
+        Record.Field("PIva").Value = Mid(NewPIva, 1, Record.Field("PIva").Lun)
 
         Dim NewDenominazione As String = ""
         Dim NewCognome As String = ""
@@ -299,81 +299,81 @@ Partial Module FunzioniComuni
                 ' The code reads three elements. A non-empty third element means the name did not
                 ' fit in the two 40-character fields.
                 Dim NewRaSo() As String = NewDenominazione.SplitinTwoWords(40)
-                Record.Fields("RagSoc1").Value = NewRaSo(0)
-                Record.Fields("RagSoc2").Value = NewRaSo(1)
+                Record.Field("RagSoc1").Value = NewRaSo(0)
+                Record.Field("RagSoc2").Value = NewRaSo(1)
                 If NewRaSo(2) <> "" Then CC(StringaReport, "La 'denominazione' è troppo lunga")
             Catch ex As Exception
                 If NewDenominazione.Length > 0 And NewDenominazione.Length <= 40 Then
-                    Record.Fields("RagSoc1").Value = NewDenominazione
+                    Record.Field("RagSoc1").Value = NewDenominazione
                 Else
-                    Record.Fields("RagSoc1").Value = NewDenominazione.Substring(0, 40)
+                    Record.Field("RagSoc1").Value = NewDenominazione.Substring(0, 40)
                     If NewDenominazione.Length - 40 <= 40 Then
-                        Record.Fields("RagSoc2").Value = NewDenominazione.Substring(40, NewDenominazione.Length - 40)
+                        Record.Field("RagSoc2").Value = NewDenominazione.Substring(40, NewDenominazione.Length - 40)
                     Else
-                        Record.Fields("RagSoc2").Value = NewDenominazione.Substring(40, 40)
+                        Record.Field("RagSoc2").Value = NewDenominazione.Substring(40, 40)
                     End If
                 End If
             End Try
         Else
             ' Without Denominazione the subject is a person: Cognome goes to RagSoc1 and Nome to
             ' RagSoc2.
-            Record.Fields("RagSoc1").Value = NewCognome
-            Record.Fields("RagSoc2").Value = NewNome
+            Record.Field("RagSoc1").Value = NewCognome
+            Record.Field("RagSoc2").Value = NewNome
         End If
-        Record.Fields("Descrizione1").Value = Record.Fields("RagSoc1").Value
+        Record.Field("Descrizione1").Value = Record.Field("RagSoc1").Value
 
-        Record.Fields("codfisc").Value = NewCodiceFiscale
+        Record.Field("codfisc").Value = NewCodiceFiscale
 
         ' A 16-character tax code marks a natural person. The flag is only ever set to True here,
         ' never cleared.
-        If Record.Fields("codfisc").Value.ToString.Length = 16 Then
-            Record.Fields("PersonaFisica").Value = True
+        If Record.Field("codfisc").Value.ToString.Length = 16 Then
+            Record.Field("PersonaFisica").Value = True
         End If
         ' Address and street number are joined and then cut to 40 characters.
-        Record.Fields("Indirizzo").Value = Mid(NewIndirizzo & " " & NewNumeroCivico, 1, 40)
+        Record.Field("Indirizzo").Value = Mid(NewIndirizzo & " " & NewNumeroCivico, 1, 40)
 
-        Record.Fields("Cap").Value = Mid(NewCap, 1, 5)
-        Record.Fields("Localita").Value = Mid(NewComune, 1, 40)
-        Record.Fields("Prov").Value = Mid(NewProvincia, 1, 2)
-        Record.Fields("Nazione").Value = Mid(NewNazione, 1, 40)
-        Record.Fields("Telef").Value = Mid(NewTelefono, 1, 60)
-        Record.Fields("Fax").Value = Mid(NewFax, 1, 60)
-        Record.Fields("Email").Value = Mid(NewEmail, 1, 255)
-        Record.Fields("CodForn").Value = Mid(NewRifAmm, 1, 20)
+        Record.Field("Cap").Value = Mid(NewCap, 1, 5)
+        Record.Field("Localita").Value = Mid(NewComune, 1, 40)
+        Record.Field("Prov").Value = Mid(NewProvincia, 1, 2)
+        Record.Field("Nazione").Value = Mid(NewNazione, 1, 40)
+        Record.Field("Telef").Value = Mid(NewTelefono, 1, 60)
+        Record.Field("Fax").Value = Mid(NewFax, 1, 60)
+        Record.Field("Email").Value = Mid(NewEmail, 1, 255)
+        Record.Field("CodForn").Value = Mid(NewRifAmm, 1, 20)
 
         ' Iban and Bic are replaced only when the invoice carries a value. An empty one never
         ' clears them.
         If IBAN <> "" Then
-            If Record.Fields("Iban").Value <> IBAN Then
+            If Record.Field("Iban").Value <> IBAN Then
                 CC(StringaReport, "aggionato IBAN")
             End If
-            Record.Fields("Iban").Value = IBAN
+            Record.Field("Iban").Value = IBAN
         End If
         If BIC <> "" Then
-            If Record.Fields("Bic").Value <> BIC Then
+            If Record.Field("Bic").Value <> BIC Then
                 CC(StringaReport, "aggionato BIC")
             End If
-            Record.Fields("Bic").Value = BIC
+            Record.Field("Bic").Value = BIC
         End If
 
         Select Case TipoRiva
             Case "03"
-                Record.Fields("CodDestFatXml").Value = NewCodDest
-                Record.Fields("PecFatXml").Value = NewPec
+                Record.Field("CodDestFatXml").Value = NewCodDest
+                Record.Field("PecFatXml").Value = NewPec
             Case "01"
-                Record.Fields("CodDestFatXml").Value = NewCodDest
-                Record.Fields("PecFatXml").Value = NewPec
+                Record.Field("CodDestFatXml").Value = NewCodDest
+                Record.Field("PecFatXml").Value = NewPec
         End Select
 
         ' Ep is rewritten on every import, for new and existing records alike.
-        Record.Fields("Ep").Value = IvaPerCassa
+        Record.Field("Ep").Value = IvaPerCassa
 
         ' A failed save is only shown and reported. The function still returns True and passes
         ' NewCod back as ContoInteValue.
         Try
             Record.Update()
         Catch ex As Exception
-            Dim stringa As String = "Impossibile codificare il cliente/fornitore con il codice " + Record.Fields("Cod").Value + vbCrLf + Err.Description
+            Dim stringa As String = "Impossibile codificare il cliente/fornitore con il codice " + Record.Field("Cod").Value + vbCrLf + Err.Description
             MsgBox(stringa, MsgBoxStyle.Information)
             CC(StringaReport, stringa)
         End Try
@@ -405,8 +405,8 @@ Fine:
         While Not rec.NoMatch
             ' The value must be copied to Articoli before the next line clears it in Fatture, or
             ' it is lost.
-            db.UpDtTabN("Articoli", "NomeFileXml", rec.Fields("NomeFileXml").Value, "Articolo", rec.Fields("Articolo").Value)
-            db.UpDtTabN("Fatture", "NomeFileXml", "", "Articolo", rec.Fields("Articolo").Value)
+            db.UpDtTabN("Articoli", "NomeFileXml", rec.Field("NomeFileXml").Value, "Articolo", rec.Field("Articolo").Value)
+            db.UpDtTabN("Fatture", "NomeFileXml", "", "Articolo", rec.Field("Articolo").Value)
             rec.MoveNext()
         End While
         rec.Dispose()
@@ -448,11 +448,11 @@ Fine:
                     ' whose name is already stored under another type is not imported.
                     If Not db.Esiste("ByteFiles", "nomefile", NFile) Then
                         RecBf.AddNew()
-                        RecBf.Fields("TipofILE").Value = "INTE"
-                        RecBf.Fields("NomeFILE").Value = NFile
-                        RecBf.Fields("PathCompleto").Value = fName
+                        RecBf.Field("TipofILE").Value = "INTE"
+                        RecBf.Field("NomeFILE").Value = NFile
+                        RecBf.Field("PathCompleto").Value = fName
                         Dim FileByte() As Byte = IO.File.ReadAllBytes(fName)
-                        RecBf.Fields("ByteX").Value = FileByte
+                        RecBf.Field("ByteX").Value = FileByte
                         RecBf.Update()
                     End If
                 Next
@@ -461,11 +461,11 @@ Fine:
                     Dim NFile As String = Path.GetFileName(fName)
                     If Not db.Esiste("ByteFiles", "nomefile", NFile) Then
                         RecBf.AddNew()
-                        RecBf.Fields("TipofILE").Value = "INTE"
-                        RecBf.Fields("NomeFILE").Value = NFile
-                        RecBf.Fields("PathCompleto").Value = fName
+                        RecBf.Field("TipofILE").Value = "INTE"
+                        RecBf.Field("NomeFILE").Value = NFile
+                        RecBf.Field("PathCompleto").Value = fName
                         Dim FileByte() As Byte = IO.File.ReadAllBytes(fName)
-                        RecBf.Fields("ByteX").Value = FileByte
+                        RecBf.Field("ByteX").Value = FileByte
                         RecBf.Update()
                     End If
                 Next
@@ -509,8 +509,8 @@ Fine:
         If Not RecEstFatt.NoMatch Then
             RestEstremiDdtFatturato = "Fatturato ddt"
             ' Nprot and est are joined with no separator between them.
-            RestEstremiDdtFatturato = RestEstremiDdtFatturato + " tipo doc. " + RecEstFatt.Fields("Tipodoc").Value + " n.prot. " + RecEstFatt.Fields("Nprot").Value.ToString + RecEstFatt.Fields("est").Value
-            RestEstremiDdtFatturato = RestEstremiDdtFatturato + " n.doc. " + RecEstFatt.Fields("Ndoc").Value + " del " + RecEstFatt.Fields("DtDoc").Value
+            RestEstremiDdtFatturato = RestEstremiDdtFatturato + " tipo doc. " + RecEstFatt.Field("Tipodoc").Value + " n.prot. " + RecEstFatt.Field("Nprot").Value.ToString + RecEstFatt.Field("est").Value
+            RestEstremiDdtFatturato = RestEstremiDdtFatturato + " n.doc. " + RecEstFatt.Field("Ndoc").Value + " del " + RecEstFatt.Field("DtDoc").Value
         Else
             RestEstremiDdtFatturato = "Errore: manca ArtDdtFat " & ArtDdtFat.ToString
 

@@ -10,7 +10,10 @@ Public Class Ut
         Rd.Open(db, "select * from Upt")
         If Rd.NoMatch = True Then
             AbilitaMenu()
-            Me.Dispose()
+            ' Closing runs mClose at once under Mono, so the recordset is released first.
+            Rd.Dispose()
+            Me.DialogResult = DialogResult.OK
+            Exit Sub
         Else
             Track("", DbDitta, "UT.VB=inserim. ut e psw", Utility.OperazioneTracciatura.Inserimento)
         End If
@@ -30,7 +33,8 @@ Public Class Ut
     End Sub
     Private Sub Ut_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         db.mClose()
-        If e.CloseReason = CloseReason.UserClosing Then End
+        ' Only closing the window without logging in ends the program (Mono gives UserClosing to every close).
+        If e.CloseReason = CloseReason.UserClosing AndAlso DialogResult <> DialogResult.OK Then End
     End Sub
 
     Private Sub pConferma_Click(sender As Object, e As EventArgs) Handles pConferma.Click
@@ -79,6 +83,6 @@ Public Class Ut
                 Start.Menu_ContabilitàAnalitica.Enabled = False
                 Start.Menu_Impostazioni.Enabled = False
         End Select
-        Me.Dispose()
+        Me.DialogResult = DialogResult.OK
     End Sub
 End Class

@@ -75,8 +75,8 @@ Partial Public Class zCodiciIva
             For i As Integer = 0 To dirs.Length - 1
                 ' Takes the last four characters: for "ROSSI.DIT" (9 chars) it reads from position
                 ' 6, giving ".DIT", and lists "ROSSI".
-                If Mid(dirs(i).ToString.ToUpper, Len(dirs(i).ToString) - 3, 4) = ".DIT" Then
-                    ListDitte.Items.Add(Mid(dirs(i).ToString, 1, InStr(dirs(i).ToString.ToUpper, ".DIT") - 1))
+                If Mid(dirs(i).Name.ToUpper, Len(dirs(i).Name) - 3, 4) = ".DIT" Then
+                    ListDitte.Items.Add(Mid(dirs(i).Name, 1, InStr(dirs(i).Name.ToUpper, ".DIT") - 1))
                 End If
             Next
             ListDitte.SelectedItem = "DittaEsempio"

@@ -782,8 +782,8 @@ Public Class zzConti
             For I = 0 To exts.Length - 1
                 ' The wildcard also matches longer extensions beginning with DIT, so the last four
                 ' characters are checked again.
-                If Mid(exts(I).ToString.ToUpper, Len(exts(I).ToString) - 3, 4) = ".DIT" Then
-                    ListDitte.Items.Add(Mid(exts(I).ToString, 1, InStr(exts(I).ToString.ToUpper, ".DIT") - 1))
+                If Mid(exts(I).Name.ToUpper, Len(exts(I).Name) - 3, 4) = ".DIT" Then
+                    ListDitte.Items.Add(Mid(exts(I).Name, 1, InStr(exts(I).Name.ToUpper, ".DIT") - 1))
                 End If
 
             Next I
