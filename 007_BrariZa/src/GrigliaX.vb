@@ -381,6 +381,8 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Rs._RsGriglia = True
         Dim Dt1 As DataTable = Rs.GetDataTable
         Bs.DataSource = Dt1
+        ' Rebinding from Nothing rebuilds the cleared columns (Mono keeps none when the same Bs is set again).
+        Me.G1.DataSource = Nothing
         Me.G1.DataSource = Bs
         Me.G1.Font = _Font
         Me.G1.EditMode = DataGridViewEditMode.EditOnEnter

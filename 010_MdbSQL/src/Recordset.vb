@@ -233,13 +233,13 @@ Public Class Recordset
         If Progress = True And mMdb.ProgressNum.Count < 3 Then  ' max 3 progress bar
             mMdb.ProgressNum.Add(mMdb.ProgressNum.Count + 1)
             Me.Progress = mMdb.ProgressNum.Count
-            mMdb.FrmMdi.controls("StatusStrip").items("pb" & Me.Progress).visible = True
+            mMdb.FrmMdi.controls("StatusStrip").items("Pb" & Me.Progress).visible = True
 
             ' Mi eseguo la primo Progrss
-            If RecordCount() > 0 Then mMdb.FrmMdi.controls("StatusStrip").items("pb" & Me.Progress).value =
+            If RecordCount() > 0 Then mMdb.FrmMdi.controls("StatusStrip").items("Pb" & Me.Progress).value =
                      CType(CType(Me.CurRow * 100, Double) / CType(Me.Ta.Rows.Count, Double), Integer)
 
-            CType(mMdb.FrmMdi.controls("StatusStrip").items("pb" & Me.Progress), ToolStripProgressBar).Control.Refresh()
+            CType(mMdb.FrmMdi.controls("StatusStrip").items("Pb" & Me.Progress), ToolStripProgressBar).Control.Refresh()
         End If
 
         Return True
@@ -815,7 +815,7 @@ Public Class Recordset
                 Dim vv As Integer = CType(Me.CurRow * 100, Double) / CType(Me.Ta.Rows.Count, Double)
 
                 ' *** ProgressBar
-                Dim pp As ToolStripProgressBar = mMdb.FrmMdi.controls("StatusStrip").items("pb" & Me.Progress)
+                Dim pp As ToolStripProgressBar = mMdb.FrmMdi.controls("StatusStrip").items("Pb" & Me.Progress)
                 pp.Value = vv
                 pp.Control.Refresh()
             End If
@@ -1613,7 +1613,7 @@ Crea:
 
             ' The slot is removed by value, so the bar number becomes free for the next recordset.
             If Me.Progress > 0 Then
-                mMdb.FrmMdi.controls("StatusStrip").items("pb" & Me.Progress).visible = False
+                mMdb.FrmMdi.controls("StatusStrip").items("Pb" & Me.Progress).visible = False
                 Me.mMdb.ProgressNum.Remove(Me.Progress)
             End If
 
