@@ -93,22 +93,22 @@ Public Property zText() As String
 
             Select Case zDimensione
                 Case Dimensioni.MoltoPiccolo
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
 
                 Case Dimensioni.Piccolo
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 8.0!))
 
                 Case Dimensioni.Intermedio
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 9.0!))
 
                     
                 Case Dimensioni.Normale
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 10.0!))
                 Case Dimensioni.Grande
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!))
 
                 Case Dimensioni.Grande_Bold
-                    Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold)
+                    ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
             End Select
 
             ' A height of 0 leaves the height unlimited, so the AutoSize label wraps at this

@@ -95,24 +95,24 @@ Public Class McTotali
             End If
             Select Case zDimensione
                 Case Dimensioni.MoltoPiccolo
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
                 Case Dimensioni.Piccolo
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 8.0!))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 8.0!))
                 Case Dimensioni.Intermedio
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 9.0!))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 9.0!))
 
                 Case Dimensioni.Normale
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 10.0!))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 10.0!))
                 Case Dimensioni.Grande
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 11.0!))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 11.0!))
                 Case Dimensioni.Grande_Bold
-                    Ldescr.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold)
-                    Ltot.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold)
+                    ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
+                    ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
             End Select
 
 

@@ -607,34 +607,34 @@ Public Class Rt
                 Select Case _Dimensione
                     Case 5
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7)                        ''A capo
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 7)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 7))                        ''A capo
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 7))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 7))
                     Case 1
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8)                        ''PICCOLA
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 8))                        ''PICCOLA
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 8))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 8))
                     Case 6
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9)                        ''PICCOLA
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 9))                        ''PICCOLA
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 9))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 9))
                     Case 2
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10)                        ''NORMALE
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 10)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 10))                        ''NORMALE
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 10))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 10))
                     Case 3
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11)                        ''GRANDE
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 11)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11))                        ''GRANDE
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 11))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 11))
                     Case 4
                         T1.Height = 2
-                        Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold)        'acB
-                        Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold)
-                        T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold)
+                        ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold))        'acB
+                        ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold))
+                        ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold))
                 End Select
                 LaDim = _Dimensione
             End If

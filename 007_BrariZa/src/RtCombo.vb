@@ -226,23 +226,23 @@ Public Class RtCombo
 
             Select Case _Dimensione
                 Case Varie.Dimensioni.Piccolo
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.0!)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
                 Case Varie.Dimensioni.PiccoloGrande
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 8.0!))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 8.0!))
                 Case Varie.Dimensioni.Grandino
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 9.0!))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 9.0!))
                 Case Varie.Dimensioni.Normale
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 10.0!))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 10.0!))
                 Case Varie.Dimensioni.GNormale
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!))
                 Case Varie.Dimensioni.Grande
-                    Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold)
-                    Me.T1.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold)
+                    ImpostaFont(Me.Label1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
+                    ImpostaFont(Me.T1, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
                 Case Else
                     ' An unknown size ends up in the Catch below and is shown as a message box.
                     Err.Raise(2210, "RtCombo", zDimensione.ToString & "  :" & Me.Name)

@@ -1,0 +1,114 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+' La ditta aperta come dopo la selezione in Start: una copia di DittaEsempio.DIT (da Backup.bak) sul
+' sostituto di SQL Server, con FunzioniComuni.DbDitta e Database_INIT riempiti come fa SelezioneDitta.
+' Un thread risponde alle finestre modali con BeginInvoke sul loro thread (un Timer non scatta
+' mentre Mono ridisegna di continuo i controlli trasparenti): chiude MsgBox e McMsgbox, tenendone
+' il testo, e passa le altre finestre alla risposta data per il loro tipo.
+Public Class Ditta
+    Implements IDisposable
+
+    Public Const Server As String = "Data Source=.\SQLEXPRESS;User ID=sa;Password=x"
+    Public Shared ReadOnly Programma As Assembly = GetType(TalreDor.Start).Assembly
+    Const Tutti As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+    Public ReadOnly Nome As String = "TalreDorTest" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Public ReadOnly Archivi As String = Path.Combine(Path.GetTempPath(), Nome)
+    Public ReadOnly Db As New MdbSQL.Mdb
+    Public ReadOnly Messaggi As New List(Of String)
+    Public ReadOnly Risposte As New Concurrent.ConcurrentDictionary(Of Type, Action(Of Form))
+    Public ReadOnly Errori As New List(Of Exception)
+    Private ReadOnly VecchioDirTxt As String = GetSetting("TalreDor", "Cartelle", "DirTxt", "")
+    Private Fine As Boolean
+
+    Public Sub New()
+        Dim DirExe As String = Path.GetDirectoryName(Programma.Location)
+        Dim DirDitta As String = Path.Combine(Archivi, Nome & ".DIT")
+        Dim Restore As MethodInfo = GetType(ConfrDb.FrmNewInstaller).GetMethod("RestoreFromBak", Tutti)
+        Directory.CreateDirectory(DirDitta)
+        File.WriteAllText(Path.Combine(Archivi, "Db.ini"), Server)
+        SaveSetting("TalreDor", "Cartelle", "DirTxt", Archivi)
+        If Sql("SELECT DB_ID(N'MPU')") Is DBNull.Value Then
+            Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "BackupMPU.bak"), Path.Combine(Archivi, "TalreDor"), "MPU", "MPU.mdf", "MPU.ldf"})
+        End If
+        Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "Backup.bak"), DirDitta, Nome & ".DIT", Nome & ".mdf", Nome & ".ldf"})
+
+        Dim D As GeneralCls.DbDitta = Programma.GetType("TalreDor.FunzioniComuni").GetField("DbDitta").GetValue(Nothing)
+        D.DB = Server
+        D.NomeDitta = Nome
+        D.DirDittaCorrente = DirDitta
+        D.DirArcDoc = Path.Combine(Archivi, Nome & ".ArcDoc")
+        D.StrConn = Server & ";Initial Catalog=" & Nome & ".DIT"
+        D.MpuStrConn = Server & ";Initial Catalog=MPU"
+        D.DirTi = Archivi
+        D.DirTalreDor = Path.Combine(Archivi, "TalreDor")
+        Database.Database_INIT.connectionstring = D.StrConn
+        Db.Open(New MdbSQL.Mengine, D.StrConn)
+        AddHandler Application.ThreadException, Sub(s, e) Errori.Add(e.Exception)
+        Call New Thread(AddressOf Risponde) With {.IsBackground = True}.Start()
+    End Sub
+
+    Private Sub Risponde()
+        Dim Fatte As New HashSet(Of Form)
+        Do Until Fine
+            Thread.Sleep(200)
+            Dim Aperte As Form()
+            Try
+                Aperte = Application.OpenForms.Cast(Of Form).ToArray
+            Catch
+                Continue Do
+            End Try
+            For Each F In Aperte.Where(Function(x) x.IsHandleCreated AndAlso Not Fatte.Contains(x))
+                Dim Testo As FieldInfo = F.GetType().GetField("msgbox_text", Tutti)
+                Dim Azione As Action(Of Form) = Nothing
+                If TypeOf F Is BrariZa.McMsgBox.FrmMcMsgBox Then
+                    Azione = Sub(x)
+                                 Messaggi.Add(x.Controls(0).Text)
+                                 x.Close()
+                             End Sub
+                ElseIf Testo IsNot Nothing Then
+                    Azione = Sub(x)
+                                 Messaggi.Add(Testo.GetValue(x))
+                                 x.Close()
+                             End Sub
+                ElseIf Not Risposte.TryGetValue(F.GetType(), Azione) Then
+                    Continue For
+                End If
+                Fatte.Add(F)
+                F.BeginInvoke(Azione, F)
+            Next
+        Loop
+    End Sub
+
+    ''' <summary>Un membro non pubblico (controllo, campo) di una finestra del programma.</summary>
+    Public Shared Function M(O As Object, Nome As String) As Object
+        Dim P As PropertyInfo = O.GetType().GetProperty(Nome, Tutti)
+        Return If(P IsNot Nothing, P.GetValue(O), O.GetType().GetField(Nome, Tutti).GetValue(O))
+    End Function
+
+    Public Shared Sub Imposta(O As Object, Nome As String, Valore As Object)
+        O.GetType().GetField(Nome, Tutti).SetValue(O, Valore)
+    End Sub
+
+    ''' <summary>Un metodo non pubblico, per esempio il gestore del clic su un pulsante.</summary>
+    Public Shared Function Chiama(O As Object, Nome As String, ParamArray Argomenti() As Object) As Object
+        Dim T As Type = If(TypeOf O Is Type, O, O.GetType())
+        Return T.GetMethod(Nome, Tutti).Invoke(If(TypeOf O Is Type, Nothing, O), Argomenti)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fine = True
+        Db.mClose()
+        SaveSetting("TalreDor", "Cartelle", "DirTxt", VecchioDirTxt)
+        Sql("IF DB_ID(N'" & Nome & ".DIT') IS NOT NULL DROP DATABASE [" & Nome & ".DIT]")
+        Directory.Delete(Archivi, True)
+    End Sub
+
+    Private Shared Function Sql(Testo As String) As Object
+        Using Cn As New SqlClient.SqlConnection(Server)
+            Cn.Open()
+            Return New SqlClient.SqlCommand(Testo, Cn).ExecuteScalar()
+        End Using
+    End Function
+End Class
