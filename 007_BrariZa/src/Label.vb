@@ -22,17 +22,17 @@ Public Class Label
             ' overwritten at the next paint whenever zDimensione matches one of these cases.
             Select Case Me.zDimensione
                 Case Varie.Dimensioni.MoltoPiccolo
-                    Me.Font = New Font("Microsoft Sans Serif", 7)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 7))
                 Case Varie.Dimensioni.Piccolo
-                    Me.Font = New Font("Microsoft Sans Serif", 8)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 8))
                 Case Varie.Dimensioni.Intermedio
-                    Me.Font = New Font("Microsoft Sans Serif", 9)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 9))
                 Case Varie.Dimensioni.Normale
-                    Me.Font = New Font("Microsoft Sans Serif", 10)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 10))
                 Case Varie.Dimensioni.Grande
-                    Me.Font = New Font("Microsoft Sans Serif", 11)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 11))
                 Case Varie.Dimensioni.Grande_Bold
-                    Me.Font = New Font("Microsoft Sans Serif", 11, FontStyle.Bold)
+                    ImpostaFont(Me, New Font("Microsoft Sans Serif", 11, FontStyle.Bold))
             End Select
         Catch ex As Exception
             MsgBox("Label 'Paint'" & vbCrLf & Err.Description)

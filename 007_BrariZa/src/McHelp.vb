@@ -77,7 +77,7 @@ Public Class McHelp
         P1.Height = nDimensione
 
         If zCaption <> "" Then
-            Label1.Font = New Font("Microsoft Sans Serif", 8.25!)
+            ImpostaFont(Label1, New Font("Microsoft Sans Serif", 8.25!))
             ' The caption overlaps the icon by 5 pixels. For example, at Normale the icon is
             ' 40x40, the caption starts at x=35 and is Me.Width - 40 wide.
             Label1.Left = nDimensione - 5
