@@ -195,7 +195,9 @@ Public Class VisGriglia
     End Sub
 
     Private Sub VisGriglia_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        If GrigliaMov.ZRecordSource.Contains("#") Then Me.Text = Me.Text & "#"
+        ' Mono raises Shown inside Show(), before the caller sets the query: the check waits for
+        ' the message loop, as Shown does under .NET.
+        BeginInvoke(Sub() If GrigliaMov.ZRecordSource.Contains("#") Then Me.Text = Me.Text & "#")
     End Sub
 
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
