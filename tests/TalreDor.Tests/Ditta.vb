@@ -1,6 +1,11 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
+Imports Microsoft.Win32
+Imports Xunit
+
+' Le classi di test condividono la finestra Start e FunzioniComuni.DbDitta: girano una dopo l'altra.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' La ditta aperta come dopo la selezione in Start: una copia di DittaEsempio.DIT (da Backup.bak) sul
 ' sostituto di SQL Server, con FunzioniComuni.DbDitta e Database_INIT riempiti come fa SelezioneDitta.
@@ -20,6 +25,10 @@ Public Class Ditta
     Public ReadOnly Risposte As New Concurrent.ConcurrentDictionary(Of Type, Action(Of Form))
     Public ReadOnly Errori As New List(Of Exception)
     Private ReadOnly VecchioDirTxt As String = GetSetting("TalreDor", "Cartelle", "DirTxt", "")
+    ' DirTxtLegge (da amministratore) riscrive la cartella anche in HKLM: Dispose rimette il valore di
+    ' prima, o lo toglie se non c'era, perché ./start non trovi poi la cartella cancellata.
+    Private Shared ReadOnly ChiaveHKLM As String = GetType(Utility.Util).GetField("SubKey", Tutti).GetValue(Nothing)
+    Private ReadOnly VecchioHKLM As String = Registry.LocalMachine.OpenSubKey(ChiaveHKLM)?.GetValue("DirTxt")
     Private Fine As Boolean
 
     Public Sub New()
@@ -87,6 +96,31 @@ Public Class Ditta
         Return If(P IsNot Nothing, P.GetValue(O), O.GetType().GetField(Nome, Tutti).GetValue(O))
     End Function
 
+    ''' <summary>La finestra principale Start, mostrata: le finestre figlie si mostrano solo in una principale
+    ''' visibile. La ditta è già aperta, così la si mostra senza il suo Load (la selezione della ditta).</summary>
+    Public Shared Function Principale() As Form
+        Dim S As Form = Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Tutti).GetValue(Nothing).Start
+        If Not S.Visible Then
+            RemoveHandler S.Load, [Delegate].CreateDelegate(GetType(EventHandler), S, S.GetType().GetMethod("Start_Load", Tutti))
+            S.Show()
+        End If
+        Return S
+    End Function
+
+    ''' <summary>Apre una finestra con la voce del menu di Start (il gestore del suo clic) e la restituisce.</summary>
+    Public Shared Function Apre(Voce As String, Finestra As String) As Form
+        Chiama(Principale(), Voce, Nothing, EventArgs.Empty)
+        Return CallByName(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Tutti).GetValue(Nothing), Finestra, CallType.Get)
+    End Function
+
+    ''' <summary>Le righe lette dalla ditta, ognuna coi valori separati da uno spazio.</summary>
+    Public Function Righe(Testo As String) As String()
+        Dim Rs As New MdbSQL.Recordset
+        Rs.Open(Db, Testo)
+        Righe = Rs.GetDataTable().Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)).ToArray
+        Rs.Dispose()
+    End Function
+
     Public Shared Sub Imposta(O As Object, Nome As String, Valore As Object)
         O.GetType().GetField(Nome, Tutti).SetValue(O, Valore)
     End Sub
@@ -101,6 +135,11 @@ Public Class Ditta
         Fine = True
         Db.mClose()
         SaveSetting("TalreDor", "Cartelle", "DirTxt", VecchioDirTxt)
+        If VecchioHKLM IsNot Nothing Then
+            Utility.Util.DirTxtScrive(VecchioHKLM)
+        Else
+            Registry.LocalMachine.OpenSubKey(ChiaveHKLM, True)?.DeleteValue("DirTxt", False)
+        End If
         Sql("IF DB_ID(N'" & Nome & ".DIT') IS NOT NULL DROP DATABASE [" & Nome & ".DIT]")
         Directory.Delete(Archivi, True)
     End Sub
