@@ -15,13 +15,7 @@ Public Class AnagraficheTests
     ' Nuovo, i campi (nome, valore, ...; un nome in _Click è il pulsante di una riga) e Conferma,
     ' come l'utente: i messaggi mostrati.
     Private Function Salva(F As Form, ParamArray Campi() As Object) As String
-        D.Messaggi.Clear()
-        Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
-        For I = 0 To Campi.Length - 1 Step 2
-            If Campi(I).EndsWith("_Click") Then Chiama(F, Campi(I), F, EventArgs.Empty) Else M(F, Campi(I)).Value = Campi(I + 1)
-        Next
-        Chiama(F, "PConferma_Click", F, EventArgs.Empty)
-        Return String.Join(" | ", D.Messaggi)
+        Return D.Usa(F, New Object() {"PNuovo_Click", 0}.Concat(Campi).Concat({"PConferma_Click", 0}).ToArray)
     End Function
 
     ' Vettori, aspetto esteriore dei beni, causali trasporto: codice e descrizione; il doppione no.

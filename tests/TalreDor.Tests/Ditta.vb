@@ -109,8 +109,33 @@ Public Class Ditta
 
     ''' <summary>Apre una finestra con la voce del menu di Start (il gestore del suo clic) e la restituisce.</summary>
     Public Shared Function Apre(Voce As String, Finestra As String) As Form
+        ' Ogni lavoro comincia dalla finestra principale senza altre finestre aperte.
+        For Each Figlia As Form In Principale().MdiChildren
+            Figlia.Close()
+        Next
         Chiama(Principale(), Voce, Nothing, EventArgs.Empty)
-        Return CallByName(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Tutti).GetValue(Nothing), Finestra, CallType.Get)
+        Apre = CallByName(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Tutti).GetValue(Nothing), Finestra, CallType.Get)
+        If Not Apre.Visible Then Throw New InvalidOperationException(Finestra & " non si è aperta")
+    End Function
+
+    ''' <summary>L'utente su una finestra: per ogni passo (nome, valore) un clic se il nome è un gestore
+    ''' _Click, se no il valore nel campo. Restituisce i messaggi mostrati nel frattempo.</summary>
+    Public Function Usa(F As Form, ParamArray Passi() As Object) As String
+        Messaggi.Clear()
+        For I = 0 To Passi.Length - 1 Step 2
+            If Passi(I).EndsWith("_Click") Then Chiama(F, Passi(I), F, EventArgs.Empty) Else M(F, Passi(I)).Value = Passi(I + 1)
+        Next
+        Return String.Join(" | ", Messaggi)
+    End Function
+
+    ''' <summary>L'anteprima di stampa aperta per ultima: le righe dei dati che mostra (i campi scelti,
+    ''' separati da uno spazio, dalle tabelle che li hanno); poi la chiude.</summary>
+    Public Shared Function Anteprima(ParamArray Campi() As String) As String()
+        Dim F As Form = Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "FrmAnteprima")
+        Dim Ds As DataSet = M(F, "Ds")
+        F.Close()
+        Return Ds.Tables.Cast(Of DataTable).Where(Function(T) Campi.All(Function(C) T.Columns.Contains(C))).
+            SelectMany(Function(T) T.Rows.Cast(Of DataRow)).Select(Function(R) String.Join(" ", Campi.Select(Function(C) R(C)))).ToArray
     End Function
 
     ''' <summary>Le righe lette dalla ditta, ognuna coi valori separati da uno spazio.</summary>
@@ -132,6 +157,13 @@ Public Class Ditta
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Le finestre lasciate aperte (da un test fallito) terrebbero aperta la ditta; Start mostrata
+        ' si chiude qui (chiusa dal finalizzatore, a display già chiuso, darebbe errore).
+        Dim S As Form = Application.OpenForms.OfType(Of TalreDor.Start).FirstOrDefault()
+        For Each Figlia As Form In If(S?.MdiChildren, {})
+            Figlia.Close()
+        Next
+        S?.Close()
         Fine = True
         Db.mClose()
         SaveSetting("TalreDor", "Cartelle", "DirTxt", VecchioDirTxt)
@@ -140,6 +172,8 @@ Public Class Ditta
         Else
             Registry.LocalMachine.OpenSubKey(ChiaveHKLM, True)?.DeleteValue("DirTxt", False)
         End If
+        ' zCommesse non chiude la sua connessione: la si chiude qui con le altre rimaste.
+        Sql("ALTER DATABASE [" & Nome & ".DIT] SET SINGLE_USER WITH ROLLBACK IMMEDIATE")
         Sql("IF DB_ID(N'" & Nome & ".DIT') IS NOT NULL DROP DATABASE [" & Nome & ".DIT]")
         Directory.Delete(Archivi, True)
     End Sub
