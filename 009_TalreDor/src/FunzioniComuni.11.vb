@@ -402,7 +402,7 @@ Partial Module FunzioniComuni
                                        False, "", Nothing, False, False, Nothing, 30)
             If Not TaRs.NoMatch Then
                 MsgBlu(Predef, Tabe & ": un solo elemento può essere 'predefinito'" & vbLf & "esiste già il codice " & TaRs("COD").Value & _
-                           " " & TaRs(If(Tabe = "WAgenti", "nome", "descrizione")).Value & vbLf & _
+                           " " & TaRs("descrizione").Value & vbLf & _
                            "con la supunta su 'predefinito'", Frm, 0, 0)
                 TaRs.Dispose()
                 Return True

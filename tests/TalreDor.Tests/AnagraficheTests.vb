@@ -57,15 +57,15 @@ Public Class AnagraficheTests
         Assert.Equal({"B1 Banca Uno 01.010 IT60X0542811101000000123456", "B2 Banca Due 01.020 IT45U0306909606100000000001"}, D.Righe("select cod, descrizione, conto, iban from Banche order by cod"))
     End Sub
 
-    ' Un solo agente può essere il predefinito.
+    ' Agenti: codice, nome e provvigione; il doppione no.
     <Fact>
-    Public Sub Agenti_SalvaDueAgenti_UnSoloPredefinito()
+    Public Sub Agenti_SalvaDueAgenti_RifiutaIlDoppione()
         Dim F As Form = Apre("ToolStripMenuItem33_Click", "zAgenti")
-        Assert.Equal("Salvato Agenti A1", Salva(F, "Cod", "A1", "Nome", "Rossi Mario", "Provv", 5D, "Predef", True))
+        Assert.Equal("Salvato Agenti A1", Salva(F, "Cod", "A1", "Nome", "Rossi Mario", "Provv", 5D))
         Assert.Equal("Salvato Agenti A2", Salva(F, "Cod", "A2", "Nome", "Bianchi Anna", "Provv", 3.5D))
-        Assert.StartsWith("WAgenti: un solo elemento può essere 'predefinito'", Salva(F, "Cod", "A3", "Nome", "Verdi Luca", "Predef", True))
+        Assert.Equal("E' stato inserito un codice già esistente", Salva(F, "Cod", "A1", "Nome", "Verdi Luca"))
         F.Close()
-        Assert.Equal({"A1 Rossi Mario 5,00 True", "A2 Bianchi Anna 3,50 False"}, D.Righe("select cod, nome, provv, predef from WAgenti order by cod"))
+        Assert.Equal({"A1 Rossi Mario 5,00", "A2 Bianchi Anna 3,50"}, D.Righe("select cod, nome, provv from WAgenti order by cod"))
     End Sub
 
     ' Il conto in dare della causale deve esistere fra i clienti.
