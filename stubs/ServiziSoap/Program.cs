@@ -1,8 +1,8 @@
 // ServiziSoap stand-in: the vendor's registration service (SOAP 1.1, namespace http://tempuri.org/)
 // can't be had, so this answers its operations on this machine (http://127.0.0.1:8733/ unless a
 // prefix is given). It registers, stores and sends nothing, and refuses every licence check:
-// string and table results stay empty, bool results are false, CheckLic gives attivo and
-// autorizzato false.
+// string and table results stay empty, bool results are false, CheckLic and isActiveVAT (the
+// e-invoice service's subscription) give attivo and autorizzato false.
 using System.Net;
 using System.Text;
 using System.Xml.Linq;
@@ -27,6 +27,13 @@ while (true)
         else if (op == "CheckLic")
             body.Add(new XElement(tns + "CheckLicResult",
                 new XElement(tns + "vat", (string)request.Element(tns + "pivalic")),
+                new XElement(tns + "attivo", false),
+                new XElement(tns + "autorizzato", false)));
+        else if (op == "isActiveVAT")
+            // The e-invoice service's subscription check: refused like the licence check, a
+            // well-formed answer (result OK) with the service neither active nor authorized.
+            body.Add(new XElement(tns + "isActiveVATResult",
+                new XElement(tns + "result", "OK"),
                 new XElement(tns + "attivo", false),
                 new XElement(tns + "autorizzato", false)));
         Console.WriteLine(op);
