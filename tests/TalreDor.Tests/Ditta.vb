@@ -172,7 +172,9 @@ Public Class Ditta
         Else
             Registry.LocalMachine.OpenSubKey(ChiaveHKLM, True)?.DeleteValue("DirTxt", False)
         End If
-        ' zCommesse non chiude la sua connessione: la si chiude qui con le altre rimaste.
+        ' zCommesse non chiude la sua connessione, e le chiuse restano nel pool (con le transazioni
+        ' lasciate aperte da un errore): si chiudono qui con le altre rimaste.
+        SqlClient.SqlConnection.ClearAllPools()
         Sql("ALTER DATABASE [" & Nome & ".DIT] SET SINGLE_USER WITH ROLLBACK IMMEDIATE")
         Sql("IF DB_ID(N'" & Nome & ".DIT') IS NOT NULL DROP DATABASE [" & Nome & ".DIT]")
         Directory.Delete(Archivi, True)
