@@ -172,8 +172,10 @@ static class Program
     /// <summary>ALTER DATABASE ... WITH ROLLBACK IMMEDIATE: the other sessions in that database are ended.</summary>
     public static void KillSessionsIn(string db, Session me)
     {
-        foreach (var s in sessions.Keys)
-            if (s != me && string.Equals(s.Db, db, StringComparison.OrdinalIgnoreCase)) s.Kill();
+        var killed = sessions.Keys.Where(s => s != me && string.Equals(s.Db, db, StringComparison.OrdinalIgnoreCase)).ToList();
+        foreach (var s in killed) s.Kill();
+        // As on SQL Server, the statement returns once those sessions are rolled back and gone.
+        for (int i = 0; i < 100 && killed.Any(sessions.ContainsKey); i++) Thread.Sleep(100);
     }
 
     public static SqlError MapError(Exception e)

@@ -59,6 +59,8 @@ Public Class DatabaseTests
         Dim Db As New Mdb
         Db.Open(New Mengine, Server & ";Initial Catalog=DittaEsempio.DIT")
         Dim VecchioDirTxt As String = GetSetting("TalreDor", "Cartelle", "DirTxt", "")
+        ' ConfrontaUnaDitta (da amministratore) riscrive la cartella anche in HKLM: si rimette dopo.
+        Dim VecchioHKLM As String = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\WinCoge Evolution\TalreDor")?.GetValue("DirTxt", "")
         Dim Messaggi As New List(Of String)
         Dim Chiude As New Timer With {.Interval = 200}
         AddHandler Chiude.Tick, Sub()
@@ -89,6 +91,7 @@ Public Class DatabaseTests
         Finally
             Chiude.Dispose()
             SaveSetting("TalreDor", "Cartelle", "DirTxt", VecchioDirTxt)
+            Utility.Util.DirTxtScrive(VecchioHKLM)
             Db.Execute("IF DB_ID(N'" & Nome & "') IS NOT NULL DROP DATABASE [" & Nome & "]", True)
             Db.mClose()
             Directory.Delete(Dir, True)
