@@ -1,16 +1,24 @@
-// ServiziSoap stand-in: the vendor's registration service (SOAP 1.1, namespace http://tempuri.org/)
-// can't be had, so this answers its operations on this machine (http://127.0.0.1:8733/ unless a
-// prefix is given). It registers, stores and sends nothing, and refuses every licence check:
-// string and table results stay empty, bool results are false, CheckLic and isActiveVAT (the
-// e-invoice service's subscription) give attivo and autorizzato false.
+// ServiziSoap stand-in: the vendor's services (SOAP 1.1, namespace http://tempuri.org/) can't be
+// had, so this answers their operations on this machine (http://127.0.0.1:8733/ unless a prefix
+// is given): the registration service of TalreDorBenvenuto (Servizi.asmx) and the web service of
+// WincogeXml (WincogeWS/WebService.asmx). What is sent to the vendor (registration, logs, sent
+// invoices, messages, reports, e-mails, with their attachments) is kept in a folder of its own
+// (second argument) and confirmed: Server_InvioCompletato, the value WincogeWs's callers take as
+// the server's confirmation. It refuses every licence and subscription check: CheckLic and
+// isActiveVAT (the e-invoice service) give attivo and autorizzato false, other string and table
+// results stay empty, bool results are false.
 using System.Net;
 using System.Text;
+using System.Text.Json;
 using System.Xml.Linq;
 
 XNamespace soap = "http://schemas.xmlsoap.org/soap/envelope/";
 XNamespace tns = "http://tempuri.org/";
 var listener = new HttpListener();
 listener.Prefixes.Add(args.Length > 0 ? args[0] : "http://127.0.0.1:8733/");
+var cartella = args.Length > 1 ? args[1] : Path.Combine(Path.GetTempPath(), "servizisoap-ricevuti");
+var conservate = new[] { "RegisterISBN", "sentInvoices", "writeLog", "writeLogEnh", "writeLogEnh2", "sendReporting", "sendMessage", "sendEmail" };
+var n = 0;
 listener.Start();
 Console.WriteLine("ServiziSoap stand-in listening on " + string.Join(" ", listener.Prefixes));
 while (true)
@@ -36,6 +44,24 @@ while (true)
                 new XElement(tns + "result", "OK"),
                 new XElement(tns + "attivo", false),
                 new XElement(tns + "autorizzato", false)));
+        else if (conservate.Contains(op))
+        {
+            // Kept as it came: one folder per request, its fields in request.txt, each attachment
+            // (sendReporting's files, sendMessage's JSON list) in a file of its own name.
+            var dir = Directory.CreateDirectory(Path.Combine(cartella, op, $"{DateTime.Now:yyyyMMdd-HHmmss}-{++n}")).FullName;
+            var campi = request.Elements().Where(e => !e.HasElements && !(op == "sendMessage" && e.Name.LocalName == "allegati"));
+            File.WriteAllLines(Path.Combine(dir, "request.txt"), campi.Select(e => e.Name.LocalName + ": " + e.Value));
+            foreach (var f in request.Descendants(tns + "ReportingStream"))
+                File.WriteAllBytes(Path.Combine(dir, Path.GetFileName((string)f.Element(tns + "stream_name")) is { Length: > 0 } nome ? nome : "allegato"), Convert.FromBase64String((string)f.Element(tns + "stream") ?? ""));
+            var allegati = op == "sendMessage" ? (string)request.Element(tns + "allegati") : "";
+            if (!string.IsNullOrEmpty(allegati))
+                foreach (var a in JsonDocument.Parse(allegati).RootElement.EnumerateArray())
+                    File.WriteAllBytes(Path.Combine(dir, Path.GetFileName(a.GetProperty("nomefile").GetString())), Convert.FromBase64String(a.GetProperty("base64filecontent").GetString() ?? ""));
+            // The registration is answered with what was received; the others with the confirmation.
+            body.Add(new XElement(tns + op + "Result", op == "RegisterISBN"
+                ? $"Registrazione ricevuta: {(string)request.Element(tns + "ragionesociale")} {(string)request.Element(tns + "email")}".TrimEnd()
+                : "Server_InvioCompletato"));
+        }
         Console.WriteLine(op);
     }
     catch (Exception ex)

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # ServiziSoap stand-in: builds and starts it on http://127.0.0.1:8733/ (the endpoint of
-# TalreDorBenvenuto.exe.config), waits until it answers, and returns. Running it again while it
-# is up does nothing.
+# TalreDorBenvenuto.exe.config and TalreDor.exe.config), keeping what it receives in
+# $BASE/ricevuti; waits until it answers, and returns. Running it again while it is up does nothing.
 set -eu
 HERE="$(cd "$(dirname "$0")" && pwd)"
 BASE="${SERVIZISOAP_HOME:-/tmp/servizisoap-standin}"
@@ -10,7 +10,7 @@ up() { (exec 3<>/dev/tcp/127.0.0.1/8733) 2>/dev/null; }
 if [ -f "$BASE/server.pid" ] && kill -0 "$(cat "$BASE/server.pid")" 2>/dev/null && up; then exit 0; fi
 dotnet build "$HERE/ServiziSoap.csproj" -c Release -o "$BASE/bin" -clp:ErrorsOnly -nologo -v q >"$BASE/build.log" 2>&1 \
   || { cat "$BASE/build.log"; exit 1; }
-nohup dotnet "$BASE/bin/ServiziSoapStandIn.dll" >"$BASE/server.log" 2>&1 </dev/null &
+nohup dotnet "$BASE/bin/ServiziSoapStandIn.dll" http://127.0.0.1:8733/ "$BASE/ricevuti" >"$BASE/server.log" 2>&1 </dev/null &
 echo $! >"$BASE/server.pid"
 for i in $(seq 1 60); do
   up && exit 0
