@@ -448,7 +448,7 @@ namespace ServiziTSInvio
             {
 
                 // Percorso del certificato con chiave privata
-                string cert730File = "C:\\Users\\utente\\Desktop\\JalroRen Evolution\\WebApplication730Prova\\WebApplication730Prova\\bin\\SanitelCF.cer";
+                string cert730File = percorsocert;
 
 
                 // Carica il certificato e la chiave privata

@@ -50,8 +50,8 @@ Public Class Chat
             Dim serializer As New JavaScriptSerializer
             Dim jsonData As String = serializer.Serialize(requestData)
 
-            ' Crea una Uri valida
-            Dim uri As New Uri("http://203.0.113.10:81/api/chatgpt")
+            ' Crea una Uri valida: l'indirizzo del servizio è l'impostazione Chat.Url del file di configurazione
+            Dim uri As New Uri(System.Configuration.ConfigurationManager.AppSettings("Chat.Url"))
 
             ' Invia la richiesta all'API con WebClient
             Dim client As New System.Net.WebClient() With {
