@@ -201,7 +201,7 @@ Public Class EsportCSVmedic
         Dim non As Integer = 0
         Dim TsProt As String = ""
         Dim St As String = "Report" & " INVIO SISTEMA TS " & Now.ToString
-        Dim PercorsoCert As String = AppDomain.CurrentDomain.BaseDirectory & "SanitelCF.cer" ' il certificato del Sistema TS, accanto al programma
+        Dim PercorsoCert As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SanitelCF.cer") ' il certificato del Sistema TS, accanto al programma
 
         Dim Invio As New ServiziTSInvio.Invio730
         Dim ElencoDatiFatture(0 To 1) As documentoSpesaVoceSpesa
