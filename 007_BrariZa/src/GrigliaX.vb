@@ -315,6 +315,10 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             Dim t1 As Long = Now.Ticks
             Static Endi As Integer = 0
             Me.G1.Visible = False
+            ' Unbinding first ends the current cell: under Mono a cell left in edit mode keeps its
+            ' row index, and clearing the columns then indexes the removed row. Rebinding from
+            ' Nothing also rebuilds the cleared columns (Mono keeps none when the same Bs is set again).
+            Me.G1.DataSource = Nothing
             Me.G1.Columns.Clear()
             ImpostaColonne()
             Dim Scr2 = G1.ScrollBars
@@ -381,8 +385,6 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Rs._RsGriglia = True
         Dim Dt1 As DataTable = Rs.GetDataTable
         Bs.DataSource = Dt1
-        ' Rebinding from Nothing rebuilds the cleared columns (Mono keeps none when the same Bs is set again).
-        Me.G1.DataSource = Nothing
         Me.G1.DataSource = Bs
         Me.G1.Font = _Font
         Me.G1.EditMode = DataGridViewEditMode.EditOnEnter

@@ -29,4 +29,25 @@ Public Class ControlliMonoTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Prima nota: una registrazione di due righe (Cassa in dare, Vendite in avere); dopo ogni riga la
+    ' griglia si ricostruisce e le mostra tutte, poi la registrazione si salva. All'apertura Mono
+    ' fa uscire il fuoco dall'anno ancora vuoto: il suo avviso si chiude.
+    <Fact>
+    Public Sub PrimaNota_DueRighe_LaGrigliaLeMostraESiSalvano()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Conto, Fisso) values ('P','01.01','Cassa','P','',0), ('P','04.01','Vendite','P','',0)", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, AntA, AntD, AutoPrimaNota, Fisso, RegPreImp, Ripete, RegimeDiCassa) values ('GC','Giroconto',0,0,0,0,0,0,'')", True)
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X) X.Close()
+        Dim F As Form = Apre("RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem_Click", "RegistrazioniPrimaNota")
+        Dim G As DataGridView = M(M(F, "GrigliaRigheMov"), "G1")
+        Assert.Equal("", D.Usa(F, "PNuovo_Click", 0, "CausaleArt", "GC", "Descrizione", "Versamento"))
+        Assert.Equal("", D.Usa(F, "pNuovaRiga_Click", 0, "ContoR1", "01.01", "ImpoDare", 100D, "PConfermaRiga_Click", 0))
+        Assert.Equal("", D.Usa(F, "pNuovaRiga_Click", 0, "ContoR1", "04.01", "ImpoAvere", 100D, "PConfermaRiga_Click", 0))
+        Assert.True(G.Visible)
+        Assert.Equal(2, G.Rows.Count)
+        Assert.StartsWith("Salvata registrazione", D.Usa(F, "PConferma_Click", 0))
+        F.Close()
+        Assert.Equal({"P 01.01 100,00 0,00", "P 04.01 0,00 100,00"}, D.Righe("select cfp, conto, impodare, impoavere from Movimenti order by posi"))
+        Assert.Empty(D.Errori)
+    End Sub
+
 End Class
