@@ -480,6 +480,8 @@ Public Class Rt
             End If
             NoRtLeave = False
             If Me.DesignMode Then Exit Sub
+            ' Under Mono Leave can arrive without Enter: the value then counts as the one entered with.
+            If T1v Is Nothing Then T1v = Value
             If Me.zObbligatorio And T1.Text = "" Then
 
                 NoRtLeave = True
@@ -707,10 +709,14 @@ Public Class Rt
             Catch ex As Exception
                 Err.Raise(2205, "RT", "RT-TrovaRecord: " & Me.Name & vbCrLf & "campo NomeCampoDescr: " & _NomeCampoDescr & vbCrLf & "Probabilmente non esiste")
             End Try
-            If GeneraTrovato Then
-                RaiseEvent Trovato(PRS.Field("ID").Value, PRS.Field(_NomeCampoDescr).Value.ToString, T1.Text)
-            End If
-            PRS.Dispose()
+            Try
+                If GeneraTrovato Then
+                    RaiseEvent Trovato(PRS.Field("ID").Value, PRS.Field(_NomeCampoDescr).Value.ToString, T1.Text)
+                End If
+            Finally
+                ' Also when a Trovato handler throws: an open recordset stops the database closing.
+                PRS.Dispose()
+            End Try
             Return True
         Catch ex As Exception
             MsgBox("Rt 'TrovaRecord'" & vbCrLf & Err.Description)

@@ -1,7 +1,10 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
 Imports BrariZa
 Imports Xunit
 
-' I controlli di BrariZa sotto Mono: ogni assegnazione del font ridisegna il controllo.
+' I controlli di BrariZa sotto Mono: ogni assegnazione del font ridisegna il controllo, e Leave
+' può arrivare senza Enter.
 Public Class ControlliMonoTests
 
     ' Conta i Paint del controllo in un secondo di messaggi dopo la prima comparsa; oltre 30 lo
@@ -23,10 +26,58 @@ Public Class ControlliMonoTests
         Return N
     End Function
 
+    ' I messaggi (MsgBox) mostrati mentre Azione gira: un Timer li legge e li chiude.
+    Private Shared Function Messaggi(Azione As Action) As List(Of String)
+        Dim Letti As New List(Of String), Clic As New Timer With {.Interval = 100}
+        AddHandler Clic.Tick, Sub()
+                                  For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                      Dim Testo As FieldInfo = F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                      If Testo IsNot Nothing Then Letti.Add(Testo.GetValue(F)) : F.Close()
+                                  Next
+                              End Sub
+        Clic.Start()
+        Azione()
+        Clic.Stop()
+        Return Letti
+    End Function
+
     ' Una Label di zDimensione Normale si disegna una volta e poi resta ferma.
     <Fact>
     Public Sub Label_DopoLaComparsa_NonSiRidisegnaDiContinuo()
         Assert.InRange(Ridisegni(New BrariZa.Label With {.Text = "Conto", .zDimensione = Varie.Dimensioni.Normale}), 1, 5)
+    End Sub
+
+    ' Leave senza Enter su un campo con valore preimpostato (zINIfile): nessun errore e nessuna
+    ' domanda di salvarlo, il valore non è cambiato.
+    <Fact>
+    Public Sub Rt_LeaveSenzaEnter_NessunMessaggio()
+        Dim F As New Form, R As New Rt With {.zTipo = GetType(String), .zINIfile = "Prova,Tipo", .TabIndex = 1}
+        F.Controls.AddRange({New TextBox, R})
+        F.Show()
+        Assert.Empty(Messaggi(Sub() R.GetType().GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(R, {EventArgs.Empty})))
+        F.Close()
+    End Sub
+
+    ' Un gestore di Trovato che dà errore: l'errore si mostra, e la ditta poi si chiude senza
+    ' "Recordset aperto".
+    <Fact>
+    Public Sub Rt_TrovatoConErrore_IlRecordsetSiChiude()
+        Using C As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Password=x")
+            C.Open()
+            Call New SqlCommand("IF DB_ID('BrariZaTest') IS NULL CREATE DATABASE BrariZaTest", C).ExecuteNonQuery()
+        End Using
+        Dim Db As New MdbSQL.Mdb, F As New Form
+        Db.Open(New MdbSQL.Mengine, "Data Source=127.0.0.1;Initial Catalog=BrariZaTest;User ID=sa;Password=x")
+        Db.Execute("IF OBJECT_ID('Tipi') IS NOT NULL DROP TABLE Tipi")
+        Db.Execute("CREATE TABLE Tipi (ID int IDENTITY(1,1) PRIMARY KEY, Cod nvarchar(10), Descrizione nvarchar(50))")
+        Db.Execute("INSERT INTO Tipi (Cod, Descrizione) VALUES ('A1', 'Alfa')")
+        Dim R As New Rt With {.zTipo = GetType(String), .zRecordSource = "select * from Tipi", .zNomeCampoIngresso = "Cod", .zNomeCampoDescr = "Descrizione", .Db = Db}
+        F.Controls.Add(R)
+        F.Show()
+        AddHandler R.Trovato, Sub() Throw New InvalidOperationException("tipo non gestito")
+        Assert.Equal({"Rt 'TrovaRecord'" & vbCrLf & "tipo non gestito"}, Messaggi(Sub() R.Value = "A1"))
+        F.Close()
+        Db.mClose()
     End Sub
 
 End Class
