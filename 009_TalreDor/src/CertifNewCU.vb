@@ -25,8 +25,10 @@ Public Class CertifNewCU
         McHelp1.zCaption = "clicca qui per istruzioni su " & Me.Text
 
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
-        OggettoTab.SelectedPage = TabCU
+        ' The lookup fields get the database before the page switch moves the focus (under Mono a
+        ' field of the page left loses it, and looks its value up, already in Load).
         Ge.SettaDbSuTuttiGliRt(Me, db)
+        OggettoTab.SelectedPage = TabCU
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         RIvaX.Value = "3"
 

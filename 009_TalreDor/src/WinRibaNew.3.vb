@@ -14,6 +14,7 @@ Partial Public Class WinRibaNew
         McHelp1.zCaption = "clicca qui per istruzioni su " & Text
         db.Open(EN, DbDitta.StrConn, Start, Me)
         Ge.SettaDbSuTuttiGliRt(Me, db)
+        OptCambiate()
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
 
         InfoLicN1.Visible = False
@@ -54,7 +55,9 @@ Partial Public Class WinRibaNew
     End Sub
 
     Private Sub OptCambiate()
-
+        ' Under Mono the option is checked as soon as it gets focus, before Load opens the database:
+        ' Load applies it then.
+        If Not db.Aperto Then Exit Sub
         If OptRiba.Checked Then
             Banca.Value = Ge.ReadINIfile(db, "WinRiba", "BancaRiba")
             Cartella.Text = Ge.ReadINIfile(db, "WinRiba", "CartellaRiba")

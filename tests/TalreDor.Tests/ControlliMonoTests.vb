@@ -50,4 +50,36 @@ Public Class ControlliMonoTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Nuova CU, dal menu e dal pulsante delle ritenute della prima nota: si apre senza errori, e il
+    ' conto banca della pagina F24 (non scelta) mostra il nome letto dalla ditta. Il file della CU
+    ' resta dietro la licenza.
+    <Fact>
+    Public Sub NuovaCU_SiApreDalMenuEDallaPrimaNota()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Conto, Fisso) values ('P','02.10','Banca Intesa','P','',0)", True)
+        D.Db.Execute("insert into INIfile (Sezione, Nome, Valore) values ('CertifNewCU','Banca','02.10')", True)
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X) X.Close()
+        Dim F As Form = Apre("NuovaCUToolStripMenuItem_Click", "CertifNewCU")
+        Assert.Equal("Banca Intesa", M(F, "ContoBancaCertifNewCU").Controls("Label2").Text)
+        Dim P As Form = Apre("RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem_Click", "RegistrazioniPrimaNota")
+        D.Usa(P, "Button2_Click", 0)
+        Assert.True(CType(M(Forma("CertifNewCU"), "OptF24"), RadioButton).Checked)
+        Forma("CertifNewCU").Close()
+        P.Close()
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Disposizioni incasso RiBa: si apre senza errori, con la RiBa (scelta da Mono al fuoco) già
+    ' sulla banca delle impostazioni e la distinta successiva all'ultima. Il file resta dietro la
+    ' licenza.
+    <Fact>
+    Public Sub RiBa_SiApreConLaBancaDelleImpostazioni()
+        D.Db.Execute("insert into Banche (Cod, Descrizione, Iban, CODsia, NUltDistRiba, NUltDistBonif, Conto, Fisso) values ('B1','Banca Prova','','A1234',4,0,'',0)", True)
+        D.Db.Execute("insert into INIfile (Sezione, Nome, Valore) values ('WinRiba','BancaRiba','B1')", True)
+        Dim F As Form = Apre("DisposizioneIncassoRibaToolStripMenuItem_Click", "WinRibaNew")
+        Assert.True(CType(M(F, "OptRiba"), RadioButton).Checked)
+        Assert.Equal("B1 5", M(F, "Banca").Value & " " & M(F, "nDistinta").Value)
+        F.Close()
+        Assert.Empty(D.Errori)
+    End Sub
+
 End Class
