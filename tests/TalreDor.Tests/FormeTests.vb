@@ -46,11 +46,10 @@ Public Class FormeTests
     ' contiene il testo, e il doppio clic lo restituisce al campo.
     <Fact>
     Public Sub VisCee_DoppioClicSulCodiceTrovato_LoRestituisce()
-        D.Db.Execute("insert into Cee (Cod, Descrizione) values ('B.I','IMMOBILIZZAZIONI IMMATERIALI'), ('B.II','IMMOBILIZZAZIONI MATERIALI'), ('C.II','CREDITI')", True)
         D.Risposte(GetType(TalreDor.VisCee)) = Sub(F) Chiama(F, "Tw1_NodeMouseDoubleClick", F, New TreeNodeMouseClickEventArgs(M(F, "Tw1").SelectedNode, MouseButtons.Left, 2, 0, 0))
         Dim Campo As New BrariZa.iDatiText With {.zTipo = GetType(String), .Value = "immobilizzazioni mat"}
         Chiama(Programma.GetType("TalreDor.FunzioniComuni"), "CeeZbinocolo", Campo)
-        Assert.Equal("B.II", Campo.Value)
+        Assert.Equal("1.B.2", Campo.Value)
     End Sub
 
     ' Chius passa ai due passi le date dell'esercizio scelto (il predefinito, 2026) e del successivo.
