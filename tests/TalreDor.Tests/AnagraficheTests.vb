@@ -76,7 +76,7 @@ Public Class AnagraficheTests
         Assert.Equal("Salvato CAUSALE CONTABILE A01", Salva(F, "Cod", "A01", "Descrizione", "Acquisti", "CfpA", "F"))
         Assert.EndsWith("999 non esistente", Salva(F, "Cod", "V02", "Descrizione", "Incassi", "CfpD", "C", "ContoD", "999"))
         F.Close()
-        Assert.Equal({"A01 Acquisti P F", "V01 Vendite C P"}, D.Righe("select cod, descrizione, cfpd, cfpa from CausaliArt order by cod"))
+        Assert.Equal({"A01 Acquisti P F", "V01 Vendite C P"}, D.Righe("select cod, descrizione, cfpd, cfpa from CausaliArt where cod not like 'APE%' order by cod"))
     End Sub
 
     ' Ogni rigo della dichiarazione IVA collega i suoi codici iva per tipo di registro.

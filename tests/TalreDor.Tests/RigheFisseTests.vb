@@ -1,10 +1,6 @@
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Ogni classe ha la sua copia della ditta, ma la ditta aperta (FunzioniComuni.DbDitta) è una sola:
-' le classi non girano insieme.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ' Le righe fisse della ditta d'esempio (Backup.bak) che le finestre leggono o propongono.
 Public Class RigheFisseTests
     Implements IClassFixture(Of Ditta)
