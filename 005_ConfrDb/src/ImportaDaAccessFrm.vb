@@ -30,7 +30,10 @@ Public Class ImportaDaAccessFrm
         Me.Show()
         ProgressBar1.Value = 5
         Me.Refresh()
-        ApreDb(DirArchivi, NomeDitta)
+        If Not ApreDb(DirArchivi, NomeDitta) Then
+            Me.Close()
+            Exit Sub
+        End If
         ProgressBar1.Value = 7
         Me.Refresh()
         VerificaTabelle()

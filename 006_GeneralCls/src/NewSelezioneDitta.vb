@@ -245,7 +245,7 @@ Public Class SelezioneDitta
             ' cerco di accedere alla ditta sD:\Archivio dati\JalroRen e vedo se il database è collegato
             ' Se non lo trovo provo da DirDittaCorrente
             If Not GnCls.EsisteFile(DbDitta.DirDittaCorrente & "\JalroRen.mdf") Then
-                If GnCls.EsisteFile(DbDitta.DirDittaCorrente & "\JalroRen.Accdb") Then
+                If GnCls.EsisteFile(DbDitta.DirDittaCorrente & "\WinCoge.accdb") Then
                     Dim dlg As ConfrDb.ImportaDaAccessFrm = New ConfrDb.ImportaDaAccessFrm
                     dlg.ImportaSingoloArchivio(DbDitta.DirTi, DbDitta.NomeDitta, DbDitta.DB)
                     dlg.ShowDialog()
