@@ -47,12 +47,15 @@ namespace Microsoft.Office.Interop.Access.Dao
     {
         public string Name { get; }
         public TableDefs TableDefs { get; }
+        // The file as mdbtools takes it: the program builds paths with '\', which only Mono (MONO_IOMAP) maps.
+        internal readonly string ToolPath;
 
         internal Database(string file)
         {
             if (!File.Exists(file)) throw new COMException("Could not find file '" + file + "'.");
             Name = file;
-            var names = MdbTools.Run("mdb-tables", "-1", file).Split('\n').Where(n => n.Trim() != "");
+            ToolPath = file.Replace('\\', Path.DirectorySeparatorChar);
+            var names = MdbTools.Run("mdb-tables", "-1", ToolPath).Split('\n').Where(n => n.Trim() != "");
             TableDefs = new TableDefs(names.Select(n => new TableDef(this, n.TrimEnd('\r'))).ToList());
         }
 
@@ -96,7 +99,7 @@ namespace Microsoft.Office.Interop.Access.Dao
 
         public Fields Fields
         {
-            get { return fields ?? (fields = new Fields(MdbTools.Schema(db.Name, Name).Select(c => new Field2(c.Item1, c.Item2, c.Item3, null, 0)).ToList())); }
+            get { return fields ?? (fields = new Fields(MdbTools.Schema(db.ToolPath, Name).Select(c => new Field2(c.Item1, c.Item2, c.Item3, null, 0)).ToList())); }
         }
     }
 
@@ -152,7 +155,7 @@ namespace Microsoft.Office.Interop.Access.Dao
         internal Recordset2(Database db, TableDef tb)
         {
             var types = tb.Fields.Cast<Field2>().ToList();
-            var csv = MdbTools.Csv(MdbTools.Run("mdb-export", "-D", "%Y-%m-%d %H:%M:%S", "-T", "%Y-%m-%d %H:%M:%S", "-b", "hex", db.Name, tb.Name));
+            var csv = MdbTools.Csv(MdbTools.Run("mdb-export", "-D", "%Y-%m-%d %H:%M:%S", "-T", "%Y-%m-%d %H:%M:%S", "-b", "hex", db.ToolPath, tb.Name));
             var head = csv.Count > 0 ? csv[0] : new List<string>();
             var list = new List<Field2>();
             for (int i = 0; i < head.Count; i++)
