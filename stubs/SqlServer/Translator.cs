@@ -579,6 +579,7 @@ sealed class Translator
             case "DB_ID": return "standin.db_id(" + (args.Count > 0 ? A(args, 0) : "") + ")";
             case "DB_NAME": return "standin.db_name(" + (args.Count > 0 ? A(args, 0) : "") + ")";
             case "SERVERPROPERTY": return "standin.serverproperty(" + A(args, 0) + ")";
+            case "FULLTEXTSERVICEPROPERTY": return "0";
             case "SCHEMA_NAME": case "USER_NAME": return "'dbo'::standin.citext";
             case "SUSER_SNAME": case "SUSER_NAME": return Catalog.Lit(s.Login) + "::standin.citext";
             case "HOST_NAME": return Catalog.Lit(s.Host) + "::standin.citext";

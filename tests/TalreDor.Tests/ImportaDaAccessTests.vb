@@ -46,6 +46,7 @@ Public Class ImportaDaAccessTests
         D.Db.Execute("DROP DATABASE [" & Nome & ".DIT]", True)
         Assert.Equal({"1 -1 15/03/2019 00:00:00 1234,56 Rossi Mario", "2 0 30/11/2020 00:00:00 -7,10 Bianchi Srl"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
         Assert.True(File.Exists(Path.Combine(D.Archivi, Nome & ".DIT", "WinCogeACCESS.accdb")))
+        Assert.DoesNotContain(D.Messaggi, Function(M) M.StartsWith("Impossibile aprire il database destinazione"))
         Assert.Empty(D.Errori)
     End Sub
 
