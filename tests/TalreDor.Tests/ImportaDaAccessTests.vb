@@ -1,9 +1,6 @@
 Imports System.IO
 Imports Xunit
 
-' Ogni classe ha la sua copia della ditta, e la ditta aperta (DbDitta) è una sola: una classe alla volta.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ' L'importazione di una ditta del vecchio programma (WinCoge.accdb nella cartella NOME.DIT) con
 ' ImportaDaAccessFrm, aperta come fa la selezione ditta quando la ditta non è sul server (qui con
 ' Show: l'importazione gira tutta in Load, e un errore non lascia aperta una finestra modale).
