@@ -4,16 +4,41 @@ Imports TalreDor.Tests.Ditta
 ' I lavori che sotto Mono si fermavano su un controllo di BrariZa o su un evento arrivato in un
 ' altro momento che sotto .NET (issue 16), sulla copia della ditta d'esempio.
 Public Class ControlliMonoTests
-    Implements IClassFixture(Of Ditta)
+    Implements IClassFixture(Of Ditta), IDisposable
     Private ReadOnly D As Ditta
 
     Sub New(D As Ditta)
         Me.D = D
     End Sub
 
+    ' VisGriglia e la CU riducono il pannello di sinistra di Start: dopo ogni test torna largo.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If M(Principale(), "Ingrandisci").Visible Then Chiama(Principale(), "Ingrandisci_Click", Nothing, EventArgs.Empty)
+    End Sub
+
     Private Shared Function Forma(Nome As String) As Form
         Return CallByName(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Nome, CallType.Get)
     End Function
+
+    ' Emissione fatture, nuovo documento: la pagina del documento si apre e si disegna, e i messaggi
+    ' finiscono. Con le etichette di BrariZa che si ridisegnano di continuo DoEvents non torna più
+    ' (il test non finisce: lo ferma il tempo massimo di tests/run).
+    <Fact>
+    Public Sub EmissioneFatture_NuovoDocumento_SiDisegnaESiFerma()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Conto, Fisso) values ('P','02.05','Iva vendite','P','',0)", True)
+        D.Db.Execute("update RegistriIva set contoIva='02.05' where Cod='V1'", True)
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X) X.Close()
+        Dim F As Form = Apre("EmissioneFattureToolStripMenuItem1_Click", "RegFatture")
+        Assert.Equal("", D.Usa(F, "PNuovo_Click", 0))
+        Assert.Equal("TabInserimentoDati", CType(M(F, "TabControl1"), BrariZa.McTab).SelectedPage.Name)
+        Dim Fine As Date = Now.AddSeconds(2)
+        Do While Now < Fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        F.Close()
+        Assert.Empty(D.Errori)
+    End Sub
 
     ' Centri di costo > Visualizza (TabellaAllaGriglia): VisGriglia si apre con le righe nella griglia.
     <Fact>
