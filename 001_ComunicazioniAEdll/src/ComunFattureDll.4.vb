@@ -102,7 +102,7 @@ Partial Public Class ComunFattureDll
             ' With shell execute, the address opens in the default browser.
             .StartInfo.UseShellExecute = True
             .StartInfo.FileName = "http://manuale.example/manuale/ComunicazioniAE1.aspx"
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class ComunFattureDll
         With MyP
             .StartInfo.UseShellExecute = True
             .StartInfo.FileName = "http://manuale.example/manuale/ComunicazioniAE1.aspx#ImportazioneCsvDatiFatture"
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 
@@ -120,7 +120,7 @@ Partial Public Class ComunFattureDll
         With MyP
             .StartInfo.UseShellExecute = True
             .StartInfo.FileName = "https://www.agenziaentrate.gov.it/wps/file/Nsilib/Nsi/Normativa+e+Prassi/Provvedimenti/2018/Febbraio+2018+Provvedimenti/Provvedimento+05022018+dati+fattura/SpecTecRegoleCompilazioneDATIFATTURA+v1.2.pdf"
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 
@@ -129,7 +129,7 @@ Partial Public Class ComunFattureDll
         With MyP
             .StartInfo.UseShellExecute = True
             .StartInfo.FileName = "https://ivaservizi.agenziaentrate.gov.it/portale/web/guest/home"
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 

@@ -49,7 +49,7 @@ Partial Public Class ComunLiqIvaDLL
                 .UseShellExecute = True
                 .FileName = "https://www.agenziaentrate.gov.it/portale/web/guest/schede/comunicazioni/liquidazioni-periodiche-iva/modello-e-istruzioni-_comunicaz-liquidaz-per-iva"
             End With
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 
@@ -59,7 +59,7 @@ Partial Public Class ComunLiqIvaDLL
                 .UseShellExecute = True
                 .FileName = "http://help.example/manuale/ComunicazPeriodicaIva-McHelp1.aspx"
             End With
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
     End Sub
 

@@ -603,13 +603,13 @@ Partial Public Class FrmNewInstaller
                              "Referente: [Inserire nome e cognome]" & vbCrLf & vbCrLf &
                              "Grazie per la collaborazione." & vbCrLf &
                              "Cordiali saluti.")
-        Process.Start($"mailto:{email}?subject={subject}&body={body}")
+        Utility.Util.ApriConSistema($"mailto:{email}?subject={subject}&body={body}")
     End Sub
 
     Private Sub lnkManual_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkManual.LinkClicked
         ' Apre la pagina con il manuale utente sul browser
         Try
-            Process.Start("https://manuale.gestionale.example/")
+            Utility.Util.ApriConSistema("https://manuale.gestionale.example/")
         Catch ex As Exception
         End Try
     End Sub
@@ -627,7 +627,7 @@ Partial Public Class FrmNewInstaller
         End If
 
         Try
-            Process.Start(url)
+            Utility.Util.ApriConSistema(url)
         Catch ex As Exception
             WriteToLog($"Errore apertura sito web: {ex.Message}")
         End Try

@@ -692,7 +692,7 @@ Partial Public Class FrmNewInstaller
         Try
             ' Passing a web address to Process.Start opens it through the shell in the default
             ' browser.
-            System.Diagnostics.Process.Start(link)
+            Utility.Util.ApriConSistema(link)
         Catch ex As Exception
             WriteToLog($"Errore apertura pagina acquisto: {ex.Message}")
         End Try

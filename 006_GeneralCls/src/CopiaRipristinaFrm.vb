@@ -615,7 +615,7 @@ Public Class CopiaRipristinaFrm
         Dim logPath As String = Path.GetTempPath() & "LogRestoreTalreDor.txt"
         IO.File.WriteAllText(logPath, info)
         Try
-            Process.Start(logPath)
+            Utility.Util.ApriConSistema(logPath)
         Catch ex As Exception
         End Try
         MsgBox("Ripristino completato." & vbCrLf & "Riavviare TalreDor per caricare eventuali nuove ditte.")

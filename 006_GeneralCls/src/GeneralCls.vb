@@ -71,7 +71,7 @@ Public Class GeneralCls
         With proc
             .StartInfo.UseShellExecute = True
             .StartInfo.FileName = Url
-            .Start()
+            Utility.Util.ApriConSistema(.StartInfo.FileName)
         End With
 
     End Sub
@@ -570,7 +570,7 @@ Public Class GeneralCls
             With proc
                 .StartInfo.UseShellExecute = True
                 .StartInfo.FileName = FileName
-                .Start()
+                Utility.Util.ApriConSistema(.StartInfo.FileName)
             End With
         Catch ex As Exception
             MsgBox("Impossibile trovare " & FileName, MsgBoxStyle.Information, "TalreDor")

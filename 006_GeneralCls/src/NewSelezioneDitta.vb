@@ -539,7 +539,7 @@ Public Class SelezioneDitta
     End Sub
 
     Private Sub GetAcrobatReader_Click(sender As System.Object, e As System.EventArgs) Handles GetAcrobatReader.Click
-        System.Diagnostics.Process.Start("https://get.adobe.com/it/reader/")
+        Utility.Util.ApriConSistema("https://get.adobe.com/it/reader/")
     End Sub
 
     Private Sub Help_Click(sender As System.Object, e As System.EventArgs) Handles Help.Click
@@ -563,7 +563,7 @@ Public Class SelezioneDitta
         Dim myProcess As New Process()
         myProcess.StartInfo.UseShellExecute = True
         myProcess.StartInfo.FileName = "http://www.software-contabile.example/VideoCorsi"
-        myProcess.Start()
+        Utility.Util.ApriConSistema(myProcess.StartInfo.FileName)
     End Sub
 
     Private Sub VerificaNuovaVersione(Optional Msg As Boolean = True)

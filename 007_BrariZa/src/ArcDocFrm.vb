@@ -171,7 +171,7 @@ Public Class ArcDocFrm
             ' Indica il file da aprire
             f.FileName = Me.NomePdfTmp
             ' Apre il file
-            n.Start()
+            Utility.Util.ApriConSistema(f.FileName)
         Catch Ex As Exception
             ' Any failure to start the viewer gets this same message.
             MsgBox("Impossibile trovare " + Me.NomePdfTmp, MsgBoxStyle.Information, "TalreDor")

@@ -111,7 +111,7 @@ Public Class FrmEmail
 
     Private Sub ListAllegati_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListAllegati.MouseDoubleClick
         If ListAllegati.SelectedItem IsNot Nothing Then
-            Process.Start(ListAllegati.SelectedItem)
+            Utility.Util.ApriConSistema(ListAllegati.SelectedItem)
         End If
     End Sub
 

@@ -44,7 +44,7 @@ Public Class InfoLicN
 
     Private Sub LabelDettagli_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelDettagli.Click
 
-        Process.Start("www.gestionale.example/prezzi")
+        Utility.Util.ApriConSistema("www.gestionale.example/prezzi")
     End Sub
 
     Private Sub InfoLicN_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -128,7 +128,7 @@ Public Class McHelp
         ' Replace ".html" before ".htm": in the other order "x.html" would become "x.aspxl".
         zCopia = zCopia.Replace(".html", ".aspx")
         zCopia = zCopia.Replace(".htm", ".aspx")
-        System.Diagnostics.Process.Start("http://help.example/manual/" & zCopia)
+        Utility.Util.ApriConSistema("http://help.example/manual/" & zCopia)
     End Sub
 
     Private Sub ModificaWord()

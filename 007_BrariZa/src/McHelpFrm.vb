@@ -33,7 +33,7 @@ Public Class McHelpFrm
         ' Web links open outside the help window and are not loaded here.
         If Mid(e.Url.ToString.ToUpper, 1, 4) = "HTTP" Then
             Dim p As New Process
-            p.Start(e.Url.ToString)
+            Utility.Util.ApriConSistema(e.Url.ToString)
             e.Cancel = True
         End If
         ' LastIndexOf is 0-based, so +2 starts just past the last '/'. For ".../HTMLx/A-B.html"

@@ -283,7 +283,7 @@ Partial Public Class CertifCU
                 MsgBox("Il file della Certificazione Unica è stato creato in " + NomeFile)
                 ' A failure to open the folder is ignored; the file has already been written.
                 Try
-                    System.Diagnostics.Process.Start(Path.GetDirectoryName(NomeFile))
+                    Utility.Util.ApriConSistema(Path.GetDirectoryName(NomeFile))
                 Catch ex As Exception
 
                 End Try
@@ -414,7 +414,7 @@ Partial Public Class CertifCU
         Dim PP As New System.Diagnostics.Process
         PP.StartInfo.UseShellExecute = True
         PP.StartInfo.FileName = "https://www.agenziaentrate.gov.it/portale/web/guest/certificazione-unica-2024/procedura-di-controllo-certificazione-unica-2024"
-        PP.Start()
+        Utility.Util.ApriConSistema(PP.StartInfo.FileName)
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click

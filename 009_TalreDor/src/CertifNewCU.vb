@@ -958,7 +958,7 @@ Fine:
             Try
                 ' The folder is opened only when no supplier was reported. A failure to open it is
                 ' ignored.
-                Process.Start(System.IO.Path.GetDirectoryName(PercorsoFile))
+                Utility.Util.ApriConSistema(System.IO.Path.GetDirectoryName(PercorsoFile))
             Catch ex As Exception
             End Try
         End If
@@ -1044,7 +1044,7 @@ Fine:
         Dim myProcess As New Process()
         myProcess.StartInfo.UseShellExecute = True
         myProcess.StartInfo.FileName = "https://www.agenziaentrate.gov.it/portale/web/guest/certificazione-unica-2024/procedura-di-controllo-certificazione-unica-2024"
-        myProcess.Start()
+        Utility.Util.ApriConSistema(myProcess.StartInfo.FileName)
 
     End Sub
 

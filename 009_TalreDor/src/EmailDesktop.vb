@@ -43,7 +43,7 @@ Public Class EmailDesktop
             Dim NomeEml As String = Path.Combine(Path.GetTempPath(), "EmailDesktop.eml")
             MpuRe2.FrmAnteprima.SaveMailMessage(mm, NomeEml)
             mm.Dispose()
-            Process.Start(NomeEml)
+            Utility.Util.ApriConSistema(NomeEml)
         Catch ex As Exception
             MessageBox.Show("Dati non corretti, il messaggio non può essere creato" & vbCrLf & ex.Message)
         End Try

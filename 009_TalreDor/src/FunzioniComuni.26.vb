@@ -429,7 +429,7 @@ Partial Module FunzioniComuni
         Directory.CreateDirectory(co)
         Dim Fallimento As Exception = Nothing
         If FattElettr.fatturaElettronicaBody.SalvaAllegati(co, Fallimento).Length > 0 Then
-            Diagnostics.Process.Start(co)
+            Utility.Util.ApriConSistema(co)
         Else
             If Fallimento IsNot Nothing Then
                 MsgBox(Fallimento.Message, MsgBoxStyle.Exclamation)

@@ -533,7 +533,7 @@ Public Class Spesometro
         Dim handle = New System.Diagnostics.Process
         handle.StartInfo.UseShellExecute = True
         handle.StartInfo.FileName = "http://www.istruzioni-contabilita.example/aggiornamenti/Istruzioni%20Spesometro%202014%20relativo%20ad%20operazioni%20rilevanti%20del%202013.pdf"
-        handle.Start()
+        Utility.Util.ApriConSistema(handle.StartInfo.FileName)
 
     End Sub
 
@@ -541,7 +541,7 @@ Public Class Spesometro
         Dim handle = New System.Diagnostics.Process
         handle.StartInfo.UseShellExecute = True
         handle.StartInfo.FileName = "http://www.istruzioni-contabilita.example/aggiornamenti/Istruzioni%20Spesometro%202014%20relativo%20ad%20operazioni%20rilevanti%20del%202013.pdf"
-        handle.Start()
+        Utility.Util.ApriConSistema(handle.StartInfo.FileName)
 
     End Sub
 

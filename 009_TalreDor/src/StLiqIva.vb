@@ -1068,7 +1068,7 @@ Public Class StLiqIva
         startInfo.UseShellExecute = True
         startInfo.FileName = "https://www.agenziaentrate.gov.it/portale/web/guest/iva-2022/software-di-compilazione-iva-2022"
         ' Start a process.
-        myProcess.Start()
+        Utility.Util.ApriConSistema(startInfo.FileName)
     End Sub
 
     ''' <summary>

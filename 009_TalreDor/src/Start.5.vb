@@ -36,7 +36,7 @@ Partial Public Class Start
         psi.UseShellExecute = True
         psi.FileName = "http://www.accounting-software.example"
         p.StartInfo = psi
-        p.Start()
+        Utility.Util.ApriConSistema(psi.FileName)
     End Sub
     Private Sub Start_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         TestUsoDittaEsempio()

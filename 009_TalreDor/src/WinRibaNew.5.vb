@@ -832,7 +832,7 @@ Partial Public Class WinRibaNew
                     End Using
                 End Using
                 File.WriteAllText(NomeFileReportTmp, Report)
-                Process.Start(NomePdfRegPaga)
+                Utility.Util.ApriConSistema(NomePdfRegPaga)
 
                 ' ********************
 

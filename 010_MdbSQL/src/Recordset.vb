@@ -1071,7 +1071,7 @@ Dai:
                         .StartInfo.UseShellExecute = True
                         .StartInfo.FileName = app
                         .StartInfo.WindowStyle = ProcessWindowStyle.Maximized
-                        .Start()
+                        Utility.Util.ApriConSistema(.StartInfo.FileName)
                     End With
 
                 Catch ex As Exception
@@ -1239,7 +1239,7 @@ Crea:
                         .StartInfo.UseShellExecute = True
                         .StartInfo.FileName = NomeFile
                         .StartInfo.WindowStyle = ProcessWindowStyle.Maximized
-                        .Start()
+                        Utility.Util.ApriConSistema(.StartInfo.FileName)
                     End With
                 Catch ex As Exception
                     MsgBox("Impossibile aprire " & NomeFile, MsgBoxStyle.Information, "TalreDor")

@@ -371,7 +371,7 @@ Partial Public Class FrmAnteprima
             ' Save the MailMessage object as an EML file
             SaveMailMessage(mm, emlFilePath)
             ' Open the EML file with the default email client
-            Process.Start(emlFilePath)
+            Utility.Util.ApriConSistema(emlFilePath)
         Catch ex As Exception
             MessageBox.Show("Dati non corretti, il documento non può essere inviato" & vbCrLf & ex.ToString())
         End Try

@@ -377,6 +377,19 @@ namespace Utility
             return result;
         }
 
+        /// <summary>
+        /// Apre un documento, una cartella o un indirizzo web col programma che il sistema gli associa.
+        /// Su Unix lo passa a xdg-open (Mono non ce lo passa), col percorso scritto con '/' invece dei '\'
+        /// del programma; come su Windows un file che non c'è dà errore e "www." è un indirizzo web.
+        /// </summary>
+        public static void ApriConSistema(string percorso)
+        {
+            if (Environment.OSVersion.Platform != PlatformID.Unix) { System.Diagnostics.Process.Start(percorso); return; }
+            string nome = percorso.StartsWith("www.") ? "http://" + percorso : percorso.Replace('\\', '/');
+            if (!nome.Contains(":") && !File.Exists(nome) && !Directory.Exists(nome)) throw new FileNotFoundException("Impossibile trovare il file specificato", nome);
+            System.Diagnostics.Process.Start(new System.Diagnostics.ProcessStartInfo("xdg-open", "\"" + nome.Replace("\"", "\\\"") + "\"") { UseShellExecute = false });
+        }
+
         /// <summary>Vero se il processo gira come amministratore (scrittura HKLM riuscibile).</summary>
         public static bool IsRunAsAdmin()
         {
