@@ -1,13 +1,79 @@
+Imports System.Reflection.Emit
+Imports System.Runtime.InteropServices
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' I servizi esterni (issue 17), sui sostituti avviati da tests/run agli indirizzi di App.config: la chat.
+' I servizi esterni (issue 17), sui sostituti avviati da tests/run agli indirizzi di App.config: il
+' servizio del fornitore, il Sistema TS, la chat.
 Public Class ServiziTests
     Implements IClassFixture(Of Ditta)
     Private ReadOnly D As Ditta
 
     Sub New(D As Ditta)
         Me.D = D
+        ProgrammaComeIngresso()
+    End Sub
+
+    ' Sotto xunit il dominio dei test non ha un assembly d'ingresso (Assembly.GetEntryAssembly() è
+    ' Nothing): WincogeWs ne manda il nome al servizio come quello del programma, e il primo proxy SOAP
+    ' (WincogeSRV.WebService, Invio730) fa leggere a Mono la configurazione attraverso System.Web,
+    ' che fuori da ASP.NET prende quella dell'assembly d'ingresso: senza, nessun endpoint WCF e nessun
+    ' appSettings. Mono fissa l'ingresso la prima volta che il dominio esegue un metodo come Main
+    ' (mono_runtime_exec_main, la via di AppDomain.ExecuteAssembly): qui un metodo vuoto della classe
+    ' Start, prima di ogni proxy, così l'ingresso è TalreDor.exe, come quando si avvia il programma.
+    <DllImport("__Internal")> Private Shared Function mono_runtime_exec_main(Metodo As IntPtr, Argomenti As IntPtr, ByRef Eccezione As IntPtr) As Integer
+    End Function
+    <DllImport("__Internal")> Private Shared Function mono_array_new(Dominio As IntPtr, Classe As IntPtr, N As UIntPtr) As IntPtr
+    End Function
+    <DllImport("__Internal")> Private Shared Function mono_domain_get() As IntPtr
+    End Function
+    <DllImport("__Internal")> Private Shared Function mono_get_string_class() As IntPtr
+    End Function
+
+    Private Shared Sub ProgrammaComeIngresso()
+        If Reflection.Assembly.GetEntryAssembly() IsNot Nothing Then Return
+        Dim Vuoto As New DynamicMethod("Vuoto", Nothing, Type.EmptyTypes, GetType(TalreDor.Start))
+        Vuoto.GetILGenerator().Emit(OpCodes.Ret)
+        Vuoto.CreateDelegate(GetType(Action))
+        mono_runtime_exec_main(Vuoto.MethodHandle.Value, mono_array_new(mono_domain_get(), mono_get_string_class(), UIntPtr.Zero), IntPtr.Zero)
+    End Sub
+
+    ' Registrazioni IVA e Invio/Ricezione, aperte dal menu, chiedono al servizio del fornitore
+    ' (isActiveVAT) se la fatturazione elettronica è attiva: il sostituto rifiuta l'abbonamento, e le
+    ' finestre lo dicono e vanno avanti. (Gli avvisi dei campi di Registrazioni IVA, FrmMsgBox, si chiudono.)
+    <Fact>
+    Public Sub AbbonamentoRifiutato_RegistrazioniIvaEInvioRicezione_DiconoNonAttivo()
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F) F.Close()
+        Dim Iva As Form = Apre("RegistrazioniIVAfattureCorrispettiviToolStripMenuItem_Click", "RegistrazioniIva")
+        Assert.Contains("Stato del servizio : NON ATTIVO (credenziali non valide)", CStr(M(Iva, "LabelMultiLineInfoFatXml").zText))
+        D.Messaggi.Clear()
+        Dim Invio As Form = Apre("InvioRicezioneFattureElettronicheToolStripMenuItem_Click", "InvioRicezione")
+        Assert.Contains("Stato del servizio : NON ATTIVO (credenziali non valide)", CStr(M(Invio, "LabelMultiLineInfoFatXml").zText))
+        Assert.Contains(D.Messaggi, Function(x) x.Contains("non può essere eseguita") AndAlso x.Contains("NON ATTIVO (credenziali non valide)"))
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Esportazione spese mediche (la ditta ha l'impostazione 132428): una fattura esente (natura N4)
+    ' a una persona fisica va al Sistema TS; il protocollo che il servizio risponde finisce sulla
+    ' fattura, e l'esito di quel protocollo, chiesto poi al servizio, dice il documento accolto.
+    <Fact>
+    Public Sub SpeseMediche_InvioAlSistemaTS_ScriveIlProtocolloELoRilegge()
+        Call New GeneralCls.GeneralCls().WriteINIfile(D.Db, "DatiDitta", "UtenteFunzioniPersonalizzate", "132428")
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, RagSoc1, CodFisc, PersonaFisica) values ('C','730','Mario Rossi','RSSMRA80A01H501U',-1)", True)
+        D.Db.Execute("insert into Articoli (Articolo, TipoDoc, Anno, NProt, Est, NDoc, DtDoc, Pagamento, Cfp, Conto) values (900730,'F73',2026,1,'','73','2026-03-10','BB','C','730')", True)
+        D.Db.Execute("insert into Fatture (Articolo, TipoDoc, TsProt) values (900730,'F73','')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Posi, Importo, CodIva) values (900730,1,80,'E00')", True)
+        Dim F As Form = Apre("EsportazioneSpeseMedicheToolStripMenuItem_Click", "EsportCSVmedic")
+        D.Usa(F, "SoloTipoDoc", "F73", "SoloCodIva", "E00", "DaData", #1/1/2026#, "AaData", #12/31/2026#, "pVisualizzaSuGriglia_Click", Nothing)
+        ' "Procedo con l'INVIO?": Sì, dato al primo messaggio che la domanda elabora.
+        F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+        Dim Messaggi As String = D.Usa(F, "pInvioTS_Click", Nothing)
+        Dim Protocollo As String = D.Righe("select TsProt from Fatture where Articolo=900730").Single()
+        Assert.Matches("^\d{11}$", Protocollo)
+        Assert.Contains("Fattura n. 73 del 10/03/26 protocollo TS=" & Protocollo, Messaggi)
+        Dim Esito As New ServiziTSInvio.Invio730 With {.Protocollo = Protocollo, .Pincode = "<PINCODE>", .PercorsoCert = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SanitelCF.cer")}
+        Esito.RichiediEsito()
+        Assert.Contains(Esito.StampaEsiti, Function(x) x.Contains("protocollo=" & Protocollo) AndAlso x.Contains("1 documenti accolti, 1 voci di spesa"))
     End Sub
 
     ' Due domande alla chat: il sostituto risponde a ciascuna, con la conversazione che la precede.
