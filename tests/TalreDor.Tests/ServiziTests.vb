@@ -76,6 +76,27 @@ Public Class ServiziTests
         Assert.Contains(Esito.StampaEsiti, Function(x) x.Contains("protocollo=" & Protocollo) AndAlso x.Contains("1 documenti accolti, 1 voci di spesa"))
     End Sub
 
+    ' Il resoconto dell'importazione dei prodotti e "Registrati ed Acquista!" si aprono coi programmi
+    ' del sistema: xdg-open (che in tests/run annota solo ciò che riceve) ha il file, scritto coi "/",
+    ' e l'indirizzo.
+    <Fact>
+    Public Sub ResocontoEIndirizzo_SiApronoConXdgOpen()
+        Dim Log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        Dim Aperti = Function() If(IO.File.Exists(Log), IO.File.ReadAllLines(Log), {})
+        Dim Prima As Integer = Aperti().Length
+        Dim Csv As String = IO.Path.Combine(D.Archivi, "prodotti.csv")
+        IO.File.WriteAllText(Csv, "PRV17;Prodotto di prova;NR;;;22;;10;0;;;5;0;" & vbCrLf)
+        D.Usa(Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv"), "FileCsv", Csv, "pConfermaProdotti_Click", Nothing)
+        Chiama(Principale(), "LabelAcquista_Click", Nothing, EventArgs.Empty)
+        Dim Fine = Now.AddSeconds(10)
+        Do Until Aperti().Length >= Prima + 2 OrElse Now > Fine
+            Threading.Thread.Sleep(50)
+        Loop
+        Dim Resoconto As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "/LogImportazAnagraficaProdotti.txt"
+        Assert.Equal({Resoconto, "https://www.accounting-software.example/Acquista/Registrazione.aspx"}, Aperti().Skip(Prima).OrderBy(Function(x) x))
+        Assert.Contains("Codice PRV17: importazione eseguita", IO.File.ReadAllText(Resoconto))
+    End Sub
+
     ' Due domande alla chat: il sostituto risponde a ciascuna, con la conversazione che la precede.
     <Fact>
     Public Sub Chat_DueDomande_MostraLeRisposteDelServizio()
