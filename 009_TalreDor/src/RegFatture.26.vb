@@ -3,7 +3,7 @@ Imports Extensions.Logger.LogLevel
 Partial Public Class RegFatture
     Inherits System.Windows.Forms.Form
 
-    Private Shared mylogger As Extensions.Logger
+    Private Shared mylogger As Extensions.Logger = Utility.LOGGERINIT.myLogger
 
 
     Private Sub Record80DatiPagamento(ByVal TotaleDaPagare As Decimal, ByRef DataScad() As Date, ByRef Importoscad() As Decimal, ByRef TipoScad() As String, ByRef ModoPagamento() As String, ByVal RsArticoli As MdbSQL.Recordset, ByVal RsFatture As MdbSQL.Recordset, ByRef StringaXml As String)
