@@ -13,8 +13,8 @@ Public Class Field
 
     Public Property Value As Object
         Get
-            ' senza record corrente il valore e' Nothing
-            If Rs.CurRow < 0 Or Rs.CurRow > Rs.Ta.Rows.Count - 1 Then Return Nothing
+            ' senza record corrente il valore e' Nothing, e una data e' quella vuota dei NULL (1/1/1980)
+            If Rs.CurRow < 0 Or Rs.CurRow > Rs.Ta.Rows.Count - 1 Then Return If(Tipo Is GetType(Date), CObj(#1/1/1980#), Nothing)
             Dim V As Object = Rs.Ta.Rows(Rs.CurRow)(Rs.Fields.IndexOf(Me))
             If V Is DBNull.Value Then
                 ' i NULL diventano 1/1/1980, 0, "" o False secondo il tipo, anche nel datatable
