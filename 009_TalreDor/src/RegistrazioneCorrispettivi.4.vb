@@ -86,9 +86,10 @@ Partial Public Class RegistrazioneCorrispettivi
 
         If NuovoDoc Then
 
-            ' The 1=0 filter returns no rows, so a new entry gets the table's field layout with
-            ' nothing loaded.
+            ' The 1=0 filter returns no rows, only the table layout, so AddNew starts a blank
+            ' header row for the new entry.
             TaInte.Open(db, "Select * from Articoli where 1=0", False)
+            TaInte.AddNew()
             TabInserimentoDati.zText = "NUOVA REGISTRAZIONE: registro iva " & RIvaX.Value & " " & db.RicTabN("registriIva", "descrizione", "cod", RIvaX.Value)
         Else
             ' A zero protocol means no entry was selected.
