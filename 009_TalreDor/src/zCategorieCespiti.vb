@@ -112,6 +112,7 @@ Public Class zCategorieCespiti
                 MsgBox("CATEGORIA CESPITI non esistente", MsgBoxStyle.Information)
                 TaInte.Dispose()
                 VideataIniziale(2)
+                db.TransactionRollback()
                 Exit Sub
             End If
             ' The message is shown to everyone, but the edit is abandoned only when Ge.DaNoi() is
@@ -121,6 +122,7 @@ Public Class zCategorieCespiti
                 If Not Ge.DaNoi() Then
                     TaInte.Dispose()
                     VideataIniziale(2)
+                    db.TransactionRollback()
                     Exit Sub
                 End If
             End If
