@@ -26,7 +26,8 @@ Partial Public Class ImpostazioniVarie
                 Dim Destinazione = My.Computer.FileSystem.SpecialDirectories.Temp & "\IntestazioneDocumenti" & X.ToString & ".jpg"
                 FileCopy(f, Destinazione)
 
-                Me.P1.Image = Image.FromFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\IntestazioneDocumenti" & X.ToString & ".jpg")
+                ' GDI+ opens the path as given: GetFullPath turns the '\' into the system's separator.
+                Me.P1.Image = Image.FromFile(IO.Path.GetFullPath(Destinazione))
             Catch ex As Exception
                 ' Any failure (missing file, unreadable image) only shows this message, and P1
                 ' stays empty.
