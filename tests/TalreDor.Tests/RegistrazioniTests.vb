@@ -1,0 +1,175 @@
+Imports System.IO
+Imports Xunit
+Imports TalreDor.Tests.Ditta
+
+' Le registrazioni dell'issue 19 (fatture, corrispettivi, categorie cespiti, saldi di apertura,
+' intestazione documenti), sulla copia della ditta d'esempio. La ditta d'esempio non ha ancora le
+' righe fisse che servono (conti, causali, tipi scadenza e pagamento, dati per la fattura
+' elettronica): Prepara le mette nella copia.
+Public Class RegistrazioniTests
+    Implements IClassFixture(Of Ditta)
+    Private ReadOnly D As Ditta
+
+    Sub New(D As Ditta)
+        Me.D = D
+        ' Il riquadro arancione dei campi di ricerca (codice non esistente) si chiude con ok.
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
+                                                      D.Messaggi.Add(M(F, "Label1").Text)
+                                                      F.Close()
+                                                  End Sub
+        If D.Db.Esiste("ScadenzeAP", "Cod", "A") Then Exit Sub
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, Fisso) values ('P','1000','Cassa','Cassa','P',0), ('P','1900','Apertura conti','Apertura conti','P',0), ('P','2000','Iva c/vendite','Iva c/vendite','P',0), ('P','4000','Ricavi','Ricavi','P',0)", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, PIva, CodFisc, Indirizzo, Cap, Localita, Prov, IdPaese, CodDestFatXml, Fisso) values ('C','1','Rossi Srl','Rossi Srl','01234567897','01234567897','Via Roma 1','10100','Torino','TO','IT','0000000',0)", True)
+        D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='FV' where Cod='V1'", True)
+        D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='CO', Cfp='P', Conto='1000' where Cod='C1'", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0), ('CO','Corrispettivi',0), ('APE','Apertura conti',0)", True)
+        D.Db.Execute("insert into ScadenzeAP (Cod, Descrizione) values ('A','Attive'), ('P','Passive')", True)
+        D.Db.Execute("insert into TipiPagamento (Cod, Descrizione) values ('01','Rimessa diretta')", True)
+        D.Db.Execute("insert into Quadri (Anno, Cod, Descrizione) values (2017,'TD01','Fattura')", True)
+        D.Db.Execute("insert into INIfile (Sezione, Nome, Valore) values ('DatiDitta','PaRagSoc','Ditta Esempio Srl'), ('DatiDitta','PaIndirizzo','Via Po 2'), ('DatiDitta','PaCap','10121'), ('DatiDitta','PaLocalita','Torino'), ('DatiDitta','PaProv','TO'), ('DatiDitta','PaNazioneCed','IT'), ('DatiDitta','piva','07654321095'), ('DatiDitta','codfisc','07654321095'), ('DatiDitta','codfiscdatitrasm','07654321095'), ('DatiDitta','RegimeFiscale','RF01')", True)
+    End Sub
+
+    ' Fatture > C21: una fattura di due righe si salva col suo file FatturaPA; riaperta, la prima
+    ' riga (senza altri dati gestionali) cambia quantita' e prezzo e si salva di nuovo.
+    <Fact>
+    Public Sub Fattura_DueRighe_SalvataConLaFatturaPA_RiapertaEModificata()
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "ContoInte").Value = "1"
+            M(F, "DtDoc").Value = M(F, "Data").Value
+            M(F, "NDoc").Value = "1"
+            M(F, "Quadro").Value = "TD01"
+            RigaFattura(F, "Consulenza", 2, 100)
+            RigaFattura(F, "Manutenzione", 1, 50)
+            Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
+            M(F, "ImportoScad").Value = 305
+            Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+
+            Dim Articolo As Long = D.Db.RicTabN("Articoli", "Articolo", "Riva", "V1")
+            Dim Xml As String = Path.Combine(D.Archivi, D.Nome & ".DIT", "FattureElettroniche", "Attive", D.Db.RicTabN("Articoli", "NomeFileXml", "Articolo", Articolo))
+            Assert.True(File.Exists(Xml), Xml)
+            Assert.Contains("<Descrizione>Manutenzione</Descrizione>", File.ReadAllText(Xml))
+
+            Chiama(F, "PApri_Click", F, EventArgs.Empty)
+            Chiama(F, "GrigliaRighecorpo_Trovato", CLng(D.Db.RicTabN("Fatture_R", "ID", "Descrizione", "Consulenza")))
+            M(F, "QuantitaCorpo").Value = 4
+            M(F, "PrezzoCorpo").Value = 50
+            Chiama(F, "PConfermaRigaCorpo_Click", F, EventArgs.Empty)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Dim Rs As New MdbSQL.Recordset
+        Rs.Open(D.Db, "select * from Fatture_R where Descrizione='Consulenza'")
+        Assert.Equal("4 50 200", CDec(Rs.Field("Quantita").Value).ToString("0.##") & " " & CDec(Rs.Field("Prezzo").Value).ToString("0.##") & " " & CDec(Rs.Field("Importo").Value).ToString("0.##"))
+        Rs.Dispose()
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Altri dati gestionali"))
+    End Sub
+
+    Private Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
+        Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
+        M(F, "DescrizioneCorpo").Value = Descrizione
+        M(F, "QuantitaCorpo").Value = Quantita
+        M(F, "PrezzoCorpo").Value = Prezzo
+        M(F, "CodIvaCorpo").Value = "22"
+        M(F, "ContoCorpo").Value = "4000"
+        Chiama(F, "PConfermaRigaCorpo_Click", F, EventArgs.Empty)
+    End Sub
+
+    ' Contabilita' > registrazione in blocco mensile dei corrispettivi, registro C1: il nuovo blocco
+    ' ha il suo numero di registrazione e si salva con la riga del giorno.
+    <Fact>
+    Public Sub Corrispettivi_NuovoBlocco_SalvatoColSuoNumero()
+        Using F As New TalreDor.RegistrazioneCorrispettivi
+            F.Show()
+            M(F, "RIvaX").Value = "C1"
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Mese").Value = "03"
+            Chiama(F, "pNuovaRiga_Click", F, EventArgs.Empty)
+            M(F, "CodIva").Value = "22"
+            M(F, "TotLordo").Value = 122
+            M(F, "ContoR1").Value = "4000"
+            M(F, "ImportoR1").Value = 122
+            Chiama(F, "PConfermaRiga_Click", F, EventArgs.Empty)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Dim Rs As New MdbSQL.Recordset
+        Rs.Open(D.Db, "select * from MovIva where DtCorrisp='2026-03-01'")
+        Assert.False(Rs.NoMatch)
+        Assert.Equal("C1 1 122", D.Db.RicTabN("Articoli", "Riva", "Articolo", Rs.Field("Articolo").Value) & " " & D.Db.RicTabN("Articoli", "NProt", "Articolo", Rs.Field("Articolo").Value) & " " & CDec(Rs.Field("TotLordo").Value).ToString("0.##"))
+        Rs.Dispose()
+    End Sub
+
+    ' Cespiti > Categorie cespiti: un codice che non c'e' non si apre, poi Nuovo ne salva uno.
+    <Fact>
+    Public Sub CategorieCespiti_NonTrovata_PoiNuovaSalvata()
+        Using F As New TalreDor.zCategorieCespiti
+            F.Show()
+            M(F, "Rt1").Value = "ZZZ"
+            Chiama(F, "PApri_Click", F, EventArgs.Empty)
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Cod").Value = "ZZZ"
+            M(F, "Descrizione").Value = "Arredi"
+            M(F, "Perc").Value = 12
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Assert.Contains("CATEGORIA CESPITI non esistente", D.Messaggi)
+        Assert.Equal("Arredi", D.Db.RicTabN("CategorieCespiti", "Descrizione", "Cod", "ZZZ"))
+    End Sub
+
+    ' Contabilita' > inserimento manuale saldi apertura: la partita attiva di 150 del cliente diventa
+    ' 150 in dare sul cliente e 150 in avere sulla contropartita.
+    <Fact>
+    Public Sub SaldiApertura_PartitaAttiva_MovimentiConGliImporti()
+        Using F As New TalreDor.RegistrazManualeScadenze
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "ContoInte").Value = "1"
+            M(F, "Contropartita").Value = "1900"
+            M(F, "NDoc").Value = "A1"
+            Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
+            M(F, "ImportoScad").Value = 150
+            Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+            M(F, "db").mClose() ' la finestra chiusa sulla prima pagina lascia aperta la connessione
+        End Using
+        Dim Rs As New MdbSQL.Recordset
+        Rs.Open(D.Db, "select * from Movimenti where Articolo=" & D.Db.RicTabN("Articoli", "Articolo", "CausaleArt", "APE") & " order by Posi")
+        Dim Righe As New List(Of String)
+        Do Until Rs.NoMatch
+            Righe.Add(Rs.Field("Cfp").Value & Rs.Field("Conto").Value & " " & CDec(Rs.Field("ImpoDare").Value).ToString("0.##") & " " & CDec(Rs.Field("ImpoAvere").Value).ToString("0.##"))
+            Rs.MoveNext()
+        Loop
+        Rs.Dispose()
+        Assert.Equal({"C1 150 0", "P1900 0 150"}, Righe)
+    End Sub
+
+    ' Impostazioni > Modifica intestazione documenti emessi: nella ditta con le immagini su file si
+    ' vede IntestazioneDocumenti.jpg della cartella; portate le immagini nel data base, l'intestazione
+    ' creata e caricata si rilegge e si vede.
+    <Fact>
+    Public Sub Intestazione_CreataCaricataEVista()
+        File.Copy(Path.Combine(Path.GetDirectoryName(Programma.Location), "IntestazioneDocumenti.jpg"), Path.Combine(D.Archivi, D.Nome & ".DIT", "IntestazioneDocumenti.jpg"), True)
+        Using F As New TalreDor.ImpostazioniVarie
+            F.Show()
+            Assert.NotNull(M(F, "P1").Image)
+            F.Close()
+        End Using
+        Chiama(Programma.GetType("TalreDor.FunzioniComuni"), "AggiornaByteImmagini", D.Db)
+        Using F As New TalreDor.ImpostazioniVarie
+            F.Show()
+            M(F, "McTab1").ActivatePage(3)
+            M(F, "DatiDittaIntXX").Value = "Ditta Esempio Srl"
+            Chiama(F, "pCreaImm_Click", F, EventArgs.Empty)
+            Chiama(F, "pSalvaImmagineSemplice_Click", F, EventArgs.Empty)
+            Assert.Equal("IntestazioneDocumenti1.jpg", M(F, "LabelNomeFile").Text)
+            Assert.Equal(2000, M(F, "P2").Image.Width)
+            F.Close()
+        End Using
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Impossibile trovare"))
+    End Sub
+End Class
