@@ -4,8 +4,8 @@ Imports TalreDor.Tests.Ditta
 
 ' Le registrazioni dell'issue 19 (fatture, corrispettivi, categorie cespiti, saldi di apertura,
 ' intestazione documenti), sulla copia della ditta d'esempio. La ditta d'esempio non ha ancora le
-' righe fisse che servono (conti, causali, tipi scadenza e pagamento, dati per la fattura
-' elettronica): Prepara le mette nella copia.
+' righe che servono (conti, causali delle fatture e dei corrispettivi, conti dei registri, dati per
+' la fattura elettronica): il costruttore le mette nella copia.
 Public Class RegistrazioniTests
     Implements IClassFixture(Of Ditta)
     Private ReadOnly D As Ditta
@@ -17,15 +17,12 @@ Public Class RegistrazioniTests
                                                       D.Messaggi.Add(M(F, "Label1").Text)
                                                       F.Close()
                                                   End Sub
-        If D.Db.Esiste("ScadenzeAP", "Cod", "A") Then Exit Sub
+        If D.Db.Esiste("Anagrafiche", "Cod", "4000") Then Exit Sub
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, Fisso) values ('P','1000','Cassa','Cassa','P',0), ('P','1900','Apertura conti','Apertura conti','P',0), ('P','2000','Iva c/vendite','Iva c/vendite','P',0), ('P','4000','Ricavi','Ricavi','P',0)", True)
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, PIva, CodFisc, Indirizzo, Cap, Localita, Prov, IdPaese, CodDestFatXml, Fisso) values ('C','1','Rossi Srl','Rossi Srl','01234567897','01234567897','Via Roma 1','10100','Torino','TO','IT','0000000',0)", True)
         D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='FV' where Cod='V1'", True)
-        D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='CO', Cfp='P', Conto='1000' where Cod='C1'", True)
-        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0), ('CO','Corrispettivi',0), ('APE','Apertura conti',0)", True)
-        D.Db.Execute("insert into ScadenzeAP (Cod, Descrizione) values ('A','Attive'), ('P','Passive')", True)
-        D.Db.Execute("insert into TipiPagamento (Cod, Descrizione) values ('01','Rimessa diretta')", True)
-        D.Db.Execute("insert into Quadri (Anno, Cod, Descrizione) values (2017,'TD01','Fattura')", True)
+        D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='CO', Cfp='P', Conto='1000', CfpFatture='P', ContropFatture='4000' where Cod='C1'", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0), ('CO','Corrispettivi',0)", True)
         D.Db.Execute("insert into INIfile (Sezione, Nome, Valore) values ('DatiDitta','PaRagSoc','Ditta Esempio Srl'), ('DatiDitta','PaIndirizzo','Via Po 2'), ('DatiDitta','PaCap','10121'), ('DatiDitta','PaLocalita','Torino'), ('DatiDitta','PaProv','TO'), ('DatiDitta','PaNazioneCed','IT'), ('DatiDitta','piva','07654321095'), ('DatiDitta','codfisc','07654321095'), ('DatiDitta','codfiscdatitrasm','07654321095'), ('DatiDitta','RegimeFiscale','RF01')", True)
     End Sub
 
@@ -89,7 +86,6 @@ Public Class RegistrazioniTests
             Chiama(F, "pNuovaRiga_Click", F, EventArgs.Empty)
             M(F, "CodIva").Value = "22"
             M(F, "TotLordo").Value = 122
-            M(F, "ContoR1").Value = "4000"
             M(F, "ImportoR1").Value = 122
             Chiama(F, "PConfermaRiga_Click", F, EventArgs.Empty)
             Chiama(F, "PConferma_Click", F, EventArgs.Empty)
