@@ -150,6 +150,18 @@ DO $$ BEGIN
     CREATE OPERATOR standin.- (LEFTARG = timestamp, RIGHTARG = numeric, FUNCTION = standin.tssub);
   END IF;
 END $$;
+-- nvarchar compared with a number: SQL Server converts the text to the number ('' is 0).
+CREATE OR REPLACE FUNCTION standin.tnum(a text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $$SELECT CASE WHEN btrim(a) = '' THEN 0 ELSE btrim(a)::numeric END$$;
+DO $$ DECLARE o text[]; BEGIN
+  FOREACH o SLICE 1 IN ARRAY ARRAY[['=','eq'],['<>','ne'],['<','lt'],['>','gt'],['<=','le'],['>=','ge']] LOOP
+    EXECUTE format('CREATE OR REPLACE FUNCTION standin.tn%s(a standin.citext, b numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS ''SELECT standin.tnum(a) %s b''', o[2], o[1]);
+    EXECUTE format('CREATE OR REPLACE FUNCTION standin.nt%s(a numeric, b standin.citext) RETURNS boolean LANGUAGE sql IMMUTABLE AS ''SELECT a %s standin.tnum(b)''', o[2], o[1]);
+    IF NOT EXISTS (SELECT 1 FROM pg_operator p JOIN pg_namespace n ON n.oid=p.oprnamespace WHERE n.nspname='standin' AND p.oprname=o[1] AND p.oprleft='standin.citext'::regtype AND p.oprright='numeric'::regtype) THEN
+      EXECUTE format('CREATE OPERATOR standin.%s (LEFTARG = standin.citext, RIGHTARG = numeric, FUNCTION = standin.tn%s)', o[1], o[2]);
+      EXECUTE format('CREATE OPERATOR standin.%s (LEFTARG = numeric, RIGHTARG = standin.citext, FUNCTION = standin.nt%s)', o[1], o[2]);
+    END IF;
+  END LOOP;
+END $$;
 
 CREATE OR REPLACE FUNCTION standin.tleft(s text, n int) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT left(s, greatest(n,0))::citext';
 CREATE OR REPLACE FUNCTION standin.tright(s text, n int) RETURNS citext LANGUAGE sql IMMUTABLE AS 'SELECT right(s, greatest(n,0))::citext';
