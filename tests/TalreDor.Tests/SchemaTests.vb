@@ -15,25 +15,26 @@ Public Class SchemaTests
     ' letto: le righe dell'anteprima di stampa (modale o no) o della griglia VisGriglia.
     Private Function Stampa(F As Form, Pulsante As String, ParamArray Campi() As Object) As String
         Dim Testo As String = Nothing
-        D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A)
-                                                      Testo = String.Join("|", CType(M(A, "Ds"), DataSet).Tables.Cast(Of DataTable).SelectMany(Function(T) T.Rows.Cast(Of DataRow)).SelectMany(Function(R) R.ItemArray))
-                                                      A.Close()
-                                                  End Sub
+        Dim Legge = Sub(A As Form)
+                        If Testo Is Nothing Then Testo = String.Join("|", CType(M(A, "Ds"), DataSet).Tables.Cast(Of DataTable).SelectMany(Function(T) T.Rows.Cast(Of DataRow)).SelectMany(Function(R) R.ItemArray))
+                        If Not A.IsDisposed Then A.Close()
+                    End Sub
+        D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Legge
         F.Show()
         For i = 0 To Campi.Length - 1 Step 2
             M(F, Campi(i)).Value = Campi(i + 1)
         Next
         Chiama(F, Pulsante, F, EventArgs.Empty)
+        D.Risposte.TryRemove(GetType(MpuRe2.FrmAnteprima), Nothing)
+        For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
+            Legge(A)
+        Next
         Dim G As Form = M(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "VisGriglia")
         Dim Griglia As BrariZa.GrigliaX = M(G, "GrigliaMov")
         If Griglia.ZRecordSource <> "" Then
             Testo = String.Join("|", Griglia.G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
             G.Close()
         End If
-        Dim Fine As Date = Now.AddSeconds(20)
-        Do While Testo Is Nothing And Now < Fine
-            Application.DoEvents()
-        Loop
         IO.File.AppendAllText("/tmp/schema18/dbg.txt", F.Name & vbLf & Testo & vbLf)
         F.Close()
         Assert.Empty(D.Errori)
@@ -68,5 +69,57 @@ Public Class SchemaTests
         Assert.Contains("DDT9", Stampa(New TalreDor.StGiornaleMag, "ConfermaStampaCompattaNuovo_Click"))
         Assert.Contains("PX", Stampa(New TalreDor.ElencoProdotti, "pVisualizzaSuGrigliaNew_Click", "DaProdotto", "PX", "AaProdotto", "PX"))
         Assert.Contains("DDT9", Stampa(New TalreDor.StMovimentiPerTipoDocTest, "pVisualizzaSuGrigliaNuovo_Click", "TipoDocX", "C31"))
+    End Sub
+
+    ' Una fattura di vendita da 100050,00 sul registro VT e il suo incasso sui conti 01.001 e 02.001:
+    ' registri IVA (protocolli interi in TmpStUnico), elenco fatture per cliente e per mese (dt e Riva
+    ' non ambigui) e bilancio a sezioni contrapposte (saldi decimali in TmpBil).
+    <Fact>
+    Public Sub Iva_FatturaGrande_RegistriElenchiEBilancio()
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('VT','Vendite test','01','C',0,0)", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, PatrEcon) values ('C','C79','Cliente','Cliente Snc','',''), ('P','01.001','Cassa','Cassa','P','P'), ('P','02.001','Debiti','Debiti','P','P')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900103, 2026, '2026-01-20', 1, '', 'VT', '', 'Vendita', 'FV1', '2026-01-20', 'C', 'C79', 122061, ''), (900104, 2026, '2026-01-21', 0, '', '', '', 'Giroconto', '', '2026-01-21', '', '', 0, '')", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900103, 2026, 1, '22', 100050, 22011, 0, 122061)", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, TipoRiga) values (900104, 2026, 1, 'P', '01.001', 100050, 0, 0), (900104, 2026, 2, 'P', '02.001', 0, 100050, 0)", True)
+        Dim Registri As New TalreDor.StRegistriIvaN
+        Registri.Show()
+        M(Registri, "MeseTrim").Value = "01"
+        Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
+        Assert.Contains("FV1", Stampa(Registri, "Conferma_Click"))
+        Assert.Contains("FV1", Stampa(New TalreDor.StElencoFatturexcConto, "pStampaElencoFatture_Click", "DaConto", "C79", "AaConto", "C79"))
+        Assert.Contains("100050,00", Stampa(New TalreDor.StElencoFatturexMese, "pElencoFattureSuGriglia2_Click", "DaConto", "C79", "AaConto", "C79"))
+        Assert.Contains("100050,00", Stampa(New TalreDor.StBilSezContrap, "ConfermaStampa_Click"))
+    End Sub
+
+    ' Archivi: un porto nuovo (WPORTO con Predef e Fisso) e un codice IVA nuovo (Detraibile numerico) si
+    ' salvano; l'elenco degli ordini settimanali legge i giorni dalla vista zOrdSett_r.
+    <Fact>
+    Public Sub Archivi_PortoECodiceIva_SiSalvano_OrdiniSettimanaliSiVedono()
+        Using F As New TalreDor.zPorto
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Cod").Value = "FR"
+            M(F, "Descrizione").Value = "Franco"
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Using F As New TalreDor.zCodiciIva
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Cod").Value = "X5"
+            M(F, "Descrizione").Value = "Iva 5%"
+            M(F, "Perc").Value = 5D
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Assert.Equal(2, CInt(D.Db.RicTabN("WPorto", "count(*)", "Cod", "FR")) + CInt(D.Db.RicTabN("CodiciIva", "count(*)", "Cod", "X5", "Detraibile", 0D)))
+        D.Db.Execute("insert into OrdSett_r (Cfp, Conto, CodDest, Posi, CodiceRiga, Qt1, Ckt1, Qd1) values ('C','C80','',1,'PX',4,-1,7)", True)
+        Using F As New TalreDor.zOrdiniSettimanali
+            F.Show()
+            Chiama(F, "pVisualizza_Click", F, EventArgs.Empty)
+            Assert.Equal("CC80|PX|4,00000|True|7,00000", String.Join("|", CType(M(F, "GrigliaOrdSet_r"), BrariZa.GrigliaX).G1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value).Where(Function(V) V IsNot DBNull.Value AndAlso V.ToString <> "" AndAlso V.ToString <> "0,00000" AndAlso V.ToString <> "False").Take(5)))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
     End Sub
 End Class
