@@ -35,7 +35,6 @@ Public Class SchemaTests
             Testo = String.Join("|", Griglia.G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
             G.Close()
         End If
-        IO.File.AppendAllText("/tmp/schema18/dbg.txt", F.Name & vbLf & Testo & vbLf)
         F.Close()
         Assert.Empty(D.Errori)
         Return Testo
@@ -73,22 +72,28 @@ Public Class SchemaTests
 
     ' Una fattura di vendita da 100050,00 sul registro VT e il suo incasso sui conti 01.001 e 02.001:
     ' registri IVA (protocolli interi in TmpStUnico), elenco fatture per cliente e per mese (dt e Riva
-    ' non ambigui) e bilancio a sezioni contrapposte (saldi decimali in TmpBil).
+    ' non ambigui), bilancio a sezioni contrapposte (saldi decimali in TmpBil) e confronto costi e
+    ' ricavi (PatRecon in TmpGrConfCostiRicavi).
     <Fact>
     Public Sub Iva_FatturaGrande_RegistriElenchiEBilancio()
         D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('VT','Vendite test','01','C',0,0)", True)
-        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, PatrEcon) values ('C','C79','Cliente','Cliente Snc','',''), ('P','01.001','Cassa','Cassa','P','P'), ('P','02.001','Debiti','Debiti','P','P')", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, PatrEcon) values ('C','C79','Cliente','Cliente Snc','',''), ('P','01.001','Cassa','Cassa','P','P'), ('P','02.001','Debiti','Debiti','P','P'), ('P','04.100','Vendite','Vendite','P','E')", True)
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900103, 2026, '2026-01-20', 1, '', 'VT', '', 'Vendita', 'FV1', '2026-01-20', 'C', 'C79', 122061, ''), (900104, 2026, '2026-01-21', 0, '', '', '', 'Giroconto', '', '2026-01-21', '', '', 0, '')", True)
         D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900103, 2026, 1, '22', 100050, 22011, 0, 122061)", True)
-        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, TipoRiga) values (900104, 2026, 1, 'P', '01.001', 100050, 0, 0), (900104, 2026, 2, 'P', '02.001', 0, 100050, 0)", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, TipoRiga) values (900104, 2026, 1, 'P', '01.001', 100050, 0, 0), (900104, 2026, 2, 'P', '02.001', 0, 99550, 0), (900104, 2026, 3, 'P', '04.100', 0, 500, 0)", True)
         Dim Registri As New TalreDor.StRegistriIvaN
         Registri.Show()
         M(Registri, "MeseTrim").Value = "01"
         Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
         Assert.Contains("FV1", Stampa(Registri, "Conferma_Click"))
-        Assert.Contains("FV1", Stampa(New TalreDor.StElencoFatturexcConto, "pStampaElencoFatture_Click", "DaConto", "C79", "AaConto", "C79"))
+        Assert.Contains("FV1", Stampa(New TalreDor.StElencoFatturexcConto, "pElencoFattureSuGriglia_Click", "DaConto", "C79", "AaConto", "C79"))
         Assert.Contains("100050,00", Stampa(New TalreDor.StElencoFatturexMese, "pElencoFattureSuGriglia2_Click", "DaConto", "C79", "AaConto", "C79"))
         Assert.Contains("100050,00", Stampa(New TalreDor.StBilSezContrap, "ConfermaStampa_Click"))
+        Dim Confronto As New TalreDor.ConfrCostiRicavi
+        Confronto.Show()
+        Chiama(Confronto, "EsercizioContabileX1_Trovato", 0L, "", "")
+        Chiama(Confronto, "EsercizioContabileX2_Trovato", 0L, "", "")
+        Assert.Contains("04.100", Stampa(Confronto, "pVisualizzaSuGriglia_Click"))
     End Sub
 
     ' Archivi: un porto nuovo (WPORTO con Predef e Fisso) e un codice IVA nuovo (Detraibile numerico) si
@@ -118,6 +123,71 @@ Public Class SchemaTests
             F.Show()
             Chiama(F, "pVisualizza_Click", F, EventArgs.Empty)
             Assert.Equal("CC80|PX|4,00000|True|7,00000", String.Join("|", CType(M(F, "GrigliaOrdSet_r"), BrariZa.GrigliaX).G1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value).Where(Function(V) V IsNot DBNull.Value AndAlso V.ToString <> "" AndAlso V.ToString <> "0,00000" AndAlso V.ToString <> "False").Take(5)))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Il cespite CE1 con costo e quota 2025: la scheda di ammortamento dell'archivio (TmpSkCesp, anno
+    ' in testo e importi decimali) e il registro beni ammortizzabili (TmpGrSkCespPerStampa).
+    <Fact>
+    Public Sub Cespiti_SchedaERegistro_LeggonoCostoEQuota()
+        D.Db.Execute("insert into CategorieCespiti (Cod, Descrizione, Perc, Fisso) values ('CAT1','Macchine',20,0)", True)
+        D.Db.Execute("insert into Cespiti (Cod, Descrizione, Categoria, DataEntrInFunz, Costo, UltAnno, AmmCompl, Dismesso, NoAmm, Fisso) values ('CE1','Tornio','CAT1','2025-01-01',1000,2025,0,0,0,0)", True)
+        D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc) values ('CE1',2025,'100',1,1000,0,0), ('CE1',2025,'400',2,200,0,20)", True)
+        Using F As New TalreDor.zCespiti
+            F.Show()
+            M(F, "Rt1").Value = "CE1"
+            Chiama(F, "PApri_Click", F, EventArgs.Empty)
+            Assert.Contains("totali anno 2025|1000,00|0,00|0,00|0,00|200,00|200,00|800,00", String.Join("|", CType(M(F, "GrigliaSkCesp"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value.ToString.Trim))))
+            F.Close()
+        End Using
+        Assert.Contains("CE1 Tornio", Stampa(New TalreDor.StCespiti, "ConfermaStampa_Click"))
+    End Sub
+
+    ' Fatturazione automatica dei Ddt emessi (simulata): il Ddt DDT5 del cliente C81 diventa una
+    ' fattura (CFP e conto non ambigui tra Fatture e Articoli).
+    <Fact>
+    Public Sub FatturazioneAutomatica_DdtEmesso_DiventaFattura()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, CfpFatture, ContropFatture) values ('C','C81','Cliente','Cliente Sas','P','04.001'), ('P','05.001','Iva vendite','Iva vendite','',''), ('P','04.001','Ricavi','Ricavi','','')", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0)", True)
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, ContoIva, CausaleArt, NFatAuto, Fisso, Predef) values ('VF','Vendite fatture','01','C','05.001','FV',-1,0,0)", True)
+        D.Db.Execute("update TipiFatture set Riva='VF' where Cod='C21'", True)
+        D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PY','Dado','NR',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900105, 2026, '2026-04-01', 5, '', '', 'C31', 'DDT5', '2026-04-01', 'C', 'C81', '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc, Fatturo, CodDest) values (900105, 2026, 'C31', 5, '', 'DDT5', '2026-04-01', -1, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900105, 2026, 1, 900105, 'C31', 'PY', 'Dado', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.001')", True)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
+                M(F, C).Value = If(C = "DdtDal", #1/1/2026#, #4/30/2026#)
+            Next
+            M(F, "SoloCFP").Value = "C"
+            M(F, "OptSimulata").Checked = True
+            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
+            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
+            F.Close()
+        End Using
+        Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Fatturazione simulata eseguita"))
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Il lotto L1 del prodotto PL caricato per 10 e scaricato per 4: la ricerca per lotto legge le
+    ' viste LottiSelezione (rimanenza 6) e LottiInUscita (lo scarico).
+    <Fact>
+    Public Sub Lotti_CaricoEScarico_SiVedonoNelleGriglie()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900106, 2026, '2026-05-01', 6, '', 'F31', 'B6', '2026-05-01', 'F', 'F1'), (900107, 2026, '2026-05-02', 7, '', 'C31', 'D7', '2026-05-02', 'C', 'C1')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Posi, Nl, CodiceRiga, Descrizione, Quantita, CS, Lotto, NlLottoScar, ArtLottoScar) values (900106, 1, 900106, 'PL', 'Latte', 10, 'C', 'L1', 0, 0), (900107, 1, 900107, 'PL', 'Latte', 4, 'S', 'L1', 900106, 900106)", True)
+        Using F As New TalreDor.MovimentiPerLotto
+            F.Show()
+            M(F, "CodiceProdotto").Value = "PL"
+            Chiama(F, "TracciaUscita_Click", F, EventArgs.Empty)
+            Dim Righe = Function(G As String) String.Join("|", CType(M(F, G), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
+            Assert.Contains("L1", Righe("GrigliaLotti"))
+            Assert.Contains("6,00000", Righe("GrigliaLotti"))
+            Chiama(F, "GrigliaLotti_Trovato", CLng(D.Db.RicTabN("Fatture_R", "ID", "Nl", 900106)))
+            Assert.Contains("4,00000", Righe("GrigliaScarichi"))
             F.Close()
         End Using
         Assert.Empty(D.Errori)
