@@ -20,13 +20,14 @@ Public Class SchemaTests
                         If Not A.IsDisposed Then A.Close()
                     End Sub
         D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Legge
+        Dim Prima = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
         F.Show()
         For i = 0 To Campi.Length - 1 Step 2
             M(F, Campi(i)).Value = Campi(i + 1)
         Next
         Chiama(F, Pulsante, F, EventArgs.Empty)
         D.Risposte.TryRemove(GetType(MpuRe2.FrmAnteprima), Nothing)
-        For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
+        For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Except(Prima).ToArray
             Legge(A)
         Next
         Dim G As Form = M(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "VisGriglia")
