@@ -1,0 +1,196 @@
+Imports Xunit
+Imports TalreDor.Tests.Ditta
+
+' Le finestre dell'issue 18 sulla copia della ditta d'esempio: tabelle, viste, colonne e tipi di
+' Backup.bak come li usa il codice. Una stampa legge le sue righe, un salvataggio le scrive.
+Public Class SchemaTests
+    Implements IClassFixture(Of Ditta)
+    Private ReadOnly D As Ditta
+
+    Sub New(D As Ditta)
+        Me.D = D
+    End Sub
+
+    ' Apre la finestra, imposta i campi, preme il pulsante e restituisce i valori che il report ha
+    ' letto: le righe dell'anteprima di stampa (modale o no) o della griglia VisGriglia.
+    Private Function Stampa(F As Form, Pulsante As String, ParamArray Campi() As Object) As String
+        Dim Testo As String = Nothing
+        Dim Legge = Sub(A As Form)
+                        If Testo Is Nothing Then Testo = String.Join("|", CType(M(A, "Ds"), DataSet).Tables.Cast(Of DataTable).SelectMany(Function(T) T.Rows.Cast(Of DataRow)).SelectMany(Function(R) R.ItemArray))
+                        If Not A.IsDisposed Then A.Close()
+                    End Sub
+        D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Legge
+        Dim Prima = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
+        F.Show()
+        For i = 0 To Campi.Length - 1 Step 2
+            M(F, Campi(i)).Value = Campi(i + 1)
+        Next
+        Chiama(F, Pulsante, F, EventArgs.Empty)
+        D.Risposte.TryRemove(GetType(MpuRe2.FrmAnteprima), Nothing)
+        For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Except(Prima).ToArray
+            Legge(A)
+        Next
+        Dim G As Form = M(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "VisGriglia")
+        Dim Griglia As BrariZa.GrigliaX = M(G, "GrigliaMov")
+        If Griglia.ZRecordSource <> "" Then
+            Testo = String.Join("|", Griglia.G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
+            G.Close()
+        End If
+        F.Close()
+        Assert.Empty(D.Errori)
+        Return Testo
+    End Function
+
+    ' Una fattura al cliente C77 col numero e la data del documento, con la sua scadenza: partitari,
+    ' elenco scritture contabili, scadenze ed estratto conto li stampano (viste con NDoc e DtDoc).
+    <Fact>
+    Public Sub Stampe_RegistrazioneConDocumento_MostranoNumeroDocumento()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('P','1010','Banca','Banca'), ('C','C77','Cliente','Cliente Srl')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare) values (900101, 2026, '2026-02-15', 5, '', '', '', 'Vendita', 'FT77', '2026-02-10', 'C', 'C77', 100)", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, Descrizione, TipoRiga) values (900101, 2026, 1, 'P', '1010', 100, 0, 'incasso', 0)", True)
+        D.Db.Execute("insert into Scadenze (Articolo, Anno, Posi, Nl, CFP, Conto, DataScad, Importo, Saldo, AP, Tipo) values (900101, 2026, 1, 900101, 'C', 'C77', '2026-03-31', 100, 0, 'A', '')", True)
+        Assert.Contains("N.doc. FT77", Stampa(New TalreDor.StMovxConto, "pStampa_Click", "DaConto", "1010", "AaConto", "1010"))
+        Assert.Contains("N.doc. FT77", Stampa(New TalreDor.StArticoli, "ConfermaStampaNuovo_Click"))
+        Assert.Contains("N.doc. FT77", Stampa(New TalreDor.StScadxConto, "pStampaScadPerConto_Click", "DaConto", "C77", "AaConto", "C77"))
+        Assert.Contains("FT77", Stampa(New TalreDor.StEstrattoConto, "pStampaScadPerConto_Click", "DaConto", "C77", "AaConto", "C77"))
+    End Sub
+
+    ' Un Ddt al cliente C78 col prodotto PX: dettaglio movimentazione per prodotto e giornale
+    ' di magazzino (estremi del documento dalla vista), elenco prodotti (TmpGrElencoProdottiNew) e
+    ' movimenti per tipo documento (il magazzino in TmpGrMovimentiPerTipoDoc).
+    <Fact>
+    Public Sub Magazzino_DdtDelProdotto_StampeEGriglieLoLeggono()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C78','Cliente','Cliente Spa')", True)
+        D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PX','Vite','NR',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900102, 2026, '2026-03-01', 9, '', '', 'C31', 'DDT9', '2026-03-01', 'C', 'C78')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc, Mag) values (900102, 2026, 'C31', 9, '', 'DDT9', '2026-03-01', 'M2')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900102, 2026, 1, 900102, 'C31', 'PX', 'Vite', 'NR', 3, 2, 6, 'S')", True)
+        Assert.Contains("DDT9", Stampa(New TalreDor.MovimentiPerProdotto, "pVisualizzaSuGriglia_Click", "DaProdotto", "PX", "AaProdotto", "PX"))
+        Assert.Contains("DDT9", Stampa(New TalreDor.StGiornaleMag, "ConfermaStampaCompattaNuovo_Click"))
+        Assert.Contains("PX", Stampa(New TalreDor.ElencoProdotti, "pVisualizzaSuGrigliaNew_Click", "DaProdotto", "PX", "AaProdotto", "PX"))
+        Assert.Contains("DDT9", Stampa(New TalreDor.StMovimentiPerTipoDocTest, "pVisualizzaSuGrigliaNuovo_Click", "TipoDocX", "C31"))
+    End Sub
+
+    ' Una fattura di vendita da 100050,00 sul registro VT e il suo incasso sui conti 01.001 e 02.001:
+    ' registri IVA (protocolli interi in TmpStUnico), elenco fatture per cliente e per mese (dt e Riva
+    ' non ambigui), bilancio a sezioni contrapposte (saldi decimali in TmpBil) e confronto costi e
+    ' ricavi (PatRecon in TmpGrConfCostiRicavi).
+    <Fact>
+    Public Sub Iva_FatturaGrande_RegistriElenchiEBilancio()
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('VT','Vendite test','01','C',0,0)", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, PatrEcon) values ('C','C79','Cliente','Cliente Snc','',''), ('P','01.001','Cassa','Cassa','P','P'), ('P','02.001','Debiti','Debiti','P','P'), ('P','04.100','Vendite','Vendite','P','E')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900103, 2026, '2026-01-20', 1, '', 'VT', '', 'Vendita', 'FV1', '2026-01-20', 'C', 'C79', 122061, ''), (900104, 2026, '2026-01-21', 0, '', '', '', 'Giroconto', '', '2026-01-21', '', '', 0, '')", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900103, 2026, 1, '22', 100050, 22011, 0, 122061)", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, TipoRiga) values (900104, 2026, 1, 'P', '01.001', 100050, 0, 0), (900104, 2026, 2, 'P', '02.001', 0, 99550, 0), (900104, 2026, 3, 'P', '04.100', 0, 500, 0)", True)
+        Dim Registri As New TalreDor.StRegistriIvaN
+        Registri.Show()
+        M(Registri, "MeseTrim").Value = "01"
+        Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
+        Assert.Contains("FV1", Stampa(Registri, "Conferma_Click"))
+        Assert.Contains("FV1", Stampa(New TalreDor.StElencoFatturexcConto, "pElencoFattureSuGriglia_Click", "DaConto", "C79", "AaConto", "C79"))
+        Assert.Contains("100050,00", Stampa(New TalreDor.StElencoFatturexMese, "pElencoFattureSuGriglia2_Click", "DaConto", "C79", "AaConto", "C79"))
+        Assert.Contains("100050,00", Stampa(New TalreDor.StBilSezContrap, "ConfermaStampa_Click"))
+        Dim Confronto As New TalreDor.ConfrCostiRicavi
+        Confronto.Show()
+        Chiama(Confronto, "EsercizioContabileX1_Trovato", 0L, "", "")
+        Chiama(Confronto, "EsercizioContabileX2_Trovato", 0L, "", "")
+        Assert.Contains("04.100", Stampa(Confronto, "pVisualizzaSuGriglia_Click"))
+    End Sub
+
+    ' Archivi: un porto nuovo (WPORTO con Predef e Fisso) e un codice IVA nuovo (Detraibile numerico) si
+    ' salvano; l'elenco degli ordini settimanali legge i giorni dalla vista zOrdSett_r.
+    <Fact>
+    Public Sub Archivi_PortoECodiceIva_SiSalvano_OrdiniSettimanaliSiVedono()
+        Using F As New TalreDor.zPorto
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Cod").Value = "FR"
+            M(F, "Descrizione").Value = "Franco"
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Using F As New TalreDor.zCodiciIva
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "Cod").Value = "X5"
+            M(F, "Descrizione").Value = "Iva 5%"
+            M(F, "Perc").Value = 5D
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Assert.Equal(2, CInt(D.Db.RicTabN("WPorto", "count(*)", "Cod", "FR")) + CInt(D.Db.RicTabN("CodiciIva", "count(*)", "Cod", "X5", "Detraibile", 0D)))
+        D.Db.Execute("insert into OrdSett_r (Cfp, Conto, CodDest, Posi, CodiceRiga, Qt1, Ckt1, Qd1) values ('C','C80','',1,'PX',4,-1,7)", True)
+        Using F As New TalreDor.zOrdiniSettimanali
+            F.Show()
+            Chiama(F, "pVisualizza_Click", F, EventArgs.Empty)
+            Assert.Equal("CC80|PX|4,00000|True|7,00000", String.Join("|", CType(M(F, "GrigliaOrdSet_r"), BrariZa.GrigliaX).G1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value).Where(Function(V) V IsNot DBNull.Value AndAlso V.ToString <> "" AndAlso V.ToString <> "0,00000" AndAlso V.ToString <> "False").Take(5)))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Il cespite CE1 con costo e quota 2025: la scheda di ammortamento dell'archivio (TmpSkCesp, anno
+    ' in testo e importi decimali) e il registro beni ammortizzabili (TmpGrSkCespPerStampa).
+    <Fact>
+    Public Sub Cespiti_SchedaERegistro_LeggonoCostoEQuota()
+        D.Db.Execute("insert into CategorieCespiti (Cod, Descrizione, Perc, Fisso) values ('CAT1','Macchine',20,0)", True)
+        D.Db.Execute("insert into Cespiti (Cod, Descrizione, Categoria, DataEntrInFunz, Costo, UltAnno, AmmCompl, Dismesso, NoAmm, Fisso) values ('CE1','Tornio','CAT1','2025-01-01',1000,2025,0,0,0,0)", True)
+        D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc) values ('CE1',2025,'100',1,1000,0,0), ('CE1',2025,'400',2,200,0,20)", True)
+        Using F As New TalreDor.zCespiti
+            F.Show()
+            M(F, "Rt1").Value = "CE1"
+            Chiama(F, "PApri_Click", F, EventArgs.Empty)
+            Assert.Contains("totali anno 2025|1000,00|0,00|0,00|0,00|200,00|200,00|800,00", String.Join("|", CType(M(F, "GrigliaSkCesp"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value.ToString.Trim))))
+            F.Close()
+        End Using
+        Assert.Contains("CE1 Tornio", Stampa(New TalreDor.StCespiti, "ConfermaStampa_Click"))
+    End Sub
+
+    ' Fatturazione automatica dei Ddt emessi (simulata): il Ddt DDT5 del cliente C81 diventa una
+    ' fattura (CFP e conto non ambigui tra Fatture e Articoli).
+    <Fact>
+    Public Sub FatturazioneAutomatica_DdtEmesso_DiventaFattura()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, CfpFatture, ContropFatture) values ('C','C81','Cliente','Cliente Sas','P','04.001'), ('P','05.001','Iva vendite','Iva vendite','',''), ('P','04.001','Ricavi','Ricavi','','')", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0)", True)
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, ContoIva, CausaleArt, NFatAuto, Fisso, Predef) values ('VF','Vendite fatture','01','C','05.001','FV',-1,0,0)", True)
+        D.Db.Execute("update TipiFatture set Riva='VF' where Cod='C21'", True)
+        D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PY','Dado','NR',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900105, 2026, '2026-04-01', 5, '', '', 'C31', 'DDT5', '2026-04-01', 'C', 'C81', '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc, Fatturo, CodDest) values (900105, 2026, 'C31', 5, '', 'DDT5', '2026-04-01', -1, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900105, 2026, 1, 900105, 'C31', 'PY', 'Dado', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.001')", True)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
+                M(F, C).Value = If(C = "DdtDal", #1/1/2026#, #4/30/2026#)
+            Next
+            M(F, "SoloCFP").Value = "C"
+            M(F, "OptSimulata").Checked = True
+            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
+            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
+            F.Close()
+        End Using
+        Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Fatturazione simulata eseguita"))
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Il lotto L1 del prodotto PL caricato per 10 e scaricato per 4: la ricerca per lotto legge le
+    ' viste LottiSelezione (rimanenza 6) e LottiInUscita (lo scarico).
+    <Fact>
+    Public Sub Lotti_CaricoEScarico_SiVedonoNelleGriglie()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900106, 2026, '2026-05-01', 6, '', 'F31', 'B6', '2026-05-01', 'F', 'F1'), (900107, 2026, '2026-05-02', 7, '', 'C31', 'D7', '2026-05-02', 'C', 'C1')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Posi, Nl, CodiceRiga, Descrizione, Quantita, CS, Lotto, NlLottoScar, ArtLottoScar) values (900106, 1, 900106, 'PL', 'Latte', 10, 'C', 'L1', 0, 0), (900107, 1, 900107, 'PL', 'Latte', 4, 'S', 'L1', 900106, 900106)", True)
+        Using F As New TalreDor.MovimentiPerLotto
+            F.Show()
+            M(F, "CodiceProdotto").Value = "PL"
+            Chiama(F, "TracciaUscita_Click", F, EventArgs.Empty)
+            Dim Righe = Function(G As String) String.Join("|", CType(M(F, G), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
+            Assert.Contains("L1", Righe("GrigliaLotti"))
+            Assert.Contains("6,00000", Righe("GrigliaLotti"))
+            Chiama(F, "GrigliaLotti_Trovato", CLng(D.Db.RicTabN("Fatture_R", "ID", "Nl", 900106)))
+            Assert.Contains("4,00000", Righe("GrigliaScarichi"))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
+    End Sub
+End Class
