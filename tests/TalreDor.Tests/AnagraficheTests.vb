@@ -141,7 +141,7 @@ Public Class AnagraficheTests
     Public Sub PannelloSinistro_RiduciEIngrandisci()
         Dim S As Form = Principale()
         Dim Pannello As Control = M(S, "PanelSx"), Ingrandisci As Control = M(S, "Ingrandisci")
-        Dim Largo As Integer = Pannello.Width
+        Dim Largo As Integer = M(S, "PanelSxWidthLargo") ' la larghezza del designer (altre finestre riducono il pannello)
         Chiama(S, "Riduci_Click", S, EventArgs.Empty)
         Assert.Equal({Ingrandisci.Width, True}, {Pannello.Width, Ingrandisci.Visible})
         Chiama(S, "Ingrandisci_Click", S, EventArgs.Empty)
