@@ -321,9 +321,12 @@ Partial Public Class FrmAnteprima
 
         ' The connection is opened only to read the sender address from the company settings, then
         ' closed.
-        db.Open(En, DbDitta.StrConn, Nothing, Nothing, Nothing, False, False)
-        EmailMittente = Ge.ReadINIfile(db, "DatiDitta", "EmailDesktopMittente", "")
-        db.mClose()
+        ' Without a DbDitta (reports from StrReportSenzaSQL) there are no company settings to read.
+        If DbDitta IsNot Nothing Then
+            db.Open(En, DbDitta.StrConn, Nothing, Nothing, Nothing, False, False)
+            EmailMittente = Ge.ReadINIfile(db, "DatiDitta", "EmailDesktopMittente", "")
+            db.mClose()
+        End If
 
         ' Crea un'istanza di PDFExport
         Dim pdfExp As PDFExport = New PDFExport()

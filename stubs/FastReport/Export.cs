@@ -29,8 +29,17 @@ namespace FastReport.Export
             {
                 if (dlg.ShowDialog() != DialogResult.OK) return;
                 Export(report, dlg.FileName);
-                if (OpenAfterExport) Process.Start(dlg.FileName);
+                if (OpenAfterExport) Apri(dlg.FileName);
             }
+        }
+
+        // Opens a file with the system's program (xdg-open on Unix, where Mono hands nothing on).
+        internal static void Apri(string file)
+        {
+            if (Environment.OSVersion.Platform == PlatformID.Unix)
+                Process.Start(new ProcessStartInfo("xdg-open", "\"" + file + "\"") { UseShellExecute = false });
+            else
+                Process.Start(file);
         }
 
         public void Export(Report report, string fileName)
@@ -207,7 +216,7 @@ namespace FastReport.Export.Email
                 mm.Dispose();
                 string eml = Path.Combine(dir, "messaggio.eml");
                 File.Move(Directory.GetFiles(dir)[0], eml);
-                Process.Start(eml);
+                ExportBase.Apri(eml);
                 return;
             }
             if (Account.Host == "") throw new InvalidOperationException("Server di posta (SMTP) non impostato");
