@@ -321,9 +321,12 @@ Partial Public Class FrmAnteprima
 
         ' The connection is opened only to read the sender address from the company settings, then
         ' closed.
-        db.Open(En, DbDitta.StrConn, Nothing, Nothing, Nothing, False, False)
-        EmailMittente = Ge.ReadINIfile(db, "DatiDitta", "EmailDesktopMittente", "")
-        db.mClose()
+        ' Without a DbDitta (reports from StrReportSenzaSQL) there are no company settings to read.
+        If DbDitta IsNot Nothing Then
+            db.Open(En, DbDitta.StrConn, Nothing, Nothing, Nothing, False, False)
+            EmailMittente = Ge.ReadINIfile(db, "DatiDitta", "EmailDesktopMittente", "")
+            db.mClose()
+        End If
 
         ' Crea un'istanza di PDFExport
         Dim pdfExp As PDFExport = New PDFExport()
@@ -371,7 +374,7 @@ Partial Public Class FrmAnteprima
             ' Save the MailMessage object as an EML file
             SaveMailMessage(mm, emlFilePath)
             ' Open the EML file with the default email client
-            Process.Start(emlFilePath)
+            Utility.Util.ApriConSistema(emlFilePath)
         Catch ex As Exception
             MessageBox.Show("Dati non corretti, il documento non può essere inviato" & vbCrLf & ex.ToString())
         End Try
