@@ -101,6 +101,7 @@ Public Class MovimentiPerProdotto
         Dim St As New MpuRe2.Mpu
 
         SuGriglia = False
+        RsTmpGrMovimentiPerProdotto.Open(db, "select * from TmpGrMovimentiPerProdotto where 1=0", False, "", Nothing, False, False, Nothing, 30)
 
         Cursor = Cursors.WaitCursor
         St.Apri(DbDitta, "MovimentiPerProdotto", "base", False, 1, "Movimenti per conto", 1, False, False, False, False)
@@ -109,6 +110,7 @@ Public Class MovimentiPerProdotto
         St.NuovaRiga()
         IntestaFoglio2(db, St, "Movimenti per conto (partitari)", StrWhere, "", "", "Pag.", False, False)
         LeggeAnagraficaProdotti(RsTmpGrMovimentiPerProdotto, St)
+        RsTmpGrMovimentiPerProdotto.Dispose()
         St.FineRiga()
         St.FineStampa(False, "", "", "", False)
         Cursor = Cursors.Default

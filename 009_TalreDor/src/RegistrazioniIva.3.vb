@@ -43,8 +43,6 @@ Partial Public Class RegistrazioniIva
 
         GrigliaRigheScad.Db = db
 
-        VideataIniziale(1)
-
         ' The default year is assigned while NonFareTrovatoNelFormLoad still holds its earlier
         ' value, and the flag is cleared only afterwards.
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
@@ -54,6 +52,9 @@ Partial Public Class RegistrazioniIva
 
         ' Rows marked predef = -1 are the defaults, since -1 is the value VB uses for True.
         RIvaX.Value = db.RicTabN("registriiva", "cod", "predef", -1)
+
+        ' Only after the defaults: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
 
         ObbligoTotFatDiControllo.Value = Val(Ge.ReadINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo"))
 

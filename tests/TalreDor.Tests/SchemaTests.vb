@@ -193,4 +193,59 @@ Public Class SchemaTests
         End Using
         Assert.Empty(D.Errori)
     End Sub
+
+    ' Una fattura C21 del registro V1 salvata come la salva RegFatture (il tipo documento in Fatture,
+    ' vuoto in Articoli): la ricerca per numero di registrazione di RegFatture (vista zFatture) la
+    ' ritrova.
+    <Fact>
+    Public Sub RegFatture_FatturaSalvata_LaRicercaLaRitrova()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900201, 2026, '2026-06-01', 7, '', 'V1', '', '7', '2026-06-01', 'C', 'C82')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc) values (900201, 2026, 'C21', 7, '', '7', '2026-06-01')", True)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            M(F, "ArticoloX").Value = 900201
+            Assert.True(Chiama(M(F, "ArticoloX"), "TrovaRecord", False))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Registrazioni IVA, registro V1: la riga IVA scrive in MovIva.Aliquota il testo del suo campo,
+    ' come lo riempie l'importazione del file FatturaPA ("?22" per un'aliquota in formato anomalo).
+    <Fact>
+    Public Sub RegistrazioniIva_RigaIva_SiScriveConLAliquota()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C83','Cliente','Cliente Srl'), ('P','05.002','Iva vendite','Iva vendite'), ('P','04.002','Ricavi','Ricavi')", True)
+        D.Db.Execute("update RegistriIva set ContoIva='05.002' where Cod='V1'", True)
+        Using F As New TalreDor.RegistrazioniIva
+            F.Show()
+            M(F, "RIvaX").Value = "V1"
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "ContoInte").Value = "C83"
+            M(F, "TabControlInserimentoDati").SelectedPage = M(F, "TabDati2")
+            Chiama(F, "pNuovaRiga_Click", F, EventArgs.Empty)
+            For Each C In {({"CodIva", "22"}), ({"TotLordo", 122D}), ({"Imponibile", 100D}), ({"Iva", 22D}), ({"cfpR1", "P"}), ({"ContoR1", "04.002"}), ({"ImportoR1", 100D}), ({"Aliquota", "?22"})}
+                M(F, C(0)).Value = C(1)
+            Next
+            Chiama(F, "PConfermaRiga_Click", F, EventArgs.Empty)
+            Assert.Contains("22,00", String.Join("|", CType(M(F, "GrigliaRigheIva"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(X) X.Value))))
+            Assert.Equal("?22", M(F, "db").RicTabN("MovIva", "Aliquota", "Articolo", CType(M(F, "TaInte"), MdbSQL.Recordset).Field("Articolo").Value))
+            F.Close()
+        End Using
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Una fattura di febbraio sul registro AF di tipo 04 (autofatture reverse charge): la liquidazione
+    ' della stampa dei registri ne somma l'IVA (col segno del tipo di registro, TipiRegistriIva).
+    <Fact>
+    Public Sub StampaRegistriIva_RegistroDiTipo04_LIvaEntraNellaLiquidazione()
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('AF','Autofatture','04','C',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900202, 2026, '2026-02-10', 1, '', 'AF', '', 'Autofattura', 'AF1', '2026-02-10', 'C', 'C84', 122, '')", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900202, 2026, 1, '22', 100, 22, 0, 122)", True)
+        Dim Registri As New TalreDor.StRegistriIvaN
+        Registri.Show()
+        M(Registri, "MeseTrim").Value = "02"
+        Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
+        Assert.Contains("AF1", Stampa(Registri, "Conferma_Click"))
+        Assert.Contains("AF 22,00", D.Righe("select Riva, Importo from TmpLiqIva where Riva='AF'"))
+    End Sub
 End Class

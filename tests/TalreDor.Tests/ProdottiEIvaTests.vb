@@ -1,0 +1,51 @@
+Imports Xunit
+Imports TalreDor.Tests.Ditta
+
+' Issue 18: la stampa dei movimenti per prodotto e l'apertura delle registrazioni IVA sotto Mono,
+' sulla copia della ditta d'esempio.
+Public Class ProdottiEIvaTests
+    Implements IClassFixture(Of Ditta)
+    Private ReadOnly D As Ditta
+
+    Sub New(D As Ditta)
+        Me.D = D
+        ' Il riquadro arancione dei campi di ricerca (codice non esistente) si chiude con ok.
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
+                                                      D.Messaggi.Add(M(F, "Label1").Text)
+                                                      F.Close()
+                                                  End Sub
+    End Sub
+
+    ' Magazzino > movimenti per prodotto, Stampa: il prodotto PZ caricato da un Ddt fornitore si
+    ' stampa (anteprima col titolo), senza errori.
+    <Fact>
+    Public Sub MovimentiPerProdotto_Stampa_ApreLAnteprima()
+        D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PZ','Rondella','NR',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900301, 2026, '2026-03-02', 3, '', '', 'F31', 'B3', '2026-03-02', 'F', 'F3')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc) values (900301, 2026, 'F31', 3, '', 'B3', '2026-03-02')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900301, 2026, 1, 900301, 'F31', 'PZ', 'Rondella', 'NR', 5, 1, 5, 'C')", True)
+        Dim F As Form = Apre("DettaglioMovimentazioneMagazzinoPerProdottoToolStripMenuItem_Click", "MovimentiPerProdotto")
+        D.Usa(F, "DaProdotto", "PZ", "AaProdotto", "PZ", "pStampa_Click", 0)
+        Dim A As Form = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Single
+        Dim Testo As String = String.Join("|", CType(M(A, "Ds"), DataSet).Tables.Cast(Of DataTable).SelectMany(Function(T) T.Rows.Cast(Of DataRow)).SelectMany(Function(R) R.ItemArray))
+        A.Close()
+        F.Close()
+        Assert.Contains("Movimenti per conto (partitari)", Testo)
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Contabilita' > registrazioni IVA, dal menu: si apre con l'anno proposto e senza i messaggi dei
+    ' campi di ricerca obbligatori lasciati vuoti (sotto Mono il fuoco si sposta gia' nel Load). Il
+    ' registro proposto V1 della ditta d'esempio non ha il conto IVA: il programma lo dice e lo toglie.
+    <Fact>
+    Public Sub RegistrazioniIva_DalMenu_SiApreSenzaCampiVuotiSegnalati()
+        D.Messaggi.Clear()
+        Dim F As Form = Apre("RegistrazioniIVAfattureCorrispettiviToolStripMenuItem_Click", "RegistrazioniIva")
+        Application.DoEvents()
+        Assert.Equal(CInt(D.Db.RicTabN("Anni", "Anno", "Predef", -1)), CInt(M(F, "AnnoX").Value))
+        F.Close()
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.Contains("non esistente"))
+        Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Sul registro iva V1"))
+        Assert.Empty(D.Errori)
+    End Sub
+End Class
