@@ -6,6 +6,7 @@ Imports Xunit
 ' DittaEsempio.DIT e MPU dai Backup.bak / BackupMPU.bak che il programma porta accanto all'exe, sul
 ' sostituto di SQL Server (stubs/SqlServer, avviato da tests/run).
 Public Class DatabaseTests
+    Implements IClassFixture(Of Installati)
 
     Const Server As String = "Data Source=.\SQLEXPRESS;Integrated Security=False;User Id=sa;Password=x"
     Shared ReadOnly DirExe As String = Path.GetDirectoryName(GetType(DatabaseTests).Assembly.Location)

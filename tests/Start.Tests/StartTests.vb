@@ -8,6 +8,7 @@ Imports Xunit
 ' Start.New non apre il benvenuto e SelezioneDitta, la funzione che Start_Load chiama dopo il numero
 ' seriale, non apre l'installazione: la selezione della ditta apre DittaEsempio e riempie DbDitta.
 Public Class StartTests
+    Implements IClassFixture(Of Installati)
 
     Const Server As String = "Data Source=.\TiSqlExpress;Integrated Security=False;User Id=sa;Password=x"
 
