@@ -48,13 +48,13 @@ Partial Public Class RegistrazioniIva
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         NonFareTrovatoNelFormLoad = False
 
+        ' Only after the year: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
+
         TipoDocPerSegnaDdtFatt = Ge.ReadINIfile(db, "ImpostazioniVarie", "TipoDocPerSegnaDdtFatt")
 
         ' Rows marked predef = -1 are the defaults, since -1 is the value VB uses for True.
         RIvaX.Value = db.RicTabN("registriiva", "cod", "predef", -1)
-
-        ' Only after the defaults: under Mono the focus this moves leaves a field already filled.
-        VideataIniziale(1)
 
         ObbligoTotFatDiControllo.Value = Val(Ge.ReadINIfile(db, "RegistrazioniIva", "ObbligoTotFatDiControllo"))
 

@@ -33,7 +33,7 @@ Public Class FormeTests
         D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('P','Prodotto','NR',0,0), ('S','Semilavorato','NR',0,0), ('C1','Vite','NR',0,0), ('C2','Colla','KG',0,0)", True)
         D.Db.Execute("insert into DB_r (CodPadre, CodFiglio, QuantitaDb, Posi) values ('P','C1',2,1), ('P','S',1,2), ('S','C2',3,1)", True)
         D.Db.Execute("insert into Articoli (Articolo, TipoDoc, Anno, NProt, Est, Dt) values (900001,'C40',2026,1,'','2026-03-01')", True)
-        D.Db.Execute("insert into Fatture (Articolo) values (900001)", True)
+        D.Db.Execute("insert into Fatture (Articolo, TipoDoc) values (900001,'C40')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Posi, Nl, CodiceRiga, Quantita) values (900001,1,900001,'P',5)", True)
         Using F As New TalreDor.Fabbisogni
             Dim Righe = Function(T As DataTable) T.Rows.Cast(Of DataRow).Select(Function(R) R("Codice") & " " & CDec(R("Fabbisogno")).ToString("0.##") & " da ordinare " & CDec(R("DaOrdinare")).ToString("0.##"))

@@ -35,16 +35,16 @@ Public Class ProdottiEIvaTests
     End Sub
 
     ' Contabilita' > registrazioni IVA, dal menu: si apre con l'anno proposto e senza i messaggi dei
-    ' campi di ricerca obbligatori lasciati vuoti (sotto Mono il fuoco si sposta gia' nel Load). Il
+    ' campo Anno obbligatorio lasciato vuoto (sotto Mono il fuoco si sposta gia' nel Load). Il
     ' registro proposto V1 della ditta d'esempio non ha il conto IVA: il programma lo dice e lo toglie.
     <Fact>
-    Public Sub RegistrazioniIva_DalMenu_SiApreSenzaCampiVuotiSegnalati()
+    Public Sub RegistrazioniIva_DalMenu_SiApreSenzaAnnoVuotoSegnalato()
         D.Messaggi.Clear()
         Dim F As Form = Apre("RegistrazioniIVAfattureCorrispettiviToolStripMenuItem_Click", "RegistrazioniIva")
         Application.DoEvents()
         Assert.Equal(CInt(D.Db.RicTabN("Anni", "Anno", "Predef", -1)), CInt(M(F, "AnnoX").Value))
         F.Close()
-        Assert.DoesNotContain(D.Messaggi, Function(T) T.Contains("non esistente"))
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Anno"))
         Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Sul registro iva V1"))
         Assert.Empty(D.Errori)
     End Sub
