@@ -89,7 +89,7 @@ Partial Public Class RegistrazioniIva
             Return False
         End If
 
-        If ControllaDtIncasso_e_PercPag(NuovoDoc, DtDoc.Value, TaInte, ep.Value, DtIncasso1.Value, DtIncasso2.Value, DtIncasso3.Value, DtIncasso4.Value, DtIncasso5.Value, PercPag1.Value, PercPag2.Value, PercPag3.Value, PercPag4.Value, PercPag5.Value, db) = False Then Return False
+        If ControllaDtIncasso_e_PercPag(NuovoDoc, DtDoc.Value, TaInte, ep.Value, DtIncasso1.Value, DtIncasso2.Value, DtIncasso3.Value, DtIncasso4.Value, DtIncasso5.Value, PercPag1.Value, PercPag2.Value, PercPag3.Value, PercPag4.Value, PercPag5.Value, db) Then Return False
 
         ' NoMatch straight after MoveFirst means there are no VAT rows, and nothing can be saved.
         ' Each row's VAT code must exist in codiciiva.
