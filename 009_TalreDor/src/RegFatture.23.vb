@@ -93,7 +93,16 @@ Partial Public Class RegFatture
         sql = sql + " ORDER BY articoli.cfp, articoli.conto,articoli.DtDoc,articoli.NDoc"
 
         Me.Cursor = Cursors.WaitCursor
-        rs.Open(db, sql, False, "", Nothing, False, False, Nothing, 30)
+        Try
+            rs.Open(db, sql, False, "", Nothing, False, False, Nothing, 30)
+        Catch ex As Exception
+            ' Recordset.Open has shown the error: the temporary table and the transaction end here.
+            RsTmpDocDaFatturare.Dispose()
+            db.TransactionRollback()
+            OperazAutomInCorso = 0
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End Try
         While rs.NoMatch = False
             ' The document type's TipologiaDoc must match the delivery counterpart of the invoice
             ' kind. c-FF takes c-DDT and f-FF takes f-DDT. For any other kind the expected value

@@ -64,6 +64,24 @@ Public Class RegistrazioniTests
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Altri dati gestionali"))
     End Sub
 
+    ' Fatture > fatturazione automatica ddt emessi: la query dei ddt che fallisce (qui manca una
+    ' colonna che legge) si segnala e chiude la tabella temporanea: la finestra poi si chiude.
+    <Fact>
+    Public Sub FatturazioneAutomatica_QueryFallita_LaFinestraSiChiude()
+        D.Db.Execute("exec sp_rename 'Fatture.Banca', 'BancaX', 'COLUMN'", True)
+        Try
+            Using F As New TalreDor.RegFatture
+                F.Show()
+                Chiama(F, "pFatturazAutom_Click", F, EventArgs.Empty)
+                Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+                F.Close()
+            End Using
+        Finally
+            D.Db.Execute("exec sp_rename 'Fatture.BancaX', 'Banca', 'COLUMN'", True)
+        End Try
+        Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Recordset.Open"))
+    End Sub
+
     Private Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
         Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
         M(F, "DescrizioneCorpo").Value = Descrizione
