@@ -93,9 +93,11 @@ Public Class RegistrazioniTests
     End Sub
 
     ' Contabilita' > registrazione in blocco mensile dei corrispettivi, registro C1: il nuovo blocco
-    ' ha il suo numero di registrazione e si salva con la riga del giorno.
+    ' ha il suo numero di registrazione e si salva con la riga del giorno; la griglia dei movimenti
+    ' ha la colonna DATA per cui si ordina.
     <Fact>
     Public Sub Corrispettivi_NuovoBlocco_SalvatoColSuoNumero()
+        D.Messaggi.Clear()
         Using F As New TalreDor.RegistrazioneCorrispettivi
             F.Show()
             M(F, "RIvaX").Value = "C1"
@@ -114,6 +116,7 @@ Public Class RegistrazioniTests
         Assert.False(Rs.NoMatch)
         Assert.Equal("C1 1 122", D.Db.RicTabN("Articoli", "Riva", "Articolo", Rs.Field("Articolo").Value) & " " & D.Db.RicTabN("Articoli", "NProt", "Articolo", Rs.Field("Articolo").Value) & " " & CDec(Rs.Field("TotLordo").Value).ToString("0.##"))
         Rs.Dispose()
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Su RT"))
     End Sub
 
     ' Cespiti > Categorie cespiti: un codice che non c'e' non si apre, poi Nuovo ne salva uno.
