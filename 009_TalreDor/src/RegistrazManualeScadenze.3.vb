@@ -22,12 +22,13 @@ Partial Public Class RegistrazManualeScadenze
         GrigliaRigheMov.Db = db
         GrigliaRigheScad.Db = db
 
-        VideataIniziale(1)
         APX.Value = "A"
         NonFareTrovatoNelFormLoad = False
         ' The year defaults to the row of the years table flagged as default (-1).
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         Contropartita.Value = Ge.ReadINIfile(db, "InserimManualeScadenze", "Contropartita", "")
+        ' Only after the defaults: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
         InfoLicN1.Visible = False
         If Ge.LicenzaValida(GeneralCls.GeneralCls.TipiLic.StampaRegistri) = False Then
             VisualizzInfoLicSeNonCeNessunaLicenza(InfoLicN1)

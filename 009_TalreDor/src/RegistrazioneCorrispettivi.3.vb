@@ -19,7 +19,6 @@ Partial Public Class RegistrazioneCorrispettivi
         GrigliaRigheMov.Db = db
         GrigliaRigheScad.Db = db
 
-        VideataIniziale(1)
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
 
         ' SettaRecordSourceNProtX does nothing while this flag is True. It is cleared only after
@@ -27,6 +26,9 @@ Partial Public Class RegistrazioneCorrispettivi
         ' sources.
         NonFareTrovatoNelFormLoad = False
 
+        ' Only after the default year: under Mono the focus this moves leaves a field already
+        ' filled. The register comes after, as its check may give it the focus.
+        VideataIniziale(1)
         RIvaX.Value = "2"
 
         ' A missing or empty setting makes Val return 0, so the control total stays disabled

@@ -93,8 +93,8 @@ Public Class RegistrazioniTests
     End Sub
 
     ' Contabilita' > registrazione in blocco mensile dei corrispettivi, registro C1: il nuovo blocco
-    ' ha il suo numero di registrazione e si salva con la riga del giorno; la griglia dei movimenti
-    ' ha la colonna DATA per cui si ordina.
+    ' ha il suo numero di registrazione e si salva con la riga del giorno; la finestra si apre senza
+    ' dire l'anno non esistente e la griglia dei movimenti ha la colonna DATA per cui si ordina.
     <Fact>
     Public Sub Corrispettivi_NuovoBlocco_SalvatoColSuoNumero()
         D.Messaggi.Clear()
@@ -116,7 +116,7 @@ Public Class RegistrazioniTests
         Assert.False(Rs.NoMatch)
         Assert.Equal("C1 1 122", D.Db.RicTabN("Articoli", "Riva", "Articolo", Rs.Field("Articolo").Value) & " " & D.Db.RicTabN("Articoli", "NProt", "Articolo", Rs.Field("Articolo").Value) & " " & CDec(Rs.Field("TotLordo").Value).ToString("0.##"))
         Rs.Dispose()
-        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Su RT"))
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Su RT") Or T.StartsWith("Anno"))
     End Sub
 
     ' Cespiti > Categorie cespiti: un codice che non c'e' non si apre, poi Nuovo ne salva uno.
@@ -138,9 +138,11 @@ Public Class RegistrazioniTests
     End Sub
 
     ' Contabilita' > inserimento manuale saldi apertura: la partita attiva di 150 del cliente diventa
-    ' 150 in dare sul cliente e 150 in avere sulla contropartita.
+    ' 150 in dare sul cliente e 150 in avere sulla contropartita (la finestra si apre senza dire
+    ' l'anno non esistente).
     <Fact>
     Public Sub SaldiApertura_PartitaAttiva_MovimentiConGliImporti()
+        D.Messaggi.Clear()
         Using F As New TalreDor.RegistrazManualeScadenze
             F.Show()
             Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
@@ -163,6 +165,7 @@ Public Class RegistrazioniTests
         Loop
         Rs.Dispose()
         Assert.Equal({"C1 150 0", "P1900 0 150"}, Righe)
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Anno"))
     End Sub
 
     ' Impostazioni > Modifica intestazione documenti emessi: nella ditta con le immagini su file si
