@@ -630,7 +630,6 @@ Partial Class RegFatture
         Me.RitCorpo.zTrePt = False
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(930, 617)
         Me.Controls.Add(Me.LabelDescrTipoDoc)

@@ -107,4 +107,29 @@ Public Class ControlliMonoTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Emissione fatture ingrandita dentro Start prende l'area della finestra principale e resta
+    ' ferma. Con AutoSizeMode GrowAndShrink (e l'AutoSize di ApreForm) Mono la riportava alla misura
+    ' del contenuto a ogni Layout e la ingrandiva di nuovo, senza fine: oltre 50 volte torna normale.
+    <Fact>
+    Public Sub EmissioneFatture_Ingrandita_SiFerma()
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X) X.Close()
+        Dim F As Form = Apre("EmissioneFattureToolStripMenuItem1_Click", "RegFatture")
+        Dim N As Integer
+        AddHandler F.SizeChanged, Sub()
+                                      N += 1
+                                      If N > 50 Then F.WindowState = FormWindowState.Normal
+                                  End Sub
+        F.WindowState = FormWindowState.Maximized
+        Dim Fine As Date = Now.AddSeconds(1)
+        Do While Now < Fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.Equal(FormWindowState.Maximized, F.WindowState)
+        Assert.InRange(N, 1, 5)
+        F.WindowState = FormWindowState.Normal
+        F.Close()
+        Assert.Empty(D.Errori)
+    End Sub
+
 End Class
