@@ -64,6 +64,24 @@ Public Class RegistrazioniTests
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Altri dati gestionali"))
     End Sub
 
+    ' Fatture > fatturazione automatica ddt emessi: la query dei ddt che fallisce (qui manca una
+    ' colonna che legge) si segnala e chiude la tabella temporanea: la finestra poi si chiude.
+    <Fact>
+    Public Sub FatturazioneAutomatica_QueryFallita_LaFinestraSiChiude()
+        D.Db.Execute("exec sp_rename 'Fatture.Banca', 'BancaX', 'COLUMN'", True)
+        Try
+            Using F As New TalreDor.RegFatture
+                F.Show()
+                Chiama(F, "pFatturazAutom_Click", F, EventArgs.Empty)
+                Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+                F.Close()
+            End Using
+        Finally
+            D.Db.Execute("exec sp_rename 'Fatture.BancaX', 'Banca', 'COLUMN'", True)
+        End Try
+        Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Recordset.Open"))
+    End Sub
+
     Private Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
         Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
         M(F, "DescrizioneCorpo").Value = Descrizione
@@ -75,9 +93,11 @@ Public Class RegistrazioniTests
     End Sub
 
     ' Contabilita' > registrazione in blocco mensile dei corrispettivi, registro C1: il nuovo blocco
-    ' ha il suo numero di registrazione e si salva con la riga del giorno.
+    ' ha il suo numero di registrazione e si salva con la riga del giorno; la finestra si apre senza
+    ' dire l'anno non esistente e la griglia dei movimenti ha la colonna DATA per cui si ordina.
     <Fact>
     Public Sub Corrispettivi_NuovoBlocco_SalvatoColSuoNumero()
+        D.Messaggi.Clear()
         Using F As New TalreDor.RegistrazioneCorrispettivi
             F.Show()
             M(F, "RIvaX").Value = "C1"
@@ -96,6 +116,7 @@ Public Class RegistrazioniTests
         Assert.False(Rs.NoMatch)
         Assert.Equal("C1 1 122", D.Db.RicTabN("Articoli", "Riva", "Articolo", Rs.Field("Articolo").Value) & " " & D.Db.RicTabN("Articoli", "NProt", "Articolo", Rs.Field("Articolo").Value) & " " & CDec(Rs.Field("TotLordo").Value).ToString("0.##"))
         Rs.Dispose()
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Su RT") Or T.StartsWith("Anno"))
     End Sub
 
     ' Cespiti > Categorie cespiti: un codice che non c'e' non si apre, poi Nuovo ne salva uno.
@@ -117,9 +138,11 @@ Public Class RegistrazioniTests
     End Sub
 
     ' Contabilita' > inserimento manuale saldi apertura: la partita attiva di 150 del cliente diventa
-    ' 150 in dare sul cliente e 150 in avere sulla contropartita.
+    ' 150 in dare sul cliente e 150 in avere sulla contropartita (la finestra si apre senza dire
+    ' l'anno non esistente).
     <Fact>
     Public Sub SaldiApertura_PartitaAttiva_MovimentiConGliImporti()
+        D.Messaggi.Clear()
         Using F As New TalreDor.RegistrazManualeScadenze
             F.Show()
             Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
@@ -142,6 +165,7 @@ Public Class RegistrazioniTests
         Loop
         Rs.Dispose()
         Assert.Equal({"C1 150 0", "P1900 0 150"}, Righe)
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Anno"))
     End Sub
 
     ' Impostazioni > Modifica intestazione documenti emessi: nella ditta con le immagini su file si
