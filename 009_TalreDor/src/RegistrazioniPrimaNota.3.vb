@@ -10,9 +10,10 @@ Partial Public Class RegistrazioniPrimaNota
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
         Ge.SettaDbSuTuttiGliRt(Me, db)
         GrigliaRigheMov.Db = db
-        VideataIniziale(1)
         AnnoX.Value = db.RicTabN("anni", "anno", New Object() {"predef", -1})
         RIvaX.Value = ""
+        ' Only after the default year: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
         InfoLicN1.Visible = False
         If Not Ge.LicenzaValida(GeneralCls.GeneralCls.TipiLic.WinCoge_prec100) Then
             VisualizzInfoLicSeNonCeNessunaLicenza(InfoLicN1)

@@ -29,11 +29,12 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
 
         GrigliaRigheMov.Db = db
 
-        VideataIniziale(1)
-
         ' The proposed year is the row of "anni" whose predef is -1.
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         RIvaX.Value = ""
+
+        ' Only after the default year: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
 
         If Not Ant Is Nothing Then
             Ant.Visible = False 'Default

@@ -55,14 +55,19 @@ Public Class ControlliMonoTests
     End Sub
 
     ' Prima nota: una registrazione di due righe (Cassa in dare, Vendite in avere); dopo ogni riga la
-    ' griglia si ricostruisce e le mostra tutte, poi la registrazione si salva. All'apertura Mono
-    ' fa uscire il fuoco dall'anno ancora vuoto: il suo avviso si chiude.
+    ' griglia si ricostruisce e le mostra tutte, poi la registrazione si salva. All'apertura l'anno
+    ' proposto c'è già quando il fuoco si sposta (sotto Mono già nel Load): nessun avviso.
     <Fact>
     Public Sub PrimaNota_DueRighe_LaGrigliaLeMostraESiSalvano()
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Conto, Fisso) values ('P','01.01','Cassa','P','',0), ('P','04.01','Vendite','P','',0)", True)
         D.Db.Execute("insert into CausaliArt (Cod, Descrizione, AntA, AntD, AutoPrimaNota, Fisso, RegPreImp, Ripete, RegimeDiCassa) values ('GC','Giroconto',0,0,0,0,0,0,'')", True)
-        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X) X.Close()
+        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X)
+                                                      D.Messaggi.Add(M(X, "Label1").Text)
+                                                      X.Close()
+                                                  End Sub
+        D.Messaggi.Clear()
         Dim F As Form = Apre("RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem_Click", "RegistrazioniPrimaNota")
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Anno"))
         Dim G As DataGridView = M(M(F, "GrigliaRigheMov"), "G1")
         Assert.Equal("", D.Usa(F, "PNuovo_Click", 0, "CausaleArt", "GC", "Descrizione", "Versamento"))
         Assert.Equal("", D.Usa(F, "pNuovaRiga_Click", 0, "ContoR1", "01.01", "ImpoDare", 100D, "PConfermaRiga_Click", 0))
