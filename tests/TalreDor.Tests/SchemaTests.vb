@@ -215,7 +215,8 @@ Public Class SchemaTests
     <Fact>
     Public Sub RegistrazioniIva_RigaIva_SiScriveConLAliquota()
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C83','Cliente','Cliente Srl'), ('P','05.002','Iva vendite','Iva vendite'), ('P','04.002','Ricavi','Ricavi')", True)
-        D.Db.Execute("update RegistriIva set ContoIva='05.002' where Cod='V1'", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FVI','Fattura vendita',0)", True)
+        D.Db.Execute("update RegistriIva set ContoIva='05.002', CausaleArt='FVI' where Cod='V1'", True)
         Using F As New TalreDor.RegistrazioniIva
             F.Show()
             M(F, "RIvaX").Value = "V1"
@@ -229,9 +230,27 @@ Public Class SchemaTests
             Chiama(F, "PConfermaRiga_Click", F, EventArgs.Empty)
             Assert.Contains("22,00", String.Join("|", CType(M(F, "GrigliaRigheIva"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(X) X.Value))))
             Assert.Equal("?22", M(F, "db").RicTabN("MovIva", "Aliquota", "Articolo", CType(M(F, "TaInte"), MdbSQL.Recordset).Field("Articolo").Value))
+            ' Salva (senza le domande sul pagamento, come le operazioni automatiche): la registrazione
+            ' si scrive in Articoli col cliente.
+            M(F, "DtDoc").Value = M(F, "Data").Value
+            M(F, "NDoc").Value = "FV83"
+            GetType(TalreDor.RegistrazioniIva).GetField("OperazAutomInCorso", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(F, True)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            Assert.Equal(1, CInt(M(F, "db").RicTabN("Articoli", "count(*)", "Riva", "V1", "Conto", "C83", "NDoc", "FV83")))
             F.Close()
         End Using
         Assert.Empty(D.Errori)
+    End Sub
+
+    ' Partitari su griglia: il saldo progressivo (100,00) e gli estremi dei pagamenti si scrivono in
+    ' TmpGrMovPerConto senza scarti di tipo.
+    <Fact>
+    Public Sub Partitari_SuGriglia_SaldoDecimale()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF) values ('P','1020','Cassa','Cassa','P')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto) values (900108, 2026, '2026-02-16', 0, '', '', '', 'Versamento', '', '2026-02-16', '', '')", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, Descrizione, TipoRiga) values (900108, 2026, 1, 'P', '1020', 100.5, 0, 'versamento', 0)", True)
+        Assert.Contains("100,50", Stampa(New TalreDor.StMovxConto, "pVisualizzaSuGriglia_Click", "DaConto", "1020", "AaConto", "1020"))
+        Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("UPDATE valore field diverso"))
     End Sub
 
     ' Una fattura di febbraio sul registro AF di tipo 04 (autofatture reverse charge): la liquidazione
