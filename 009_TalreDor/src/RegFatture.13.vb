@@ -183,6 +183,8 @@ Partial Public Class RegFatture
                     Else
                         ImponibileRigaCont = 0
                     End If
+                    ' A description row (no account, no amount) gives no counter-entry, as in CreaMovimentiX_Nuovo.
+                    If RsSql2.Field("CONTO").Value = "" And ImponibileRigaCont = 0 Then RsSql2.MoveNext() : Continue Do
                     NumeroRigaContInCorso = NumeroRigaContInCorso + 1
 
                     FunzioniComuni.CreaRigheContropartiteX_Nuovo(NumeroRigaContInCorso, RsSql2.Field("CFP").Value, RsSql2.Field("CONTO").Value, ImponibileRigaCont, RsSql.Field("CdC").Value, RsSql.Field("CassaPrev").Value, RsSql2.Field("RitA").Value, RsSql2.Field("SommaDiImpRitA").Value, RsSql2.Field("ContoRitA").Value, RsSql2.Field("RitB").Value, RsSql2.Field("SommaDiImpRitB").Value, RsSql2.Field("ContoRitB").Value, NumeroRigaIvaInCorso, TipoRiva, NotaVar.Value, CFPInte.Value, ContoInte.Value, DescrizioneMov.Value, TaRigheMov, TaInte.Field("Articolo").Value)

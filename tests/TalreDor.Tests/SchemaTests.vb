@@ -174,6 +174,32 @@ Public Class SchemaTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Fatturazione automatica definitiva del Ddt DDT6: la riga descrittiva del riferimento al Ddt (senza
+    ' conto né importo) non dà una contropartita vuota, che la stampa dei registri IVA non troverebbe.
+    <Fact>
+    Public Sub FatturazioneAutomatica_Definitiva_NessunaContropartitaVuota()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C85','Cliente','Cliente Sas'), ('P','05.003','Iva vendite','Iva vendite'), ('P','04.003','Ricavi','Ricavi')", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FD','Fattura differita',0)", True)
+        D.Db.Execute("update RegistriIva set ContoIva='05.003', CausaleArt='FD', NFatAuto=-1 where Cod='V1'", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900109, 2026, '2026-04-02', 6, '', '', 'C31', 'DDT6', '2026-04-02', 'C', 'C85', '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, Fatturo, CodDest) values (900109, 2026, 'C31', 6, '', -1, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900109, 2026, 1, 900109, 'C31', '', 'Bulloni', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.003')", True)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
+                M(F, C).Value = If(C = "DdtDal", #4/2/2026#, #4/30/2026#)
+            Next
+            M(F, "SoloCFP").Value = "C"
+            M(F, "OptDefinitiva").Checked = True
+            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
+            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
+            F.Close()
+        End Using
+        Assert.Equal("04.003 0,00 20,00", String.Join("|", D.Righe("select m.conto, m.impodare, m.impoavere from movimenti m join fatture f on f.articolo=m.articolo where f.tipodoc='C21' and m.cfp='P' and m.conto<>'05.003'")))
+        Assert.Empty(D.Errori)
+    End Sub
+
     ' Il lotto L1 del prodotto PL caricato per 10 e scaricato per 4: la ricerca per lotto legge le
     ' viste LottiSelezione (rimanenza 6) e LottiInUscita (lo scarico).
     <Fact>
