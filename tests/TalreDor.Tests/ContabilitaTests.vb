@@ -106,7 +106,7 @@ Public Class ContabilitaTests
     Public Sub TracciaturaOrdini_AlberoDellOrdine_ChiedeIlTipoDocumento()
         D.Db.Execute("insert into Articoli (Articolo, TipoDoc, Anno, NProt, Est, NDoc, Dt, DtDoc, Cfp, Conto) values (700001,'C40',2026,3,'','3','2026-02-01','2026-02-01','C','C001'), " &
                      "(700002,'C31',2026,5,'','5','2026-02-10','2026-02-10','C','C001'), (700003,'C21',2026,9,'','9','2026-02-28','2026-02-28','C','C001')", True)
-        D.Db.Execute("insert into Fatture (Articolo, TipoDoc, NProt, Est, NDoc, DtDoc, RifCli) values (700001,'C40',3,'','3','2026-02-01',''), (700002,'C31',5,'','5','2026-02-10',''), (700003,'C21',9,'','9','2026-02-28','')", True)
+        D.Db.Execute("insert into Fatture (Articolo, TipoDoc, NProt, Est, RifCli) values (700001, 'C40', 3, '', ''), (700002, 'C31', 5, '', ''), (700003, 'C21', 9, '', '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, TipoDoc, TipologiaDoc, Posi, Nl, CodiceRiga, Descrizione, Um, Quantita, ArtOrdFat, NlOrdFat, SaldoOrd, ArtDdtFat, NlDdtFat, SaldoDdt) values " &
                      "(700001,'C40','c-ORD',1,701,'P1','Vite','NR',10,0,0,0,0,0,0), (700001,'C40','c-ORD',2,702,'P2','Colla','KG',5,0,0,0,0,0,0), " &
                      "(700002,'C31','c-DDT',1,711,'P1','Vite','NR',10,700001,701,-1,0,0,0), (700003,'C21','c-FF',1,721,'P1','Vite','NR',10,0,0,0,700002,711,-1)", True)

@@ -22,7 +22,7 @@ Public Class ProdottiEIvaTests
     Public Sub MovimentiPerProdotto_Stampa_ApreLAnteprima()
         D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PZ','Rondella','NR',0,0)", True)
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900301, 2026, '2026-03-02', 3, '', '', 'F31', 'B3', '2026-03-02', 'F', 'F3')", True)
-        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc) values (900301, 2026, 'F31', 3, '', 'B3', '2026-03-02')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900301, 2026, 'F31', 3, '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900301, 2026, 1, 900301, 'F31', 'PZ', 'Rondella', 'NR', 5, 1, 5, 'C')", True)
         Dim F As Form = Apre("DettaglioMovimentazioneMagazzinoPerProdottoToolStripMenuItem_Click", "MovimentiPerProdotto")
         D.Usa(F, "DaProdotto", "PZ", "AaProdotto", "PZ", "pStampa_Click", 0)

@@ -63,7 +63,7 @@ Public Class SchemaTests
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C78','Cliente','Cliente Spa')", True)
         D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PX','Vite','NR',0,0)", True)
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900102, 2026, '2026-03-01', 9, '', '', 'C31', 'DDT9', '2026-03-01', 'C', 'C78')", True)
-        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc, Mag) values (900102, 2026, 'C31', 9, '', 'DDT9', '2026-03-01', 'M2')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, Mag) values (900102, 2026, 'C31', 9, '', 'M2')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900102, 2026, 1, 900102, 'C31', 'PX', 'Vite', 'NR', 3, 2, 6, 'S')", True)
         Assert.Contains("DDT9", Stampa(New TalreDor.MovimentiPerProdotto, "pVisualizzaSuGriglia_Click", "DaProdotto", "PX", "AaProdotto", "PX"))
         Assert.Contains("DDT9", Stampa(New TalreDor.StGiornaleMag, "ConfermaStampaCompattaNuovo_Click"))
@@ -156,7 +156,7 @@ Public Class SchemaTests
         D.Db.Execute("update TipiFatture set Riva='VF' where Cod='C21'", True)
         D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PY','Dado','NR',0,0)", True)
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900105, 2026, '2026-04-01', 5, '', '', 'C31', 'DDT5', '2026-04-01', 'C', 'C81', '')", True)
-        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc, Fatturo, CodDest) values (900105, 2026, 'C31', 5, '', 'DDT5', '2026-04-01', -1, '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, Fatturo, CodDest) values (900105, 2026, 'C31', 5, '', -1, '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900105, 2026, 1, 900105, 'C31', 'PY', 'Dado', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.001')", True)
         Using F As New TalreDor.RegFatture
             F.Show()
@@ -175,7 +175,8 @@ Public Class SchemaTests
     End Sub
 
     ' Fatturazione automatica definitiva del Ddt DDT6: la riga descrittiva del riferimento al Ddt (senza
-    ' conto né importo) non dà una contropartita vuota, che la stampa dei registri IVA non troverebbe.
+    ' conto né importo) porta numero e data del Ddt (letti da Articoli), e non dà una contropartita
+    ' vuota, che la stampa dei registri IVA non troverebbe.
     <Fact>
     Public Sub FatturazioneAutomatica_Definitiva_NessunaContropartitaVuota()
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C85','Cliente','Cliente Sas'), ('P','05.003','Iva vendite','Iva vendite'), ('P','04.003','Ricavi','Ricavi')", True)
@@ -197,6 +198,7 @@ Public Class SchemaTests
             F.Close()
         End Using
         Assert.Equal("04.003 0,00 20,00", String.Join("|", D.Righe("select m.conto, m.impodare, m.impoavere from movimenti m join fatture f on f.articolo=m.articolo where f.tipodoc='C21' and m.cfp='P' and m.conto<>'05.003'")))
+        Assert.Contains("N. DDT6 DEL 02/04/", String.Join("|", D.Righe("select r.descrizione from fatture_r r join fatture f on f.articolo=r.articolo where f.tipodoc='C21'")))
         Assert.Empty(D.Errori)
     End Sub
 
@@ -226,7 +228,7 @@ Public Class SchemaTests
     <Fact>
     Public Sub RegFatture_FatturaSalvata_LaRicercaLaRitrova()
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900201, 2026, '2026-06-01', 7, '', 'V1', '', '7', '2026-06-01', 'C', 'C82')", True)
-        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NDoc, DtDoc) values (900201, 2026, 'C21', 7, '', '7', '2026-06-01')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900201, 2026, 'C21', 7, '')", True)
         Using F As New TalreDor.RegFatture
             F.Show()
             M(F, "ArticoloX").Value = 900201
