@@ -435,7 +435,7 @@ Partial Module FunzioniComuni
         Dim TipoDocCollegato As String = db.RicTabN("TipiFatture", "TipoDocCollegato", "Cod", TipoDoc)
         If TipoDocCollegato <> "" Then SettaLabelImpostazioniTipoDoc &= vbLf & "Tipo documento collegato " & TipoDocCollegato
         If Anno <> 0 Then
-            SettaLabelImpostazioniTipoDoc &= vbLf & "Ultimo n.prot. " & Anno.ToString & ": " & db.UltimoValore("Articoli", "NProt", "Anno", Anno, "TipoDoc", TipoDoc).ToString
+            SettaLabelImpostazioniTipoDoc &= vbLf & "Ultimo n.prot. " & Anno.ToString & ": " & db.UltimoValore("Fatture", "NProt", "Anno", Anno, "TipoDoc", TipoDoc).ToString
         End If
     End Function
 

@@ -192,4 +192,24 @@ Public Class RegistrazioniTests
         End Using
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Impossibile trovare"))
     End Sub
+
+    ' Emissione fatture, tipo C21: "Ultimo n.prot." legge il protocollo delle fatture del tipo in
+    ' Fatture (in Articoli la fattura del registro V1 ha il tipo documento vuoto), non 0.
+    <Fact>
+    Public Sub RegFatture_TipoC21_UltimoProtocolloDelleFatture()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900301, 2019, '2019-06-01', 1, '', 'V1', '', '1', '2019-06-01', 'C', '1'), (900302, 2019, '2019-06-02', 2, '', 'V1', '', '2', '2019-06-02', 'C', '1')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900301, 2019, 'C21', 1, ''), (900302, 2019, 'C21', 2, '')", True)
+        Dim Testo As String
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            M(F, "AnnoX").Value = 2019
+            M(F, "TipoDocX").Value = "C21"
+            Chiama(F, "TipoDocX_Trovato", 0L, "", "")
+            Testo = M(F, "LabelImpostazioniTipoDoc").zText
+            F.Close()
+        End Using
+        D.Db.Execute("delete from Fatture where Articolo in (900301, 900302)", True)
+        D.Db.Execute("delete from Articoli where Articolo in (900301, 900302)", True)
+        Assert.Contains("Ultimo n.prot. 2019: 2", Testo)
+    End Sub
 End Class
