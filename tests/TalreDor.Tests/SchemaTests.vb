@@ -295,4 +295,16 @@ Public Class SchemaTests
         Assert.Contains("AF1", Stampa(Registri, "Conferma_Click"))
         Assert.Contains("AF 22,00", D.Righe("select Riva, Importo from TmpLiqIva where Riva='AF'"))
     End Sub
+
+    ' Situazione scadenze: la fattura FS93 (registro V1) con la sua scadenza esce una volta sola, tra
+    ' le scadenze; la FN93 senza scadenze esce tra le fatture non scadenziate (Q_StFattureDaPagare).
+    <Fact>
+    Public Sub SituazioneScadenze_FatturaScadenziata_NonTraLeNonScadenziate()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C93','Cliente','Cliente Srl')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900231, 2026, '2026-02-20', 7, '', 'V1', '', 'Vendita', 'FS93', '2026-02-20', 'C', 'C93', 122, ''), (900232, 2026, '2026-02-21', 8, '', 'V1', '', 'Vendita', 'FN93', '2026-02-21', 'C', 'C93', 61, '')", True)
+        D.Db.Execute("insert into Scadenze (Articolo, Anno, Posi, Nl, CFP, Conto, DataScad, Importo, Saldo, AP, Tipo) values (900231, 2026, 1, 900231, 'C', 'C93', '2026-03-31', 122, 0, 'A', '')", True)
+        Dim Testo = Stampa(New TalreDor.StScadxConto, "pStampaScadPerConto_Click", "DaConto", "C93", "AaConto", "C93", "DaData", #1/1/2026#, "AaData", #12/31/2026#)
+        Assert.Equal(1, Testo.Split("|"c).Count(Function(C) C.Contains("FS93")))
+        Assert.Contains("FN93", Testo)
+    End Sub
 End Class
