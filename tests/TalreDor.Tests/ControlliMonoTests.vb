@@ -61,10 +61,7 @@ Public Class ControlliMonoTests
     Public Sub PrimaNota_DueRighe_LaGrigliaLeMostraESiSalvano()
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Conto, Fisso) values ('P','01.01','Cassa','P','',0), ('P','04.01','Vendite','P','',0)", True)
         D.Db.Execute("insert into CausaliArt (Cod, Descrizione, AntA, AntD, AutoPrimaNota, Fisso, RegPreImp, Ripete, RegimeDiCassa) values ('GC','Giroconto',0,0,0,0,0,0,'')", True)
-        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(X)
-                                                      D.Messaggi.Add(M(X, "Label1").Text)
-                                                      X.Close()
-                                                  End Sub
+        D.AnnotaFrmMsgBox()
         D.Messaggi.Clear()
         Dim F As Form = Apre("RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem_Click", "RegistrazioniPrimaNota")
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Anno"))

@@ -90,6 +90,14 @@ Public Class Ditta
         Loop
     End Sub
 
+    ''' <summary>I riquadri dei campi di ricerca (BrariZa.FrmMsgBox) si chiudono, e il loro testo va in Messaggi.</summary>
+    Public Sub AnnotaFrmMsgBox()
+        Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
+                                                  Messaggi.Add(M(F, "Label1").Text)
+                                                  F.Close()
+                                              End Sub
+    End Sub
+
     ''' <summary>Un membro non pubblico (controllo, campo) di una finestra del programma.</summary>
     Public Shared Function M(O As Object, Nome As String) As Object
         Dim P As PropertyInfo = O.GetType().GetProperty(Nome, Tutti)

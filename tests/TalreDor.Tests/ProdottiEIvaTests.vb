@@ -10,10 +10,7 @@ Public Class ProdottiEIvaTests
     Sub New(D As Ditta)
         Me.D = D
         ' Il riquadro arancione dei campi di ricerca (codice non esistente) si chiude con ok.
-        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
-                                                      D.Messaggi.Add(M(F, "Label1").Text)
-                                                      F.Close()
-                                                  End Sub
+        D.AnnotaFrmMsgBox()
     End Sub
 
     ' Magazzino > movimenti per prodotto, Stampa: il prodotto PZ caricato da un Ddt fornitore si

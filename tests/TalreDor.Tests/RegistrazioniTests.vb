@@ -13,10 +13,7 @@ Public Class RegistrazioniTests
     Sub New(D As Ditta)
         Me.D = D
         ' Il riquadro arancione dei campi di ricerca (codice non esistente) si chiude con ok.
-        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
-                                                      D.Messaggi.Add(M(F, "Label1").Text)
-                                                      F.Close()
-                                                  End Sub
+        D.AnnotaFrmMsgBox()
         If D.Db.Esiste("Anagrafiche", "Cod", "4000") Then Exit Sub
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, Fisso) values ('P','1000','Cassa','Cassa','P',0), ('P','1900','Apertura conti','Apertura conti','P',0), ('P','2000','Iva c/vendite','Iva c/vendite','P',0), ('P','4000','Ricavi','Ricavi','P',0)", True)
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, PIva, CodFisc, Indirizzo, Cap, Localita, Prov, IdPaese, CodDestFatXml, Fisso) values ('C','1','Rossi Srl','Rossi Srl','01234567897','01234567897','Via Roma 1','10100','Torino','TO','IT','0000000',0)", True)

@@ -8,10 +8,7 @@ Public Class RigheFisseTests
 
     Sub New(D As Ditta)
         Me.D = D
-        D.Risposte(GetType(BrariZa.FrmMsgBox)) = Sub(F)
-                                                   D.Messaggi.Add(M(F, "Label1").Text)
-                                                   F.Close()
-                                               End Sub
+        D.AnnotaFrmMsgBox()
     End Sub
 
     ' Il campo di ricerca della finestra trova il valore: ne restituisce la descrizione (una tendina la
