@@ -578,21 +578,17 @@ Public Class GeneralCls
     End Sub
 
     Dim f2 As FrmAttendere
-    Dim ts As ThreadStart = AddressOf OpenForm
-    Dim t As Thread
+    ''' <summary>
+    ''' Opens the "Attendere..." window, and closes it at the next call. It opens on the caller's
+    ''' thread, painted once: libgdiplus (Mono) takes fonts and text from one thread at a time, and a
+    ''' window painting on a thread of its own beside the caller's forms ended the process.
+    ''' </summary>
     Public Sub Attendere()
         If GetSetting("TalreDor", "Avanzamento", "Avanzamento", "SI") = "NO" Then Exit Sub
-        If t Is Nothing Then
-            t = New Thread(ts)
-        End If
-        If t.ThreadState = ThreadState.Aborted Then
-            t = New Thread(ts)
-        End If
-        If t.IsAlive = False Then
-            t.IsBackground = True
-            t.Start()
+        If f2 Is Nothing OrElse f2.IsDisposed Then
+            OpenForm()
         Else
-            t.Abort()
+            f2.Close()
         End If
     End Sub
 
@@ -602,7 +598,8 @@ Public Class GeneralCls
         f2.StartPosition = FormStartPosition.Manual
         f2.Top = My.Computer.Screen.Bounds.Height - (My.Computer.Screen.Bounds.Height / 2) - (f2.Height / 2) + (My.Computer.Screen.Bounds.Height * 30 / 100)
         f2.Left = My.Computer.Screen.Bounds.Width - (My.Computer.Screen.Bounds.Width / 2) - (f2.Width / 2)
-        f2.ShowDialog()
+        f2.Show()
+        f2.Refresh()
     End Sub
 
     Public Function GeneraSnHd() As String

@@ -15,12 +15,15 @@ Public Class SchemaTests
     ' letto: le righe dell'anteprima di stampa (modale o no) o della griglia VisGriglia.
     Private Function Stampa(F As Form, Pulsante As String, ParamArray Campi() As Object) As String
         Dim Testo As String = Nothing
+        Dim Prima = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
         Dim Legge = Sub(A As Form)
+                        If Prima.Contains(A) Then Exit Sub
                         If Testo Is Nothing Then Testo = String.Join("|", CType(M(A, "Ds"), DataSet).Tables.Cast(Of DataTable).SelectMany(Function(T) T.Rows.Cast(Of DataRow)).SelectMany(Function(R) R.ItemArray))
                         If Not A.IsDisposed Then A.Close()
                     End Sub
         D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Legge
-        Dim Prima = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray
+        Dim Moduli = Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Moduli.GetType().GetProperty("VisGriglia").SetValue(Moduli, Nothing) ' la griglia d'un test di prima
         F.Show()
         For i = 0 To Campi.Length - 1 Step 2
             M(F, Campi(i)).Value = Campi(i + 1)
@@ -30,7 +33,7 @@ Public Class SchemaTests
         For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Except(Prima).ToArray
             Legge(A)
         Next
-        Dim G As Form = M(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "VisGriglia")
+        Dim G As Form = M(Moduli, "VisGriglia")
         Dim Griglia As BrariZa.GrigliaX = M(G, "GrigliaMov")
         If Griglia.ZRecordSource <> "" Then
             Testo = String.Join("|", Griglia.G1.Rows.Cast(Of DataGridViewRow).SelectMany(Function(R) R.Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value)))
