@@ -92,7 +92,7 @@ Public Class DatabaseTests
         Finally
             Chiude.Dispose()
             SaveSetting("TalreDor", "Cartelle", "DirTxt", VecchioDirTxt)
-            Utility.Util.DirTxtScrive(VecchioHKLM)
+            If VecchioHKLM <> "" Then Utility.Util.DirTxtScrive(VecchioHKLM) Else Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\WinCoge Evolution\TalreDor", True)?.DeleteValue("DirTxt", False)
             Db.Execute("IF DB_ID(N'" & Nome & "') IS NOT NULL DROP DATABASE [" & Nome & "]", True)
             Db.mClose()
             Directory.Delete(Dir, True)

@@ -56,7 +56,7 @@ Public Class StartTests
         Finally
             Apre.Dispose()
             SaveSetting("TalreDor", "Cartelle", "DirTxt", Vecchi(0))
-            Utility.Util.DirTxtScrive(Vecchi(1))
+            If Vecchi(1) <> "" Then Utility.Util.DirTxtScrive(Vecchi(1)) Else Registry.LocalMachine.OpenSubKey("SOFTWARE\WinCoge Evolution\TalreDor", True)?.DeleteValue("DirTxt", False)
         End Try
     End Sub
 End Class
