@@ -251,6 +251,19 @@ namespace ServiziTSInvio
         }
 
         /// <summary>
+        /// Makes a call of the WCF clients without the caller's SynchronizationContext. Under Mono,
+        /// a call from a form's thread (the Windows Forms context) at times hands its reply to that
+        /// thread, which is waiting on the call: the call ended in a TimeoutException after a minute.
+        /// </summary>
+        private static T SenzaContesto<T>(Func<T> chiamata)
+        {
+            var contesto = System.Threading.SynchronizationContext.Current;
+            System.Threading.SynchronizationContext.SetSynchronizationContext(null);
+            try { return chiamata(); }
+            finally { System.Threading.SynchronizationContext.SetSynchronizationContext(contesto); }
+        }
+
+        /// <summary>
         /// This only encodes the string and does not encrypt it. The certificate is checked for
         /// null and then ignored. For example, "a:b" becomes "YTpi".
         /// </summary>
@@ -397,7 +410,7 @@ namespace ServiziTSInvio
                 client.ClientCredentials.ClientCertificate.Certificate = cert730;
                 inserimentoDocumentoSpesaResponse resp ;
 
-                resp = client.Inserimento(richiesta);
+                resp = SenzaContesto(() => client.Inserimento(richiesta));
                 // Both branches read listaMessaggi[0], so each expects the response to hold at
                 // least one message. An empty or null list throws.
                 if(resp.esitoChiamata == "1")
@@ -499,7 +512,7 @@ namespace ServiziTSInvio
 
                     datiOutput response2 = new datiOutput();
 
-                    response2 = client.EsitoInvii(richiesta2);
+                    response2 = SenzaContesto(() => client.EsitoInvii(richiesta2));
 
                     // Count() throws if the response has no esitiPositivi array.
                     int i = response2.esitiPositivi.Count();

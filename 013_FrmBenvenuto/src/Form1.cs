@@ -41,10 +41,19 @@ namespace FrmBenvenuto {
         {
             // The endpoint comes from TalreDorBenvenuto.exe.config.
             ServiziSoapClient client = new ServiziSoapClient();
+            // The call runs without the form's SynchronizationContext: under Mono a WCF call from the
+            // form's thread at times handed its reply to that waiting thread and timed out.
+            var contesto = System.Threading.SynchronizationContext.Current;
             try
             {
-                string esito = client.RegisterISBN("TalreDor", txtEmail.Text.Trim(), txtPartitaIva.Text.Trim(), txtNome.Text.Trim(),
-                    txtTelefono.Text.Trim(), txtRagioneSociale.Text.Trim(), "", "", "", "", "", "", Utility.Util.GetLocalIPAddress(), "Primo avvio");
+                string esito;
+                System.Threading.SynchronizationContext.SetSynchronizationContext(null);
+                try
+                {
+                    esito = client.RegisterISBN("TalreDor", txtEmail.Text.Trim(), txtPartitaIva.Text.Trim(), txtNome.Text.Trim(),
+                        txtTelefono.Text.Trim(), txtRagioneSociale.Text.Trim(), "", "", "", "", "", "", Utility.Util.GetLocalIPAddress(), "Primo avvio");
+                }
+                finally { System.Threading.SynchronizationContext.SetSynchronizationContext(contesto); }
                 client.Close();
                 MessageBox.Show(string.IsNullOrEmpty(esito) ? "Registrazione non effettuata: potrà registrarsi in seguito." : esito,
                     "Registrazione", MessageBoxButtons.OK, MessageBoxIcon.Information);

@@ -72,7 +72,10 @@ Public Class ServiziTests
         Assert.Matches("^\d{11}$", Protocollo)
         Assert.Contains("Fattura n. 73 del 10/03/26 protocollo TS=" & Protocollo, Messaggi)
         Dim Esito As New ServiziTSInvio.Invio730 With {.Protocollo = Protocollo, .Pincode = "<PINCODE>", .PercorsoCert = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SanitelCF.cer")}
-        Esito.RichiediEsito()
+        ' Dal thread delle finestre: sotto Mono una chiamata su sette vi restava appesa fino al timeout.
+        For Volta = 1 To 30
+            Esito.RichiediEsito()
+        Next
         Assert.Contains(Esito.StampaEsiti, Function(x) x.Contains("protocollo=" & Protocollo) AndAlso x.Contains("1 documenti accolti, 1 voci di spesa"))
     End Sub
 
