@@ -149,6 +149,23 @@ Public Class SchemaTests
         Assert.Contains("CE1 Tornio", Stampa(New TalreDor.StCespiti, "ConfermaStampa_Click"))
     End Sub
 
+    ' Fatturazione automatica dei Ddt dei clienti da Dal al 30/04/2026 (Opzione: OptSimulata o
+    ' OptDefinitiva), chiudendo le anteprime che apre.
+    Private Sub FatturaIDdt(Dal As Date, Opzione As String)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
+                M(F, C).Value = If(C = "DdtDal", Dal, #4/30/2026#)
+            Next
+            M(F, "SoloCFP").Value = "C"
+            M(F, Opzione).Checked = True
+            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
+            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
+            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
+            F.Close()
+        End Using
+    End Sub
+
     ' Fatturazione automatica dei Ddt emessi (simulata): il Ddt DDT5 del cliente C81 diventa una
     ' fattura (CFP e conto non ambigui tra Fatture e Articoli).
     <Fact>
@@ -161,18 +178,7 @@ Public Class SchemaTests
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900105, 2026, '2026-04-01', 5, '', '', 'C31', 'DDT5', '2026-04-01', 'C', 'C81', '')", True)
         D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, Fatturo, CodDest) values (900105, 2026, 'C31', 5, '', -1, '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900105, 2026, 1, 900105, 'C31', 'PY', 'Dado', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.001')", True)
-        Using F As New TalreDor.RegFatture
-            F.Show()
-            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
-                M(F, C).Value = If(C = "DdtDal", #1/1/2026#, #4/30/2026#)
-            Next
-            M(F, "SoloCFP").Value = "C"
-            M(F, "OptSimulata").Checked = True
-            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
-            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
-            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
-            F.Close()
-        End Using
+        FatturaIDdt(#1/1/2026#, "OptSimulata")
         Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Fatturazione simulata eseguita"))
         Assert.Empty(D.Errori)
     End Sub
@@ -188,18 +194,7 @@ Public Class SchemaTests
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, Pagamento) values (900109, 2026, '2026-04-02', 6, '', '', 'C31', 'DDT6', '2026-04-02', 'C', 'C85', '')", True)
         D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, Fatturo, CodDest) values (900109, 2026, 'C31', 6, '', -1, '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CodIva, CS, Escludo, Cfp, Conto) values (900109, 2026, 1, 900109, 'C31', '', 'Bulloni', 'NR', 2, 10, 20, '22', 'S', 0, 'P', '04.003')", True)
-        Using F As New TalreDor.RegFatture
-            F.Show()
-            For Each C In {"DdtDal", "DdtFinoAl", "DtFatture"}
-                M(F, C).Value = If(C = "DdtDal", #4/2/2026#, #4/30/2026#)
-            Next
-            M(F, "SoloCFP").Value = "C"
-            M(F, "OptDefinitiva").Checked = True
-            D.Risposte(GetType(MpuRe2.FrmAnteprima)) = Sub(A) A.Close()
-            Chiama(F, "pConfermaFatturazAutom_Click", F, EventArgs.Empty)
-            For Each A In Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).ToArray : A.Close() : Next
-            F.Close()
-        End Using
+        FatturaIDdt(#4/2/2026#, "OptDefinitiva")
         Assert.Equal("04.003 0,00 20,00", String.Join("|", D.Righe("select m.conto, m.impodare, m.impoavere from movimenti m join fatture f on f.articolo=m.articolo where f.tipodoc='C21' and m.cfp='P' and m.conto<>'05.003'")))
         Assert.Contains("N. DDT6 DEL 02/04/", String.Join("|", D.Righe("select r.descrizione from fatture_r r join fatture f on f.articolo=r.articolo where f.tipodoc='C21'")))
         Assert.Empty(D.Errori)
