@@ -54,8 +54,9 @@ Partial Public Class RegFatture
     ''' row whose IdRigaFattura matches the body row's id.
     ''' </summary>
     Friend Sub FunzEliminaRigaCorpo()
+        Dim Id As Object = TaRigheCorpo.Field("id").Value
         TaRigheCorpo.Delete()
-        If db.Esiste("ADG_R", "IdRigaFattura", TaRigheCorpo.Field("id").Value) Then TaRigheADG.Delete()
+        If db.Esiste("ADG_R", "IdRigaFattura", Id) Then TaRigheADG.Delete()
     End Sub
 
     ''' <summary>
