@@ -640,7 +640,7 @@ Public Class SelezioneDitta
             Dim p As New ProcessStartInfo
             If ProgrammaCespiti Or ProgrammaLotti Then
                 If ProgrammaCespiti Then
-                    p.FileName = My.Application.Info.DirectoryPath & "\update.exe "
+                    p.FileName = My.Application.Info.DirectoryPath & "\update.exe"
                     ' The program prefix is joined to the licence with no space, and a space
                     ' separates it from the version number. With licence L, the arguments are
                     ' "CESPITILx 3120507"-style, with "CESPITI" directly before L.
@@ -649,12 +649,12 @@ Public Class SelezioneDitta
                 End If
 
                 If ProgrammaLotti Then
-                    p.FileName = My.Application.Info.DirectoryPath & "\update.exe "
+                    p.FileName = My.Application.Info.DirectoryPath & "\update.exe"
                     p.Arguments = "LOTTI" & Licenza & " " & CurVersion.ToString
                     Process.Start(p)
                 End If
             Else
-                p.FileName = My.Application.Info.DirectoryPath & "\update.exe "
+                p.FileName = My.Application.Info.DirectoryPath & "\update.exe"
                 p.Arguments = Licenza & " " & CurVersion.ToString
                 Process.Start(p)
 
