@@ -18,10 +18,24 @@ namespace FastReport
         public HorzAlign Align;
     }
 
+    internal class PreparedPicture
+    {
+        public RectangleF Bounds;
+        public Image Image;
+
+        // The image zoomed to fit the bounds, keeping its proportions, and centred in them.
+        public RectangleF Fit()
+        {
+            float z = Math.Min(Bounds.Width / Image.Width, Bounds.Height / Image.Height), w = Image.Width * z, h = Image.Height * z;
+            return new RectangleF(Bounds.Left + (Bounds.Width - w) / 2, Bounds.Top + (Bounds.Height - h) / 2, w, h);
+        }
+    }
+
     internal class PreparedPage
     {
         public float Width, Height;
         public List<PreparedText> Texts = new List<PreparedText>();
+        public List<PreparedPicture> Pictures = new List<PreparedPicture>();
         public string WatermarkText;
         public Font WatermarkFont;
         public Color WatermarkColor;
@@ -33,6 +47,7 @@ namespace FastReport
             g.TranslateTransform(x, y);
             g.ScaleTransform(scale, scale);
             g.FillRectangle(Brushes.White, 0, 0, Width, Height);
+            foreach (var p in Pictures) g.DrawImage(p.Image, p.Fit());
             foreach (var t in Texts)
             {
                 using (var f = Measure.Px(t.Font))
@@ -122,9 +137,11 @@ namespace FastReport
                 var rel = parentSource != null && parentRow != null ? report.Dictionary.FindRelation(parentSource, src) : null;
                 rows = rel != null ? parentRow.GetChildRows(rel.DataRelation) : src.Table.Rows.Cast<DataRow>().Where(r => r.RowState != DataRowState.Deleted).ToArray();
             }
-            bool header = band.Header != null;
+            bool header = band.Header != null, first = true;
             foreach (var row in rows)
             {
+                if (band.StartNewPage && !first) { EndPage(); StartPage(false); }
+                first = false;
                 if (header) { Emit(band.Header, true); header = false; }
                 if (src != null) src.CurrentRow = row;
                 Emit(band, true);
@@ -151,6 +168,13 @@ namespace FastReport
                 // A band is never shorter than its objects.
                 h = Math.Max(h, t.Top + th);
             }
+            var pictures = new List<PreparedPicture>();
+            foreach (var p in band.Objects.OfType<PictureObject>())
+            {
+                var img = Picture(p.DataColumn);
+                if (img != null) pictures.Add(new PreparedPicture { Bounds = new RectangleF(p.Left, p.Top, p.Width, p.Height), Image = img });
+                h = Math.Max(h, p.Top + p.Height);
+            }
             if (canBreak && curY + h > bottomY && curY > topY)
             {
                 EndPage();
@@ -161,7 +185,31 @@ namespace FastReport
                 i.Bounds.Offset(rp.LeftMargin * Mm, curY);
                 if (i.Text != "") cur.Texts.Add(i);
             }
+            foreach (var p in pictures)
+            {
+                p.Bounds.Offset(rp.LeftMargin * Mm, curY);
+                cur.Pictures.Add(p);
+            }
             curY += h;
+        }
+
+        // The image in the bytes of "Source.Column" in the source's current (or first) row; none when
+        // there are no bytes or they are not an image.
+        private Image Picture(string column)
+        {
+            int dot = column.IndexOf('.');
+            var src = dot < 0 ? null : report.Dictionary.FindDataSource(column.Substring(0, dot));
+            if (src == null || src.Table == null || !src.Table.Columns.Contains(column.Substring(dot + 1))) return null;
+            var row = src.CurrentRow ?? src.Table.Rows.Cast<DataRow>().FirstOrDefault(r => r.RowState != DataRowState.Deleted);
+            var bytes = row == null ? null : row[column.Substring(dot + 1)] as byte[];
+            if (bytes == null || bytes.Length == 0) return null;
+            try
+            {
+                using (var ms = new System.IO.MemoryStream(bytes))
+                using (var img = Image.FromStream(ms))
+                    return new Bitmap(img);
+            }
+            catch (Exception) { return null; }
         }
 
         private string Evaluate(TextObject t)
@@ -194,6 +242,9 @@ namespace FastReport
 
         // For a page with no data band: a band for each registered table that is no relation's child,
         // with its related tables nested in it; each lists the columns under a header of their names.
+        // A column that passes the printable width begins the next line of the header and of the record:
+        // the first line is the band, each further one a band of its own nested in it (printed once for
+        // each row, before the related tables), so that a line that grows pushes the next one down.
         private List<DataBand> AutoBands()
         {
             var dict = report.Dictionary;
@@ -203,7 +254,8 @@ namespace FastReport
             {
                 var band = new DataBand { DataSource = src, CanGrow = true, Height = 18.9f, Header = new DataHeaderBand { Height = 18.9f } };
                 var skip = new HashSet<DataColumn>(rels.SelectMany(r => r.ParentColumns.Concat(r.ChildColumns)).Concat(src.Table.PrimaryKey));
-                float left = 0, width = rp.PaperWidth * Mm - (rp.LeftMargin + rp.RightMargin) * Mm;
+                float left = 0, top = 0, width = rp.PaperWidth * Mm - (rp.LeftMargin + rp.RightMargin) * Mm;
+                BandBase line = band;
                 foreach (DataColumn c in src.Table.Columns)
                 {
                     if (skip.Contains(c) || c.DataType == typeof(byte[])) continue;
@@ -211,11 +263,20 @@ namespace FastReport
                     float w = Measure.Size(c.ColumnName, bold, 0).Width + 8f;
                     foreach (DataRow r in src.Table.Rows)
                         w = Math.Max(w, Measure.Size(Convert.ToString(r[c]), bold, 0).Width + 8f);
-                    w = Math.Min(w, Math.Max(40f, width - left));
+                    w = Math.Min(w, width);
+                    if (left > 0 && left + w > width)
+                    {
+                        left = 0;
+                        top += 18.9f;
+                        band.Header.Height = top + 18.9f;
+                        var next = new DataBand { CanGrow = true, Height = 18.9f };
+                        band.Bands.Add(next);
+                        line = next;
+                    }
                     bool num = c.DataType != typeof(string) && c.DataType != typeof(DateTime) && c.DataType != typeof(bool);
                     var align = num ? HorzAlign.Right : HorzAlign.Left;
-                    new TextObject { Left = left, Width = w, Text = c.ColumnName, Font = bold, HorzAlign = align }.Parent = band.Header;
-                    new TextObject { Left = left, Width = w, Text = "[" + src.Name + "." + c.ColumnName + "]", Font = new Font("Arial", 9f), HorzAlign = align, CanGrow = true }.Parent = band;
+                    new TextObject { Left = left, Top = top, Width = w, Text = c.ColumnName, Font = bold, HorzAlign = align }.Parent = band.Header;
+                    new TextObject { Left = left, Width = w, Text = "[" + src.Name + "." + c.ColumnName + "]", Font = new Font("Arial", 9f), HorzAlign = align, CanGrow = true }.Parent = line;
                     left += w;
                 }
                 foreach (var r in rels.Where(r => r.ParentTable == src.Table))

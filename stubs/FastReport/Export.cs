@@ -1,5 +1,6 @@
-// Stand-in for the FastReport report renderer: the exports. PDFExport writes the prepared pages to a
-// real PDF file through iTextSharp.LGPLv2.Core; EmailExport sends that file by mail.
+// Stand-in for the FastReport report renderer: the exports. PDFExport writes the prepared pages (their
+// pictures and texts) to a real PDF file through iTextSharp.LGPLv2.Core; EmailExport sends that file by
+// mail.
 using System;
 using System.Collections.Generic;
 using System.Diagnostics;
@@ -85,6 +86,18 @@ namespace FastReport.Export.Pdf
                 writer.PageEmpty = false;
                 var cb = writer.DirectContent;
                 float top = p.Height * k;
+                foreach (var pic in p.Pictures)
+                {
+                    var r = pic.Fit();
+                    using (var ms = new MemoryStream())
+                    {
+                        pic.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png);
+                        var img = Image.GetInstance(ms.ToArray());
+                        img.ScaleAbsolute(r.Width * k, r.Height * k);
+                        img.SetAbsolutePosition(r.Left * k, top - r.Bottom * k);
+                        cb.AddImage(img);
+                    }
+                }
                 foreach (var t in p.Texts)
                 {
                     var bf = BaseFontOf(t.Font);

@@ -13,11 +13,14 @@
 //       <ReportTitleBand Name="ReportTitle1" Height="37.8" CanGrow="true">   first page only
 //       <PageHeaderBand Name="PageHeader1" Height="28.35">                   top of every page
 //       <DataBand Name="Data1" DataSource="Dati1" Height="18.9">             once for each row of Dati1
+//                 (StartNewPage="true": each row after the first on a new page; no DataSource: once)
 //         <DataHeaderBand Height="18.9">...</DataHeaderBand>                 optional, before the rows
 //         <TextObject Name="Text1" Left="0" Top="0" Width="200" Height="18.9"
 //                     Text="Cliente: [Dati1.Cliente]" Font="Arial, 10pt, style=Bold"
 //                     HorzAlign="Left|Center|Right" CanGrow="true" HideZeros="true"
 //                     Format="Number|Currency|Date" Format.DecimalDigits="2" .../>
+//         <PictureObject Left="0" Top="0" Width="718.2" Height="94.5" DataColumn="Dati1.Immagine"/>
+//                     the image in the bytes of that column, zoomed to fit and centred
 //         <DataBand Name="Data2" DataSource="Dati2">   nested: the rows of Dati2 joined by a DataSet
 //         </DataBand>                                   relation to the current row of Dati1
 //       </DataBand>
@@ -32,7 +35,8 @@
 // Dati0 for the row opened by Apri, Dati1 for the rows of NuovaRiga under it, and so on; 008's Mpu:
 // TaInte, TaRighe, TaReport; StampaTabella: Tabella), and each DataRelation a relation.
 // Other elements and attributes are skipped. A page with no data band lists every registered table,
-// a header row of column names over the rows, nested along the DataSet relations.
+// a header of column names over the rows, nested along the DataSet relations; the columns that pass
+// the printable width go on to the next line of the same record (and of the header).
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -101,6 +105,13 @@ namespace FastReport
         }
     }
 
+    // A picture from the bytes of a registered column (DataColumn "Source.Column"), zoomed to fit its
+    // bounds and centred in them.
+    public class PictureObject : ReportComponentBase
+    {
+        public string DataColumn { get; set; } = "";
+    }
+
     public class ObjectCollection : List<ReportComponentBase> { }
 
     public class BandCollection : List<BandBase> { }
@@ -126,6 +137,8 @@ namespace FastReport
     {
         public DataSourceBase DataSource { get; set; }
         public DataHeaderBand Header { get; set; }
+        // Each row after the first begins a new page.
+        public bool StartNewPage { get; set; }
         // Data bands nested in this one: printed after each of its rows, with the related rows.
         public BandCollection Bands { get; } = new BandCollection();
 
@@ -331,6 +344,7 @@ namespace FastReport
                         var db = new DataBand();
                         string src = Str(c, "DataSource", "");
                         if (src != "") db.DataSource = report.Dictionary.FindDataSource(src) ?? report.Dictionary.AddSource(src);
+                        db.StartNewPage = Bool(c, "StartNewPage", false);
                         obj = db;
                         break;
                     case "TextObject":
@@ -343,6 +357,7 @@ namespace FastReport
                         t.Format = FormatBase.Load(c);
                         obj = t;
                         break;
+                    case "PictureObject": obj = new PictureObject { DataColumn = Str(c, "DataColumn", "") }; break;
                     default: continue;
                 }
                 obj.Name = Str(c, "Name", "");
@@ -388,7 +403,15 @@ namespace FastReport
             SaveCommon(e, band);
             var db = band as DataBand;
             if (db != null && db.DataSource != null) e.Add(new XAttribute("DataSource", db.DataSource.Name));
+            if (db != null && db.StartNewPage) e.Add(new XAttribute("StartNewPage", "true"));
             if (db != null && db.Header != null) e.Add(SaveBand("DataHeaderBand", db.Header));
+            foreach (var o in band.Objects.OfType<PictureObject>())
+            {
+                var pic = new XElement("PictureObject");
+                SaveCommon(pic, o);
+                pic.Add(new XAttribute("DataColumn", o.DataColumn ?? ""));
+                e.Add(pic);
+            }
             foreach (var o in band.Objects.OfType<TextObject>())
             {
                 var t = new XElement("TextObject");

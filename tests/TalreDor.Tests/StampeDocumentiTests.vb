@@ -1,0 +1,72 @@
+Imports Xunit
+Imports TalreDor.Tests.Ditta
+
+' Le stampe dell'issue 28 nel sostituto di FastReport, sulla copia della ditta d'esempio: la prima
+' pagina preparata dell'anteprima, coi testi che stanno nel foglio.
+Public Class StampeDocumentiTests
+    Implements IClassFixture(Of Ditta)
+    Private ReadOnly D As Ditta
+
+    Sub New(D As Ditta)
+        Me.D = D
+        D.AnnotaFrmMsgBox()
+        If D.Db.Esiste("Anagrafiche", "Cod", "4000") Then Exit Sub
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, ContoRiepCF, Fisso) values ('P','2000','Iva c/vendite','Iva c/vendite','P',0), ('P','4000','Ricavi','Ricavi','P',0)", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, PIva, CodFisc, Indirizzo, Cap, Localita, Prov, IdPaese, Fisso) values ('C','1','Rossi Srl','Rossi Srl','01234567897','01234567897','Via Roma 1','10100','Torino','TO','IT',0)", True)
+        D.Db.Execute("update RegistriIva set ContoIva='2000', CausaleArt='FV' where Cod='V1'", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0)", True)
+    End Sub
+
+    ' I testi della prima pagina dell'anteprima aperta per ultima che stanno dentro il foglio; poi la chiude.
+    Private Shared Function Foglio() As String()
+        Dim A As Form = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last
+        Dim P As Object = M(A.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
+        Dim Bordi As New RectangleF(0, 0, M(P, "Width"), M(P, "Height"))
+        Foglio = CType(M(P, "Texts"), IEnumerable).Cast(Of Object).Where(Function(T) Bordi.Contains(M(T, "Bounds"))).Select(Function(T) CStr(M(T, "Text"))).ToArray
+        A.Close()
+    End Function
+
+    ' Emissione fatture, C21: la fattura di due righe (2 x 100,00 e 3 x 12,50 al 22 %), salvata, e
+    ' "Stampa di cortesia" (report Fattura): la pagina ha l'importo della riga e, sotto i loro nomi,
+    ' l'imponibile, l'IVA e il totale.
+    <Fact>
+    Public Sub Fattura_StampaDiCortesia_LaPaginaHaImponibileIvaETotale()
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "ContoInte").Value = "1"
+            M(F, "DtDoc").Value = M(F, "Data").Value
+            M(F, "NDoc").Value = "7"
+            M(F, "Quadro").Value = "TD01"
+            For Each R In {("Consulenza", 2D, 100D), ("Manutenzione", 3D, 12.5D)}
+                Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
+                M(F, "DescrizioneCorpo").Value = R.Item1
+                M(F, "QuantitaCorpo").Value = R.Item2
+                M(F, "PrezzoCorpo").Value = R.Item3
+                M(F, "CodIvaCorpo").Value = "22"
+                M(F, "ContoCorpo").Value = "4000"
+                Chiama(F, "PConfermaRigaCorpo_Click", F, EventArgs.Empty)
+            Next
+            Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
+            M(F, "ImportoScad").Value = 289.75D
+            Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
+            Chiama(F, "PConferma_Click", F, EventArgs.Empty)
+            Chiama(F, "P_StampaDocumento_Click", F, EventArgs.Empty)
+            F.Close()
+        End Using
+        Dim Testi = Foglio()
+        Assert.Contains("37,50", Testi)
+        Assert.Equal({"Imponibile", "237,50", "IVA", "52,25", "Totale", "289,75"}, Testi.SkipWhile(Function(T) T <> "Imponibile").Take(6))
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' Situazione contabile clienti (un report senza bande: l'elenco delle tabelle registrate): i totali
+    ' in fondo alle colonne dei dati generali non stanno nella larghezza, vanno a capo nel foglio.
+    <Fact>
+    Public Sub ElencoDelleTabelle_ColonneOltreLaLarghezza_VannoACapoNelFoglio()
+        Dim F As Form = Apre("ToolStripMenuItem5_Click", "StContabileCliFor")
+        D.Usa(F, "ConfermaStampa_Click", 0)
+        F.Close()
+        Assert.Contains("TotSaldo", Foglio())
+    End Sub
+End Class
