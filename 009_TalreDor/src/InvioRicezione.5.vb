@@ -4,7 +4,7 @@ Partial Public Class InvioRicezione
     Inherits System.Windows.Forms.Form
 
     Private Sub pRefreshFattureInviate_Click(sender As Object, e As EventArgs) Handles pRefreshFattureInviate.Click
-        If Not VerifSeServizioAttivo(DirectCast(sender, Button).Text, False) Then Exit Sub
+        If Not VerifSeServizioAttivo(pRefreshFattureInviate.Text, False) Then Exit Sub
 
         Dim RitornoReport As String = ""
         Dim ContatoreFattureAggrnate As Integer = 0

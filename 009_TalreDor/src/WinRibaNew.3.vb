@@ -456,7 +456,6 @@ Partial Public Class WinRibaNew
                 PaCig, 0, FNl, 0, FNreg, rsTmpRB)
             End If
             rsTmpRB.Dispose()
-            rsRS.Dispose()
         End If
 
         GrigliaSelezionate.ZRecordSource = "Select * from zTmpRiBa where 1= 1"
