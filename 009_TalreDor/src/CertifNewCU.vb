@@ -25,12 +25,12 @@ Public Class CertifNewCU
         McHelp1.zCaption = "clicca qui per istruzioni su " & Me.Text
 
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
-        ' The lookup fields get the database before the page switch moves the focus (under Mono a
-        ' field of the page left loses it, and looks its value up, already in Load).
+        ' The lookup fields get the database and the default year before the page switch moves the
+        ' focus (under Mono a field of the page left loses it, and looks its value up, already in Load).
         Ge.SettaDbSuTuttiGliRt(Me, db)
-        OggettoTab.SelectedPage = TabCU
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         RIvaX.Value = "3"
+        OggettoTab.SelectedPage = TabCU
 
         ContoBancaCertifNewCU.Value = Ge.ReadINIfile(db, "CertifNewCU", "Banca", "")
         CausaleCertifNewCU.Value = Ge.ReadINIfile(db, "CertifNewCU", "Causale", "")

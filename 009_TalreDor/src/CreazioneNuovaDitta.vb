@@ -417,13 +417,13 @@ Public Class CreazioneNuovaDitta
         g.TextRenderingHint = TextRenderingHint.AntiAlias
         Dim S As String, S1, S2 As String
         S = DatiDitta & vbCrLf & "P.IVA " & Piva & vbCrLf & "Cod.Fisc. " & CodFisc
-        ' The split assumes CR LF breaks: S1 ends before the first CR and S2 starts two characters
-        ' later. "Ditta Alfa" & vbCrLf & "Via Uno 1" gives S1 = "Ditta Alfa" and S2 = "Via Uno 1"
-        ' followed by the P.IVA and Cod.Fisc. lines. Without a break everything is drawn in the
-        ' large font.
+        ' The split is at the first LF, with or without the CR before it (Mono's multi-line TextBox
+        ' gives LF only): "Ditta Alfa" & vbCrLf & "Via Uno 1" gives S1 = "Ditta Alfa" and S2 =
+        ' "Via Uno 1" followed by the P.IVA and Cod.Fisc. lines. Without a break everything is drawn
+        ' in the large font.
         If DatiDitta.Contains(vbLf) Then
-            S1 = Mid(S, 1, InStr(S, vbCr) - 1)
-            S2 = Mid(S, InStr(S, vbCr) + 2, 999)
+            S1 = Mid(S, 1, InStr(S, vbLf) - 1).TrimEnd(ControlChars.Cr)
+            S2 = Mid(S, InStr(S, vbLf) + 1, 999)
         Else
             S1 = S
             S2 = ""
@@ -442,7 +442,8 @@ Public Class CreazioneNuovaDitta
             P1.Refresh()
         Else
             Dim BmpComp As String = CartellaDellaDitta & "\IntestazioneDocumenti" & ".jpg"
-            image.Save(BmpComp, ImageFormat.Jpeg)
+            ' GDI+ saves on the path as given: GetFullPath turns the '\' into the system's separator.
+            image.Save(IO.Path.GetFullPath(BmpComp), ImageFormat.Jpeg)
         End If
         g.Dispose()
     End Sub

@@ -87,13 +87,12 @@ Partial Public Class ImpostazioniVarie
         Dim TESTO As String, Testo1 As String, Testo2 As String
         TESTO = DatiDitta & vbNewLine & "P.IVA " & Piva & vbNewLine & "Cod.Fisc. " & CodFisc
         ' A break in DatiDitta splits the header. The first line goes large at the top, and the
-        ' rest plus P.IVA and Cod.Fisc. goes smaller below it. The +2 skips a CR+LF pair. With
-        ' "Ditta" CRLF "Via 1", Testo1 is "Ditta" and Testo2 starts at "Via 1". If the breaks are
-        ' only LF, the first CR is the one appended after DatiDitta, so Testo1 holds all of
-        ' DatiDitta.
+        ' rest plus P.IVA and Cod.Fisc. goes smaller below it. The split is at the first LF, so a
+        ' CR+LF break (Windows) and an LF-only one (Mono's multi-line TextBox) give the same lines:
+        ' with "Ditta" CRLF "Via 1", Testo1 is "Ditta" and Testo2 starts at "Via 1".
         If DatiDitta.Contains(vbLf) Then
-            Testo1 = Mid(TESTO, 1, InStr(TESTO, vbCr) - 1)
-            Testo2 = Mid(TESTO, InStr(TESTO, vbCr) + 2, 999)
+            Testo1 = Mid(TESTO, 1, InStr(TESTO, vbLf) - 1).TrimEnd(ControlChars.Cr)
+            Testo2 = Mid(TESTO, InStr(TESTO, vbLf) + 1, 999)
         Else
             Testo1 = TESTO
             Testo2 = ""
@@ -394,8 +393,8 @@ Partial Public Class ImpostazioniVarie
         Dim TESTO As String, Testo1 As String, Testo2 As String
         TESTO = Me.DatiDittaIntXX.Value & vbNewLine & "P.IVA " & Me.PivaIntXX.Value & vbNewLine & "Cod.Fisc. " & Me.CodFiscIntXX.Value
         If Me.DatiDittaIntXX.Value.Contains(ControlChars.Lf) Then
-            Testo1 = Mid(TESTO, 1, InStr(TESTO, vbCr) - 1)
-            Testo2 = Mid(TESTO, InStr(TESTO, vbCr) + 2, 999)
+            Testo1 = Mid(TESTO, 1, InStr(TESTO, vbLf) - 1).TrimEnd(ControlChars.Cr)
+            Testo2 = Mid(TESTO, InStr(TESTO, vbLf) + 1, 999)
         Else
             Testo1 = TESTO
             Testo2 = ""

@@ -101,18 +101,19 @@ Partial Public Class RegistrazioneCorrispettivi
         End If
 
         ' From here on, errors are collected so that each missing field gets its message in one
-        ' pass. Nothing is saved if any error was found.
+        ' pass. Nothing is saved if any error was found. A counter-account is looked up (with its
+        ' own message) only when it has an amount.
         Errore = False
 
-        If ImportoR1.Value <> 0 And Not EsisteConto(cfpR1.Value, ContoR1, db, Me) Then
+        If ImportoR1.Value <> 0 AndAlso Not EsisteConto(cfpR1.Value, ContoR1, db, Me) Then
             MsgBlu(ContoR1, "manca contropartita 1", Me)
             Errore = True
         End If
-        If ImportoR2.Value <> 0 And Not EsisteConto(cfpR2.Value, ContoR2, db, Me) Then
+        If ImportoR2.Value <> 0 AndAlso Not EsisteConto(cfpR2.Value, ContoR2, db, Me) Then
             MsgBlu(ContoR2, "manca contropartita 2", Me)
             Errore = True
         End If
-        If ImportoR3.Value <> 0 And Not EsisteConto(cfpR3.Value, ContoR3, db, Me) Then
+        If ImportoR3.Value <> 0 AndAlso Not EsisteConto(cfpR3.Value, ContoR3, db, Me) Then
             MsgBlu(ContoR3, "manca contropartita 3", Me)
             Errore = True
         End If

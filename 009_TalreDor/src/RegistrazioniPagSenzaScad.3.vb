@@ -17,13 +17,14 @@ Partial Public Class RegistrazioniPagSenzaScad
         Me.GrigliaRigheMov.Db = db
         Me.GrigliaRighePag.Db = db
         Me.GrigliaRigheXXX.Db = db
-        VideataIniziale(1)
 
         NonFareTrovatoNelFormLoad = False
         RivaY.Value = "1"
         ' The default year is the row of "anni" whose "predef" flag is -1.
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         RIvaX.Value = ""
+        ' Only after the default year: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
         InfoLicN1.Visible = False
         ' The licence panel starts hidden and is shown only when no valid accounting licence
         ' exists.

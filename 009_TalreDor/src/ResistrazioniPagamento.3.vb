@@ -12,7 +12,7 @@ Partial Public Class ResistrazioniPagamento
 
     ''' <summary>
     ''' Order matters: the connection opens before the lookups and grids are given it, and
-    ''' VideataIniziale runs before the year and type fields are filled.
+    ''' VideataIniziale runs after the year is filled and before the type field is.
     ''' </summary>
     Private Sub RegistrazioniPagamento_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -30,11 +30,12 @@ Partial Public Class ResistrazioniPagamento
         GrigliaRighePag.Db = db
         GrigliaRigheXXX.Db = db
 
-        VideataIniziale(1)
-
         ' The default year is the row of "anni" whose predef column equals -1.
         AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         RIvaX.Value = ""
+
+        ' Only after the default year: under Mono the focus this moves leaves a field already filled.
+        VideataIniziale(1)
 
         'settaggio valore predefinito per la scelta se si tratta di un acquisto o di una vendita
         NonFareTrovatoNelFormLoad = False

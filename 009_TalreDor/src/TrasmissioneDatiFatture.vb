@@ -17,6 +17,7 @@ Public Class TrasmissioneDatiFatture
     Dim WidthOrig As Integer
     Dim HeightOrig As Integer
     Private Fi As StreamWriter
+    Private UltimoAttivo As Control
 
     Private Sub TrasmissioneDatiFatture_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WidthOrig = Me.Width
@@ -1008,6 +1009,17 @@ LABEL_SoggettoEsteroECliente:
         ComunFattureDll.Visible = False
         Me.Height = HeightOrig
         Me.Width = WidthOrig
+    End Sub
+
+    ' Mono empties ActiveControl when another MDI window (the grid) takes the focus, and gives it back
+    ' to the first field, the year, whose Enter disables sending: as on .NET, the control that had
+    ' the focus gets it back.
+    Private Sub TrasmissioneDatiFatture_Deactivate(sender As Object, e As EventArgs) Handles MyBase.Deactivate
+        UltimoAttivo = ActiveControl
+    End Sub
+
+    Private Sub TrasmissioneDatiFatture_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If ActiveControl Is Nothing Then ActiveControl = UltimoAttivo
     End Sub
 
     Private Sub AnnoX_Enter(sender As Object, e As EventArgs) Handles AnnoX.Enter

@@ -365,9 +365,11 @@ Partial Class zBanche
         Me.TabDati1.Controls.Add(Me.CodSia)
         Me.TabDati1.Controls.Add(Me.NUltDistBonif)
         Me.TabDati1.Controls.Add(Me.NUltDistRiba)
-        Me.TabDati1.Controls.Add(Me.McHelp2)
         Me.TabDati1.Controls.Add(Me.Iban)
         Me.TabDati1.Controls.Add(Me.Cod)
+        ' Added after Cod, so drawn under it: the help grows to its 60 pixels (zDimensione Grande)
+        ' down over the code box.
+        Me.TabDati1.Controls.Add(Me.McHelp2)
         Me.TabDati1.Controls.Add(Me.Fisso)
         Me.TabDati1.Controls.Add(Me.Descrizione)
         Me.TabDati1.Location = New System.Drawing.Point(2, 2)

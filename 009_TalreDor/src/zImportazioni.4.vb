@@ -224,9 +224,11 @@ ProssimaRegistrazione:
         CartellaTIContabilita = CartellaTI.Value + "\contabilita"
         ComboDitte.Items.Clear()
         Try
-            For Each foundFile As String In IO.Directory.GetFiles(CartellaTIContabilita, "*.ini")
-                If Riferimento = "" Then Riferimento = foundFile.Remove(0, foundFile.LastIndexOf("\") + 1).ToUpper
-                ComboDitte.Items.Add(foundFile.Remove(0, foundFile.LastIndexOf("\") + 1).ToUpper)
+            ' The name after the folder's separator, '/' under Mono, and any case of .ini (Mono's
+            ' "*.ini" would miss an archive's EDITTA.INI).
+            For Each foundFile As String In IO.Directory.GetFiles(CartellaTIContabilita).Where(Function(F) F.ToUpper.EndsWith(".INI"))
+                If Riferimento = "" Then Riferimento = IO.Path.GetFileName(foundFile).ToUpper
+                ComboDitte.Items.Add(IO.Path.GetFileName(foundFile).ToUpper)
             Next
         Catch exc As System.Exception
             MsgBox("non è stata selezionata una cartella esistente", MsgBoxStyle.Information)
