@@ -387,7 +387,10 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Bs.DataSource = Dt1
         Me.G1.DataSource = Bs
         Me.G1.Font = _Font
-        Me.G1.EditMode = DataGridViewEditMode.EditOnEnter
+        ' Every column is read-only, so no cell is ever edited. Under Mono EditOnEnter still opens
+        ' the current cell for editing, and a 0 shown blank cannot be read back: the grid stayed on
+        ' that row, and a click on another row opened the first one.
+        Me.G1.EditMode = DataGridViewEditMode.EditProgrammatically
         Me.G1.ColumnHeadersDefaultCellStyle.Font = _Font
         Me.G1.ColumnHeadersDefaultCellStyle.WrapMode = DataGridViewTriState.True
         Me.G1.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft

@@ -235,9 +235,9 @@ Public Class ScaricaFattXml
                 'è una fattura elettronica
                 Select Case TipoRiva
                     Case "01"
-                        NomeCartellaSpecifica = Ge.CartFattElettrAttive(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("articolo").Value.ToString
+                        NomeCartellaSpecifica = Ge.CartFattElettrAttive(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("nomefilexml").Value
                     Case ""
-                        NomeCartellaSpecifica = Ge.CartFattElettrAttive(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("articolo").Value.ToString
+                        NomeCartellaSpecifica = Ge.CartFattElettrAttive(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("nomefilexml").Value
                     Case Else
                         MsgBox("Registro iva di tipo " & TipoRiva & " per il quale non è previsto collegamento con fatture elettroniche")
                         Segnalato = True
@@ -245,11 +245,11 @@ Public Class ScaricaFattXml
             Else 'non è elettronica
                 Select Case TipoRiva
                     Case "03"
-                        NomeCartellaSpecifica = Ge.CartFattElettrPassiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("articolo").Value.ToString
+                        NomeCartellaSpecifica = Ge.CartFattElettrPassiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("nomefilexml").Value
                     Case "01"
-                        NomeCartellaSpecifica = Ge.CartFattElettrAttiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("articolo").Value.ToString
+                        NomeCartellaSpecifica = Ge.CartFattElettrAttiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("nomefilexml").Value
                     Case "04"
-                        NomeCartellaSpecifica = Ge.CartFattElettrPassiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("articolo").Value.ToString
+                        NomeCartellaSpecifica = Ge.CartFattElettrPassiveContabilizzate(FunzioniComuni.DbDitta.DirDittaCorrente) & "\" & Rs.Field("nomefilexml").Value
                     Case Else
                         MsgBox("Registro iva di tipo " & TipoRiva & " per il quale non è previsto collegamento con fatture elettroniche")
                         Segnalato = True

@@ -769,6 +769,20 @@ sealed partial class Session
         StmtDone(0xC1, r.Rows.Count, true);
     }
 
+    /// <summary>The rows of a single table, with its primary key among the columns, in key order.</summary>
+    void KeyOrder(PgResult r)
+    {
+        var tab = r.Fields?.Select(f => f.Table).Where(o => o != 0).Distinct().ToList();
+        if (tab == null || tab.Count != 1 || r.Rows.Count < 2 || !Catalog.Tables(pg, tab).TryGetValue(tab[0], out var tm)) return;
+        var keys = Enumerable.Range(0, r.Fields.Count).Where(i => tm.Cols.TryGetValue(r.Fields[i].Att, out var c) && c.Key).ToList();
+        if (keys.Count == 0) return;
+        var o = r.Rows.OrderBy(x => x[keys[0]], Comparer<object>.Default);
+        foreach (int k in keys.Skip(1)) o = o.ThenBy(x => x[k], Comparer<object>.Default);
+        var rows = o.ToList();
+        r.Rows.Clear();
+        r.Rows.AddRange(rows);
+    }
+
     public List<OutCol> Describe(PgResult r, Translator tr, out List<string> tables)
     {
         var metas = Catalog.Tables(pg, r.Fields.Select(f => f.Table));

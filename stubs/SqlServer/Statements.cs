@@ -95,6 +95,11 @@ sealed partial class Session
         string sql = tr.Query(a, b, out var into);
         if (into.b > into.a) { SelectInto(tr, sql, into); return; }
         var r = Pg(sql, fmtOnly);
+        // Without ORDER BY SQL Server reads a table along its clustered primary key (every table of
+        // the program has one, the temporary ones too), PostgreSQL in its heap order, where an
+        // updated row moves to the end: a loop that updates its rows and reads them again (as
+        // Recordset.Update does) met a row twice and never the next one.
+        if (tr.FindTop(a, b, j => At(j).Is("ORDER") && At(j + 1).Is("BY")) >= b) KeyOrder(r);
         SendRows(r, tr);
     }
 

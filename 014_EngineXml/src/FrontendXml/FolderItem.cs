@@ -9,10 +9,13 @@ namespace FrontendXml
 {
     /// <summary>
     /// One row of the file list; fi_image is chosen from the shared static images, which must be
-    /// assigned before setItem is called.
+    /// assigned before setItem is called. The properties are the grid's columns in this order:
+    /// frmExplorer reads the cells by index (1 name, 2 date, 3 type, 4 size, 5 parent folder).
     /// </summary>
     public class FolderItem
     {
+        public Image fi_image { get; set; }
+
         public string fi_nome { get; set; } = "";
 
         public string fi_edit { get; set; } = "";
@@ -21,11 +24,9 @@ namespace FrontendXml
 
         public string fi_size { get; set; } = "";
 
-        public string fi_fullpath { get; set; } = "";
-
-        public Image fi_image { get; set; }
-
         public Folder fi_father { get; set; }
+
+        public string fi_fullpath { get; set; } = "";
 
         public static Image FolderImage { get; set; }
         public static Image DocumentImage { get; set; }
