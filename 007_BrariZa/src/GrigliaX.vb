@@ -707,7 +707,8 @@ Public Property zAdattaColonneAlTitolo() As Boolean
     End Function
     ''' <summary>
     ''' Shows only rows where any text column contains the value. For columns Nome and Citta and the
-    ''' value "ab", the filter is " Nome Like '%ab%' OR Citta Like '%ab%' ".
+    ''' value "ab", the filter is " [Nome] Like '%ab%' OR [Citta] Like '%ab%' " (in brackets, a
+    ''' column named with a space such as "Codice Iva" is one name).
     ''' </summary>
     Sub Filtra(ByVal Valore As String)
         Try
@@ -723,7 +724,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             Dim ValoreFiltro As String = EscapeFiltro(Valore)
             For Each c As DataGridViewColumn In Me.G1.Columns
                 If c.ValueType Is GetType(String) Then
-                    Filtro = Filtro & " " & c.Name & " Like '%" & ValoreFiltro & "%' OR"
+                    Filtro = Filtro & " [" & c.Name & "] Like '%" & ValoreFiltro & "%' OR"
                 End If
             Next
             ' The trailing "OR" is cut off. With no text columns, no filter is set.
