@@ -1217,7 +1217,7 @@ Partial Class FrmScaricoDB
         'FrmScaricoDB
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Control
         Me.ClientSize = New System.Drawing.Size(860, 629)
         Me.Controls.Add(Me.FramePrincipaleScaricoDB)

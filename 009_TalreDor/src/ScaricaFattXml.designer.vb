@@ -248,9 +248,7 @@ Partial Class ScaricaFattXml
         'ScaricaFattXml
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        ' Not scaled by the font: the grid (GrigliaX, AutoScaleMode None) keeps its size, and a
-        ' smaller font (Mono's 12 pixels) moved the button below it under the grid.
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1003, 497)
         Me.Controls.Add(Me.Visualizza)
         Me.Controls.Add(Me.CkSoloXml)
