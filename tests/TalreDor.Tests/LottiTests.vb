@@ -88,4 +88,25 @@ Public Class LottiTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Anagrafica prodotti, distinta base di FP05, valorizzazione, sulla griglia: "filtra testo
+    ' contenuto" con "Componente" lascia FP01 e FP02, e Invio sulla griglia (dopo una freccia dal
+    ' filtro) non chiude il programma. La prima cella, il livello 0 di FP05 mostrato vuoto, si apriva
+    ' in modifica e non si rileggeva: il filtro la lasciava corrente fuori dalle righe, e Invio dava
+    ' ArgumentOutOfRangeException in OnCellLeave, fuori da ogni gestore.
+    <Fact>
+    Public Sub DistintaBaseValorizzata_FiltraTestoEInvioSullaGriglia_Resta()
+        Dim F As Form = Apre("SubMenuLotti_AnagraficaProdotti_Click", "zCodiciRiga")
+        D.Usa(F, "Rt1", "FP05", "PApri_Click", 0, "pValorizzazione2_Click", 0)
+        Dim V As Form = Application.OpenForms.OfType(Of TalreDor.VisGriglia).Single
+        Dim G As BrariZa.GrigliaX = M(V, "GrigliaMov")
+        Chiama(V, "Button1_Click_1", V, EventArgs.Empty)
+        CType(M(G, "Tfiltra"), TextBox).Text = "Componente"
+        Dim G1 As DataGridView = M(G, "G1")
+        Chiama(G1, "ProcessKeyMessage", Message.Create(G1.Handle, 256, New IntPtr(13), IntPtr.Zero))
+        Assert.Equal({"FP01", "FP02"}, G1.Rows.Cast(Of DataGridViewRow).Select(Function(R) Trim(R.Cells("Codice").Value)))
+        V.Close()
+        F.Close()
+        Assert.Empty(D.Errori)
+    End Sub
+
 End Class
