@@ -79,7 +79,7 @@ Public Class RegistrazioniTests
         Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Recordset.Open"))
     End Sub
 
-    Private Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
+    Friend Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
         Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
         M(F, "DescrizioneCorpo").Value = Descrizione
         M(F, "QuantitaCorpo").Value = Quantita

@@ -38,15 +38,8 @@ Public Class StampeDocumentiTests
             M(F, "DtDoc").Value = M(F, "Data").Value
             M(F, "NDoc").Value = "7"
             M(F, "Quadro").Value = "TD01"
-            For Each R In {("Consulenza", 2D, 100D), ("Manutenzione", 3D, 12.5D)}
-                Chiama(F, "pNuovaRigaCorpo_Click", F, EventArgs.Empty)
-                M(F, "DescrizioneCorpo").Value = R.Item1
-                M(F, "QuantitaCorpo").Value = R.Item2
-                M(F, "PrezzoCorpo").Value = R.Item3
-                M(F, "CodIvaCorpo").Value = "22"
-                M(F, "ContoCorpo").Value = "4000"
-                Chiama(F, "PConfermaRigaCorpo_Click", F, EventArgs.Empty)
-            Next
+            RegistrazioniTests.RigaFattura(F, "Consulenza", 2, 100)
+            RegistrazioniTests.RigaFattura(F, "Manutenzione", 3, 12.5D)
             Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
             M(F, "ImportoScad").Value = 289.75D
             Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
