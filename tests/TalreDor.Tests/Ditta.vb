@@ -117,8 +117,10 @@ Public Class Ditta
 
     ''' <summary>Apre una finestra con la voce del menu di Start (il gestore del suo clic) e la restituisce.</summary>
     Public Shared Function Apre(Voce As String, Finestra As String) As Form
-        ' Ogni lavoro comincia dalla finestra principale senza altre finestre aperte.
-        For Each Figlia As Form In Principale().MdiChildren
+        ' Ogni lavoro comincia dalla finestra principale senza altre finestre aperte (anche le anteprime
+        ' delle stampe fatte salvando un documento).
+        Dim S As Form = Principale()
+        For Each Figlia As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot S).ToArray
             Figlia.Close()
         Next
         Chiama(Principale(), Voce, Nothing, EventArgs.Empty)
