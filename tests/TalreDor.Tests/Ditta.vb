@@ -30,6 +30,7 @@ Public Class Ditta
     Private Shared ReadOnly ChiaveHKLM As String = GetType(Utility.Util).GetField("SubKey", Tutti).GetValue(Nothing)
     Private ReadOnly VecchioHKLM As String = Registry.LocalMachine.OpenSubKey(ChiaveHKLM)?.GetValue("DirTxt")
     Private Fine As Boolean
+    Private Shared MpuRipristinato As Boolean
 
     Public Sub New()
         Dim DirExe As String = Path.GetDirectoryName(Programma.Location)
@@ -38,7 +39,10 @@ Public Class Ditta
         Directory.CreateDirectory(DirDitta)
         File.WriteAllText(Path.Combine(Archivi, "Db.ini"), Server)
         SaveSetting("TalreDor", "Cartelle", "DirTxt", Archivi)
-        If Sql("SELECT DB_ID(N'MPU')") Is DBNull.Value Then
+        ' MPU (i modelli delle stampe) viene da BackupMPU.bak di questa versione, una volta per esecuzione:
+        ' quello lasciato sul sostituto da una versione precedente avrebbe i suoi modelli.
+        If Not MpuRipristinato Then
+            MpuRipristinato = True
             Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "BackupMPU.bak"), Path.Combine(Archivi, "TalreDor"), "MPU", "MPU.mdf", "MPU.ldf"})
         End If
         Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "Backup.bak"), DirDitta, Nome & ".DIT", Nome & ".mdf", Nome & ".ldf"})

@@ -17,20 +17,20 @@ Public Class StampeDocumentiTests
         D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('FV','Fattura vendita',0)", True)
     End Sub
 
-    ' I testi delle pagine dell'anteprima aperta per ultima che stanno dentro il foglio; poi la chiude.
+    ' I testi della prima pagina dell'anteprima aperta per ultima che stanno dentro il foglio; poi la chiude.
     Private Shared Function Foglio() As String()
         Dim A As Form = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last
-        Dim Pagine As IEnumerable = M(A.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")
-        Foglio = Pagine.Cast(Of Object).SelectMany(Function(P) CType(M(P, "Texts"), IEnumerable).Cast(Of Object).
-            Where(Function(T) New RectangleF(0, 0, M(P, "Width"), M(P, "Height")).Contains(M(T, "Bounds"))).Select(Function(T) CStr(M(T, "Text")))).ToArray
+        Dim P As Object = M(A.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
+        Dim Bordi As New RectangleF(0, 0, M(P, "Width"), M(P, "Height"))
+        Foglio = CType(M(P, "Texts"), IEnumerable).Cast(Of Object).Where(Function(T) Bordi.Contains(M(T, "Bounds"))).Select(Function(T) CStr(M(T, "Text"))).ToArray
         A.Close()
     End Function
 
     ' Emissione fatture, C21: la fattura di due righe (2 x 100,00 e 3 x 12,50 al 22 %), salvata, e
-    ' "Stampa di cortesia" (report Fattura): il foglio ha l'importo della riga e, sotto i loro nomi,
+    ' "Stampa di cortesia" (report Fattura): la pagina ha l'importo della riga e, sotto i loro nomi,
     ' l'imponibile, l'IVA e il totale.
     <Fact>
-    Public Sub Fattura_StampaDiCortesia_IlFoglioHaImponibileIvaETotale()
+    Public Sub Fattura_StampaDiCortesia_LaPaginaHaImponibileIvaETotale()
         Using F As New TalreDor.RegFatture
             F.Show()
             Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
