@@ -102,6 +102,15 @@ Public Class Ditta
                                               End Sub
     End Sub
 
+    ''' <summary>La cartella scelta nel FolderBrowserDialog (la sua finestra, di Mono, lo tiene nel campo owner).</summary>
+    Public Sub ScegliCartella(Cartella As String)
+        Risposte(Type.GetType("System.Windows.Forms.CommonDialog+DialogForm, System.Windows.Forms")) =
+            Sub(X)
+                CType(M(X, "owner"), FolderBrowserDialog).SelectedPath = Cartella
+                X.DialogResult = DialogResult.OK
+            End Sub
+    End Sub
+
     ''' <summary>Un membro non pubblico (controllo, campo) di una finestra del programma.</summary>
     Public Shared Function M(O As Object, Nome As String) As Object
         Dim P As PropertyInfo = O.GetType().GetProperty(Nome, Tutti)

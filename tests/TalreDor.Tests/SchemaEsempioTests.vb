@@ -46,11 +46,7 @@ Public Class SchemaEsempioTests
         File.WriteAllText(Ge.CartFattElettrAttiveContabilizzate(DirDitta) & "\IT01_303.xml", "<registrata/>")
         Dim Scelta As String = Path.Combine(D.Archivi, "Scaricati")
         Directory.CreateDirectory(Scelta)
-        D.Risposte(Type.GetType("System.Windows.Forms.CommonDialog+DialogForm, System.Windows.Forms")) =
-            Sub(X)
-                CType(M(X, "owner"), FolderBrowserDialog).SelectedPath = Scelta
-                X.DialogResult = DialogResult.OK
-            End Sub
+        D.ScegliCartella(Scelta)
         Dim F As Form = Apre("ScaricaFilesXmlToolStripMenuItem_Click", "ScaricaFattXml")
         Dim Prima As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = Path.GetDirectoryName(Programma.Location)

@@ -65,12 +65,7 @@ Public Class ScivoloniTests
         Directory.CreateDirectory(Cartella)
         File.WriteAllText(Path.Combine(Attive, Nome), "<p:FatturaElettronica/>")
         D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, NomeFileXml, Cfp, Conto) values (900901, 2026, '2026-12-01', 9, '', 'V1', '" & Nome & "', 'C', '1')", True)
-        ' La cartella scelta nel FolderBrowserDialog (la sua finestra, di Mono, lo tiene in un campo).
-        D.Risposte(GetType(CommonDialog).GetNestedType("DialogForm", BindingFlags.NonPublic)) =
-            Sub(X)
-                X.GetType().GetFields(Tutti).Select(Function(C) C.GetValue(X)).OfType(Of FolderBrowserDialog).First.SelectedPath = Cartella
-                X.DialogResult = DialogResult.OK
-            End Sub
+        D.ScegliCartella(Cartella)
         Dim F As Form = Apre("ScaricaFilesXmlToolStripMenuItem_Click", "ScaricaFattXml")
         D.Usa(F, "Riva", "V1", "DaData", #12/1/2026#, "AaData", #12/31/2026#, "Visualizza_Click", 0)
         Dim G As DataGridView = M(M(F, "GrigliaFatture"), "G1")
