@@ -1,5 +1,8 @@
 using System;
+using System.Collections.Generic;
 using System.IO;
+using System.Linq;
+using System.Windows.Forms;
 using EngineXml;
 using Xunit;
 
@@ -46,6 +49,29 @@ namespace CSharpParts.Tests
                 string ade = x.oHtml(XmlEnums.FormatoStampa.SDI).ToString2();
                 Assert.Contains("Dati relativi alla trasmissione", ade);
                 Assert.Contains("Bianchi Spa", ade);
+            }
+        }
+
+        // Mono's WebBrowser draws nothing: the viewer hands the rendered invoice to the system's
+        // viewer (xdg-open, which the test run logs in $XDG_OPEN_LOG) and closes.
+        [Fact]
+        public void ViewerHandsTheInvoiceToTheSystemViewer()
+        {
+            string log = Environment.GetEnvironmentVariable("XDG_OPEN_LOG");
+            Func<string[]> aperti = () => File.Exists(log) ? File.ReadAllLines(log) : new string[0];
+            int prima = aperti().Length;
+            using (Form mdi = new Form { IsMdiContainer = true })
+            {
+                mdi.Show();
+                Form parent = mdi; XmlEnums.Severity sev = 0; string msg = ""; Exception ex = null; List<string> ecc = null;
+                FrontendXml.FrontEnd.ShowFile(mdi, new Database.Database_INIFILE(), Fattura, "Ditta 1", ref parent, ref sev, ref msg, ref ex, ref ecc, false, true);
+                DateTime fine = DateTime.Now.AddSeconds(10);
+                while (aperti().Length == prima && DateTime.Now < fine) System.Threading.Thread.Sleep(50);
+                Application.DoEvents();
+                string html = aperti().Skip(prima).Single();
+                Assert.EndsWith(".html", html);
+                Assert.Contains("125/A", File.ReadAllText(html));
+                Assert.Empty(mdi.MdiChildren);
             }
         }
     }

@@ -30,7 +30,14 @@ namespace EngineXml
         private void InvoiceViewer_Load(object sender, EventArgs e)
         {
             Text = FileOriginale.Length > 0 ? FileOriginale : FileName;
-            if (FileName.Length > 0)
+            // Where the WebBrowser has no engine to draw with (Unix) the system's viewer shows the
+            // file, and the empty window closes once made (closed inside Load, Mono fails an MDI child).
+            if (FileName.Length > 0 && Environment.OSVersion.Platform == PlatformID.Unix)
+            {
+                Utility.Util.ApriConSistema(FileName);
+                BeginInvoke(new MethodInvoker(Close));
+            }
+            else if (FileName.Length > 0)
             {
                 browser.Navigate(new Uri(FileName));
             }

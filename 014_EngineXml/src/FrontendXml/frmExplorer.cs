@@ -1621,8 +1621,11 @@ namespace FrontendXml
 				grd.EnableHeadersVisualStyles = false;
 				grd.GridColor = Color.White;
 
-            // The empty list only creates the grid columns, so column widths can be applied before
-            // any folder is loaded.
+            // The icon column is made here as an image column (the one generated for an Image
+            // property may be text); the others are made by the binding, which may come later
+            // (Mono binds when the grid is shown), so the widths are applied when it completes.
+            grd.Columns.Add(new DataGridViewImageColumn { Name = "fi_image", DataPropertyName = "fi_image" });
+            grd.DataBindingComplete += new DataGridViewBindingCompleteEventHandler(delegate (object o, DataGridViewBindingCompleteEventArgs e) { ApplicaLarghezzaColonne(); });
             grd.DataSource = getFoldersAndFiles(false).ToDataTable();
             ApplicaLarghezzaColonne();
         }
