@@ -296,7 +296,7 @@ Partial Module FunzioniComuni
             Case "02", "07", "09"
                 CartellaDaConfr = Ge.CartCorrispettiviXml(DbDitta.DirDittaCorrente)
         End Select
-        If CartellaDelFileXmlOriginale.ToUpper <> CartellaDaConfr.ToUpper Then
+        If CartellaDelFileXmlOriginale.Replace("\", "/").ToUpper <> CartellaDaConfr.Replace("\", "/").ToUpper Then
             Dim AppStr As String = ""
             'Consenti di proseguire con i files su una cartella diversa con un msg
             If NomeFileXmlOriginale <> "" Then

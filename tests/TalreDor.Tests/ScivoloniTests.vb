@@ -77,8 +77,9 @@ Public Class ScivoloniTests
     End Sub
 
     ' Registrazioni IVA, registro acquisti 3 > Importazione fattura elettronica con "Scegli file
-    ' xml": nel browser la fattura ricevuta (due righe al 22% da un fornitore) si sceglie, poi la
-    ' registrazione si salva col fornitore nuovo e la sua riga iva.
+    ' xml": nel browser la fattura ricevuta (due righe al 22% da un fornitore) si sceglie nella
+    ' cartella Passive della ditta (senza l'avviso della cartella diversa), poi la registrazione si
+    ' salva col fornitore nuovo e la sua riga iva.
     <Fact>
     Public Sub FatturaRicevuta_SceltaNelBrowser_Registrata()
         Dim Nome As String = "IT02468135799_A0001.xml"
@@ -99,7 +100,7 @@ Public Class ScivoloniTests
         Chiama(M(F, "AnnoX"), "TrovaRecord", False)
         D.Usa(F, "RIvaX", "3")
         Chiama(M(F, "RIvaX"), "TrovaRecord", False)
-        D.Usa(F, "PNuovoDaXml_Click", 0, "PConferma_Click", 0)
+        Assert.DoesNotContain("L'importazione da una cartella diversa", D.Usa(F, "PNuovoDaXml_Click", 0, "PConferma_Click", 0))
         F.Close()
         Assert.Equal(Nome, Scelto)
         Assert.Equal({"F 001 Verdi Forniture Srl 02468135799"}, D.Righe("select Cfp, Cod, RagSoc1, PIva from Anagrafiche where Cfp='F'"))
