@@ -121,4 +121,15 @@ Public Class ServiziTests
             Assert.DoesNotContain("Errore nella richiesta", Testo)
         End Using
     End Sub
+
+    ' Invio/Ricezione, "Fatture da inviare": la fattura col suo file XML già creato (stato 0000) è
+    ' fra quelle da inviare.
+    <Fact>
+    Public Sub FattureDaInviare_ElencaLaFatturaColXmlCreato()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, NProt, Est, NDoc, DtDoc, Cfp, Conto, NomeFileXml, StatoXml) values (900331, 2026, 1, '', '31', '2026-03-10', 'C', '1', 'C21_31.xml', '0000')", True)
+        D.Db.Execute("insert into Fatture (Articolo, TipoDoc) values (900331, 'C21')", True)
+        Dim F As Form = Apre("InvioRicezioneFattureElettronicheToolStripMenuItem_Click", "InvioRicezione")
+        D.Usa(F, "pFattureDaInviare_Click", 0)
+        Assert.Equal({"900331 0000"}, CType(M(F, "GrFatDainviare"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("nreg").Value & " " & R.Cells("StatoXml").Value))
+    End Sub
 End Class

@@ -27,10 +27,13 @@ Public Class StampeDocumentiTests
     End Function
 
     ' Emissione fatture, C21: la fattura di due righe (2 x 100,00 e 3 x 12,50 al 22 %), salvata, e
-    ' "Stampa di cortesia" (report Fattura): la pagina ha l'importo della riga e, sotto i loro nomi,
-    ' l'imponibile, l'IVA e il totale.
+    ' "Stampa di cortesia" (report Fattura): la pagina ha in alto l'intestazione della ditta
+    ' (IntestazioneDocumenti.jpg, 400 x 100, che l'installazione mette nella sua cartella; non il
+    ' riquadro nero d'errore di 250 x 150), l'importo della riga e, sotto i loro nomi, l'imponibile,
+    ' l'IVA e il totale.
     <Fact>
-    Public Sub Fattura_StampaDiCortesia_LaPaginaHaImponibileIvaETotale()
+    Public Sub Fattura_StampaDiCortesia_LaPaginaHaIntestazioneImponibileIvaETotale()
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(Programma.Location), "IntestazioneDocumenti.jpg"), IO.Path.Combine(D.Archivi, D.Nome & ".DIT", "IntestazioneDocumenti.jpg"), True)
         Using F As New TalreDor.RegFatture
             F.Show()
             Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
@@ -47,6 +50,8 @@ Public Class StampeDocumentiTests
             Chiama(F, "P_StampaDocumento_Click", F, EventArgs.Empty)
             F.Close()
         End Using
+        Dim Pagina As Object = M(Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
+        Assert.Equal(New Size(400, 100), CType(M(M(Pagina, "Pictures")(0), "Image"), Image).Size)
         Dim Testi = Foglio()
         Assert.Contains("37,50", Testi)
         Assert.Equal({"Imponibile", "237,50", "IVA", "52,25", "Totale", "289,75"}, Testi.SkipWhile(Function(T) T <> "Imponibile").Take(6))
