@@ -440,7 +440,7 @@ next1:
         rs1.Dispose()
 
 
-        Sel = "Select Fatture_R.*, Fatture.*, Articoli.*,TipiFatture.TipologiaDoc, TipiFatture.Descrizione AS DescrTipoDoc, TipiFatture.DescrPerFat, Anagrafiche.Descrizione1 AS DescrConto"
+        Sel = "Select TipiFatture.TipologiaDoc, Fatture_R.*, Fatture.*, Articoli.*, TipiFatture.Descrizione AS DescrTipoDoc, TipiFatture.DescrPerFat, Anagrafiche.Descrizione1 AS DescrConto"
         Sel += " From Anagrafiche RIGHT OUTER Join "
         Sel = Sel & " Articoli ON Anagrafiche.Cod = Articoli.Conto And Anagrafiche.CFP = Articoli.CFP RIGHT OUTER Join "
         Sel = Sel & " Fatture_R LEFT OUTER Join "

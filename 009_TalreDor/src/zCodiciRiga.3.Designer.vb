@@ -939,17 +939,17 @@ Partial Class zCodiciRiga
         Me.Frame2.Controls.Add(Me.pNuovaRigaDB)
         Me.Frame2.Location = New System.Drawing.Point(6, 6)
         Me.Frame2.Name = "Frame2"
-        Me.Frame2.Size = New System.Drawing.Size(640, 300)
+        Me.Frame2.Size = New System.Drawing.Size(640, 212)
         Me.Frame2.TabIndex = 71
         Me.Frame2.zCaption = "Distinta base"
         'GrigliaRigheDB
         Me.GrigliaRigheDB.Location = New System.Drawing.Point(6, 6)
         Me.GrigliaRigheDB.Name = "GrigliaRigheDB"
-        Me.GrigliaRigheDB.Size = New System.Drawing.Size(625, 220)
+        Me.GrigliaRigheDB.Size = New System.Drawing.Size(625, 170)
         Me.GrigliaRigheDB.TabIndex = 72
         Me.GrigliaRigheDB.zCaption = "componenti"
         'pNuovaRigaDB
-        Me.pNuovaRigaDB.Location = New System.Drawing.Point(6, 230)
+        Me.pNuovaRigaDB.Location = New System.Drawing.Point(6, 180)
         Me.pNuovaRigaDB.Name = "pNuovaRigaDB"
         Me.pNuovaRigaDB.Size = New System.Drawing.Size(120, 25)
         Me.pNuovaRigaDB.TabIndex = 73
@@ -966,7 +966,7 @@ Partial Class zCodiciRiga
         Me.FrameRigaDB.Controls.Add(Me.pChiudiRigaDB)
         Me.FrameRigaDB.Location = New System.Drawing.Point(654, 6)
         Me.FrameRigaDB.Name = "FrameRigaDB"
-        Me.FrameRigaDB.Size = New System.Drawing.Size(320, 300)
+        Me.FrameRigaDB.Size = New System.Drawing.Size(320, 212)
         Me.FrameRigaDB.TabIndex = 74
         Me.FrameRigaDB.Visible = False
         Me.FrameRigaDB.zCaption = "riga distinta base"
@@ -1042,7 +1042,7 @@ Partial Class zCodiciRiga
         Me.pChiudiRigaDB.UseVisualStyleBackColor = True
         'Frame4
         Me.Frame4.Controls.Add(Me.GrigliaImplosioneDB)
-        Me.Frame4.Location = New System.Drawing.Point(6, 310)
+        Me.Frame4.Location = New System.Drawing.Point(6, 222)
         Me.Frame4.Name = "Frame4"
         Me.Frame4.Size = New System.Drawing.Size(640, 190)
         Me.Frame4.TabIndex = 83
@@ -1058,7 +1058,7 @@ Partial Class zCodiciRiga
         Me.Frame6.Controls.Add(Me.pEsplodeDB)
         Me.Frame6.Controls.Add(Me.pSchedaLavorazione)
         Me.Frame6.Controls.Add(Me.TV)
-        Me.Frame6.Location = New System.Drawing.Point(654, 310)
+        Me.Frame6.Location = New System.Drawing.Point(654, 222)
         Me.Frame6.Name = "Frame6"
         Me.Frame6.Size = New System.Drawing.Size(320, 190)
         Me.Frame6.TabIndex = 85
@@ -1103,9 +1103,9 @@ Partial Class zCodiciRiga
         Me.Frame7.Controls.Add(Me.AaData)
         Me.Frame7.Controls.Add(Me.QdaProd)
         Me.Frame7.Controls.Add(Me.pValorizzazione2)
-        Me.Frame7.Location = New System.Drawing.Point(6, 504)
+        Me.Frame7.Location = New System.Drawing.Point(6, 416)
         Me.Frame7.Name = "Frame7"
-        Me.Frame7.Size = New System.Drawing.Size(960, 130)
+        Me.Frame7.Size = New System.Drawing.Size(960, 94)
         Me.Frame7.TabIndex = 90
         Me.Frame7.zCaption = "Valorizzazione"
         'Label13

@@ -100,16 +100,35 @@ Public Class ContabilitaTests
         Assert.Equal({"CM1 Cantiere Milano C C002", "CR1 Cantiere Roma C C001"}, D.Righe("select cod, descrizione, cfp, conto from CdC order by cod"))
     End Sub
 
+    ' Un anno aggiunto senza i contatori del libro, come lo aggiunge Creazione nuova ditta (la cui
+    ' conferma chiude il programma) e, qui, Apertura nuovo anno: Stampa LibroGiornale si apre
+    ' sull'anno senza eccezione (il contatore delle righe è un numero) e parte da pagina e riga 1.
+    <Fact>
+    Public Sub LibroGiornale_AnnoNuovo_SiApreDallaRigaUno()
+        Dim F As Form = Apre("AperturaNuovoAnnoEdImpostazioniEsercizioContabileToolStripMenuItem_Click", "AnnoEdEercizi")
+        Try
+            Assert.Equal("anno 2027 APERTO", D.Usa(F, "ConfermaNuovoAnno_Click", 0))
+            F = Apre("ToolStripMenuItem21_Click", "StArticoli")
+            Assert.Equal("2027 1 1", M(F, "AnnoX").Value & " " & M(F, "NPrimaPag").Value & " " & M(F, "NPrimaRiga").Value)
+            F.Close()
+        Finally
+            D.Db.Execute("delete from anni where anno=2027", True)
+            D.Db.Execute("delete from EserciziContabili where dal='2027-01-01'", True)
+            D.Db.Execute("update anni set predef=-1 where 1=1", True)
+            D.Db.Execute("update EserciziContabili set predef=-1 where 1=1", True)
+        End Try
+    End Sub
+
     ' Tracciatura ordini > ddt > fatture: l'albero di un ordine di due righe, la prima evasa dal
-    ' ddt 5 e fatturata con la fattura 9.
+    ' ddt 5 e fatturata con la fattura 9, con le righe come le scrive il programma (TipologiaDoc vuota).
     <Fact>
     Public Sub TracciaturaOrdini_AlberoDellOrdine_ChiedeIlTipoDocumento()
         D.Db.Execute("insert into Articoli (Articolo, TipoDoc, Anno, NProt, Est, NDoc, Dt, DtDoc, Cfp, Conto) values (700001,'C40',2026,3,'','3','2026-02-01','2026-02-01','C','C001'), " &
                      "(700002,'C31',2026,5,'','5','2026-02-10','2026-02-10','C','C001'), (700003,'C21',2026,9,'','9','2026-02-28','2026-02-28','C','C001')", True)
         D.Db.Execute("insert into Fatture (Articolo, TipoDoc, NProt, Est, RifCli) values (700001, 'C40', 3, '', ''), (700002, 'C31', 5, '', ''), (700003, 'C21', 9, '', '')", True)
         D.Db.Execute("insert into Fatture_R (Articolo, TipoDoc, TipologiaDoc, Posi, Nl, CodiceRiga, Descrizione, Um, Quantita, ArtOrdFat, NlOrdFat, SaldoOrd, ArtDdtFat, NlDdtFat, SaldoDdt) values " &
-                     "(700001,'C40','c-ORD',1,701,'P1','Vite','NR',10,0,0,0,0,0,0), (700001,'C40','c-ORD',2,702,'P2','Colla','KG',5,0,0,0,0,0,0), " &
-                     "(700002,'C31','c-DDT',1,711,'P1','Vite','NR',10,700001,701,-1,0,0,0), (700003,'C21','c-FF',1,721,'P1','Vite','NR',10,0,0,0,700002,711,-1)", True)
+                     "(700001,'C40','',1,701,'P1','Vite','NR',10,0,0,0,0,0,0), (700001,'C40','',2,702,'P2','Colla','KG',5,0,0,0,0,0,0), " &
+                     "(700002,'C31','',1,711,'P1','Vite','NR',10,700001,701,-1,0,0,0), (700003,'C21','',1,721,'P1','Vite','NR',10,0,0,0,700002,711,-1)", True)
         Registrazioni()
         Dim F As Form = Apre("TracciaturaOrdiniDdtFattureToolStripMenuItem_Click", "DocumentiScaricati")
         CType(M(F, "OptSingolo"), RadioButton).Checked = True
