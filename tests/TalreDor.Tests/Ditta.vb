@@ -40,20 +40,12 @@ Public Class Ditta
         File.WriteAllText(Path.Combine(Archivi, "Db.ini"), Server)
         SaveSetting("TalreDor", "Cartelle", "DirTxt", Archivi)
         ' MPU (i modelli delle stampe) viene da BackupMPU.bak di questa versione, una volta per esecuzione:
-        ' quello lasciato sul sostituto da una versione precedente avrebbe i suoi modelli. Va al posto dei
-        ' file di quello trovato, perché ./start non li cerchi poi invano (e mostri l'installazione).
+        ' quello lasciato sul sostituto da una versione precedente avrebbe i suoi modelli. Va nella cartella
+        ' di quello trovato, perché ./start non ne cerchi poi invano i file (e mostri l'installazione).
         If Not MpuRipristinato Then
             MpuRipristinato = True
-            Dim FileMpu As String() = {Path.Combine(Archivi, "TalreDor", "MPU.mdf"), Path.Combine(Archivi, "TalreDor", "MPU.ldf")}
-            Using Cn As New SqlClient.SqlConnection(Server)
-                Cn.Open()
-                Using R = New SqlClient.SqlCommand("SELECT physical_name FROM sys.master_files WHERE database_id = DB_ID('MPU') ORDER BY file_id", Cn).ExecuteReader()
-                    For I = 0 To 1
-                        If R.Read() Then FileMpu(I) = R.GetString(0)
-                    Next
-                End Using
-            End Using
-            Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "BackupMPU.bak"), Path.GetDirectoryName(FileMpu(0)), "MPU", Path.GetFileName(FileMpu(0)), Path.GetFileName(FileMpu(1))})
+            Dim Mdf As Object = Sql("SELECT physical_name FROM sys.master_files WHERE database_id = DB_ID('MPU') AND file_id = 1")
+            Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "BackupMPU.bak"), If(TypeOf Mdf Is String, Path.GetDirectoryName(Mdf), Path.Combine(Archivi, "TalreDor")), "MPU", "MPU.mdf", "MPU.ldf"})
         End If
         Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "Backup.bak"), DirDitta, Nome & ".DIT", Nome & ".mdf", Nome & ".ldf"})
 

@@ -20,10 +20,15 @@ Public Class StampeDocumentiTests
     ' I testi della prima pagina dell'anteprima aperta per ultima che stanno dentro il foglio; poi la chiude.
     Private Shared Function Foglio() As String()
         Dim A As Form = Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last
-        Dim P As Object = M(A.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
+        Dim P As Object = Pagina()
         Dim Bordi As New RectangleF(0, 0, M(P, "Width"), M(P, "Height"))
         Foglio = CType(M(P, "Texts"), IEnumerable).Cast(Of Object).Where(Function(T) Bordi.Contains(M(T, "Bounds"))).Select(Function(T) CStr(M(T, "Text"))).ToArray
         A.Close()
+    End Function
+
+    ''' <summary>La prima pagina dell'anteprima aperta per ultima.</summary>
+    Private Shared Function Pagina() As Object
+        Return M(Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
     End Function
 
     ' Emissione fatture, C21: la fattura di due righe (2 x 100,00 e 3 x 12,50 al 22 %), salvata, e
@@ -50,8 +55,7 @@ Public Class StampeDocumentiTests
             Chiama(F, "P_StampaDocumento_Click", F, EventArgs.Empty)
             F.Close()
         End Using
-        Dim Pagina As Object = M(Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last.Controls.OfType(Of FastReport.Preview.PreviewControl).Single.Report, "PreparedPages")(0)
-        Assert.Equal(New Size(400, 100), CType(M(M(Pagina, "Pictures")(0), "Image"), Image).Size)
+        Assert.Equal(New Size(400, 100), CType(M(M(Pagina(), "Pictures")(0), "Image"), Image).Size)
         Dim Testi = Foglio()
         Assert.Contains("37,50", Testi)
         Assert.Equal({"Imponibile", "237,50", "IVA", "52,25", "Totale", "289,75"}, Testi.SkipWhile(Function(T) T <> "Imponibile").Take(6))
