@@ -1054,8 +1054,9 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                 If _SpessoreBordo > 0 Then g.DrawPath(myPen, roundedRect)
             End If
             Me.ResumeLayout()
-            ' Every repaint puts focus in the filter box.
-            Tfiltra.Focus()
+            ' Every repaint puts focus in the filter box; under Mono, which repaints while one types,
+            ' not when a field outside the grid has it.
+            If Type.GetType("Mono.Runtime") Is Nothing OrElse Me.ContainsFocus OrElse Not Me.TopLevelControl.ContainsFocus Then Tfiltra.Focus()
 
         Catch ex As Exception
 

@@ -52,6 +52,22 @@ namespace CSharpParts.Tests
             }
         }
 
+        // The browser lists a received invoice named as the exchange names it (….XML) as Windows does.
+        [Fact]
+        public void BrowserListsInvoicesWhateverTheCaseOfTheirExtension()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.Copy(Fattura, Path.Combine(dir, "IT01234567890_00001.XML"));
+            using (var explorer = new FrontendXml.frmExplorer())
+            {
+                explorer.Start(dir, XmlUtils.XmlFilter);
+                var grd = (DataGridView)explorer.Controls.Find("grd", true).Single();
+                Assert.Contains("IT01234567890_00001.XML", ((System.Data.DataTable)grd.DataSource).Rows.Cast<System.Data.DataRow>().Select(r => r["fi_nome"]));
+            }
+            Directory.Delete(dir, true);
+        }
+
         // Mono's WebBrowser draws nothing: the viewer hands the rendered invoice to the system's
         // viewer (xdg-open, which the test run logs in $XDG_OPEN_LOG) and closes.
         [Fact]

@@ -6,6 +6,7 @@ using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
 using System.Text;
+using System.Text.RegularExpressions;
 using System.Threading;
 using System.Windows.Forms;
 using Utility;
@@ -1736,7 +1737,9 @@ namespace FrontendXml
             string[] filters = FilesFilter.Split(new char[] { ';' });
             foreach (var filter in filters)
             {
-                FileInfo[] files = dir.GetFiles(filter, SearchOption.TopDirectoryOnly);
+                // Matched without regard to case, as Windows does ("*.*" being every file).
+                string re = "^" + Regex.Escape(filter == "*.*" ? "*" : filter).Replace(@"\*", ".*").Replace(@"\?", ".") + "$";
+                FileInfo[] files = dir.GetFiles("*", SearchOption.TopDirectoryOnly).Where(f => Regex.IsMatch(f.Name, re, RegexOptions.IgnoreCase)).ToArray();
                 foreach (FileInfo file in files)
                 {
                     FolderItem item = new FolderItem()
