@@ -304,7 +304,7 @@ Partial Public Class FrmAnteprima
         FastReport.Utils.Config.EmailSettings.UseMAPI = True
         ' MAPI is set both globally and on this export's account.
         mailExp.Account.UseMAPI = True
-        Pc1.Report.Export(mailExp.Export, "C:\tmp\xxx.pdf")
+        Pc1.Report.Export(mailExp.Export, Path.Combine(Path.GetTempPath(), "xxx.pdf"))
         ' Invia l'e-mail utilizzando MAPI
         mailExp.SendEmail(Pc1.Report)
         ' Disabilita la filigrana dopo l'invio
@@ -364,7 +364,9 @@ Partial Public Class FrmAnteprima
                 Next
             End If
             mm.Subject = EmailOggetto
-            mm.Body = EmailMessaggio
+            ' A print with no text leaves EmailMessaggio Nothing, which Mono's MailMessage keeps (and its
+            ' SmtpClient then fails on) where .NET reads it as empty.
+            mm.Body = EmailMessaggio & ""
             ' Allego il file al messaggio
             mm.Attachments.Add(New System.Net.Mail.Attachment(System.IO.Path.GetTempPath() + "\" + tmpFolder))
             ' With X-Unsent set to 1, the desktop mail client opens the .eml as an editable draft
@@ -399,7 +401,8 @@ Partial Public Class FrmAnteprima
             If Not Directory.Exists(tempFolder) Then
                 Directory.CreateDirectory(tempFolder)
             End If
-            client.UseDefaultCredentials = True
+            ' Mono's SmtpClient refuses default credentials, which a pickup folder does not use.
+            If Type.GetType("Mono.Runtime") Is Nothing Then client.UseDefaultCredentials = True
             client.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
             client.PickupDirectoryLocation = tempFolder
             ' Send the MailMessage file to disk

@@ -166,7 +166,7 @@ namespace FastReport.Utils
     public static class Config
     {
         public static Design.DesignerSettings DesignerSettings { get; } = new Design.DesignerSettings();
-        public static EmailSettings EmailSettings { get; } = new EmailSettings();
+        public static EmailSettings EmailSettings { get; } = EmailSettings.Load();
     }
 
     // Report units in one millimetre, centimetre, inch and pixel.

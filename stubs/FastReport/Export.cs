@@ -8,6 +8,7 @@ using System.IO;
 using System.Linq;
 using System.Net.Mail;
 using System.Windows.Forms;
+using System.Xml.Linq;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 
@@ -168,6 +169,28 @@ namespace FastReport.Export.Email
         public bool UseMAPI { get; set; }
 
         internal EmailSettings Copy() { return (EmailSettings)MemberwiseClone(); }
+
+        // The account is kept between runs in the user's FastReport.config (Config.EmailSettings reads it).
+        private static readonly string File_ = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "FastReport", "FastReport.config");
+
+        internal static EmailSettings Load()
+        {
+            var s = new EmailSettings();
+            var e = File.Exists(File_) ? XElement.Load(File_).Element("Email") : null;
+            if (e == null) return s;
+            s.Address = (string)e.Attribute("Address") ?? ""; s.Name = (string)e.Attribute("Name") ?? "";
+            s.Host = (string)e.Attribute("Host") ?? ""; s.Port = (int?)e.Attribute("Port") ?? 25;
+            s.UserName = (string)e.Attribute("UserName") ?? ""; s.Password = (string)e.Attribute("Password") ?? "";
+            s.EnableSSL = (bool?)e.Attribute("EnableSSL") ?? false;
+            return s;
+        }
+
+        internal void Save()
+        {
+            Directory.CreateDirectory(Path.GetDirectoryName(File_));
+            new XElement("Config", new XElement("Email", new XAttribute("Address", Address), new XAttribute("Name", Name), new XAttribute("Host", Host),
+                new XAttribute("Port", Port), new XAttribute("UserName", UserName), new XAttribute("Password", Password), new XAttribute("EnableSSL", EnableSSL))).Save(File_);
+        }
     }
 
     public class EmailExport
@@ -178,20 +201,31 @@ namespace FastReport.Export.Email
         public string Subject { get; set; } = "";
         public string MessageBody { get; set; } = "";
 
-        // Lets the user change address, subject and text; Annulla leaves the address empty.
+        // Lets the user change address, subject and text, and on the Account page the mail account, which
+        // is kept in the settings (Utils.Config.EmailSettings); Annulla leaves the address empty.
         public DialogResult ShowDialog()
         {
-            using (var f = new Form { Text = "Email", Width = 480, Height = 320, FormBorderStyle = FormBorderStyle.FixedDialog })
+            using (var f = new Form { Text = "Email", Width = 480, Height = 350, FormBorderStyle = FormBorderStyle.FixedDialog })
             {
-                var to = new TextBox { Left = 90, Top = 10, Width = 360, Text = Address };
-                var subj = new TextBox { Left = 90, Top = 40, Width = 360, Text = Subject };
-                var body = new TextBox { Left = 90, Top = 70, Width = 360, Height = 160, Multiline = true, Text = MessageBody };
-                var ok = new Button { Text = "Invia", Left = 290, Top = 245, DialogResult = DialogResult.OK };
-                var cancel = new Button { Text = "Annulla", Left = 375, Top = 245, DialogResult = DialogResult.Cancel };
-                f.Controls.AddRange(new Control[] {
-                    new Label { Text = "A", Left = 10, Top = 13, Width = 75 }, to,
-                    new Label { Text = "Oggetto", Left = 10, Top = 43, Width = 75 }, subj,
-                    new Label { Text = "Messaggio", Left = 10, Top = 73, Width = 75 }, body, ok, cancel });
+                var tabs = new TabControl { Left = 5, Top = 5, Width = 460, Height = 265 };
+                var mail = new TabPage("Email");
+                var acc = new TabPage("Account");
+                tabs.TabPages.AddRange(new[] { mail, acc });
+                var to = new TextBox { Left = 90, Top = 10, Width = 350, Text = Address };
+                var subj = new TextBox { Left = 90, Top = 40, Width = 350, Text = Subject };
+                var body = new TextBox { Left = 90, Top = 70, Width = 350, Height = 150, Multiline = true, Text = MessageBody };
+                mail.Controls.AddRange(new Control[] {
+                    new Label { Text = "A", Left = 5, Top = 13, Width = 80 }, to,
+                    new Label { Text = "Oggetto", Left = 5, Top = 43, Width = 80 }, subj,
+                    new Label { Text = "Messaggio", Left = 5, Top = 73, Width = 80 }, body });
+                var campi = new[] { Account.Address, Account.Name, Account.Host, Account.Port.ToString(), Account.UserName, Account.Password }.Select((v, i) => new TextBox { Left = 130, Top = 10 + i * 30, Width = 310, Text = v }).ToArray();
+                campi[5].UseSystemPasswordChar = true;
+                var ssl = new CheckBox { Text = "Usa SSL", Left = 130, Top = 190, Width = 200, Checked = Account.EnableSSL };
+                var nomi = new[] { "Indirizzo mittente", "Nome mittente", "Server (SMTP)", "Porta", "Utente", "Password" };
+                acc.Controls.AddRange(nomi.Select((n, i) => (Control)new Label { Text = n, Left = 5, Top = 13 + i * 30, Width = 120 }).Concat(campi).Concat(new[] { ssl }).ToArray());
+                var ok = new Button { Text = "Invia", Left = 290, Top = 280, DialogResult = DialogResult.OK };
+                var cancel = new Button { Text = "Annulla", Left = 375, Top = 280, DialogResult = DialogResult.Cancel };
+                f.Controls.AddRange(new Control[] { tabs, ok, cancel });
                 f.AcceptButton = ok;
                 f.CancelButton = cancel;
                 var r = f.ShowDialog();
@@ -200,6 +234,13 @@ namespace FastReport.Export.Email
                     Address = to.Text;
                     Subject = subj.Text;
                     MessageBody = body.Text;
+                    int port;
+                    var c = Utils.Config.EmailSettings;
+                    c.Address = Account.Address = campi[0].Text; c.Name = Account.Name = campi[1].Text;
+                    c.Host = Account.Host = campi[2].Text.Trim(); c.Port = Account.Port = int.TryParse(campi[3].Text, out port) ? port : 25;
+                    c.UserName = Account.UserName = campi[4].Text; c.Password = Account.Password = campi[5].Text;
+                    c.EnableSSL = Account.EnableSSL = ssl.Checked;
+                    c.Save();
                 }
                 else Address = "";
                 return r;
@@ -210,6 +251,8 @@ namespace FastReport.Export.Email
         // with UseMAPI as a message opened in the desktop mail program.
         public void SendEmail(Report report)
         {
+            // The addresses that MAPI's mail program would ask for when none are given.
+            if (Account.UseMAPI && Address == "" && ShowDialog() != DialogResult.OK) return;
             string file = Path.Combine(Path.GetTempPath(), "Report" + (Export is Pdf.PDFExport ? ".pdf" : ".dat"));
             report.Export(Export, file);
             var mm = new MailMessage();
@@ -226,7 +269,7 @@ namespace FastReport.Export.Email
                 Directory.CreateDirectory(dir);
                 using (var c = new SmtpClient { DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory, PickupDirectoryLocation = dir })
                     c.Send(mm);
-                mm.Dispose();
+                Chiudi(mm);
                 string eml = Path.Combine(dir, "messaggio.eml");
                 File.Move(Directory.GetFiles(dir)[0], eml);
                 ExportBase.Apri(eml);
@@ -238,6 +281,13 @@ namespace FastReport.Export.Email
                 if (Account.UserName != "") c.Credentials = new System.Net.NetworkCredential(Account.UserName, Account.Password);
                 c.Send(mm);
             }
+            Chiudi(mm);
+        }
+
+        // Mono's MailMessage.Dispose leaves its attachments' files open (the next export to them fails).
+        private static void Chiudi(MailMessage mm)
+        {
+            foreach (var a in mm.Attachments) a.Dispose();
             mm.Dispose();
         }
     }

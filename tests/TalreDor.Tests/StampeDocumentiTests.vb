@@ -71,4 +71,74 @@ Public Class StampeDocumentiTests
         F.Close()
         Assert.Contains("TotSaldo", Foglio())
     End Sub
+
+    ' Le voci Email dell'anteprima (issue 36), sull'anteprima della situazione contabile clienti.
+    Private Function AnteprimaAperta() As MpuRe2.FrmAnteprima
+        Dim F As Form = Apre("ToolStripMenuItem5_Click", "StContabileCliFor")
+        D.Usa(F, "ConfermaStampa_Click", 0)
+        F.Close()
+        Return Application.OpenForms.OfType(Of MpuRe2.FrmAnteprima).Last
+    End Function
+
+    ' La finestra Email di FastReport: Invia, con gli indirizzi e le prime caselle del conto (dopo A,
+    ' Oggetto e Messaggio).
+    Private Sub RispondeEmail(ParamArray Caselle() As String)
+        D.Risposte(GetType(Form)) = Sub(F)
+                                        F.DialogResult = DialogResult.OK
+                                        Dim Tutte = Testi(F).ToArray
+                                        Tutte(0).Text = Caselle(0)
+                                        For I = 1 To Caselle.Length - 1
+                                            Tutte(I + 2).Text = Caselle(I)
+                                        Next
+                                    End Sub
+    End Sub
+
+    Private Shared Function Testi(C As Control) As IEnumerable(Of TextBox)
+        Return C.Controls.Cast(Of Control).SelectMany(Function(x) If(TypeOf x Is TextBox, {CType(x, TextBox)}, Testi(x)))
+    End Function
+
+    Private Shared Sub ConDestinatariEPdf(Messaggio As String, Pdf As String)
+        Assert.Contains("uno@esempio.it", Messaggio)
+        Assert.Contains("due@esempio.it", Messaggio)
+        Assert.Contains("name=" & Pdf, Messaggio)
+    End Sub
+
+    ' "Apri nel programma di posta...": sotto Mono il messaggio si scrive nella cartella di prelievo
+    ' senza le credenziali predefinite, col PDF, e va al programma di posta.
+    <Fact>
+    Public Sub EmailDesktop_IlMessaggioColPdfVaAlProgrammaDiPosta()
+        Dim A As MpuRe2.FrmAnteprima = AnteprimaAperta()
+        A.EmailDestinatario = "uno@esempio.it;due@esempio.it"
+        Chiama(A, "EmailDesktop_Click", Nothing, EventArgs.Empty)
+        ConDestinatariEPdf(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetTempPath(), "test.eml")), "Allegato.pdf")
+    End Sub
+
+    ' "Invia con MAPI...": il PDF si esporta fra i file temporanei e il messaggio, con gli indirizzi
+    ' scritti, va al programma di posta (xdg-open, che in tests/run lo annota).
+    <Fact>
+    Public Sub EmailMapi_IlMessaggioColPdfVaAlProgrammaDiPosta()
+        Dim Log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        Dim Aperti = Function() If(IO.File.Exists(Log), IO.File.ReadAllLines(Log), {})
+        Dim Prima As Integer = Aperti().Length
+        RispondeEmail("uno@esempio.it;due@esempio.it")
+        Chiama(AnteprimaAperta(), "EmailMapi_Click", Nothing, EventArgs.Empty)
+        Dim Fine = Now.AddSeconds(10)
+        Do Until Aperti().Length > Prima OrElse Now > Fine
+            Threading.Thread.Sleep(50)
+        Loop
+        ConDestinatariEPdf(IO.File.ReadAllText(Aperti().Last), "Report.pdf")
+    End Sub
+
+    ' "Invia con il server di posta..." (non MAPI, che "Invia con MAPI..." lascia impostato): il conto
+    ' scritto nella finestra Email (server e porta del sostituto del server di posta) manda il
+    ' messaggio, che vi arriva col PDF.
+    <Fact>
+    Public Sub Email_ServerDiPosta_IlMessaggioArrivaColPdf()
+        Dim Arrivi As String = IO.Path.Combine(If(Environment.GetEnvironmentVariable("SMTP_HOME"), If(Environment.GetEnvironmentVariable("SERVIZISOAP_HOME"), "/tmp/servizisoap-standin") & "-smtp"), "Maildir", "new")
+        Dim Prima As String() = If(IO.Directory.Exists(Arrivi), IO.Directory.GetFiles(Arrivi), {})
+        FastReport.Utils.Config.EmailSettings.UseMAPI = False
+        RispondeEmail("uno@esempio.it;due@esempio.it", "ditta@esempio.it", "Ditta", "127.0.0.1", "8025")
+        Chiama(AnteprimaAperta(), "Email_Click", Nothing, EventArgs.Empty)
+        ConDestinatariEPdf(IO.File.ReadAllText(IO.Directory.GetFiles(Arrivi).Except(Prima).Single), "Report.pdf")
+    End Sub
 End Class
