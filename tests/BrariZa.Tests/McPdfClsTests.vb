@@ -64,4 +64,17 @@ Public Class McPdfClsTests
         Assert.False(Doc.EsisteNomePdf)
     End Sub
 
+    ' Un .docx (i suoi paragrafi in word/document.xml) diventa un PDF con il suo testo.
+    <Fact>
+    Public Sub ConvertWordToPdf_IlPdfHaIParagrafiDelDocumento()
+        Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Using Z = IO.Compression.ZipFile.Open(Path.Combine(Dir, "lettera.docx"), IO.Compression.ZipArchiveMode.Create), W As New StreamWriter(Z.CreateEntry("word/document.xml").Open())
+            W.Write("<w:document xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main""><w:body><w:p><w:r><w:t>Gentile cliente,</w:t></w:r></w:p><w:p><w:r><w:t>la fattura è </w:t></w:r><w:r><w:t>pagata.</w:t></w:r></w:p></w:body></w:document>")
+        End Using
+        Assert.True(New McConversion().ConvertWordToPdf(Path.Combine(Dir, "lettera.docx"), Path.Combine(Dir, "lettera.pdf")))
+        Dim Testo = Text.Encoding.GetEncoding(1252).GetString(New iTextSharp.text.pdf.PdfReader(Path.Combine(Dir, "lettera.pdf")).GetPageContent(1))
+        Assert.Contains("(Gentile cliente,)", Testo)
+        Assert.Contains("(la fattura è pagata.)", Testo)
+    End Sub
+
 End Class

@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Xml.Linq
+Imports Xunit
+Imports TalreDor.Tests.Ditta
+
+' I fogli Excel letti dal programma con CreateObject("Excel.Application") (il sostituto di Excel accanto a
+' TalreDor.exe): l'importazione anagrafiche da .xlsx e i movimenti bancari R000XLS della riconciliazione.
+Public Class ImportazioniExcelTests
+    Implements IClassFixture(Of Ditta)
+    Private ReadOnly D As Ditta
+
+    Sub New(D As Ditta)
+        Me.D = D
+    End Sub
+
+    ' Un .xlsx di un foglio con le righe date (testi in linea, numeri come numeri).
+    Private Function Xlsx(Nome As String, ParamArray Righe()() As Object) As String
+        Dim S As XNamespace = "http://schemas.openxmlformats.org/spreadsheetml/2006/main", P As XNamespace = "http://schemas.openxmlformats.org/package/2006/relationships"
+        Dim R As XNamespace = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
+        Dim Rel = Function(Tipo As String, Dove As String) New XElement(P + "Relationships", New XElement(P + "Relationship", New XAttribute("Id", "r1"), New XAttribute("Type", R.NamespaceName & "/" & Tipo), New XAttribute("Target", Dove)))
+        Dim Cella = Function(V As Object) If(TypeOf V Is String, New XElement(S + "c", New XAttribute("t", "inlineStr"), New XElement(S + "is", New XElement(S + "t", V))),
+                                             New XElement(S + "c", New XElement(S + "v", CDbl(V).ToString(Globalization.CultureInfo.InvariantCulture))))
+        Dim Parti As New Dictionary(Of String, XElement) From {
+            {"_rels/.rels", Rel("officeDocument", "xl/workbook.xml")}, {"xl/_rels/workbook.xml.rels", Rel("worksheet", "worksheets/sheet1.xml")},
+            {"xl/workbook.xml", New XElement(S + "workbook", New XElement(S + "sheets", New XElement(S + "sheet", New XAttribute("name", "Foglio1"), New XAttribute("sheetId", 1), New XAttribute(R + "id", "r1"))))},
+            {"xl/worksheets/sheet1.xml", New XElement(S + "worksheet", New XElement(S + "sheetData", Righe.Select(Function(Riga) New XElement(S + "row", Riga.Select(Cella)))))}}
+        Xlsx = Path.Combine(D.Archivi, Nome)
+        Using Z As New ZipArchive(File.Create(Xlsx), ZipArchiveMode.Create)
+            For Each Parte In Parti
+                Using W = Z.CreateEntry(Parte.Key).Open()
+                    Parte.Value.Save(W)
+                End Using
+            Next
+        End Using
+    End Function
+
+    ' Xls Cli/For/Prodotti, clienti (C all'InputBox): i due clienti del foglio salvati.
+    <Fact>
+    Public Sub XlsClienti_SalvaIClientiDelFoglio()
+        Dim F As Form = Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv")
+        M(F, "FileCsv").Value = Xlsx("clienti.xlsx", {"Cod", "RagSoc1", "Cap"}, {"9001", "Rossi Mario", 20100}, {"9002", "Bianchi Anna", 10121})
+        D.Risposte(GetType(Form)) = Sub(X)
+                                        X.Controls.OfType(Of TextBox).First.Text = "C"
+                                        CType(X.AcceptButton, Button).PerformClick()
+                                    End Sub
+        Chiama(F, "ImportAnagraficheXls178547_Click", F, EventArgs.Empty)
+        D.Risposte.TryRemove(GetType(Form), Nothing)
+        F.Close()
+        Assert.StartsWith("Importazione eseguita", D.Messaggi.Last)
+        Assert.Equal({"Rossi Mario 20100", "Bianchi Anna 10121"}, D.Righe("select ragsoc1, cap from Anagrafiche where cfp='C' and ragsoc1 in ('Rossi Mario','Bianchi Anna') order by cod"))
+    End Sub
+
+    ' Riconciliazione bancaria, una banca col tipo R000XLS: i due movimenti del foglio importati, e il saldo
+    ' della sua ultima riga.
+    <Fact>
+    Public Sub RiconR000Xls_ImportaIMovimentiDelFoglio()
+        D.Db.Execute("insert into Banche (Cod, Descrizione, Conto, Iban, TipoImportRicon) values ('BX', 'Banca Excel', '01.010', 'IT60X0542811101000000123456', 'R000XLS')", True)
+        Dim F As Form = Apre("RiconciliazioneBancariaToolStripMenuItem_Click", "FrmRiconNew")
+        M(F, "Banca").Value = "BX"
+        Chiama(M(F, "Banca"), "TrovaRecord", False)
+        M(F, "NomeFileDaBanca").Text = Xlsx("banca.xlsx", {"Data", "Descrizione", "Importo", "Saldo"}, {"02/03/2026", "Bonifico da Rossi", 150.25, 1150.25}, {"05/03/2026", "Pagamento Enel", -80.5, 1069.75})
+        D.Messaggi.Clear()
+        Chiama(F, "ImportaDaFileXls")
+        F.Close()
+        Assert.Contains("Movimenti importati: 2", D.Messaggi.Last)
+        Assert.Equal({"02/03/2026 00:00:00 Bonifico da Rossi 150,25", "05/03/2026 00:00:00 Pagamento Enel -80,50", "05/03/2026 00:00:00 Saldo c/c al 05/03/26 1069,75"},
+                     D.Righe("select dtreg, descrmov, importo from Ricon where conto='01.010' order by id"))
+    End Sub
+End Class
