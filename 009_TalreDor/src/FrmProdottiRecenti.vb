@@ -124,9 +124,10 @@ Public Class FrmProdottiRecenti
                     Dim ArtDaFatture As New MdbSQL.Recordset
                     ArtDaFatture.Open(db, "Select * From Articoli Where " & Ge.Cw("Articolo", "=", Ct.Field("Articolo").Value), False, "", Nothing, False, False, Nothing, 30)
                     FrmRegFatture.AnnoX.Value = Ct.Field("Anno").Value
-                    ' The protocol number is joined with its suffix as text. For example, Nprot
-                    ' 125 and Est "A" give "125A".
-                    FrmRegFatture.NprotEst.Value = (ArtDaFatture.Field("Nprot").Value).ToString + ArtDaFatture.Field("Est").Value
+                    ' The protocol number is written as it is typed, with "/" before a suffix (125 and
+                    ' Est "A" give "125/A"), and the document is then selected as typing it does.
+                    FrmRegFatture.NprotEst.Value = (ArtDaFatture.Field("Nprot").Value).ToString + If(ArtDaFatture.Field("Est").Value <> "", "/" + ArtDaFatture.Field("Est").Value, "")
+                    FrmRegFatture.NprotEst_zKeyUp1(Nothing, EventArgs.Empty)
                     ArtDaFatture.Dispose()
             End Select
         End If

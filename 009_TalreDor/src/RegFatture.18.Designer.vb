@@ -17,7 +17,7 @@ Partial Class RegFatture
         'PanelFatturaPA
         Me.PanelFatturaPA.Controls.Add(Me.AproFatturaPA)
         Me.PanelFatturaPA.Controls.Add(Me.pEsportaPA)
-        Me.PanelFatturaPA.Location = New System.Drawing.Point(479, 146)
+        Me.PanelFatturaPA.Location = New System.Drawing.Point(479, 40)
         Me.PanelFatturaPA.Name = "PanelFatturaPA"
         Me.PanelFatturaPA.Size = New System.Drawing.Size(248, 34)
         Me.PanelFatturaPA.TabIndex = 0

@@ -248,7 +248,7 @@ Partial Public Class RegFatture
 #End Region
 
 #Region "eventi ritornati da altre classi"
-    Private Sub NprotEst_zKeyUp1(sender As Object, e As EventArgs) Handles NprotEst.zKeyUp
+    Friend Sub NprotEst_zKeyUp1(sender As Object, e As EventArgs) Handles NprotEst.zKeyUp
         ' A protocol search needs a document type. Without one the user is prompted and nothing is
         ' cleared.
         If TipoDocX.Value = "" Then

@@ -41,7 +41,7 @@ Public Class RegistrazioniTests
             Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
             Chiama(F, "PConferma_Click", F, EventArgs.Empty)
 
-            Dim Articolo As Long = D.Db.RicTabN("Articoli", "Articolo", "Riva", "V1")
+            Dim Articolo As Long = D.Db.RicTabN("Articoli", "Articolo", "Riva", "V1", "NDoc", "1")
             Dim Xml As String = Path.Combine(D.Archivi, D.Nome & ".DIT", "FattureElettroniche", "Attive", D.Db.RicTabN("Articoli", "NomeFileXml", "Articolo", Articolo))
             Assert.True(File.Exists(Xml), Xml)
             Assert.Contains("<Descrizione>Manutenzione</Descrizione>", File.ReadAllText(Xml))
@@ -77,6 +77,62 @@ Public Class RegistrazioniTests
             D.Db.Execute("exec sp_rename 'Fatture.BancaX', 'Banca', 'COLUMN'", True)
         End Try
         Assert.Contains(D.Messaggi, Function(T) T.StartsWith("Recordset.Open"))
+    End Sub
+
+    ' Fatture, una fattura di due righe aperta: "esporta PA" sta tutto dentro il riquadro "apri
+    ' registrazione" (alto 160) e scrive, nella cartella del programma FatturaPA, il file CSV coi
+    ' record della fattura: trasmissione (10), documento col totale 305.00, righe, riepilogo IVA (70).
+    <Fact>
+    Public Sub Fattura_EsportaPA_IlCsvHaIRecordDellaFattura()
+        SaveSetting("FatturaPA", "Impostazioni", "CartellaXML", D.Archivi)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            Fattura(F, "12", 305, "Progetto", 2, 100, "Assistenza", 1, 50)
+            Dim B As Control = M(F, "pEsportaPA"), Riquadro As Rectangle = B.Bounds
+            Riquadro.Offset(B.Parent.Location)
+            Assert.True(B.Parent.Parent.ClientRectangle.Contains(Riquadro), Riquadro.ToString)
+            F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            D.Usa(F, "pEsportaPA_Click", 0)
+            F.Close()
+        End Using
+        DeleteSetting("FatturaPA")
+        Dim Csv As String = File.ReadAllText(Directory.GetFiles(D.Archivi, "IT0123456789712-*.csv").Single)
+        Assert.StartsWith("""10DatiTrasmissione"";""IT"";""07654321095""", Csv)
+        Assert.Contains(";""12"";305.00;", Csv)
+        Assert.Contains("""Progetto"";2.00;"""";100.00000;"""";;;200.00;22.00;", Csv)
+        Assert.Contains("""70DatiRiepilogo"";22.00;"""";;;250.00;55.00;", Csv)
+    End Sub
+
+    ' Fatture > "cerca nelle righe dei documenti": il doppio clic su una riga di un'altra fattura la
+    ' sceglie come scriverne il numero in N.Protocollo, e Apri apre quella.
+    <Fact>
+    Public Sub Fattura_CercaNelleRighe_ApriApreLaFatturaScelta()
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            Fattura(F, "21", 122, "Riparazione", 1, 100)
+            Fattura(F, "22", 61, "Verniciatura", 1, 50)
+            Dim Riga As Long = D.Db.RicTabN("Fatture_R", "ID", "Descrizione", "Riparazione")
+            D.Risposte(GetType(TalreDor.FrmProdottiRecenti)) = Sub(X) Chiama(X, "GrigliaRighe_Trovato", Riga)
+            D.Usa(F, "pCercaNelleRighe_Click", 0, "PApri_Click", 0)
+            Assert.Equal("21", CStr(M(F, "NDoc").Value))
+            F.Close()
+        End Using
+    End Sub
+
+    ' Una fattura nuova, salvata: le righe (descrizione, quantita', prezzo, al 22 %) e una scadenza del totale.
+    Private Shared Sub Fattura(F As Form, NDoc As String, Totale As Decimal, ParamArray Righe() As Object)
+        Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+        M(F, "ContoInte").Value = "1"
+        M(F, "DtDoc").Value = M(F, "Data").Value
+        M(F, "NDoc").Value = NDoc
+        M(F, "Quadro").Value = "TD01"
+        For I = 0 To Righe.Length - 1 Step 3
+            RigaFattura(F, Righe(I), Righe(I + 1), Righe(I + 2))
+        Next
+        Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
+        M(F, "ImportoScad").Value = Totale
+        Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
+        Chiama(F, "PConferma_Click", F, EventArgs.Empty)
     End Sub
 
     Friend Shared Sub RigaFattura(F As Form, Descrizione As String, Quantita As Decimal, Prezzo As Decimal)
