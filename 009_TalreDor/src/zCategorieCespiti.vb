@@ -268,14 +268,12 @@ Public Class zCategorieCespiti
                   vbLf & vbLf & "NOTA: le categorie evntualmente esistenti verranno ELIMINATE", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
             Dim DbCW2 As New MdbSQL.Mdb
-            DbCW2.Open(EN, DbDitta.DirTi & "\DittaEsempio.DIT\WinCoge.accdb", Start, Me, Nothing, False, False)
+            DbCW2.Open(EN, DbDitta.DB & ";initial catalog=DittaEsempio.DIT", Start, Me)
             ' Old rows are removed first so the copied sample codes cannot collide with them.
-            ' Select * needs the same column layout in both files.
             db.Execute("delete from CategorieCespiti where 1=1", True)
-            Dim sql As String = "Insert into CategorieCespiti "
-            sql += " select * "
-            sql += " from CategorieCespiti "
-            sql += " IN '" & DbDitta.DirTi & "\DittaEsempio.DIT\WinCoge.accdb'"
+            Dim sql As String = "Insert into CategorieCespiti (Cod,Descrizione,Fisso,Perc,Perc1)"
+            sql += " select Cod,Descrizione,Fisso,Perc,Perc1 "
+            sql += " from [dittaesempio.DIT].[dbo].CategorieCespiti WHERE 1=1"
             db.Execute(sql, True)
             DbCW2.mClose()
             Me.Cursor = Cursors.Default

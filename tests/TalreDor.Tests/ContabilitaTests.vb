@@ -77,6 +77,7 @@ Public Class ContabilitaTests
     ' Categorie cespiti e la loro stampa; la percentuale va da 0 a 100.
     <Fact>
     Public Sub CategorieCespiti_SalvaDueCategorieEStampa_RifiutaLaPercentualeOltre100()
+        D.Db.Execute("delete from CategorieCespiti where 1=1", True) ' (quelle della ditta d'esempio)
         Dim F As Form = Apre("CategorieCespitiToolStripMenuItem_Click", "zCategorieCespiti")
         Dim Salva = Function(Cod As String, Descrizione As String, Perc As Decimal) D.Usa(F, "PNuovo_Click", 0, "Cod", Cod, "Descrizione", Descrizione, "Perc", Perc, "PConferma_Click", 0)
         Assert.Equal("Salvato CATEGORIA CESPITI F1", Salva("F1", "Fabbricati", 3D))
@@ -86,6 +87,20 @@ Public Class ContabilitaTests
         D.Usa(F, "PConfermaStCodiva_Click", 0)
         Assert.Equal({"F1 Fabbricati", "M1 Macchinari"}, Anteprima("conto", "descrizione").Where(Function(R) R.Trim <> ""))
         F.Close()
+    End Sub
+
+    ' "Importa Categorie Cespiti da DittaEsempio" (la ditta d'esempio di questa versione, sul sostituto):
+    ' le sue categorie prendono il posto di quelle della ditta.
+    <Fact>
+    Public Sub CategorieCespiti_ImportaDaDittaEsempio_PrendeLeSue()
+        Ripristina("DittaEsempio.DIT", "Backup.bak", "JalroRen", IO.Path.Combine(D.Archivi, "DittaEsempio.DIT"))
+        D.Db.Execute("delete from CategorieCespiti where 1=1", True)
+        D.Db.Execute("insert into CategorieCespiti (Cod, Descrizione, Perc, Fisso) values ('ZZ','Da togliere',1,0)", True)
+        Dim F As Form = Apre("CategorieCespitiToolStripMenuItem_Click", "zCategorieCespiti")
+        F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+        Assert.EndsWith("Importazione eseguita", D.Usa(F, "ImportaCategorieCespiti_Click", 0))
+        F.Close()
+        Assert.Equal({"01 Fabbricati 3,00 1,50", "07 Autovetture 25,00 12,50"}, D.Righe("select cod, descrizione, perc, perc1 from CategorieCespiti where cod in ('01','07','ZZ') order by cod"))
     End Sub
 
     ' Anagrafica centri di costo: ogni centro va a un cliente (o fornitore, o conto).

@@ -32,10 +32,11 @@ Public Class Ditta
     Private Fine As Boolean
     Private Shared MpuRipristinato As Boolean
 
+    Private Shared ReadOnly DirExe As String = Path.GetDirectoryName(Programma.Location)
+    Private Shared ReadOnly Restore As MethodInfo = GetType(ConfrDb.FrmNewInstaller).GetMethod("RestoreFromBak", Tutti)
+
     Public Sub New()
-        Dim DirExe As String = Path.GetDirectoryName(Programma.Location)
         Dim DirDitta As String = Path.Combine(Archivi, Nome & ".DIT")
-        Dim Restore As MethodInfo = GetType(ConfrDb.FrmNewInstaller).GetMethod("RestoreFromBak", Tutti)
         Directory.CreateDirectory(DirDitta)
         File.WriteAllText(Path.Combine(Archivi, "Db.ini"), Server)
         SaveSetting("TalreDor", "Cartelle", "DirTxt", Archivi)
@@ -44,8 +45,7 @@ Public Class Ditta
         ' di quello trovato, perché ./start non ne cerchi poi invano i file (e mostri l'installazione).
         If Not MpuRipristinato Then
             MpuRipristinato = True
-            Dim Mdf As Object = Sql("SELECT physical_name FROM sys.master_files WHERE database_id = DB_ID('MPU') AND file_id = 1")
-            Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "BackupMPU.bak"), If(TypeOf Mdf Is String, Path.GetDirectoryName(Mdf), Path.Combine(Archivi, "TalreDor")), "MPU", "MPU.mdf", "MPU.ldf"})
+            Ripristina("MPU", "BackupMPU.bak", "MPU", Path.Combine(Archivi, "TalreDor"))
         End If
         Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, "Backup.bak"), DirDitta, Nome & ".DIT", Nome & ".mdf", Nome & ".ldf"})
 
@@ -62,6 +62,13 @@ Public Class Ditta
         Db.Open(New MdbSQL.Mengine, D.StrConn)
         AddHandler Application.ThreadException, Sub(s, e) Errori.Add(e.Exception)
         Call New Thread(AddressOf Risponde) With {.IsBackground = True}.Start()
+    End Sub
+
+    ''' <summary>Il database Catalogo dal suo backup di questa versione (File: il nome dei suoi file), nella
+    ''' cartella di quello trovato sul sostituto, se no in Cartella.</summary>
+    Public Shared Sub Ripristina(Catalogo As String, Bak As String, File As String, Cartella As String)
+        Dim Mdf As Object = Sql("SELECT physical_name FROM sys.master_files WHERE database_id = DB_ID('" & Catalogo & "') AND file_id = 1")
+        Restore.Invoke(Nothing, {Server, Path.Combine(DirExe, Bak), If(TypeOf Mdf Is String, Path.GetDirectoryName(Mdf), Cartella), Catalogo, File & ".mdf", File & ".ldf"})
     End Sub
 
     Private Sub Risponde()

@@ -136,6 +136,43 @@ Public Class RigheFisseTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Eliminazione automatica quote amm.to 2026: le quote (causale 400, col nome che il programma
+    ' cerca) dei due cespiti si tolgono, il costo resta.
+    <Fact>
+    Public Sub QuoteAmmortamento_EliminazioneAutomatica_TolgonoLaQuotaDiOgniCespite()
+        D.Db.Execute("insert into Cespiti (Cod, Descrizione, Categoria, DataEntrInFunz, Costo, UltAnno, AmmCompl, Dismesso, NoAmm, Fisso) values ('CE1','Tornio','03','2026-01-10',1000,2026,0,0,0,0), ('CE2','Scrivania','04','2026-02-01',500,2026,0,0,0,0)", True)
+        D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc) values ('CE1',2026,'100',1,1000,0,0), ('CE1',2026,'400',2,75,0,7.5), ('CE2',2026,'100',1,500,0,0), ('CE2',2026,'400',2,30,0,6)", True)
+        Using A As New Aperta(New TalreDor.zCespiti)
+            M(A.F, "AnnoEliminAut").Value = 2026
+            A.F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            Chiama(A.F, "pEliminaQuote_Click", A.F, EventArgs.Empty)
+        End Using
+        Assert.Equal({"CE1 100", "CE2 100"}, D.Righe("select cod, causale from MovCesp_R order by cod, posi"))
+    End Sub
+
+    ' Ordini settimanali, il giorno G1 (Lunedì) scelto nella sua tendina: "Azzero quantità temporanee"
+    ' azzera Qt1; "Esporta csv" mette la quantità normale (Qd1) sotto Lun e la temporanea sotto tLun.
+    <Fact>
+    Public Sub OrdiniSettimanali_AzzeraIlGiornoScelto_EsportaLaQuantitaNormaleSottoIlGiorno()
+        D.Db.Execute("insert into OrdSett_r (Cfp, Conto, CodDest, Posi, CodiceRiga, Qd1, Qt1, Ckt1) values ('C','C90','',1,'PX',7,4,-1)", True)
+        Dim Csv As String = IO.Path.Combine(D.Archivi, "ordini.csv")
+        D.Risposte(Type.GetType("System.Windows.Forms.CommonDialog+DialogForm, System.Windows.Forms")) =
+            Sub(X)
+                Dim Campo = Function(Nome As String) GetType(FileDialog).GetField(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(M(X, "owner"))
+                Campo("fileNameComboBox").Text = Csv
+                Campo("openSaveButton").PerformClick()
+            End Sub
+        Using A As New Aperta(New TalreDor.zOrdiniSettimanali)
+            M(A.F, "NGiorno").Value = "G1"
+            A.F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            For Each Pulsante In {"pAzzeroTemporaneo_Click", "pVisualizza_Click", "pEsportaCsv_Click"}
+                Chiama(A.F, Pulsante, A.F, EventArgs.Empty)
+            Next
+        End Using
+        Dim Campi As String() = IO.File.ReadAllLines(Csv).Single(Function(R) R.Contains("C90")).Split(";"c)
+        Assert.Equal({"7,00000", "0,00000"}, {Campi(4), Campi(13)})
+    End Sub
+
     ' Emissione documenti: la fattura a cliente scarica il magazzino (il report per prodotto la legge),
     ' quella da fornitore carica, e il ddt nuovo è da fatturare.
     <Fact>

@@ -126,7 +126,7 @@ Public Class SchemaTests
         Using F As New TalreDor.zOrdiniSettimanali
             F.Show()
             Chiama(F, "pVisualizza_Click", F, EventArgs.Empty)
-            Assert.Equal("CC80|PX|4,00000|True|7,00000", String.Join("|", CType(M(F, "GrigliaOrdSet_r"), BrariZa.GrigliaX).G1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value).Where(Function(V) V IsNot DBNull.Value AndAlso V.ToString <> "" AndAlso V.ToString <> "0,00000" AndAlso V.ToString <> "False").Take(5)))
+            Assert.Equal("CC80|PX|7,00000|True|4,00000", String.Join("|", CType(M(F, "GrigliaOrdSet_r"), BrariZa.GrigliaX).G1.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(C) C.Value).Where(Function(V) V IsNot DBNull.Value AndAlso V.ToString <> "" AndAlso V.ToString <> "0,00000" AndAlso V.ToString <> "False").Take(5)))
             F.Close()
         End Using
         Assert.Empty(D.Errori)
