@@ -118,7 +118,8 @@ Public Class StampeDocumentiTests
     <Fact>
     Public Sub EmailMapi_IlMessaggioColPdfVaAlProgrammaDiPosta()
         Dim Log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        Dim Aperti = Function() If(IO.File.Exists(Log), IO.File.ReadAllLines(Log), {})
+        ' (il messaggio dell'anteprima, non quello di "Apri nel programma di posta", che xdg-open può annotare dopo)
+        Dim Aperti = Function() If(IO.File.Exists(Log), IO.File.ReadAllLines(Log), {}).Where(Function(L) L.EndsWith("messaggio.eml")).ToArray
         Dim Prima As Integer = Aperti().Length
         RispondeEmail("uno@esempio.it;due@esempio.it")
         Chiama(AnteprimaAperta(), "EmailMapi_Click", Nothing, EventArgs.Empty)
