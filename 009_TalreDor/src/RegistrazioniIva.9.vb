@@ -337,7 +337,7 @@ Partial Public Class RegistrazioniIva
         Else
             ImpostaContropartita = db.RicTabN("Anagrafiche", "Cod", "cfp", "P")
             Dim msg As String = "non è impostato un conto di costo predefinito al quale attribuire gli importi delle fatture" + vbCrLf _
-                   + "viene impostato il conto " + ContoR1.Value + "(primo conto disponibile sul piano dei conti)" + vbCrLf _
+                   + "viene impostato il conto " + ImpostaContropartita + "(primo conto disponibile sul piano dei conti)" + vbCrLf _
                    + vbCrLf _
                    + "- si consiglia di inserire un conto predefinito nelle impostazioni dei registri iva -"
             If Not ImportazMassiva Then
