@@ -347,6 +347,8 @@ Public Class CreazioneNuovaDitta
             Ge.WriteINIfile(dbNewDitta, "DatiDitta", "codfiscIntermediario", "")
             Ge.WriteINIfile(dbNewDitta, "DatiDitta", "CodFiscDichiarante", "")
             Ge.WriteINIfile(dbNewDitta, "Varie", "ByteFattXmlNelDB", Val(ByteFattXmlNelDB.Value))
+            ' The header is the file CreaBmp writes below, not the copied company's image in ByteFiles.
+            Ge.WriteINIfile(dbNewDitta, "Varie", "ByteFilesImmaginiNelDb", Val(0))
 
             ' Called only with Salva = True, so the header is written to disk and P1 is left
             ' untouched.
