@@ -97,7 +97,7 @@ Public Class ContabilitaTests
         D.Db.Execute("delete from CategorieCespiti where 1=1", True)
         D.Db.Execute("insert into CategorieCespiti (Cod, Descrizione, Perc, Fisso) values ('ZZ','Da togliere',1,0)", True)
         Dim F As Form = Apre("CategorieCespitiToolStripMenuItem_Click", "zCategorieCespiti")
-        F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+        RispondeSi(F)
         Assert.EndsWith("Importazione eseguita", D.Usa(F, "ImportaCategorieCespiti_Click", 0))
         F.Close()
         Assert.Equal({"01 Fabbricati 3,00 1,50", "07 Autovetture 25,00 12,50"}, D.Righe("select cod, descrizione, perc, perc1 from CategorieCespiti where cod in ('01','07','ZZ') order by cod"))

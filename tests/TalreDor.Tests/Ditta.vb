@@ -111,6 +111,11 @@ Public Class Ditta
                                               End Sub
     End Sub
 
+    ''' <summary>La prossima domanda (MessageBox) che F pone riceve Sì.</summary>
+    Public Shared Sub RispondeSi(F As Form)
+        F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+    End Sub
+
     ''' <summary>La cartella scelta nel FolderBrowserDialog (la sua finestra, di Mono, lo tiene nel campo owner).</summary>
     Public Sub ScegliCartella(Cartella As String)
         Risposte(Type.GetType("System.Windows.Forms.CommonDialog+DialogForm, System.Windows.Forms")) =

@@ -91,7 +91,7 @@ Public Class RegistrazioniTests
             Dim B As Control = M(F, "pEsportaPA"), Riquadro As Rectangle = B.Bounds
             Riquadro.Offset(B.Parent.Location)
             Assert.True(B.Parent.Parent.ClientRectangle.Contains(Riquadro), Riquadro.ToString)
-            F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            RispondeSi(F)
             D.Usa(F, "pEsportaPA_Click", 0)
             F.Close()
         End Using

@@ -144,7 +144,7 @@ Public Class RigheFisseTests
         D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc) values ('CE1',2026,'100',1,1000,0,0), ('CE1',2026,'400',2,75,0,7.5), ('CE2',2026,'100',1,500,0,0), ('CE2',2026,'400',2,30,0,6)", True)
         Using A As New Aperta(New TalreDor.zCespiti)
             M(A.F, "AnnoEliminAut").Value = 2026
-            A.F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            RispondeSi(A.F)
             Chiama(A.F, "pEliminaQuote_Click", A.F, EventArgs.Empty)
         End Using
         Assert.Equal({"CE1 100", "CE2 100"}, D.Righe("select cod, causale from MovCesp_R order by cod, posi"))
@@ -164,7 +164,7 @@ Public Class RigheFisseTests
             End Sub
         Using A As New Aperta(New TalreDor.zOrdiniSettimanali)
             M(A.F, "NGiorno").Value = "G1"
-            A.F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+            RispondeSi(A.F)
             For Each Pulsante In {"pAzzeroTemporaneo_Click", "pVisualizza_Click", "pEsportaCsv_Click"}
                 Chiama(A.F, Pulsante, A.F, EventArgs.Empty)
             Next

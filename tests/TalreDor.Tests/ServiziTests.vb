@@ -66,7 +66,7 @@ Public Class ServiziTests
         Dim F As Form = Apre("EsportazioneSpeseMedicheToolStripMenuItem_Click", "EsportCSVmedic")
         D.Usa(F, "SoloTipoDoc", "F73", "SoloCodIva", "E00", "DaData", #1/1/2026#, "AaData", #12/31/2026#, "pVisualizzaSuGriglia_Click", Nothing)
         ' "Procedo con l'INVIO?": Sì, dato al primo messaggio che la domanda elabora.
-        F.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).Last(Function(x) x.GetType().Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
+        RispondeSi(F)
         Dim Messaggi As String = D.Usa(F, "pInvioTS_Click", Nothing)
         Dim Protocollo As String = D.Righe("select TsProt from Fatture where Articolo=900730").Single()
         Assert.Matches("^\d{11}$", Protocollo)

@@ -72,7 +72,7 @@ Public Class StampeDocumentiTests
         Assert.Contains("TotSaldo", Foglio())
     End Sub
 
-    ' Le voci Email dell'anteprima (issue 36), sull'anteprima della situazione contabile clienti.
+    ' Le voci Email dell'anteprima, sull'anteprima della situazione contabile clienti.
     Private Function AnteprimaAperta() As MpuRe2.FrmAnteprima
         Dim F As Form = Apre("ToolStripMenuItem5_Click", "StContabileCliFor")
         D.Usa(F, "ConfermaStampa_Click", 0)
