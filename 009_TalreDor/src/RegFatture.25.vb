@@ -8,16 +8,14 @@ Partial Public Class RegFatture
         Dim Rs As New MdbSQL.Recordset
         Dim RsArt As New MdbSQL.Recordset
         Rs.Open(db, "Select * from FATTURE where " & Ge.Cw("Articolo", "=", ArticoloX.Value))
-        ' The invoice header in articoli is looked up by the same Articolo key as the FATTURE row.
-        ' Each of the two lookups gets its own message when nothing is found.
-        RsArt.Open(db, "Select * from articoli where " & Ge.Cw("Articolo", "=", Rs("Articolo").Value))
-
         If Rs.NoMatch Then
             MsgBox("Selezionare una fattura nella casella 'n.protocollo' (fatture)")
             Rs.Dispose()
-            RsArt.Dispose()
             Exit Sub
         End If
+        ' The invoice header in articoli is looked up by the same Articolo key as the FATTURE row.
+        ' Each of the two lookups gets its own message when nothing is found.
+        RsArt.Open(db, "Select * from articoli where " & Ge.Cw("Articolo", "=", Rs("Articolo").Value))
         If RsArt.NoMatch Then
             MsgBox("Selezionare una fattura nella casella 'n.protocollo' (articoli)")
             Rs.Dispose()

@@ -252,14 +252,20 @@ Partial Public Class RegistrazioniIva
             pEliminaRigaScad.Enabled = True
             ImportoScad.Enabled = True
             Select Case TipoRiva
-                ' For these register types, a credit note ("1") is set to "P" and anything else to
-                ' "A". Other types keep the loaded value.
-                Case "01", "02", "03", "05", "06", "07", "09", "11"
+                ' Sales: a credit note ("1") is set to "P" and anything else to "A"; purchases ("03",
+                ' "05") the other way round, as the automatic due dates are. Other types keep the loaded value.
+                Case "01", "02", "06", "07", "09", "11"
 
                     If NotaVar.Value <> "1" Then    ' normale
                         AP.Value = "A"
                     Else
                         AP.Value = "P"
+                    End If
+                Case "03", "05"
+                    If NotaVar.Value <> "1" Then
+                        AP.Value = "P"
+                    Else
+                        AP.Value = "A"
                     End If
             End Select
 

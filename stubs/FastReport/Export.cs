@@ -213,7 +213,7 @@ namespace FastReport.Export.Email
                 tabs.TabPages.AddRange(new[] { mail, acc });
                 var to = new TextBox { Left = 90, Top = 10, Width = 350, Text = Address };
                 var subj = new TextBox { Left = 90, Top = 40, Width = 350, Text = Subject };
-                var body = new TextBox { Left = 90, Top = 70, Width = 350, Height = 150, Multiline = true, Text = MessageBody };
+                var body = new TextBox { Left = 90, Top = 70, Width = 350, Height = 150, Multiline = true, AcceptsReturn = true, Text = MessageBody };
                 mail.Controls.AddRange(new Control[] {
                     new Label { Text = "A", Left = 5, Top = 13, Width = 80 }, to,
                     new Label { Text = "Oggetto", Left = 5, Top = 43, Width = 80 }, subj,

@@ -82,11 +82,15 @@ Public Class RegistrazioniTests
     ' Fatture, una fattura di due righe aperta: "esporta PA" sta tutto dentro il riquadro "apri
     ' registrazione" (alto 160) e scrive, nella cartella del programma FatturaPA, il file CSV coi
     ' record della fattura: trasmissione (10), documento col totale 305.00, righe, riepilogo IVA (70).
+    ' Senza una fattura in N.Protocollo dice soltanto di sceglierne una.
     <Fact>
     Public Sub Fattura_EsportaPA_IlCsvHaIRecordDellaFattura()
         SaveSetting("FatturaPA", "Impostazioni", "CartellaXML", D.Archivi)
         Using F As New TalreDor.RegFatture
             F.Show()
+            M(F, "NprotEst").Value = "99"
+            Chiama(F, "NprotEst_zKeyUp1", F, EventArgs.Empty)
+            Assert.Equal("Selezionare una fattura nella casella 'n.protocollo' (fatture)", D.Usa(F, "pEsportaPA_Click", 0))
             Fattura(F, "12", 305, "Progetto", 2, 100, "Assistenza", 1, 50)
             Dim B As Control = M(F, "pEsportaPA"), Riquadro As Rectangle = B.Bounds
             Riquadro.Offset(B.Parent.Location)
@@ -115,6 +119,20 @@ Public Class RegistrazioniTests
             D.Risposte(GetType(TalreDor.FrmProdottiRecenti)) = Sub(X) Chiama(X, "GrigliaRighe_Trovato", Riga)
             D.Usa(F, "pCercaNelleRighe_Click", 0, "PApri_Click", 0)
             Assert.Equal("21", CStr(M(F, "NDoc").Value))
+            F.Close()
+        End Using
+    End Sub
+
+    ' Registrazioni IVA, registro acquisti A1: la scadenza aggiunta a mano e' passiva, come quelle
+    ' fatte in automatico, e cosi' si paga da "Scadenze passive".
+    <Fact>
+    Public Sub RegistrazioniIva_Acquisti_LaScadenzaAManoEPassiva()
+        D.Db.Execute("update RegistriIva set ContoIva='2000' where Cod='A1'", True)
+        Using F As New TalreDor.RegistrazioniIva
+            F.Show()
+            Assert.Equal("", D.Usa(F, "RIvaX", "A1", "PNuovo_Click", 0))
+            Chiama(F, "PNuovaRigaScad_Click", F, EventArgs.Empty)
+            Assert.Equal("P", M(F, "AP").Value)
             F.Close()
         End Using
     End Sub
