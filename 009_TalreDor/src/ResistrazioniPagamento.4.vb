@@ -264,7 +264,7 @@ Partial Public Class ResistrazioniPagamento
                 End If
                 ' A fee account is required only when a fee amount is set, and a rounding account
                 ' only when the rounding total is not zero.
-                If ImportoSpese.Value <> 0 And EsisteConto("P", ContoSpese, db, Me) = False Then
+                If ImportoSpese.Value <> 0 AndAlso EsisteConto("P", ContoSpese, db, Me) = False Then
                     MsgBlu(ContoSpese, "inserire conto spese", Me)
                     e.Cancel = True
                     Exit Sub

@@ -137,6 +137,35 @@ Public Class RegistrazioniTests
         End Using
     End Sub
 
+    ' Registrazione pagamenti tramite selezione scadenze, passive: senza importo spese la pagina delle
+    ' scadenze si apre senza chiedere il conto spese ed elenca la scadenza del fornitore, che pagata a
+    ' saldo scrive il pagamento, i movimenti e la scadenza saldata.
+    <Fact>
+    Public Sub Pagamenti_ScadenzaPassiva_PagataASaldo()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, Fisso) values ('F','F1','Fornitore Uno','Fornitore Uno',0)", True)
+        D.Db.Execute("insert into CausaliArt (Cod, Descrizione, Fisso) values ('PF','Pagamento fornitore',0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900301, 2026, '2026-12-10', 1, '', 'A1', '', 'Fattura acquisto', 'FT-123', '2026-12-10', 'F', 'F1', 122, '')", True)
+        D.Db.Execute("insert into Scadenze (Articolo, Anno, Posi, AP, Cfp, Conto, DataScad, Importo, NL, Tipo, Saldo) values (900301, 2026, 10, 'P', 'F', 'F1', '2026-12-31', 122, 900301, '01', 0)", True)
+        Using F As New TalreDor.ResistrazioniPagamento
+            F.Show()
+            D.Usa(F, "APX", "P", "PNuovo_Click", 0, "CausaleArt", "PF", "ContoCassaBanca", "1000", "ContoInte", "F1")
+            Dim Schede As Object = M(F, "TabControlInserimentoDati")
+            Schede.Refresh()
+            Dim Scheda As RectangleF = M(M(F, "TabDati2"), "Pa").GetBounds()
+            Chiama(Schede, "McTab_MouseClick", Schede, New MouseEventArgs(MouseButtons.Left, 1, CInt(Scheda.X + Scheda.Width / 2), CInt(Scheda.Y + Scheda.Height / 2), 0))
+            Assert.Same(M(F, "TabDati2"), Schede.SelectedPage)
+            Assert.Empty(D.Messaggi)
+            Chiama(F, "ContoInte_Trovato", 0L, "", "")
+            Dim Scadenza As DataGridViewRow = CType(M(F, "GrigliaRigheScad"), BrariZa.GrigliaX).G1.Rows.Cast(Of DataGridViewRow).Single
+            Chiama(F, "GrigliaRigheScad_Trovato", CLng(Scadenza.Cells("ID").Value))
+            D.Usa(F, "Saldo", True, "PConfermaRigaPagamento_Click", 0, "PConferma_Click", 0)
+            F.Close()
+        End Using
+        Assert.Equal("122,00 True", D.Righe("select ImportoPagato, Saldo from Pagamenti where NlScadenza=900301").Single)
+        Assert.True(D.Db.RicTabN("Scadenze", "Saldo", "NL", 900301))
+        Assert.Equal({"F F1 122,00 0,00", "P 1000 0,00 122,00"}, D.Righe("select Cfp, Conto, ImpoDare, ImpoAvere from Movimenti where Articolo=(select Articolo from Pagamenti where NlScadenza=900301) order by Posi"))
+    End Sub
+
     ' Una fattura nuova, salvata: le righe (descrizione, quantita', prezzo, al 22 %) e una scadenza del totale.
     Private Shared Sub Fattura(F As Form, NDoc As String, Totale As Decimal, ParamArray Righe() As Object)
         Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
