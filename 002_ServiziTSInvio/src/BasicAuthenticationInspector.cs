@@ -37,12 +37,14 @@ namespace ServiziTSInvio
         public object BeforeSendRequest(ref Message messaggio, IClientChannel channel)
         {
             var httpRequestProperty = messaggio.Properties.Values.OfType<HttpRequestMessageProperty>().FirstOrDefault();
-            // Without an HttpRequestMessageProperty on the message, no header is added and the
-            // request goes out with no Authorization.
-            if (httpRequestProperty != null)
+            // Without an HttpRequestMessageProperty on the message, one is created so that the
+            // Authorization header is always sent.
+            if (httpRequestProperty == null)
             {
-                httpRequestProperty.Headers.Add("Authorization", _authorization);
+                httpRequestProperty = new HttpRequestMessageProperty();
+                messaggio.Properties.Add(HttpRequestMessageProperty.Name, httpRequestProperty);
             }
+            httpRequestProperty.Headers.Add("Authorization", _authorization);
             // The returned object comes back as correlationState, which AfterReceiveReply ignores.
             return messaggio;
         }
