@@ -66,7 +66,7 @@ namespace Selnora
             var base64 = ReadXmlBase64(idKey);
             // An empty result means no credentials, a failed call or no file; all of these give a
             // zero-length array rather than an exception.
-            if (base64==String.Empty) {
+            if (String.IsNullOrEmpty(base64)) {
                 return (new byte[] { });
             }
             return (Convert.FromBase64String(base64));
@@ -89,8 +89,10 @@ namespace Selnora
                     string Token = GetToken();
                     request.Headers.Add("Authorization", "Bearer " + Token);
 
-                    var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                    dynamic json = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                    dynamic json;
+                    using (var response = request.GetResponse())
+                    using (var reader = new StreamReader(response.GetResponseStream()))
+                        json = JsonConvert.DeserializeObject(reader.ReadToEnd());
                     // If the response has no "file" field, the dynamic value is null and the
                     // method returns null instead of an empty string.
                     base64 = json.file;
@@ -120,8 +122,10 @@ namespace Selnora
                 request.Headers.Add("Authorization", "Bearer " + Token);
 
                 // Get the response.
-                var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                dynamic json = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                dynamic json;
+                using (var response = request.GetResponse())
+                using (var reader = new StreamReader(response.GetResponseStream()))
+                    json = JsonConvert.DeserializeObject(reader.ReadToEnd());
 
 
                 mystate.file = json.file;
@@ -193,8 +197,10 @@ namespace Selnora
 
                     request.Headers.Add("Authorization", "Bearer " + Token);
 
-                    var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                    var invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
+                    RootObject invoices;
+                    using (var response = request.GetResponse())
+                    using (var reader = new StreamReader(response.GetResponseStream()))
+                        invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
                     // Each content entry is one uploaded file, and it can carry several invoices;
                     // one FatturaInviata is produced per invoice, and they all share the file's id
                     // and file name.
@@ -216,7 +222,7 @@ namespace Selnora
                                 z_Cliente = header.receiver.description,
                                 z_ClienteCodicePaese = header.receiver.countryCode,
                                 z_ClientePartitaIva = header.receiver.vatCode,
-                                z_Xml = withXml==true ? Convert.FromBase64String(ReadXmlBase64(header.id)) : new byte[] {},
+                                z_Xml = withXml==true ? Convert.FromBase64String(ReadXmlBase64(header.id) ?? string.Empty) : new byte[] {},
                                 z_Exception = crtResult
                             });
                         }
@@ -276,9 +282,12 @@ namespace Selnora
                     if (Token.Length>0)
                     {
                         request.Headers.Add("Authorization", "Bearer " + Token);
-                        var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                        var invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
-                        return (invoices.totalElements.ToInt32());
+                        using (var response = request.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                        {
+                            var invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
+                            return (invoices.totalElements.ToInt32());
+                        }
                     } 
                     else
                     {
@@ -470,8 +479,10 @@ namespace Selnora
                                 string Token = GetToken();
                                 request.Headers.Add("Authorization", "Bearer " + Token);
 
-                                var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                                dynamic dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                                dynamic dict;
+                                using (var response = request.GetResponse())
+                                using (var reader = new StreamReader(response.GetResponseStream()))
+                                    dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
                                 if (dict!=null)
                                 {
                                     InvoiceNotification.a_errorCode = (dict.errorCode != null) ? dict.errorCode : "";
@@ -800,10 +811,13 @@ namespace Selnora
                         string Token = GetToken();
                         req.Headers.Add("Authorization", "Bearer " + Token);
                         req.ContentType = "application/json";
-                        req.GetRequestStream().Write(System.Text.Encoding.UTF8.GetBytes(jsonString), 0, jsonString.Length);
+                        using (var reqStream = req.GetRequestStream())
+                            reqStream.Write(System.Text.Encoding.UTF8.GetBytes(jsonString), 0, jsonString.Length);
 
-                        var reader = new StreamReader(req.GetResponse().GetResponseStream());
-                        dynamic dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict;
+                        using (var response = req.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
 
                         // A response without errorCode leaves the invoice untouched, so its state
                         // stays a_DaFirmare and a later SendInvoice call would upload it again.
@@ -866,8 +880,10 @@ namespace Selnora
                         string Token = GetToken();
                         request.Headers.Add("Authorization", "Bearer " + Token);
 
-                        var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                        dynamic dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict;
+                        using (var response = request.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
 
                         // The provider id is saved before the status so that later refreshes can
                         // move from the file-name lookup to the key lookup.
@@ -921,8 +937,10 @@ namespace Selnora
                         string Token = GetToken();
                         request.Headers.Add("Authorization", "Bearer " + Token);
 
-                        var reader = new StreamReader(request.GetResponse().GetResponseStream());
-                        dynamic dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict;
+                        using (var response = request.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
 
                         if (dict.invoices != null)
                         {
