@@ -209,6 +209,7 @@ namespace Certificazione_Unica
                 RecB = new StringBuilder();
                 RecB.Append("B");
                 RecB.Append(CodFiscSostituto);
+                RecB.Append(' ', 5);
                 RecB.Append("00000001");
                 RecB.Append(' ', 34);
                 RecB.Append("02327910580");
