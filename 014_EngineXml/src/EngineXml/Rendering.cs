@@ -113,8 +113,16 @@ namespace EngineXml
                             break;
                         case ".xml":
                         {
-                            string filename2 = AnalizeFileXml(FileNameOriginale);
-                            xmlcontent = File.ReadAllBytes(filename2);
+                            try
+                            {
+                                string filename2 = AnalizeFileXml(FileNameOriginale);
+                                xmlcontent = File.ReadAllBytes(filename2);
+                            }
+                            catch (Exception ex3)
+                            {
+                                severity = XmlEnums.Severity.VerificatisiErrori;
+                                ex = ex3;
+                            }
                             break;
                         }
 
@@ -153,7 +161,7 @@ namespace EngineXml
                         }
                     }
                 }
-                else
+                else if (msg == string.Empty || !flag)
                 {
                     severity = XmlEnums.Severity.FileNonSupportato;
                     msg = "Questo file potrebbe non avere i requisiti della fattura elettronica (1)";
