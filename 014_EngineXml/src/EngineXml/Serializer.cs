@@ -131,6 +131,12 @@ namespace EngineXml
         {
             this.OrgId = new OrgId();
         }
+
+        public bool ShouldSerializeOrgId()
+        {
+            return this.OrgId != null && this.OrgId.Othr != null
+                && (!string.IsNullOrEmpty(this.OrgId.Othr.Id) || !string.IsNullOrEmpty(this.OrgId.Othr.Issr));
+        }
     }
 
     [Serializable]
