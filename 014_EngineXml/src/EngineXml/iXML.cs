@@ -37,11 +37,12 @@ namespace EngineXml
         public string scritta { get; set; } = string.Empty;
         public byte[] htmlsource { get; set; } = new byte[0];
         /// <summary>
-        /// Returns the previous htmlsource, initially empty, when xmlsource is empty or any step
+        /// Returns an empty htmlsource when xmlsource is empty or any step
         /// throws.
         /// </summary>
         public byte[] oHtml(XmlEnums.FormatoStampa tipo, bool seeCli = false)
         {
+            htmlsource = new byte[0];
             if (xmlsource != null && xmlsource.Length > 0)
             {
                 try
