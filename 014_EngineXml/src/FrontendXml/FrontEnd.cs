@@ -199,11 +199,11 @@ namespace FrontendXml
                                     using (EngineXml.iP7M iP7m = new EngineXml.iP7M(FileNameOriginale))
                                     {
                                         iP7m.opensslpath = EngineXml.XmlUtils.OpenSSlDefaultLocation + "\\" + EngineXml.XmlUtils.OpenSSlDefaultName + ".exe";
-                                        // The second call without OpenSSL overwrites the result of
-                                        // the first, so only the non-OpenSSL extraction reaches
-                                        // _content.
+                                        // The second call without OpenSSL runs only when the first
+                                        // extraction returned nothing.
                                         _content = iP7m.Xml(openssl);
-                                        _content = iP7m.Xml(false);
+                                        if (_content == null || _content.Length == 0)
+                                            _content = iP7m.Xml(false);
                                         Eccezione = iP7m.Eccezione;
                                     }
                             }
