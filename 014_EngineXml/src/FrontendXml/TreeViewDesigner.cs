@@ -30,6 +30,8 @@ namespace FrontendXml
             treeView.Visible = false;
             try
             {
+                this.xx = null;
+                this.ex = null;
                 treeView.Nodes.Clear();
                 XmlDocument xDoc = new System.Xml.XmlDocument();
                 // With no resolver, external entities and DTDs are not fetched while parsing.
