@@ -508,8 +508,22 @@ namespace FrontendXml
                 // accepted only if that file exists in the same folder.
                 string _ff = CurrentFolderItem.fi_father.Path + "\\" + txtNomeFile.Text;
                 if (CurrentFolderItem.fi_fullpath != _ff)
+                {
                     if (!File.Exists(_ff))
                         return;
+                    AnalyzeXml(_ff);
+                    if (InvalidSelection)
+                        return;
+                    CurrentFolderItem = new FolderItem()
+                    {
+                        fi_edit = Folder.getLastEdit(File.GetLastWriteTime(_ff)),
+                        fi_father = CurrentFolderItem.fi_father,
+                        fi_nome = txtNomeFile.Text,
+                        fi_type = FolderFileType.File,
+                        fi_size = Folder.getSize(new FileInfo(_ff).Length),
+                        fi_fullpath = _ff
+                    };
+                }
                 // reason set to true stops the FormClosing handler from wiping CurrentFolderItem.
                 reason = true;
                 Accepted = true;
