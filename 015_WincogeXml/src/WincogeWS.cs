@@ -495,15 +495,14 @@ namespace WincogeXml
 
                     if (posSeparator > -1)
                     {
-                        // A counter that reads as 0 is treated like a missing value and starts
-                        // again.
-                        int counter = CommonExtend.LeftStr(temp, posSeparator + 1).ToInt32();
+                        // The counter is the part before "_"; a stored 0 is the first send's.
+                        int counter = CommonExtend.LeftStr(temp, posSeparator).ToInt32();
 
                         if (counter == 0)             //se la chiave non ha valore, va settata e il conteggio inizlizzato
                         {
-                            // The start counter is zeros as wide as chiamateMax - 1: a limit of
-                            // 100 gives "00", and a limit of 5 gives "0".
-                            var chars = new string('0', (chiamateMax - 1).ToString().Length);
+                            // A stored zero moves on to 1, padded with zeros as wide as
+                            // chiamateMax - 1: a limit of 100 gives "01", and a limit of 5 gives "1".
+                            var chars = new string('0', (chiamateMax - 1).ToString().Length - 1) + "1";
                             newCounter = chars;
                         }
                         else
