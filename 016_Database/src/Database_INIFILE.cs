@@ -108,9 +108,9 @@ namespace Database
                 {
                     if(valoredef!=null)
                     {
-                        ini.Sezione = valoredef.Sezione;
-                        ini.Nome = valoredef.Nome;
-                        ini.Valore = valoredef.Valore;
+                        ini.Sezione = sezione ?? valoredef.Sezione;
+                        ini.Nome = nome ?? valoredef.Nome;
+                        ini.Valore = valore ?? valoredef.Valore;
                     }
                     return ini.create();
                 }
