@@ -53,7 +53,7 @@ namespace Selnora
             myConfig.idfiscale = idcodiceiva;
             myConfig.WebServiceTimeout = SelnoraTimeout;
             string body = ReadXmlBase64(idKey);
-            return body == string.Empty ? new byte[] { } : Convert.FromBase64String(body);
+            return string.IsNullOrEmpty(body) ? new byte[] { } : Convert.FromBase64String(body);
         }
 
         /// <summary>
@@ -116,7 +116,10 @@ namespace Selnora
                     WebRequest.Timeout = myConfig.WebServiceTimeout;
                     WebRequest.Method = "GET";
                     WebRequest.Headers.Add("Authorization", "Bearer " + CacheTokenRic.getToken(myConfig.username, myConfig.password, myConfig.BaseUrlAuth));
-                    var res = new StreamReader(WebRequest.GetResponse().GetResponseStream()).ReadToEnd();
+                    string res;
+                    using (var response = WebRequest.GetResponse())
+                    using (var reader = new StreamReader(response.GetResponseStream()))
+                        res = reader.ReadToEnd();
                     RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
 
                     foreach (var d in dataObject.content)
@@ -142,7 +145,7 @@ namespace Selnora
                                             zFR_SenderFiscalCode = d.sender.fiscalCode,
                                             zFR_SenderVatCode = d.sender.vatCode,
                                             zFR_Fornitore = d.sender.description,
-                                            zFR_Xml = !withXml ? new byte[0] : Convert.FromBase64String(ReadXmlBase64(d.id))
+                                            zFR_Xml = !withXml ? new byte[0] : Convert.FromBase64String(ReadXmlBase64(d.id) ?? string.Empty)
                                         }
                                     );
                             // Only the first invoice of each batch becomes an entry; zFR_Invoices
@@ -212,7 +215,10 @@ namespace Selnora
                     if (sToken.Length > 0)
                     {
                         WebRequest.Headers.Add("Authorization", "Bearer " + sToken);
-                        var res = new StreamReader(WebRequest.GetResponse().GetResponseStream()).ReadToEnd();
+                        string res;
+                        using (var response = WebRequest.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                            res = reader.ReadToEnd();
                         RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
                         return dataObject.totalElements.ToInt32();
                     }
@@ -250,7 +256,10 @@ namespace Selnora
                     WebRequestFile.Method = "GET";
                     string Token = GetToken();
                     WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                    var res = new StreamReader(WebRequestFile.GetResponse().GetResponseStream()).ReadToEnd();
+                    string res;
+                    using (var response = WebRequestFile.GetResponse())
+                    using (var reader = new StreamReader(response.GetResponseStream()))
+                        res = reader.ReadToEnd();
                     dynamic dataObject = JsonConvert.DeserializeObject(res);
                     sXml = dataObject.file;
                 }
@@ -277,7 +286,10 @@ namespace Selnora
                 WebRequest.Method = "GET";
                 string Token = GetToken();
                 WebRequest.Headers.Add("Authorization", "Bearer " + Token);
-                var res = new StreamReader(WebRequest.GetResponse().GetResponseStream()).ReadToEnd();
+                string res;
+                using (var response = WebRequest.GetResponse())
+                using (var reader = new StreamReader(response.GetResponseStream()))
+                    res = reader.ReadToEnd();
                 dynamic dataObject = JsonConvert.DeserializeObject(res);
                 ret0.file = dataObject.file;
                 ret0.filename = dataObject.filename;
@@ -309,7 +321,10 @@ namespace Selnora
                         WebRequestFile.Method = "GET";
                         string Token = GetToken();
                         WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                        var res = new StreamReader(WebRequestFile.GetResponse().GetResponseStream()).ReadToEnd();
+                        string res;
+                        using (var response = WebRequestFile.GetResponse())
+                        using (var reader = new StreamReader(response.GetResponseStream()))
+                            res = reader.ReadToEnd();
                         dynamic dataObject = JsonConvert.DeserializeObject(res);
 
                         if (dataObject != null)
