@@ -217,9 +217,17 @@ namespace FrontendXml
                             }
                             break;
                         case ".xml":
-                            //controlla se sembra valido
-                            EngineXml.Rendering.AnalizeFileXml(FileNameOriginale, "FatturaElettronica");
-                            _content = File.ReadAllBytes(FileNameOriginale);
+                            try
+                            {
+                                //controlla se sembra valido
+                                EngineXml.Rendering.AnalizeFileXml(FileNameOriginale, "FatturaElettronica");
+                                _content = File.ReadAllBytes(FileNameOriginale);
+                            }
+                            catch (Exception x)
+                            {
+                                severity = XmlEnums.Severity.VerificatisiErrori;
+                                ex = x;
+                            }
                             break;
                         default:
                             severity = XmlEnums.Severity.FileNonSupportato;
@@ -278,7 +286,7 @@ namespace FrontendXml
                             }
                         }
                 }
-                else
+                else if (msg == string.Empty || !risultato)
                 {
                     severity = XmlEnums.Severity.FileNonSupportato;
                     msg = "Questo file potrebbe non avere i requisiti della fattura elettronica (1)";
