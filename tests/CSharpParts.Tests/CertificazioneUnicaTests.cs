@@ -24,6 +24,10 @@ namespace CSharpParts.Tests
             File.Delete(file);
             Assert.Equal("ABDHZ", string.Concat(righe.Select(r => r[0])));
             Assert.All(righe, r => Assert.Equal(1898, r.Length));
+
+            h.CodCaricaRappresentante = "0";
+            h.CreaRecordB(1);
+            Assert.Equal(1898, h.RecordB.Length);
         }
 
         [Fact]

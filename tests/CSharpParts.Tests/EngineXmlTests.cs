@@ -59,11 +59,24 @@ namespace CSharpParts.Tests
             string dir = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
             File.Copy(Fattura, Path.Combine(dir, "IT01234567890_00001.XML"));
+            File.Copy(Fattura, Path.Combine(dir, "IT01234567890_00002.xml"));
             using (var explorer = new FrontendXml.frmExplorer())
             {
                 explorer.Start(dir, XmlUtils.XmlFilter);
                 var grd = (DataGridView)explorer.Controls.Find("grd", true).Single();
                 Assert.Contains("IT01234567890_00001.XML", ((System.Data.DataTable)grd.DataSource).Rows.Cast<System.Data.DataRow>().Select(r => r["fi_nome"]));
+
+                // One invoice chosen in the list, another one's name typed: the typed one is opened.
+                // Closing a form that is not modal disposes its grid, which clears the choice:
+                // it is read as the dialog closes.
+                string aperto = null;
+                explorer.FormClosing += (o, e) => aperto = explorer.CurrentFolderItem.fi_fullpath;
+                explorer.Show();
+                grd.Rows.Cast<DataGridViewRow>().First(r => (string)r.Cells["fi_nome"].Value == "IT01234567890_00001.XML").Selected = true;
+                explorer.Controls.Find("txtNomeFile", true).Single().Text = "IT01234567890_00002.xml";
+                ((Button)explorer.Controls.Find("btnOpen", true).Single()).PerformClick();
+                Assert.True(explorer.Accepted);
+                Assert.EndsWith("IT01234567890_00002.xml", aperto);
             }
             Directory.Delete(dir, true);
         }

@@ -11,6 +11,7 @@ namespace CSharpParts.Tests
         {
             if (request.StartsWith("POST /selnora/auth/signin")) return "{\"access_token\":\"tok1\",\"expires_in\":3600}";
             if (request.StartsWith("POST /selnora/services/invoice/upload")) return "{\"errorCode\":\"0000\",\"errorDescription\":\"ok\",\"uploadFileName\":\"IT01234567890_00001.xml\"}";
+            if (request.StartsWith("GET /selnora/services/invoice/in/getByUsername")) return "{\"content\":[{\"id\":\"R7\",\"filename\":\"IT01234567890_00007.xml\",\"sender\":{\"description\":\"Bianchi Spa\"},\"invoices\":[{\"number\":\"7/A\",\"status\":\"Consegnata\"}]}],\"totalElements\":1}";
             if (request.StartsWith("GET /selnora/services/invoice/out/K42")) return "{\"id\":\"K42\",\"invoices\":[{\"number\":\"125/A\",\"status\":\"Consegnata\"}]}";
             return "{}";
         }
@@ -31,6 +32,20 @@ namespace CSharpParts.Tests
 
                 inv.InvoiceToSend = new FatturaInviata { z_NostroStatus = ResponseState.a_Inviata, z_Key = "K42" };
                 Assert.Equal(ResponseState.a_Consegnata, inv.refreshInvoice().z_NostroStatus);
+            }
+        }
+
+        // The service answers the download of R7 with no file: the listing still holds the invoice.
+        [Fact]
+        public void ListsTheReceivedInvoices()
+        {
+            using (var server = new LocalServer("http://127.0.0.1:18731/selnora/") { Reply = Answer })
+            {
+                EnhFatturaRicevuta lista = new SelnoraFatRic(true).LeggiFattureRicevuteSelnora(0, 0, "", "", "", "", true);
+                Assert.Null(lista.Errore);
+                FatturaRicevuta f = Assert.Single(lista.ListaFatture);
+                Assert.Equal("7/A", f.zFR_InvoiceNumber);
+                Assert.Empty(f.zFR_Xml);
             }
         }
     }

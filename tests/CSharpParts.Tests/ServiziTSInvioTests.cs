@@ -54,6 +54,7 @@ namespace CSharpParts.Tests
                 Assert.Equal("0", invio.ValoreEsito);
                 Assert.Equal("24031512345", invio.Protocollo);
                 string req = server.Requests[0];
+                Assert.Contains(" Basic ", req.Split('\n')[0]);
                 Assert.Contains("<naturaIVA>N4</naturaIVA>", req);
                 Assert.Contains("<numDocumento>125</numDocumento>", req);
                 Assert.DoesNotContain("RSSMRA80A01H501U", req);
