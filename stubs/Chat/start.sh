@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Chat stand-in: builds and starts it on http://127.0.0.1:8735/api/chatgpt/ (the setting Chat.Url
-# of TalreDor.exe.config), waits until it answers, and returns. Running it again while it is up
+# of TalreDor.exe.config), waits until it listens, and returns. Running it again while it is up
 # does nothing. Its folder: CHAT_HOME, else beside the ServiziSoap stand-in's.
 set -eu
 HERE="$(cd "$(dirname "$0")" && pwd)"
@@ -12,8 +12,10 @@ dotnet build "$HERE/Chat.csproj" -c Release -o "$BASE/bin" -clp:ErrorsOnly -nolo
   || { cat "$BASE/build.log"; exit 1; }
 nohup dotnet "$BASE/bin/ChatStandIn.dll" >"$BASE/server.log" 2>&1 </dev/null &
 echo $! >"$BASE/server.pid"
+# its log line, not a connection, tells that it is up: .NET's HttpListener.Start fails when a
+# connection comes while it is still being set up
 for i in $(seq 1 60); do
-  up && exit 0
+  grep -q "listening on" "$BASE/server.log" && exit 0
   kill -0 "$(cat "$BASE/server.pid")" 2>/dev/null || { cat "$BASE/server.log"; exit 1; }
   sleep 0.5
 done

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # ServiziSoap stand-in: builds and starts it on http://127.0.0.1:8733/ (the endpoint of
 # TalreDorBenvenuto.exe.config and TalreDor.exe.config), keeping what it receives in
-# $BASE/ricevuti; waits until it answers, and returns. Running it again while it is up does nothing.
+# $BASE/ricevuti; waits until it listens, and returns. Running it again while it is up does nothing.
 set -eu
 HERE="$(cd "$(dirname "$0")" && pwd)"
 BASE="${SERVIZISOAP_HOME:-/tmp/servizisoap-standin}"
@@ -12,8 +12,10 @@ dotnet build "$HERE/ServiziSoap.csproj" -c Release -o "$BASE/bin" -clp:ErrorsOnl
   || { cat "$BASE/build.log"; exit 1; }
 nohup dotnet "$BASE/bin/ServiziSoapStandIn.dll" http://127.0.0.1:8733/ "$BASE/ricevuti" >"$BASE/server.log" 2>&1 </dev/null &
 echo $! >"$BASE/server.pid"
+# its log line, not a connection, tells that it is up: .NET's HttpListener.Start fails when a
+# connection comes while it is still being set up
 for i in $(seq 1 60); do
-  up && exit 0
+  grep -q "listening on" "$BASE/server.log" && exit 0
   kill -0 "$(cat "$BASE/server.pid")" 2>/dev/null || { cat "$BASE/server.log"; exit 1; }
   sleep 0.5
 done
