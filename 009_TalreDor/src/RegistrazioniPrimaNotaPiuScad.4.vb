@@ -159,7 +159,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             ' The rounding row (tiporiga 25) supplies the rounding account. If there is none, the
             ' causale's contoarrot is used.
             Do While Not TaRigheMov.NoMatch
-                If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = 25 Then
+                If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = TiporigaArrotPiuScad Then
                     ContoArrot.Value = TaRigheMov.Field("Conto").Value.ToString()
                     Exit Do
                 End If
@@ -346,7 +346,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             TaRigheMov.Find("id", ID)
             ' The rounding row cannot be edited by hand; it changes only through the due dates or
             ' the rounding account.
-            If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = 25 Then
+            If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = TiporigaArrotPiuScad Then
                 MsgBox("Riga arrotondamento generata automaticamente al salvataggio: modificarla cambiando le scadenze o il conto arrotondamenti.", MsgBoxStyle.Information)
                 Exit Sub
             End If
@@ -381,7 +381,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
         End If
 
         ' No due dates may be linked to the rounding row (tiporiga 25).
-        If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = 25 Then
+        If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString())) = TiporigaArrotPiuScad Then
             MsgBox("Non si selezionano scadenze sulla riga arrotondamento", MsgBoxStyle.Information)
             Exit Sub
         End If

@@ -9,7 +9,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
     Private Sub pEliminaRiga_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pEliminaRiga.Click
         ' Row type 25 is the rounding row and it is not deleted by hand. Val on the string turns
         ' an empty value into 0.
-        If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString)) = 25 Then
+        If CInt(Val(TaRigheMov.Field("tiporiga").Value.ToString)) = TiporigaArrotPiuScad Then
             MsgBox("La riga arrotondamento si elimina automaticamente al salvataggio se non ci sono piÃƒÆ’Ã‚Â¹ arrotondamenti", MsgBoxStyle.Information)
         Else
             ' The row's payment records, matched on Articolo and Posi, are deleted together with
