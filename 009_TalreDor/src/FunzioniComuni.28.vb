@@ -83,7 +83,7 @@ Partial Module FunzioniComuni
                 ElseIf TipoArtCorrelato = "RegPagA" Or TipoArtCorrelato = "RegPagP" Then
                     ' A result of 1 routes to the "Prima nota + scadenze" window. Any other result
                     ' routes to the payment window.
-                    If ScadenzePagamentiHelper.LeggeDaForm(db, ArticoloX) = 1 Then
+                    If ScadenzePagamentiHelper.LeggeDaForm(db, ArticoloX) = ScadenzePagamentiHelper.DaFormPiuScad Then
                         If Not NoMsgBox Then If MsgBox(ArticoloX.ToString & _
                                                        "  Registrazione effettuata con 'Prima nota + scadenze'" & Chr(10) & Chr(13) & _
                                                        "Vuoi aprirla ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then _

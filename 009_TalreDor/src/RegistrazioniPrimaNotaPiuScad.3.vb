@@ -156,7 +156,7 @@ exitpt:
 
         ' Only entries whose nreg has DaForm = 1 in Articoli are searchable. ISNULL makes a null
         ' DaForm count as 0, so those rows are left out.
-        s = " and nreg in (select Articolo from Articoli where ISNULL(DaForm,0)=" & (1).ToString & ")"
+        s = " and nreg in (select Articolo from Articoli where ISNULL(DaForm,0)=" & DaFormPiuScad.ToString & ")"
 
         NprotX.zTitolo = "Ricerca Prima nota + scadenze per N.protocollo"
         ' Both lookups share the same filter and differ only in title.

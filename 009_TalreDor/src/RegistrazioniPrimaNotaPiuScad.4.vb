@@ -61,7 +61,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             Dim tipoCorrelato As String = TaInte.Field("TipoArtCorrelato").Value.ToString()
             ' Only a registration written by this form (DaForm = 1) with type RegPagA or RegPagP
             ' stays editable even when it has correlated registrations.
-            Dim regPagModificabile As Boolean = daForm = 1 AndAlso (tipoCorrelato = "RegPagA" OrElse tipoCorrelato = "RegPagP")
+            Dim regPagModificabile As Boolean = daForm = DaFormPiuScad AndAlso (tipoCorrelato = "RegPagA" OrElse tipoCorrelato = "RegPagP")
             Dim regCorrelate As String = RegistazioneNonIvaAutomatica()
 
             ' With correlated registrations, only the types PagRiten and StRegistriIva get past
@@ -130,10 +130,10 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             ' it is reopened. If the assignment throws, AssicuraCampoDaForm is called and the
             ' assignment is retried once.
             Try
-                TaInte.Field("DaForm").Value = 1
+                TaInte.Field("DaForm").Value = DaFormPiuScad
             Catch ex As Exception
                 ScadenzePagamentiHelper.AssicuraCampoDaForm(db)
-                TaInte.Field("DaForm").Value = 1
+                TaInte.Field("DaForm").Value = DaFormPiuScad
             End Try
             If Not FrmRiconNew.Visible Then
                 Data.Value = DataR

@@ -222,10 +222,10 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             ' The DaForm field may not exist yet. On the first failure AssicuraCampoDaForm is
             ' called and the assignment is tried once more. A second failure is not caught.
             Try
-                TaInte.Field("DaForm").Value = 1
+                TaInte.Field("DaForm").Value = DaFormPiuScad
             Catch
                 AssicuraCampoDaForm(db)
-                TaInte.Field("DaForm").Value = 1
+                TaInte.Field("DaForm").Value = DaFormPiuScad
             End Try
             DiversiX_Sql(Articolo.Value, TaInte.Field("CfpD").Value, TaInte.Field("ContoD").Value, TaInte.Field("CfpA").Value, TaInte.Field("ContoA").Value, db)
             Dim articoloSalvato As Long = TaInte.Update
@@ -363,7 +363,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
                             Catch
                                 DaScadenze = 0
                             End Try
-                            If DaScadenze = 1 AndAlso (TaInte.Field("TipoArtCorrelato").Value = "RegPagA" Or TaInte.Field("TipoArtCorrelato").Value = "RegPagP") Then
+                            If DaScadenze = DaFormPiuScad AndAlso (TaInte.Field("TipoArtCorrelato").Value = "RegPagA" Or TaInte.Field("TipoArtCorrelato").Value = "RegPagP") Then
                                 Bloccato = False
                             Else
                                 If TaInte.Field("TipoArtCorrelato").Value = "RegPagA" Or TaInte.Field("TipoArtCorrelato").Value = "RegPagP" Then
