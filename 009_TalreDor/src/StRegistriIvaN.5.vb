@@ -345,16 +345,16 @@ Partial Public Class StRegistriIvaN
                             St.StCampo("descrconto", Ritenuta)
 
                             'importo
-                            Dim kiiiii As Decimal = 0
+                            Dim ImportoRiga As Decimal = 0
                             ' These types show credit minus debit and the rest show debit minus
                             ' credit, so the usual side prints as positive.
                             Select Case TipoRiva
                                 Case "01", "02", "04", "07", "08", "09", "AV"
-                                    kiiiii = Rmovimenti("impoAvere").Value - Rmovimenti("impoDare").Value
+                                    ImportoRiga = Rmovimenti("impoAvere").Value - Rmovimenti("impoDare").Value
                                 Case Else
-                                    kiiiii = Rmovimenti("impoDare").Value - Rmovimenti("impoAvere").Value
+                                    ImportoRiga = Rmovimenti("impoDare").Value - Rmovimenti("impoAvere").Value
                             End Select
-                            St.StCampo("importo", kiiiii)
+                            St.StCampo("importo", ImportoRiga)
                             St.StCampo("rit", Rmovimenti("rit").Value)
                             St.FineRiga()
 
