@@ -280,8 +280,8 @@ Partial Public Class InvioRicezione
   Private Sub pLeggeSuSelnoraFattureEmesse_Click(sender As Object, e As EventArgs) Handles pLeggeSuSelnoraFattureEmesse.Click
     Dim SelnoraFatInv As New SelnoraFatInv()
     Dim lstrerr As String = ""
-    Dim rrrr = SelnoraFatInv.ContaElementi("IT", "01234567890", "", "", lstrerr)
-    If rrrr <= 0 Then Exit Sub
+    Dim NumFatture = SelnoraFatInv.ContaElementi("IT", "01234567890", "", "", lstrerr)
+    If NumFatture <= 0 Then Exit Sub
     Dim risposta = SelnoraFatInv.LeggiFattureInviateSelnora(1, 20, "IT", "01234567890", "", "", False)
     If Not IsNothing(risposta) Then
       For Each invoice In risposta.ListaFatture
