@@ -146,7 +146,7 @@ FineRoutine:
         Dim Aggiornamento As Boolean = False
         ' NProt and Est are joined without a separator. For example, 15 and "B" give "15B".
         Dim NumeroDoc As Object = RsArticoli("NProt").Value.ToString + RsArticoli("Est").Value
-        Dim dummy As String = "Fattura:N.prot." + NumeroDoc + " " + RsArticoli("Dt").Value.date + " - " + N_e_DT_Doc3(RsArticoli)
+        Dim EstremiFattura As String = "Fattura:N.prot." + NumeroDoc + " " + RsArticoli("Dt").Value.date + " - " + N_e_DT_Doc3(RsArticoli)
         StatoRestituito = ""
         Dim FatturaSendAck As New Selnora.FatturaInviata
         Select Case PartnerScelto
@@ -377,12 +377,12 @@ FineRoutine:
                 ' caller counts a rejection once, on the transition, and not on every refresh.
                 StatoRestituito = RsArticoli("StatoXml").Value
                 RsArticoli.Update()
-                StringaAvanzamento = "Stato aggiornato: " + dummy + " file " + RsArticoli("NomeFileXml").Value + " stato precedente " + StatoXml + " STATO ATTUALE " + Ge.RiempieDiZeriSx(CLng(FatturaSendAck.z_NostroStatus), 4)
+                StringaAvanzamento = "Stato aggiornato: " + EstremiFattura + " file " + RsArticoli("NomeFileXml").Value + " stato precedente " + StatoXml + " STATO ATTUALE " + Ge.RiempieDiZeriSx(CLng(FatturaSendAck.z_NostroStatus), 4)
                 Aggiornamento = True
             Else
                 Dim LaRispostaINviataAServerFatt = ""
                 LaRispostaINviataAServerFatt = FatturaSendAck.z_Exception.Message
-                StringaAvanzamento += vbCrLf & dummy + " file " + RsArticoli("NomeFileXml").Value & " stato " & RsFatturaXmlInviata("StatoXml").Value & " " + "Chiamata a server Selnora: riprovare più tardi (" + LaRispostaINviataAServerFatt + ")"
+                StringaAvanzamento += vbCrLf & EstremiFattura + " file " + RsArticoli("NomeFileXml").Value & " stato " & RsFatturaXmlInviata("StatoXml").Value & " " + "Chiamata a server Selnora: riprovare più tardi (" + LaRispostaINviataAServerFatt + ")"
             End If
         End If
         '------------------------------------------------------------------
