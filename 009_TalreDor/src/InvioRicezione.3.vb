@@ -185,7 +185,7 @@ Partial Public Class InvioRicezione
             RighePerPagina.Value = 20
             ' Partner 10 applies its own filter to the received list; the flag passed says whether
             ' the screen is in VAT registration mode.
-            If PartnerScelto = 10 Then
+            If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
                 ImpostaFiltroFattureRicevuteSdi(True)
             End If
             RefreschFatXmlRic(1)
@@ -196,7 +196,7 @@ Partial Public Class InvioRicezione
         SoloIdPaese.Text = "IT"
         SoloPiva.Text = ""
 
-        If PartnerScelto = 13 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.Unipol Then
             pCartellaCommercialista.Visible = True
         End If
 
@@ -240,7 +240,7 @@ Partial Public Class InvioRicezione
         If McTab1.SelectedPage Is McTabFattureRicevute Then
             GridTmpFatXmlRic.Db = db
             RighePerPagina.Value = 20
-            If PartnerScelto = 10 Then
+            If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
                 ImpostaFiltroFattureRicevuteSdi(DaRegistrazioniIva.Text = "SI")
             End If
             RefreschFatXmlRic(1)
@@ -289,9 +289,9 @@ Partial Public Class InvioRicezione
     Private Sub ApriPortalePartner()
         ' Partner 2 opens the Selnora portal and partner 10 opens the hub portal. Any other value
         ' gets a message instead.
-        If PartnerScelto = 2 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.SelnoraFE Then
             GeneralCls.GeneralCls.VisitaUrl("https://fatturazioneelettronica.selnora.it/#login")
-        ElseIf PartnerScelto = 10 Then
+        ElseIf PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
             GeneralCls.GeneralCls.VisitaUrl("https://hub.vendor-hub.example/login.html")
         Else
             MsgBox("Nelle impostazioni non è inserito un tipo di servizio o piattaforma valida", MsgBoxStyle.Information)

@@ -32,11 +32,11 @@ Partial Public Class InvioRicezione
 
         ' For any other partner the label keeps its previous text.
         Select Case PartnerScelto
-            Case 2
+            Case FunzioniComuni.PartnerSdi.SelnoraFE
                 LabelAvanzamentoFatDaInv.Text = "Chiamata a server Selnora in corso: Invio fatture selezionate attendere..."
-            Case 13
+            Case FunzioniComuni.PartnerSdi.Unipol
                 LabelAvanzamentoFatDaInv.Text = "Chiamata a server Unipol in corso: Invio fatture selezionate attendere..."
-            Case 10
+            Case FunzioniComuni.PartnerSdi.HubSdiApi
                 LabelAvanzamentoFatDaInv.Text = "Chiamata a Hub SDI (API TalreDor) in corso: Invio fatture selezionate attendere..."
         End Select
         LabelAvanzamentoFatDaInv.Visible = True
@@ -200,7 +200,7 @@ Partial Public Class InvioRicezione
 
         FatturaInviata = New Selnora.FatturaInviata
         Select Case PartnerScelto
-            Case 2  ' Selnora
+            Case FunzioniComuni.PartnerSdi.SelnoraFE  ' Selnora
                 Dim SelnoraFatInv = New Selnora.SelnoraFatInv
                 Dim FatInviata = New Selnora.FatturaInviata
                 FatInviata.z_Originalfilename = RsArticoli("NomeFileXml").Value
@@ -218,7 +218,7 @@ Partial Public Class InvioRicezione
                 SelnoraFatInv.InvoiceToSend = FatInviata
                 FatturaInviata = SelnoraFatInv.SendInvoice()
 
-            Case 13    'Unipol Banca
+            Case FunzioniComuni.PartnerSdi.Unipol    'Unipol Banca
                 Dim SftpUserName As String = Ge.ReadINIfile(db, "DatiDitta", "SftpUserName", "")
                 Dim SftpPassword As String = Ge.ReadINIfile(db, "DatiDitta", "SftpPassword", "")
                 Dim SftpIP As String = Ge.ReadINIfile(db, "DatiDitta", "SftpIP", "")
@@ -243,7 +243,7 @@ Partial Public Class InvioRicezione
                 End If
                 FatturaInviata = UnipolBanca.UploadFile(DaConsegnare)
 
-            Case 10  ' Hub SDI - chiamata HTTP/JSON
+            Case FunzioniComuni.PartnerSdi.HubSdiApi  ' Hub SDI - chiamata HTTP/JSON
                 Dim ApiBase As String = If(Ge.ReadINIfile(db, "DatiDitta", "ClientID", ""), "").Trim.TrimEnd("/"c)
                 If ApiBase = "" Then
                     ApiBase = "https://api.sdihub.example".Trim.TrimEnd("/"c)

@@ -39,7 +39,7 @@ Partial Public Class InvioRicezione
         Dim Det1 As New EnhNotificaFatturaInviata
 
         Select Case PartnerScelto
-            Case 2  ' selnoraContab
+            Case FunzioniComuni.PartnerSdi.SelnoraFE  ' selnoraContab
                 'Carica notifica in XML dentro out di Selnora
                 Dim Aru As New SelnoraFatInv
                 Dim F1 As New FatturaInviata
@@ -97,7 +97,7 @@ Partial Public Class InvioRicezione
                     MsgBox("Nessuna notifica disponibile", vbInformation)
                 End If
 
-            Case 13
+            Case FunzioniComuni.PartnerSdi.Unipol
                 ' cartella con notifiche delle fatture inviate a sdi
                 Dim PercorsoFile As String
                 ' InvoiceKey is used as the receipt file name inside the current company's
@@ -105,7 +105,7 @@ Partial Public Class InvioRicezione
                 PercorsoFile = Ge.CartFattElettrAttiveRicevuteConsegna(DbDitta.DirDittaCorrente) + "/" + Rf("InvoiceKey").value
                 ProcessAndDisplayXml(PercorsoFile)
 
-            Case 10  ' Hub SDI
+            Case FunzioniComuni.PartnerSdi.HubSdiApi  ' Hub SDI
                 ' Interroga l'API dell'hub per ottenere lo stato fattura:
                 '   GET /api/fatture/{hub_fattura_uid}
                 Dim hubFatturaUid As String = (Rf("InvoiceKey").value & "").ToString.Trim
@@ -382,7 +382,7 @@ Partial Public Class InvioRicezione
     Private Sub Refresh_Click(sender As Object, e As EventArgs) Handles Refresh.Click
         ' For the hub, Refresh discards the cached full list. In "only from accounting" mode it
         ' also rescans the non-accounted list and jumps to its last page once the scan ends.
-        If PartnerScelto = 10 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
             _tutteCacheValid = False
             If RadSoloDaContab.Checked Then
                 _ncCacheValid = False
@@ -406,7 +406,7 @@ Partial Public Class InvioRicezione
     Private Sub PagSucc_Click(sender As Object, e As EventArgs) Handles PagSucc.Click
         If SelnoraOperazioneBloccata("PAGINE") Then Exit Sub
         ' In modalità "Solo non contabilizzate", si ferma all'ultima pagina disponibile.
-        If PartnerScelto = 10 AndAlso RadSoloDaContab.Checked Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi AndAlso RadSoloDaContab.Checked Then
             ' Rows per page is at least 1 so the division cannot be by zero. With 45 invoices and
             ' 20 rows, ceil(2.25) = 3 pages, and an empty list still counts as 1 page. This relies
             ' on _ncAllNonContab having been filled by an earlier scan.

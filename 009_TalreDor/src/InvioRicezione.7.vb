@@ -20,7 +20,7 @@ Partial Public Class InvioRicezione
 
         ' Only partners 10 and 2 are handled; any other value returns after the service check
         ' without touching the grid.
-        If PartnerScelto = 10 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
             If RadSoloDaContab.Checked Then
                 RefreschHubSdiSoloDaContab(NumeroPagina)
             Else
@@ -29,7 +29,7 @@ Partial Public Class InvioRicezione
             Exit Sub
         End If
 
-        If PartnerScelto = 2 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.SelnoraFE Then
             If SoloPiva.Text <> "" Then
                 ' The country code is required because rows are matched against country code plus
                 ' VAT number, so a bare number would never match.
@@ -404,7 +404,7 @@ Partial Public Class InvioRicezione
     ''' </summary>
     Private Sub ApplicaUiFiltroRicercaSdi()
         Label10.AutoSize = True
-        If PartnerScelto = 10 Then
+        If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
             Label10.Text = "Filtra P.IVA / denominazione"
             Label10.Location = New Point(24, 380)
             Label7.Visible = False

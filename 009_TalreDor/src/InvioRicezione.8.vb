@@ -40,7 +40,7 @@ Partial Public Class InvioRicezione
     ' e registrato nell'xml, la fattura la prendiamo da arubacloud
     ' é invece null se abbiamo solo letto quelle in 'InvioSelezionate' di selnora cloud
     ' prendiamo quindi il progressivo dall'nomefiles escludendo l'estenzione (.xml oppure .xml.p7m)
-    If PartnerScelto = 10 AndAlso ReceiveInvoiceProtocol = "" AndAlso NomeFileXml <> "" Then
+    If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi AndAlso ReceiveInvoiceProtocol = "" AndAlso NomeFileXml <> "" Then
       ' The check is case-insensitive. A name ending in ".xml.p7m" never ends in ".xml", so the
       ' order is harmless. For example "ABC.xml" gives "ABC" (4 characters cut) and "ABC.xml.p7m"
       ' gives "ABC" (8 characters cut). Any other extension leaves the protocol empty and the
@@ -57,7 +57,7 @@ Partial Public Class InvioRicezione
     ' file with the same name is overwritten further down.
     Dim NomeFileXmlLocale As String = System.IO.Path.GetTempPath & NomeFileXml
 
-    If PartnerScelto = 10 Then
+    If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then
       Dim InvoiceUid As String = ReceiveInvoiceProtocol
       If InvoiceUid = "" Then
         MsgBox("Impossibile scaricare: identificativo fattura (hub_fattura_uid) non presente nella riga. Verificare che la tabella TmpFatXmlRic abbia la colonna InvoiceKey valorizzata.", MsgBoxStyle.Exclamation)
@@ -484,15 +484,15 @@ Partial Public Class InvioRicezione
   Private Sub MostraPanelSelnoraWinCoge()
     If Ge.ReadINIfile(db, "DatiDitta", "Username", "") <> "" Then
       PanelSelnoraWinCoge.Enabled = True
-      If PartnerScelto = 2 Then OptSelnora.Checked = True
-      If PartnerScelto = 10 Then OptWinCogeSDI.Checked = True
+      If PartnerScelto = FunzioniComuni.PartnerSdi.SelnoraFE Then OptSelnora.Checked = True
+      If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then OptWinCogeSDI.Checked = True
     Else
       PanelSelnoraWinCoge.Enabled = False
     End If
-    PanelFiltroRicSdi.Visible = (PartnerScelto = 10)
-    SoloNonContabilizzate.Visible = (PartnerScelto <> 10)
+    PanelFiltroRicSdi.Visible = (PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi)
+    SoloNonContabilizzate.Visible = (PartnerScelto <> FunzioniComuni.PartnerSdi.HubSdiApi)
     ApplicaUiFiltroRicercaSdi()
-    If (PartnerScelto = 10) Then
+    If (PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi) Then
       ImpostaFiltroFattureRicevuteSdi(DaRegistrazioniIva.Text = "SI")
       SoloNonContabilizzate.Value = False
     End If
@@ -512,11 +512,11 @@ Partial Public Class InvioRicezione
   ''' </summary>
   Private Sub CambiaPartner()
     If OptSelnora.Checked Then
-      If PartnerScelto = 2 Then Exit Sub
+      If PartnerScelto = FunzioniComuni.PartnerSdi.SelnoraFE Then Exit Sub
       Ge.WriteINIfile(db, "DatiDitta", "Partner", 2)
     End If
     If OptWinCogeSDI.Checked Then
-      If PartnerScelto = 10 Then Exit Sub
+      If PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi Then Exit Sub
       Ge.WriteINIfile(db, "DatiDitta", "Partner", 10)
     End If
     InvioRicezione_Load(Nothing, Nothing)

@@ -264,7 +264,7 @@ NoNcItems:
     Private Sub ImpostaFiltroFattureRicevuteSdi(daRegIva As Boolean)
         ' Only PartnerScelto = 10 changes the radios and caches. Any other value leaves them
         ' untouched.
-        If PartnerScelto <> 10 Then Exit Sub
+        If PartnerScelto <> FunzioniComuni.PartnerSdi.HubSdiApi Then Exit Sub
         ' The suppression flag keeps the CheckedChanged handlers from starting a refresh while the
         ' radios are set in code. Both caches are invalidated afterwards, so the next refresh
         ' rescans.
