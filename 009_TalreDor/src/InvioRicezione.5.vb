@@ -183,7 +183,7 @@ FineRoutine:
                 ' Risoluzione hub_fattura_uid.
                 ' In DB lo salviamo in FattureXmlInviate.InvoiceKey, NON in StatoPartner.
                 Dim passBaseUrl As String = (Ge.ReadINIfile(db, "DatiDitta", "ClientID", "") & "").Trim().TrimEnd("/"c)
-                If passBaseUrl = "" Then passBaseUrl = "https://api.hubsdi.example".Trim().TrimEnd("/"c)
+                If passBaseUrl = "" Then passBaseUrl = HubSdiBaseUrlDefault.Trim().TrimEnd("/"c)
                 ' Chiave API hardcoded (in DB non salviamo nulla per l'hub).
                 Dim passApiKey As String = HubSdiApiKeyDefault
 

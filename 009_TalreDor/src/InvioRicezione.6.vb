@@ -113,7 +113,7 @@ Partial Public Class InvioRicezione
                     MsgBox("Identificativo fattura (hub_fattura_uid) non disponibile.", MsgBoxStyle.Exclamation)
                 Else
                     Dim apiBaseUrl As String = (Ge.ReadINIfile(db, "DatiDitta", "ClientID", "") & "").Trim.TrimEnd("/"c)
-                    If apiBaseUrl = "" Then apiBaseUrl = "https://api.hubsdi.example".Trim.TrimEnd("/"c)
+                    If apiBaseUrl = "" Then apiBaseUrl = HubSdiBaseUrlDefault.Trim.TrimEnd("/"c)
                     Dim apiKey As String = HubSdiApiKeyDefault
                     Try
                         Cursor.Current = Cursors.WaitCursor

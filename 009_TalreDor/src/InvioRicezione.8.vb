@@ -66,7 +66,7 @@ Partial Public Class InvioRicezione
 
       ' The trailing "/" is removed so that appending "/api/fatture/..." never yields a double
       ' slash.
-      Dim baseUrl As String = "https://api.hubsdi.example".Trim().TrimEnd(New Char() {"/"c})
+      Dim baseUrl As String = FunzioniComuni.HubSdiBaseUrlDefault.Trim().TrimEnd(New Char() {"/"c})
       Dim apiKey As String = FunzioniComuni.HubSdiApiKeyDefault
       Dim url As String = baseUrl & "/api/fatture/" & InvoiceUid & "/xml"
 
