@@ -1,5 +1,5 @@
-Imports McPdf.text
-Imports McPdf.text.pdf
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
 Imports System.IO
 Imports System.Drawing
 
@@ -10,12 +10,12 @@ Namespace Mpu
 ''' measured from the bottom.
 ''' </summary>
 Public Class McPdfCls
-    Public Reader As McPdf.text.pdf.PdfReader
-    Public Document As New McPdf.text.Document
-    Public Writer As McPdf.text.pdf.PdfWriter
+    Public Reader As iTextSharp.text.pdf.PdfReader
+    Public Document As New iTextSharp.text.Document
+    Public Writer As iTextSharp.text.pdf.PdfWriter
 
 
-    Dim Cb As McPdf.text.pdf.PdfContentByte
+    Dim Cb As iTextSharp.text.pdf.PdfContentByte
     ''' <summary>
     ''' Page height in points. PDF y grows upward, so a screen y becomes Top - y.
     ''' </summary>
@@ -24,11 +24,11 @@ Public Class McPdfCls
     Public Sub ApreScrittura(ByVal NomeFile As String)
         ' The writer must be bound to Document before Open. FileMode.Create overwrites any
         ' existing file.
-        Writer = McPdf.text.pdf.PdfWriter.GetInstance(Document, New FileStream(NomeFile, FileMode.Create))
+        Writer = iTextSharp.text.pdf.PdfWriter.GetInstance(Document, New FileStream(NomeFile, FileMode.Create))
         Document.Open()
 
 
-        Document.SetPageSize(McPdf.text.PageSize.A4)
+        Document.SetPageSize(iTextSharp.text.PageSize.A4)
         Cb = Writer.DirectContent
         ' Read after SetPageSize so that Top holds the A4 height.
         Top = Document.PageSize.Height
@@ -37,15 +37,15 @@ Public Class McPdfCls
     End Sub
     'x File esistente da modificare
     Public Sub ApreLettura(ByVal NomeFile As String)
-        Reader = New McPdf.text.pdf.PdfReader(NomeFile)
-        Document = New McPdf.text.Document(Reader.GetPageSizeWithRotation(1))
+        Reader = New iTextSharp.text.pdf.PdfReader(NomeFile)
+        Document = New iTextSharp.text.Document(Reader.GetPageSizeWithRotation(1))
         Document.Open()
         Top = Document.PageSize.Height
     End Sub
 
     Public Sub DrawText(ByVal Testo As String, ByVal RectA As System.Drawing.Rectangle, ByVal FontA As System.Drawing.Font, ByVal Colore As System.Drawing.Color, ByVal Bordo As Decimal, ByVal ColoreBordo As System.Drawing.Color)
-        Dim Frase As McPdf.text.Phrase
-        Dim Res As McPdf.text.Font
+        Dim Frase As iTextSharp.text.Phrase
+        Dim Res As iTextSharp.text.Font
         Dim Sx As Integer
 
 
@@ -60,20 +60,20 @@ Public Class McPdfCls
         Bordo = Bordo / 2
         If Bordo > 0 Then
             ' Corners are given as top-left and bottom-right after flipping y with Top.
-            Dim rect As New McPdf.text.Rectangle(RectA.X, Top - RectA.Y, RectA.X + RectA.Width, Top - RectA.Y - RectA.Height)
-            rect.BorderColor = New McPdf.text.BaseColor(ColoreBordo.R, ColoreBordo.G, ColoreBordo.B)
+            Dim rect As New iTextSharp.text.Rectangle(RectA.X, Top - RectA.Y, RectA.X + RectA.Width, Top - RectA.Y - RectA.Height)
+            rect.BorderColor = New iTextSharp.text.BaseColor(ColoreBordo.R, ColoreBordo.G, ColoreBordo.B)
             rect.BorderWidth = Bordo
             rect.Border = 15
             Cb.Rectangle(rect)
             Cb.Stroke()
         End If
 
-        Dim ColText As New McPdf.text.pdf.ColumnText(Cb)
+        Dim ColText As New iTextSharp.text.pdf.ColumnText(Cb)
 
         ' FontA.Size is passed unscaled, unlike the rectangle.
-        Res = New McPdf.text.Font(FontFactory.GetFont(FontA.Name, FontA.Size, FontA.Style, New McPdf.text.BaseColor(Colore.R, Colore.G, Colore.B)))
+        Res = New iTextSharp.text.Font(FontFactory.GetFont(FontA.Name, FontA.Size, FontA.Style, New iTextSharp.text.BaseColor(Colore.R, Colore.G, Colore.B)))
 
-        Frase = New McPdf.text.Phrase(Testo, Res)
+        Frase = New iTextSharp.text.Phrase(Testo, Res)
         Sx = 1
         ' The text column is inset by half the border on both sides, plus Sx (1 point) on the
         ' left.
@@ -95,8 +95,8 @@ Public Class McPdfCls
         RectA.Width = RectA.Width * 72 / 96
         RectA.Height = RectA.Height * 72 / 96
 
-        Dim Img As McPdf.text.Image
-        Img = McPdf.text.Image.GetInstance(PercorsoImmagine)
+        Dim Img As iTextSharp.text.Image
+        Img = iTextSharp.text.Image.GetInstance(PercorsoImmagine)
         Img.ScaleToFit(RectA.Width, RectA.Height)
         ' The anchor is the image's bottom-left corner. After ScaleToFit the image may be smaller
         ' than the box, so it sits at the box's bottom edge.
@@ -112,7 +112,7 @@ Public Class McPdfCls
 
 
         ' This local shadows the field and reads Writer, so ApreScrittura must have run.
-        Dim Cb As McPdf.text.pdf.PdfContentByte
+        Dim Cb As iTextSharp.text.pdf.PdfContentByte
 
         Spessore = Spessore / 2
         Cb = Writer.DirectContent
@@ -150,15 +150,15 @@ Public Class McPdfCls
     ''' overwritten.
     ''' </summary>
     Public Sub CopiaPaginaSuNuovoPDF(ByVal FileOrigine As String, ByVal FileDestinazione As String, ByVal nPag As Integer)
-        Dim ReaderX As McPdf.text.pdf.PdfReader
-        Dim DocumentX As McPdf.text.Document
-        Dim WriterX As McPdf.text.pdf.PdfWriter
-        Dim Page As McPdf.text.pdf.PdfImportedPage
+        Dim ReaderX As iTextSharp.text.pdf.PdfReader
+        Dim DocumentX As iTextSharp.text.Document
+        Dim WriterX As iTextSharp.text.pdf.PdfWriter
+        Dim Page As iTextSharp.text.pdf.PdfImportedPage
 
-        ReaderX = New McPdf.text.pdf.PdfReader(FileOrigine)
+        ReaderX = New iTextSharp.text.pdf.PdfReader(FileOrigine)
 
-        DocumentX = New McPdf.text.Document
-        WriterX = McPdf.text.pdf.PdfWriter.GetInstance(DocumentX, New FileStream(FileDestinazione, FileMode.Create))
+        DocumentX = New iTextSharp.text.Document
+        WriterX = iTextSharp.text.pdf.PdfWriter.GetInstance(DocumentX, New FileStream(FileDestinazione, FileMode.Create))
         DocumentX.Open()
 
         Page = WriterX.GetImportedPage(ReaderX, nPag)
@@ -180,22 +180,22 @@ Public Class McPdfCls
         'inserisce il FileOrigine nn coda a FileDestinazione
         Dim i As Integer
         Dim File As String
-        Dim Document As New McPdf.text.Document(McPdf.text.PageSize.A4)
-        Dim Writer As McPdf.text.pdf.PdfWriter
-        Dim cb As McPdf.text.pdf.PdfContentByte
-        Dim Import As McPdf.text.pdf.PdfImportedPage
+        Dim Document As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Dim Writer As iTextSharp.text.pdf.PdfWriter
+        Dim cb As iTextSharp.text.pdf.PdfContentByte
+        Dim Import As iTextSharp.text.pdf.PdfImportedPage
 
-        Dim Reader As McPdf.text.pdf.PdfReader
+        Dim Reader As iTextSharp.text.pdf.PdfReader
 
         File = Environ("Temp") & "\ArcDoc2TmpMerge.pdf"
 
-        Writer = McPdf.text.pdf.PdfWriter.GetInstance(Document, New FileStream(File, FileMode.Create))
+        Writer = iTextSharp.text.pdf.PdfWriter.GetInstance(Document, New FileStream(File, FileMode.Create))
         Document.Open()
         cb = Writer.DirectContent
 
         ' If FileDestinazione does not exist, the result holds only the FileOrigine pages.
         If System.IO.File.Exists(FileDestinazione) Then
-            Reader = New McPdf.text.pdf.PdfReader(FileDestinazione)
+            Reader = New iTextSharp.text.pdf.PdfReader(FileDestinazione)
 
             If System.IO.File.Exists(FileDestinazione) Then
                 Dim numberOfPages As Integer = Reader.NumberOfPages
@@ -208,13 +208,13 @@ Public Class McPdfCls
             End If
         End If
 
-        Dim ReaderNew As McPdf.text.pdf.PdfReader
-        ReaderNew = New McPdf.text.pdf.PdfReader(FileOrigine)
+        Dim ReaderNew As iTextSharp.text.pdf.PdfReader
+        ReaderNew = New iTextSharp.text.pdf.PdfReader(FileOrigine)
 
 
         Dim NPagine As Integer = ReaderNew.NumberOfPages
         For i = 1 To NPagine
-            Dim page As McPdf.text.pdf.PdfImportedPage = Writer.GetImportedPage(ReaderNew, i)
+            Dim page As iTextSharp.text.pdf.PdfImportedPage = Writer.GetImportedPage(ReaderNew, i)
             Document.NewPage()
 
             cb.AddTemplate(page, 0, 0)
@@ -222,12 +222,12 @@ Public Class McPdfCls
             ' Only the appended FileOrigine pages get the blue bold link text, inside the column
             ' from x 10 to 550 and y 500 to 700.
             If Licenza = True Then
-                Dim ColText As New McPdf.text.pdf.ColumnText(cb)
+                Dim ColText As New iTextSharp.text.pdf.ColumnText(cb)
 
-                Dim Res As New McPdf.text.Font(FontFactory.GetFont("arial", 32, McPdf.text.Font.BOLD, New McPdf.text.BaseColor(Drawing.Color.Blue.R, Drawing.Color.Blue.G, Drawing.Color.Blue.B)))
+                Dim Res As New iTextSharp.text.Font(FontFactory.GetFont("arial", 32, iTextSharp.text.Font.BOLD, New iTextSharp.text.BaseColor(Drawing.Color.Blue.R, Drawing.Color.Blue.G, Drawing.Color.Blue.B)))
 
-                Dim Frase As New McPdf.text.Phrase("", Res)
-                Dim Frase1 As New McPdf.text.Anchor("Per eliminare questa scritta occorre la licenza XPDF", Res)
+                Dim Frase As New iTextSharp.text.Phrase("", Res)
+                Dim Frase1 As New iTextSharp.text.Anchor("Per eliminare questa scritta occorre la licenza XPDF", Res)
                 Frase1.Reference = "http://itextsharp.sourceforge.net"
                 Frase.Add(Frase1)
                 ColText.SetSimpleColumn(10, 700, (550), (500))
@@ -260,21 +260,21 @@ Public Class McPdfCls
     Public Sub DeletePage(ByVal Pagina As Integer, ByVal File As String)
         Dim i As Integer
         Dim FileTmp As String
-        Dim Document As New McPdf.text.Document(McPdf.text.PageSize.A4)
-        Dim Writer As McPdf.text.pdf.PdfWriter
-        Dim cb As McPdf.text.pdf.PdfContentByte
-        Dim Import As McPdf.text.pdf.PdfImportedPage
+        Dim Document As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Dim Writer As iTextSharp.text.pdf.PdfWriter
+        Dim cb As iTextSharp.text.pdf.PdfContentByte
+        Dim Import As iTextSharp.text.pdf.PdfImportedPage
         Dim NoCopy As Boolean = True
 
-        Dim Reader As McPdf.text.pdf.PdfReader
+        Dim Reader As iTextSharp.text.pdf.PdfReader
 
         FileTmp = System.Environment.GetEnvironmentVariable("Temp") & "\ArcDoc2TmpDelete.pdf"
 
-        Writer = McPdf.text.pdf.PdfWriter.GetInstance(Document, New FileStream(FileTmp, FileMode.Create))
+        Writer = iTextSharp.text.pdf.PdfWriter.GetInstance(Document, New FileStream(FileTmp, FileMode.Create))
         Document.Open()
         cb = Writer.DirectContent
 
-        Reader = New McPdf.text.pdf.PdfReader(File)
+        Reader = New iTextSharp.text.pdf.PdfReader(File)
 
         Dim numberOfPages As Integer = Reader.NumberOfPages
         For i = 1 To numberOfPages
