@@ -314,7 +314,7 @@ Partial Public Class FrmNewInstaller
             Dim bi As New BROWSEINFO()
             bi.hwndOwner = Me.Handle
             bi.lpszTitle = title
-            bi.ulFlags = &H8051 ' BIF_RETURNONLYFSDIRS Or BIF_USENEWUI Or BIF_SHAREABLE
+            bi.ulFlags = BIF_RETURNONLYFSDIRS Or BIF_USENEWUI Or BIF_SHAREABLE
             bi.pszDisplayName = New StringBuilder(260)
             bi.pidlRoot = IntPtr.Zero
 
