@@ -27,8 +27,8 @@ Public Class RepProp
 
     End Enum
     ''' <summary>
-    ''' The explicit values make Linea 4 and PaginaDiPagine 5, and ResizeableControl tests tipo = 4
-    ''' for lines. Changing these values changes the stored numbers.
+    ''' The explicit values make Linea 4 and PaginaDiPagine 5, and ResizeableControl tests tipo
+    ''' against Linea for lines. Changing these values changes the stored numbers.
     ''' </summary>
     Enum Tipi
         Campo

@@ -141,14 +141,13 @@ Public Class ResizeableControl
             End If
         End If
         g.DrawRectangle(Pens.Gold, 0, 0, mControl.Width - 1, mControl.Height - 1)
-        ' The call is late-bound because repproperty is read only on TranspControl. The value 4
-        ' matches Tipi.Linea in RepProp.
+        ' The call is late-bound because repproperty is read only on TranspControl.
         With CType(ctrl, Object)
             Select Case (.GetType.Name)
                 Case "TranspControl"
                     ' Lines are kept 5 px high, other fields at least 10 px. Every control stays
                     ' at least 10 px wide.
-                    If .repproperty.tipo = 4 Then
+                    If .repproperty.tipo = RepProp.Tipi.Linea Then
                         ctrl.Height = 5
 
                     Else
