@@ -337,8 +337,8 @@ Partial Public Class FrmAnteprima
         pdfExp.AllowPrint = True
         pdfExp.EmbeddingFonts = True
         ' Esporta il report in formato PDF nella directory temporanea del sistema
-        Dim tmpFolder As String = "Allegato.pdf"
-        Pc1.Report.Export(pdfExp, System.IO.Path.GetTempPath() + "\" + tmpFolder)
+        Dim NomeAllegato As String = "Allegato.pdf"
+        Pc1.Report.Export(pdfExp, System.IO.Path.GetTempPath() + "\" + NomeAllegato)
         ' The PDF has already been exported, so closing here is safe. The rest of the method uses
         ' only fields and the temp file.
         Me.Close()
@@ -368,7 +368,7 @@ Partial Public Class FrmAnteprima
             ' SmtpClient then fails on) where .NET reads it as empty.
             mm.Body = EmailMessaggio & ""
             ' Allego il file al messaggio
-            mm.Attachments.Add(New System.Net.Mail.Attachment(System.IO.Path.GetTempPath() + "\" + tmpFolder))
+            mm.Attachments.Add(New System.Net.Mail.Attachment(System.IO.Path.GetTempPath() + "\" + NomeAllegato))
             ' With X-Unsent set to 1, the desktop mail client opens the .eml as an editable draft
             ' for the user to send, rather than as a received message.
             mm.Headers.Add("X-Unsent", "1")
