@@ -1,6 +1,6 @@
 Imports MdbSQL.Extensions
 Imports Vintasoft.Twain
-Imports McPdf = iTextSharp
+Imports iTextSharp
 Imports iTextSharp.text
 Imports iTextSharp.text.pdf
 Imports System.IO
@@ -70,7 +70,7 @@ Public Class McPdfCls
         ' Only half the given width is used, both for the frame line and for the text inset.
         Bordo = Bordo / 2
         If Bordo > 0 Then
-            Dim RectE As New McPdf.text.Rectangle(RectA.X, Top - RectA.Y, RectA.X + RectA.Width, Top - RectA.Y - RectA.Height)
+            Dim RectE As New iTextSharp.text.Rectangle(RectA.X, Top - RectA.Y, RectA.X + RectA.Width, Top - RectA.Y - RectA.Height)
             RectE.BorderColor = New BaseColor(ColoreBordo)
             RectE.BorderWidth = Bordo
             RectE.Border = 15
@@ -82,7 +82,7 @@ Public Class McPdfCls
         'Ora la scrittura ::::::::::::::::::::::::::::::::::::::::::::::::::
 
         Dim colText As New ColumnText(Cb)
-        Dim FontP As New McPdf.text.Font(FontFactory.GetFont(FontA.Name, FontA.Size, FontA.Style, New BaseColor(Colore)))
+        Dim FontP As New iTextSharp.text.Font(FontFactory.GetFont(FontA.Name, FontA.Size, FontA.Style, New BaseColor(Colore)))
         Dim Phrase As New Phrase(Testo, FontP)
         ' Adds a further one-point gap between the left border and the text.
         Dim iBordoUlt As Integer = 1
@@ -99,8 +99,8 @@ Public Class McPdfCls
         RectA.Y = RectA.Y * 72 / 96
         RectA.Width = RectA.Width * 72 / 96
         RectA.Height = RectA.Height * 72 / 96
-        Dim img As McPdf.text.Image
-        img = McPdf.text.Image.GetInstance(PercorsoImmagine)
+        Dim img As iTextSharp.text.Image
+        img = iTextSharp.text.Image.GetInstance(PercorsoImmagine)
 
         img.ScaleToFit(RectA.Width, RectA.Height)
         ' An absolute position sets the bottom-left corner of the image, so the height is
@@ -205,7 +205,7 @@ Public Class McPdfCls
             ' left as they were.
             If Ge.LicenzaValida(4) = False Then
                 Dim MyColumntext As New ColumnText(tmpCb)
-                Dim MyFontP As New McPdf.text.Font(FontFactory.GetFont("arial", 32, 1, New BaseColor(System.Drawing.Color.Blue)))
+                Dim MyFontP As New iTextSharp.text.Font(FontFactory.GetFont("arial", 32, 1, New BaseColor(System.Drawing.Color.Blue)))
 
                 Dim MyPhrase As New Phrase(" ", MyFontP)
 
