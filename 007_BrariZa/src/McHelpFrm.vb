@@ -32,7 +32,6 @@ Public Class McHelpFrm
     Private Sub Wb1_Navigating(sender As System.Object, e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles Wb1.Navigating
         ' Web links open outside the help window and are not loaded here.
         If Mid(e.Url.ToString.ToUpper, 1, 4) = "HTTP" Then
-            Dim p As New Process
             Utility.Util.ApriConSistema(e.Url.ToString)
             e.Cancel = True
         End If
