@@ -1412,7 +1412,7 @@ Crea:
 
                 Select Case Tipo
                     Case "IDATITEXT"
-                        Dim Obj = TryCast(c, Object)   ' iDatiText
+                        Dim Obj As Object = c   ' iDatiText
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name
@@ -1420,7 +1420,7 @@ Crea:
                             End If
                         End If
                     Case "RT"
-                        Dim Obj = TryCast(c, Object)   ' Rt
+                        Dim Obj As Object = c   ' Rt
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name
@@ -1428,7 +1428,7 @@ Crea:
                             End If
                         End If
                     Case "RTCOMBO"
-                        Dim Obj = TryCast(c, Object)   ' RtCombo
+                        Dim Obj As Object = c   ' RtCombo
                         If Not Obj Is Nothing Then
                             If Me.RsData.ToUpperInvariant = UCase(Obj.zRsData.ToString) Then
                                 If String.IsNullOrEmpty(Obj.zNomeCampoField) Then Obj.zNomeCampoField = Obj.Name
