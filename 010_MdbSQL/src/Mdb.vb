@@ -465,7 +465,7 @@ Public Class Mdb
         Sql = Sql & "Constraint [PK_" & (R.Next(1, 9999990) + TemptableCounter).ToString & "] PRIMARY KEY CLUSTERED ([ID] Asc)With (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = On, ALLOW_PAGE_LOCKS = On) On [PRIMARY]) On [PRIMARY]"
 
         Try
-            Dim aanf = New System.Data.SqlClient.SqlCommand(Sql, Me.Cn, Me.Trans).ExecuteNonQuery()
+            Call New System.Data.SqlClient.SqlCommand(Sql, Me.Cn, Me.Trans).ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & vbCrLf & Sql)
         End Try
