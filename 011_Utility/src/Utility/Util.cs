@@ -213,7 +213,7 @@ namespace Utility
         /// Leaves exactly one trailing backslash: "C:\Dati\\" becomes "C:\Dati\". An empty string
         /// stays empty.
         /// </summary>
-        private static string ToUtc(string s)
+        private static string WithTrailingBackslash(string s)
         {
             if (s.Length > 0)
             {
@@ -228,7 +228,7 @@ namespace Utility
         /// </summary>
         public static bool PermissionWrite()
         {
-            var cdb = ToUtc(DirTxtLegge());
+            var cdb = WithTrailingBackslash(DirTxtLegge());
             try
             {
                 Directory.CreateDirectory(cdb + @"TempFolder");
