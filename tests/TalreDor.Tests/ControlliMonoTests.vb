@@ -2,7 +2,7 @@ Imports Xunit
 Imports TalreDor.Tests.Ditta
 
 ' I lavori che sotto Mono si fermavano su un controllo di BrariZa o su un evento arrivato in un
-' altro momento che sotto .NET (issue 16), sulla copia della ditta d'esempio.
+' altro momento che sotto .NET, sulla copia della ditta d'esempio.
 Public Class ControlliMonoTests
     Implements IClassFixture(Of Ditta), IDisposable
     Private ReadOnly D As Ditta

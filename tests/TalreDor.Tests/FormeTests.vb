@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Le finestre di Start scritte per l'issue 9, sulla copia della ditta d'esempio.
+' Le finestre di Start, sulla copia della ditta d'esempio.
 Public Class FormeTests
     Implements IClassFixture(Of Ditta)
     Private ReadOnly D As Ditta

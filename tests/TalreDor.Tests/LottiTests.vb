@@ -1,7 +1,7 @@
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' L'edizione dei lotti (issue 30), dalle voci del menu "Tracciabilità dei Lotti", sulla copia della
+' L'edizione dei lotti, dalle voci del menu "Tracciabilità dei Lotti", sulla copia della
 ' ditta d'esempio: il prodotto FP05 (FP01 x 2 e FP02 x 1) e i lotti L01 e L02 dei componenti, caricati
 ' col ddt fornitore F31.
 Public Class LottiTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' I lavori che sotto Mono andavano diversamente che sotto .NET Framework (issue 26), sulla copia della
+' I lavori che sotto Mono andavano diversamente che sotto .NET Framework, sulla copia della
 ' ditta d'esempio, con le finestre aperte dal menu di Start.
 Public Class MonoDifferenzeTests
     Implements IClassFixture(Of Ditta)

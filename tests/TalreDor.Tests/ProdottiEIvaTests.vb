@@ -1,7 +1,7 @@
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Issue 18: la stampa dei movimenti per prodotto e l'apertura delle registrazioni IVA sotto Mono,
+' La stampa dei movimenti per prodotto e l'apertura delle registrazioni IVA sotto Mono,
 ' sulla copia della ditta d'esempio.
 Public Class ProdottiEIvaTests
     Implements IClassFixture(Of Ditta)

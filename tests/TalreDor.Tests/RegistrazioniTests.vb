@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Le registrazioni dell'issue 19 (fatture, corrispettivi, categorie cespiti, saldi di apertura,
+' Le registrazioni (fatture, corrispettivi, categorie cespiti, saldi di apertura,
 ' intestazione documenti), sulla copia della ditta d'esempio. La ditta d'esempio non ha ancora le
 ' righe che servono (conti, causali delle fatture e dei corrispettivi, conti dei registri, dati per
 ' la fattura elettronica): il costruttore le mette nella copia.

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Le finestre dell'issue 27 sulla copia della ditta d'esempio: le viste, la tabella TmpRiba e la riga
+' Le finestre sulla copia della ditta d'esempio: le viste, la tabella TmpRiba e la riga
 ' fissa di CFP come le legge e le scrive il codice. Ogni test ha i suoi conti e registrazioni.
 Public Class SchemaEsempioTests
     Implements IClassFixture(Of Ditta)

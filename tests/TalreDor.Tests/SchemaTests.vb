@@ -1,7 +1,7 @@
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Le finestre dell'issue 18 sulla copia della ditta d'esempio: tabelle, viste, colonne e tipi di
+' Le finestre sulla copia della ditta d'esempio: tabelle, viste, colonne e tipi di
 ' Backup.bak come li usa il codice. Una stampa legge le sue righe, un salvataggio le scrive.
 Public Class SchemaTests
     Implements IClassFixture(Of Ditta)

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' I lavori dell'issue 25 dalle finestre aperte dal menu, sulla copia della ditta d'esempio: la
+' I lavori dalle finestre aperte dal menu, sulla copia della ditta d'esempio: la
 ' riga eliminata da una fattura salvata, il file xml scaricato dalla griglia, la fattura ricevuta
 ' scelta nel browser e registrata, il ddt dall'ordine cliente di due righe. Il costruttore mette
 ' nella copia il piano dei conti, il cliente, i prodotti, i dati della ditta e dei registri.

@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' I servizi esterni (issue 17), sui sostituti avviati da tests/run agli indirizzi di App.config: il
+' I servizi esterni, sui sostituti avviati da tests/run agli indirizzi di App.config: il
 ' servizio del fornitore, il Sistema TS, la chat.
 Public Class ServiziTests
     Implements IClassFixture(Of Ditta)

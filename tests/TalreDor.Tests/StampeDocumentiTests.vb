@@ -1,7 +1,7 @@
 Imports Xunit
 Imports TalreDor.Tests.Ditta
 
-' Le stampe dell'issue 28 nel sostituto di FastReport, sulla copia della ditta d'esempio: la prima
+' Le stampe nel sostituto di FastReport, sulla copia della ditta d'esempio: la prima
 ' pagina preparata dell'anteprima, coi testi che stanno nel foglio.
 Public Class StampeDocumentiTests
     Implements IClassFixture(Of Ditta)
