@@ -23,29 +23,29 @@ namespace EngineXml
             string result = filename;
             try
             {
-                string text = "<?xml version=\"1.0\" encoding=\"utf-8\"?>";
-                string text2 = File.ReadAllText(filename);
+                string declaration = "<?xml version=\"1.0\" encoding=\"utf-8\"?>";
+                string content = File.ReadAllText(filename);
                 // The pattern needs a namespace prefix and a space after the name, for example
                 // "<p:FatturaElettronica ".
                 string pattern = "<\\b(\\w+?):" + nodename + " ";
-                string text3 = "";
-                string text4 = "";
-                Match match = Regex.Match(text2, pattern);
-                string text5 = "p";
+                string element = "";
+                string closingTag = "";
+                Match match = Regex.Match(content, pattern);
+                string prefix = "p";
                 if (match.Success)
                 {
                     // Yields the bare prefix, for example "p", so the closing tag
                     // "</p:FatturaElettronica>" can be rebuilt.
-                    text5 = match.Value.Replace("<", "").Replace(":" + nodename, "").Trim();
+                    prefix = match.Value.Replace("<", "").Replace(":" + nodename, "").Trim();
                     int index = match.Index;
-                    string s = $"{text}{Environment.NewLine}{text2.Substring(index)}";
-                    text4 = $"</{text5}:{nodename}>";
+                    string s = $"{declaration}{Environment.NewLine}{content.Substring(index)}";
+                    closingTag = $"</{prefix}:{nodename}>";
                     // Split removes the delimiter, so the closing tag is appended back.
-                    text3 = CommonExtend.Split(s, text4)[0] + text4;
-                    if (text3.Length != 0)
+                    element = CommonExtend.Split(s, closingTag)[0] + closingTag;
+                    if (element.Length != 0)
                     {
                         result = CommonExtend.ChangeExtension(Path.GetTempFileName(), Path.GetExtension(filename));
-                        File.WriteAllText(result, text3);
+                        File.WriteAllText(result, element);
                     }
                 }
             }
