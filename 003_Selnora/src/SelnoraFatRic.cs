@@ -162,12 +162,11 @@ namespace Selnora
                 }
             }
 
-            var ret0 = new EnhFatturaRicevuta
+            return new EnhFatturaRicevuta
             {
                 Errore = err,
                 ListaFatture = docs0
             };
-            return ret0;
         }
 
         /// <summary>
