@@ -1,4 +1,4 @@
-// Sistema TS stand-in: the health-card system's 730 services that 002_ServiziTSInvio calls can't be
+// Sistema TS stand-in: the health-card system's 730 services that ServiziTSInvio calls can't be
 // had, so this answers the two of them on this machine (http://127.0.0.1:8731/ unless a prefix is
 // given; its folder is the second argument):
 // - DocumentoSpesa730pWeb/DocumentoSpesa730pPort, Inserimento: takes the expense document, reads
