@@ -89,10 +89,7 @@ namespace Selnora
                     string Token = GetToken();
                     request.Headers.Add("Authorization", "Bearer " + Token);
 
-                    dynamic json;
-                    using (var response = request.GetResponse())
-                    using (var reader = new StreamReader(response.GetResponseStream()))
-                        json = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                    dynamic json = JsonConvert.DeserializeObject(request.ReadResponse());
                     // If the response has no "file" field, the dynamic value is null and the
                     // method returns null instead of an empty string.
                     base64 = json.file;
@@ -122,10 +119,7 @@ namespace Selnora
                 request.Headers.Add("Authorization", "Bearer " + Token);
 
                 // Get the response.
-                dynamic json;
-                using (var response = request.GetResponse())
-                using (var reader = new StreamReader(response.GetResponseStream()))
-                    json = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                dynamic json = JsonConvert.DeserializeObject(request.ReadResponse());
 
 
                 mystate.file = json.file;
@@ -197,10 +191,7 @@ namespace Selnora
 
                     request.Headers.Add("Authorization", "Bearer " + Token);
 
-                    RootObject invoices;
-                    using (var response = request.GetResponse())
-                    using (var reader = new StreamReader(response.GetResponseStream()))
-                        invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
+                    var invoices = JsonConvert.DeserializeObject<RootObject>(request.ReadResponse());
                     // Each content entry is one uploaded file, and it can carry several invoices;
                     // one FatturaInviata is produced per invoice, and they all share the file's id
                     // and file name.
@@ -282,12 +273,8 @@ namespace Selnora
                     if (Token.Length>0)
                     {
                         request.Headers.Add("Authorization", "Bearer " + Token);
-                        using (var response = request.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                        {
-                            var invoices = JsonConvert.DeserializeObject<RootObject>(reader.ReadToEnd());
-                            return (invoices.totalElements.ToInt32());
-                        }
+                        var invoices = JsonConvert.DeserializeObject<RootObject>(request.ReadResponse());
+                        return (invoices.totalElements.ToInt32());
                     } 
                     else
                     {
@@ -479,10 +466,7 @@ namespace Selnora
                                 string Token = GetToken();
                                 request.Headers.Add("Authorization", "Bearer " + Token);
 
-                                dynamic dict;
-                                using (var response = request.GetResponse())
-                                using (var reader = new StreamReader(response.GetResponseStream()))
-                                    dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                                dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
                                 if (dict!=null)
                                 {
                                     InvoiceNotification.a_errorCode = (dict.errorCode != null) ? dict.errorCode : "";
@@ -814,10 +798,7 @@ namespace Selnora
                         using (var reqStream = req.GetRequestStream())
                             reqStream.Write(System.Text.Encoding.UTF8.GetBytes(jsonString), 0, jsonString.Length);
 
-                        dynamic dict;
-                        using (var response = req.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict = JsonConvert.DeserializeObject(req.ReadResponse());
 
                         // A response without errorCode leaves the invoice untouched, so its state
                         // stays a_DaFirmare and a later SendInvoice call would upload it again.
@@ -880,10 +861,7 @@ namespace Selnora
                         string Token = GetToken();
                         request.Headers.Add("Authorization", "Bearer " + Token);
 
-                        dynamic dict;
-                        using (var response = request.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
 
                         // The provider id is saved before the status so that later refreshes can
                         // move from the file-name lookup to the key lookup.
@@ -937,10 +915,7 @@ namespace Selnora
                         string Token = GetToken();
                         request.Headers.Add("Authorization", "Bearer " + Token);
 
-                        dynamic dict;
-                        using (var response = request.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                            dict = JsonConvert.DeserializeObject(reader.ReadToEnd());
+                        dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
 
                         if (dict.invoices != null)
                         {

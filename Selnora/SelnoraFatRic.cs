@@ -116,10 +116,7 @@ namespace Selnora
                     WebRequest.Timeout = myConfig.WebServiceTimeout;
                     WebRequest.Method = "GET";
                     WebRequest.Headers.Add("Authorization", "Bearer " + CacheTokenRic.getToken(myConfig.username, myConfig.password, myConfig.BaseUrlAuth));
-                    string res;
-                    using (var response = WebRequest.GetResponse())
-                    using (var reader = new StreamReader(response.GetResponseStream()))
-                        res = reader.ReadToEnd();
+                    var res = WebRequest.ReadResponse();
                     RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
 
                     foreach (var d in dataObject.content)
@@ -214,10 +211,7 @@ namespace Selnora
                     if (sToken.Length > 0)
                     {
                         WebRequest.Headers.Add("Authorization", "Bearer " + sToken);
-                        string res;
-                        using (var response = WebRequest.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                            res = reader.ReadToEnd();
+                        var res = WebRequest.ReadResponse();
                         RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
                         return dataObject.totalElements.ToInt32();
                     }
@@ -255,10 +249,7 @@ namespace Selnora
                     WebRequestFile.Method = "GET";
                     string Token = GetToken();
                     WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                    string res;
-                    using (var response = WebRequestFile.GetResponse())
-                    using (var reader = new StreamReader(response.GetResponseStream()))
-                        res = reader.ReadToEnd();
+                    var res = WebRequestFile.ReadResponse();
                     dynamic dataObject = JsonConvert.DeserializeObject(res);
                     sXml = dataObject.file;
                 }
@@ -285,10 +276,7 @@ namespace Selnora
                 WebRequest.Method = "GET";
                 string Token = GetToken();
                 WebRequest.Headers.Add("Authorization", "Bearer " + Token);
-                string res;
-                using (var response = WebRequest.GetResponse())
-                using (var reader = new StreamReader(response.GetResponseStream()))
-                    res = reader.ReadToEnd();
+                var res = WebRequest.ReadResponse();
                 dynamic dataObject = JsonConvert.DeserializeObject(res);
                 ret0.file = dataObject.file;
                 ret0.filename = dataObject.filename;
@@ -320,10 +308,7 @@ namespace Selnora
                         WebRequestFile.Method = "GET";
                         string Token = GetToken();
                         WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                        string res;
-                        using (var response = WebRequestFile.GetResponse())
-                        using (var reader = new StreamReader(response.GetResponseStream()))
-                            res = reader.ReadToEnd();
+                        var res = WebRequestFile.ReadResponse();
                         dynamic dataObject = JsonConvert.DeserializeObject(res);
 
                         if (dataObject != null)

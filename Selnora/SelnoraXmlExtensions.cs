@@ -1,5 +1,6 @@
 using System.Globalization;
 using System.IO;
+using System.Net;
 using System.Runtime.Serialization.Formatters.Binary;
 using System.Xml;
 
@@ -12,6 +13,17 @@ namespace System
     /// </summary>
     public static class SelnoraXmlExtensions
     {
+        /// <summary>
+        /// The whole answer to a request, as text. The answer is closed, so its connection goes
+        /// back to the pool.
+        /// </summary>
+        public static string ReadResponse(this WebRequest request)
+        {
+            using (var response = request.GetResponse())
+            using (var reader = new StreamReader(response.GetResponseStream()))
+                return reader.ReadToEnd();
+        }
+
         /// <summary>"20240131" gives 31/01/2024.</summary>
         public static DateTime ToDateTimeFromYYYYMMDD(this string s)
         {
