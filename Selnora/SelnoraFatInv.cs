@@ -66,7 +66,7 @@ namespace Selnora
             var base64 = ReadXmlBase64(idKey);
             // An empty result means no credentials, a failed call or no file; all of these give a
             // zero-length array rather than an exception.
-            if (String.IsNullOrEmpty(base64)) {
+            if (base64==String.Empty) {
                 return (new byte[] { });
             }
             return (Convert.FromBase64String(base64));
@@ -90,9 +90,8 @@ namespace Selnora
                     request.Headers.Add("Authorization", "Bearer " + Token);
 
                     dynamic json = JsonConvert.DeserializeObject(request.ReadResponse());
-                    // If the response has no "file" field, the dynamic value is null and the
-                    // method returns null instead of an empty string.
-                    base64 = json.file;
+                    // A response with no "file" field, or a null one, gives an empty string too.
+                    base64 = (string)json.file ?? string.Empty;
                 }
             }
             catch (Exception ex)
@@ -213,7 +212,7 @@ namespace Selnora
                                 z_Cliente = header.receiver.description,
                                 z_ClienteCodicePaese = header.receiver.countryCode,
                                 z_ClientePartitaIva = header.receiver.vatCode,
-                                z_Xml = withXml==true ? Convert.FromBase64String(ReadXmlBase64(header.id) ?? string.Empty) : new byte[] {},
+                                z_Xml = withXml==true ? Convert.FromBase64String(ReadXmlBase64(header.id)) : new byte[] {},
                                 z_Exception = crtResult
                             });
                         }

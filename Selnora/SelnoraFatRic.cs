@@ -53,7 +53,7 @@ namespace Selnora
             myConfig.idfiscale = idcodiceiva;
             myConfig.WebServiceTimeout = SelnoraTimeout;
             string body = ReadXmlBase64(idKey);
-            return string.IsNullOrEmpty(body) ? new byte[] { } : Convert.FromBase64String(body);
+            return body == string.Empty ? new byte[] { } : Convert.FromBase64String(body);
         }
 
         /// <summary>
@@ -142,7 +142,7 @@ namespace Selnora
                                             zFR_SenderFiscalCode = d.sender.fiscalCode,
                                             zFR_SenderVatCode = d.sender.vatCode,
                                             zFR_Fornitore = d.sender.description,
-                                            zFR_Xml = !withXml ? new byte[0] : Convert.FromBase64String(ReadXmlBase64(d.id) ?? string.Empty)
+                                            zFR_Xml = !withXml ? new byte[0] : Convert.FromBase64String(ReadXmlBase64(d.id))
                                         }
                                     );
                             // Only the first invoice of each batch becomes an entry; zFR_Invoices
@@ -251,7 +251,8 @@ namespace Selnora
                     WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
                     var res = WebRequestFile.ReadResponse();
                     dynamic dataObject = JsonConvert.DeserializeObject(res);
-                    sXml = dataObject.file;
+                    // A response with no "file" field, or a null one, gives an empty string too.
+                    sXml = (string)dataObject.file ?? string.Empty;
                 }
             }
             catch (Exception ex)
