@@ -199,10 +199,10 @@ namespace FrontendXml
                                     using (EngineXml.iP7M iP7m = new EngineXml.iP7M(FileNameOriginale))
                                     {
                                         iP7m.opensslpath = EngineXml.XmlUtils.OpenSSlDefaultLocation + "\\" + EngineXml.XmlUtils.OpenSSlDefaultName + ".exe";
-                                        // The second call without OpenSSL runs only when the first
-                                        // extraction returned nothing.
+                                        // The call without OpenSSL runs again only when the
+                                        // OpenSSL extraction returned nothing.
                                         _content = iP7m.Xml(openssl);
-                                        if (_content == null || _content.Length == 0)
+                                        if (openssl && (_content == null || _content.Length == 0))
                                             _content = iP7m.Xml(false);
                                         Eccezione = iP7m.Eccezione;
                                     }
