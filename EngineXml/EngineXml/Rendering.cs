@@ -147,7 +147,7 @@ namespace EngineXml
                 }
 
                 // An empty xmlcontent reaches this point either because the input was rejected or
-                // because extraction yielded nothing, and both cases end here.
+                // because extraction yielded nothing; a rejection keeps its own message.
                 if (xmlcontent.Length != 0)
                 {
                     using (iXML iXML2 = new iXML(xmlcontent))
