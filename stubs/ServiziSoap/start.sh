@@ -10,6 +10,7 @@ up() { (exec 3<>/dev/tcp/127.0.0.1/8733) 2>/dev/null; }
 if [ -f "$BASE/server.pid" ] && kill -0 "$(cat "$BASE/server.pid")" 2>/dev/null && up; then exit 0; fi
 dotnet build "$HERE/ServiziSoap.csproj" -c Release -o "$BASE/bin" -clp:ErrorsOnly -nologo -v q >"$BASE/build.log" 2>&1 \
   || { cat "$BASE/build.log"; exit 1; }
+: >"$BASE/server.log"  # emptied here, so that the wait below reads no "listening on" of an earlier run
 nohup dotnet "$BASE/bin/ServiziSoapStandIn.dll" http://127.0.0.1:8733/ "$BASE/ricevuti" >"$BASE/server.log" 2>&1 </dev/null &
 echo $! >"$BASE/server.pid"
 # its log line, not a connection, tells that it is up: .NET's HttpListener.Start fails when a

@@ -12,6 +12,7 @@ copia() { for d in "$@"; do mkdir -p "$d" && cp "$BASE/SanitelCF.cer" "$d/"; don
 if [ -f "$BASE/server.pid" ] && kill -0 "$(cat "$BASE/server.pid")" 2>/dev/null && up; then copia "$@"; exit 0; fi
 dotnet build "$HERE/SistemaTS.csproj" -c Release -o "$BASE/bin" -clp:ErrorsOnly -nologo -v q >"$BASE/build.log" 2>&1 \
   || { cat "$BASE/build.log"; exit 1; }
+: >"$BASE/server.log"  # emptied here, so that the wait below reads no "listening on" of an earlier run
 nohup dotnet "$BASE/bin/SistemaTSStandIn.dll" http://127.0.0.1:8731/ "$BASE" >"$BASE/server.log" 2>&1 </dev/null &
 echo $! >"$BASE/server.pid"
 # its log line, not a connection, tells that it is up: .NET's HttpListener.Start fails when a
