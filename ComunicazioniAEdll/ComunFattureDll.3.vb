@@ -288,9 +288,9 @@ Partial Public Class ComunFattureDll
             Descrizione.Value = NomeFileCsvDaTalreDor.Text
             ix = Descrizione.Value.ToString.LastIndexOf("\") + 1
             Descrizione.Value = Descrizione.Value.ToString.Substring(ix)
-            ' This search is case-sensitive, so the name must contain ".CSV" in upper case. For
+            ' This search ignores case, so ".CSV" and ".csv" are both found. For
             ' example "C:\Dati\FATT01.CSV" gives "FATT01".
-            ix = Descrizione.Value.ToString.LastIndexOf(".CSV")
+            ix = Descrizione.Value.ToString.LastIndexOf(".CSV", StringComparison.OrdinalIgnoreCase)
             Descrizione.Value = Descrizione.Value.ToString.Substring(0, ix)
         End If
 
@@ -440,7 +440,7 @@ USCITA:
         S = "<?xml version=""1.0"" encoding=""UTF-8"" standalone=""yes""?>"
         S &= vbCrLf & "<ns2:DatiFattura xmlns:ns2=""http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2"" versione=""DAT20"">"
         S &= vbCrLf & "<DatiFatturaHeader>"
-        S &= vbCrLf & "<ProgressivoInvio>2</ProgressivoInvio>"
+        S &= vbCrLf & "<ProgressivoInvio>" & InteProgressivoInvio.Value & "</ProgressivoInvio>"
         S &= vbCrLf & "</DatiFatturaHeader>"
 
         S &= vbCrLf & "<ANN>"
