@@ -309,7 +309,8 @@ Partial Public Class ComunFattureDll
         Grd.RowsDefaultCellStyle.BackColor = Color.White
         Grd.AlternatingRowsDefaultCellStyle.BackColor = Color.LightYellow
 
-        With Grd.CreateGraphics
+        Using GrX As Graphics = Grd.CreateGraphics
+        With GrX
             Dim Dt As DataTable
             Dt = Bs.DataSource
 
@@ -397,6 +398,7 @@ Partial Public Class ComunFattureDll
                 End Select
             Next
         End With
+        End Using
         ' Column 0 is Riga. This must run after the loop, or the loop would overwrite it.
         Grd.Columns(0).Width = 35
     End Sub
@@ -530,9 +532,8 @@ Partial Public Class ComunFattureDll
         If NuovaRiga Then
             AggiornaGriglia()
         Else
-            ' The selected grid row index is used as the table row index. The grid must list
-            ' TaRighe in table order.
-            TaRighe.Rows(GrRighe.SelectedRows(0).Index).Delete()
+            ' The row opened for editing is the one deleted from TaRighe.
+            DataRowR.Delete()
             DataRowR = Nothing
             AggiornaGriglia()
         End If
