@@ -22,7 +22,7 @@ Partial Public Class ComunFattureDll
             Ris += vbCrLf & "- " & s
         End If
 
-        If Me.Numero.Value = "" Then Ris += vbCrLf & "- inserire numero documento" & s
+        If Me.Numero.Value = "" Then Ris += vbCrLf & "- inserire numero documento"
 
         ' A date equal to Ge.Dt010180 counts as not entered.
         If Me.Data.Value = Ge.Dt010180 Then
