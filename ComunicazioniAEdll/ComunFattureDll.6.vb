@@ -238,8 +238,8 @@ Partial Public Class ComunFattureDll
             MsgBox(Messaggio, MsgBoxStyle.Information)
             Exit Sub
         End If
-        ' Up to 999 rows are accepted, and 1000 or more are rejected.
-        If TaRighe.Rows.Count > 999 Then
+        ' Up to 1000 rows are accepted, and more than 1000 are rejected.
+        If TaRighe.Rows.Count > 1000 Then
             Messaggio = "Il file xml può contenere massimo 1000 fatture"
             MsgBox(Messaggio, MsgBoxStyle.Information)
             Exit Sub
