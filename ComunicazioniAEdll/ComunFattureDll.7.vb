@@ -273,9 +273,9 @@ Partial Public Class ComunFattureDll
         Try
             ' StreamWriter(path) overwrites any existing file and writes UTF-8, which matches
             ' the encoding in the declaration above.
-            Dim Sw As StreamWriter = New StreamWriter(NomeFileXml)
-            Sw.Write(TestoXml)
-            Sw.Close()
+            Using Sw As StreamWriter = New StreamWriter(NomeFileXml)
+                Sw.Write(TestoXml)
+            End Using
         Catch ex As Exception
 
             Messaggio = ex.Message & vbCrLf & "non riesco a scrivere il file " & NomeFileXml
