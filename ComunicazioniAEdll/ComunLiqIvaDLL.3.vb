@@ -62,7 +62,7 @@ Partial Public Class ComunLiqIvaDLL
         Else
             ' Record 10 must come first and carry at least six fields, because fewer cause an
             ' index error in the assignments below.
-            Dim SR As New System.IO.StreamReader(NomeFile)
+            Using SR As New System.IO.StreamReader(NomeFile)
             Dim Riga() As String = LeggeRigaCSV(SR)
             If Riga Is Nothing Then
                 MsgBox("Raggiunta la fine del file prima del previsto")
@@ -103,6 +103,7 @@ recordX:
                 End If
             End If
             SR.Close()
+            End Using
         End If
     End Sub
 
