@@ -221,9 +221,9 @@ Partial Public Class ComunLiqIvaDLL
 
         Catch Ex As Exception
             MsgBox("record " & Lx & ": errore colonna n." & Colonna.ToString & " i dati potrebbero essere importati in modo parziale", MsgBoxStyle.Information)
+            Exit Sub
         End Try
-        ' This runs after the Try, so a message appears even when a column failed. One message is
-        ' shown per imported module.
+        ' This runs only when every column was read. One message is shown per imported module.
         If Valore.Length > 19 Then
             MsgBox("sul record  " & Lx & " ci sono più di 19 colonne", MsgBoxStyle.Information)
         Else
