@@ -14,7 +14,7 @@ Partial Public Class ComunLiqIvaDLL
             Dim TestoOld As String
             Dim ss As String
             ' A missing or unreadable path throws here and is reported by the Catch below.
-            Dim sr As New System.IO.StreamReader(nome)
+            Using sr As New System.IO.StreamReader(nome)
 
             Do While Not sr.EndOfStream
 
@@ -413,6 +413,7 @@ Partial Public Class ComunLiqIvaDLL
                     Loop
                 End If
             Loop
+            End Using
 
 
         Catch ex As Exception
