@@ -88,9 +88,9 @@ Public Class McXML
             If e.Param <> "" Then
                 pm = " " + e.Param
             End If
-            ' Six spaces per level, with top level at 0. Param and Val are written unescaped.
+            ' Six spaces per level, with top level at 0. Param is written as given; Val is escaped.
             Me.S &= New String(" "c, Me.Liv * 6) & "<" & e.Nome & pm & ">"
-            Me.S &= e.Val
+            Me.S &= System.Security.SecurityElement.Escape(e.Val)
             If e.xC.Count > 0 Then Me.S &= vbCrLf
             St1(e.xC)
             If e.xC.Count > 0 Then
