@@ -121,9 +121,9 @@ Public Class CreaNuovoTipoStampa
 
     Private Sub GInte_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles GInte.RowsAdded
         Try
-            ' New header rows start with Multilinea unchecked. The Try absorbs the case where
-            ' there is no current row.
-            GInte.CurrentRow.Cells("IMultiLinea").Value = False
+            ' New header rows start with Multilinea unchecked. The Try absorbs any error while
+            ' setting the cell.
+            If GInte.Rows(e.RowIndex).Cells("IMultiLinea").Value Is Nothing Then GInte.Rows(e.RowIndex).Cells("IMultiLinea").Value = False
         Catch ex As Exception
 
         End Try
@@ -134,9 +134,9 @@ Public Class CreaNuovoTipoStampa
 
     End Sub
 
-    Private Sub GRighe_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+    Private Sub GRighe_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles GRighe.RowsAdded
         Try
-            GRighe.CurrentRow.Cells("RMultiLinea").Value = True
+            If GRighe.Rows(e.RowIndex).Cells("RMultiLinea").Value Is Nothing Then GRighe.Rows(e.RowIndex).Cells("RMultiLinea").Value = True
         Catch ex As Exception
 
         End Try
@@ -146,8 +146,7 @@ Public Class CreaNuovoTipoStampa
         Dim proxNum% = 0
         Dim Query$ = InputBox("Nome query", "")
         If Query = "" Then Exit Sub
-        ' The grid is cleared before the query runs, so a failing query leaves it empty with no
-        ' message.
+        ' The grid is cleared before the query runs, so a failing query leaves it empty.
         GInte.Rows.Clear()
         Dim Rs As New Recordset
         Try
@@ -176,7 +175,8 @@ Public Class CreaNuovoTipoStampa
             Next
             Rs.Dispose()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If Rs.Name <> "" Then Rs.Dispose()
         End Try
     End Sub
 
@@ -225,13 +225,16 @@ Public Class CreaNuovoTipoStampa
             Rs.Dispose()
             Db1.mClose()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If Rs.Name <> "" Then Rs.Dispose()
+            If Db1.Aperto Then Db1.mClose()
         End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim TestoOut$ = vbCrLf & "=============INTESTAZIONE===========================" & vbCrLf
         For Each Riga As DataGridViewRow In GInte.Rows
+            If Riga.IsNewRow Then Continue For
             ' Each row becomes one line, so a field named Data gives
             ' St.StCampo("Data",Rs("Data").value).
             TestoOut = TestoOut + "St.StCampo(""" + Riga.Cells(0).Value + """" + ",Rs(" + """" + Riga.Cells(0).Value + """" + ").value)" + vbCrLf
@@ -241,6 +244,7 @@ Public Class CreaNuovoTipoStampa
         ' RIGHE
         '
         For Each Riga As DataGridViewRow In GRighe.Rows
+            If Riga.IsNewRow Then Continue For
             TestoOut = TestoOut + "St.StCampo(""" + Riga.Cells(0).Value + """" + ",Rs(" + """" + Riga.Cells(0).Value + """" + ").value)" + vbCrLf
         Next
         My.Computer.Clipboard.SetText(TestoOut)
