@@ -37,6 +37,7 @@ Inherits Control
                 RaiseEvent Elimina(Me)
             Case "SCALA IMMAGINE"
                 If RepProperty.Tipo <> Tipi.Immagine Then Exit Sub
+                If RepProperty._Im Is Nothing Then Exit Sub
                 Pippo = ""
                 ' A cancelled or non-numeric answer asks again. Only a number ends the loop.
                 Do While Not IsNumeric(Pippo)
@@ -183,11 +184,10 @@ Inherits Control
 
 
         Dim parentBackColor As Color = Parent.BackColor
-        ' Maps opacity 0..100 to 0..255 with integer division. For example, 50 gives 127.
-        alpha = (m_opacity * 255) \ 100
+        ' Maps the clamped opacity 1..100 to 2..255 with integer division. For example, 50 gives 127.
+        alpha = (Opacity * 255) \ 100
 
 
-        Me.BackColor = Color.LightGreen
         Dim bkColor As Color
         Dim fkColor As Color
 
@@ -242,10 +242,12 @@ Inherits Control
         If FillColor <> Color.Transparent Or drag Then
             G.FillRectangle(br, Rett)
         Else
-            G.FillRectangle(New SolidBrush(Color.FromArgb(1, Color.White)), Rett)
+            Using WB As New SolidBrush(Color.FromArgb(1, Color.White))
+                G.FillRectangle(WB, Rett)
+            End Using
         End If
         G.DrawRectangle(Pen, Rett)
-        If Selezionato Then G.DrawRectangle(New Pen(Brushes.Blue, 1), Rett)
+        If Selezionato Then G.DrawRectangle(Pens.Blue, Rett)
         Dim rettangolo As New Rectangle(Rett.X, Rett.Y, Rett.Width, Rett.Height)
         If Me.RepProperty.Maschera <> "" Then
             ' A mask starting with "#" right-aligns the text. X is the width minus the measured
@@ -253,13 +255,15 @@ Inherits Control
             If Mid(Me.RepProperty.Maschera, 1, 1) = "#" Then rettangolo.X = CInt(Rett.Width - G.MeasureString(Testo, Me.RepProperty.fontX).Width)
         End If
 
-        G.DrawString(Testo, RepProperty.fontX, New SolidBrush(RepProperty.Colore), rettangolo)
+        Using TB As New SolidBrush(RepProperty.Colore)
+            G.DrawString(Testo, RepProperty.fontX, TB, rettangolo)
+        End Using
 
         Pen.Dispose()
         br.Dispose()
         brb.Dispose()
         ' A brown underline marks fields that have an ID.
-        If Me.RepProperty.ID <> "" Then G.DrawLine(New Pen(Color.Brown), 1, Me.Height - 2, Me.Width - 2, Me.Height - 2)
+        If Me.RepProperty.ID <> "" Then G.DrawLine(Pens.Brown, 1, Me.Height - 2, Me.Width - 2, Me.Height - 2)
         Dim parentRighe As Control = Me.Parent
 
         ' Each paint copies position and size back into RepProperty, so the layout data follows
@@ -279,9 +283,10 @@ Inherits Control
             ' The image is drawn on the parent's surface at this control's position, not on G.
             Dim BB1 As Graphics = Parent.CreateGraphics
             BB1.DrawImage(RepProperty._Im, New Rectangle(New Point(Me.Left, Me.Top), New Size(Me.Width, Me.Height)))
+            BB1.Dispose()
         End If
         ' A small red mark shows on fields with no ID.
-        If Me.RepProperty.ID = "" Then G.DrawRectangle(New Pen(Color.Red), 1, 1, 3, 1)
+        If Me.RepProperty.ID = "" Then G.DrawRectangle(Pens.Red, 1, 1, 3, 1)
         G.Dispose()
 
 
