@@ -42,7 +42,7 @@ Public Class DesignerApri
         NonSelezionaComboTipi = False
         If Tipo <> "" Then
             ComboTipi.SelectedItem = Tipo
-        Else
+        ElseIf ComboTipi.Items.Count > 0 Then
             ComboTipi.SelectedIndex = 0
         End If
 
@@ -110,8 +110,9 @@ Public Class DesignerApri
     ''' Creates the type with a "Default" template, then closes with an empty NomeModello.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Tipo = InputBox("Nome tipo")
-        If Tipo <> "" Then
+        Dim NuovoTipo As String = InputBox("Nome tipo")
+        If NuovoTipo <> "" Then
+            Tipo = NuovoTipo
             Dim z As New CreaNuovoTipoStampa
             z.NomeModello = "Default"
             z.Tipo = Me.Tipo
@@ -227,6 +228,14 @@ Public Class DesignerApri
         ' This local hides the NomeModello field, so the caller's value is left unchanged.
         Dim NomeModello As String
         NomeModello = InputBox("Nuovo nome modello")
+        If NomeModello = "" Then
+            MsgBox("Inserire il nome del nuovo modello")
+            Exit Sub
+        End If
+        If Db.Esiste("McrModelli", "Tipo", CStr(ComboTipi.SelectedItem), "Nome", NomeModello) Then
+            MsgBox("Il modello esiste già")
+            Exit Sub
+        End If
 
 
         Me.Cursor = Cursors.WaitCursor
