@@ -87,7 +87,6 @@ Public Partial Class Foglio
             Me.Height = Int(Y2)
         End If
 
-        G.Dispose()
     End Sub
 
     ''' <summary>
