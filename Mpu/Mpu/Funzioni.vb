@@ -21,14 +21,20 @@ Module Funzioni
         Dim Font1 As New Font(FontName1, FontSize1)
         ' Each flag is ORed onto the current style, so bold and italic combine.
         If FontStyle1 Then
-            Font1 = New Font(Font1, Font1.Style Or FontStyle.Bold)
+            Dim Precedente As Font = Font1
+            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Bold)
+            Precedente.Dispose()
         End If
         If FontStyle2 Then
-            Font1 = New Font(Font1, Font1.Style Or FontStyle.Italic)
+            Dim Precedente As Font = Font1
+            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Italic)
+            Precedente.Dispose()
         End If
         Dim Sottolineato As String = Split(4)
         If Sottolineato Then
-            Font1 = New Font(Font1, Font1.Style Or FontStyle.Underline)
+            Dim Precedente As Font = Font1
+            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Underline)
+            Precedente.Dispose()
         End If
 
         'sottolineato (4)
