@@ -132,6 +132,7 @@ Public Class Mpu
         Dim Appo As Integer = 0
 
         db.Open(En, DbDitta.MpuStrConn)
+        Try
         R = New MdbSQL.Recordset
 
 
@@ -150,8 +151,10 @@ Public Class Mpu
 
         End If
 
-        R.Dispose()
-        db.mClose()
+        Finally
+            If R IsNot Nothing AndAlso R.Name <> "" Then R.Dispose()
+            db.mClose()
+        End Try
 
         Return Modelli
     End Function
