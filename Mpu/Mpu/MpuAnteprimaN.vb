@@ -62,9 +62,9 @@ Public Class MpuAnteprimaN
             sr.Close()
         Else
             MsgBox("il modello: " & NomeModello & " del tipo: " & Tipo & " non esiste")
-            Err.Raise(2860, "Mpu", "il modello: " & NomeModello & " del tipo: " & Tipo & " non esiste")
             RsModello.Dispose()
             db.mClose()
+            Err.Raise(2860, "Mpu", "il modello: " & NomeModello & " del tipo: " & Tipo & " non esiste")
             Exit Sub
         End If
 
