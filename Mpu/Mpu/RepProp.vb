@@ -116,7 +116,9 @@ Public Class RepProp
                 If _Im Is Nothing Then
                     _Im = New Bitmap(Percorso)
                 Else
+                    Dim Vecchia As Bitmap = _Im
                     _Im = Image.FromFile(Percorso)
+                    Vecchia.Dispose()
                 End If
                 ' In the designer, the control is resized to the image's pixel size.
                 If InDesigner Then
@@ -166,6 +168,7 @@ Public Class RepProp
                 ' A font is built from the name and size only to check that it can be created. On
                 ' failure, the previous font is kept.
                 Dim F As New Font(value.Name, value.Size)
+                F.Dispose()
                 _Font = value
             Catch ex As Exception
                 MsgBox("Font non ammesso")
@@ -207,15 +210,13 @@ Public Class RepProp
 
     <Category(".Posizione")> Property left() As Int32
         Get
-            Return _left
+            Return _Co.Left
         End Get
         Set(ByVal value As Int32)
-            ' Only left caches its value, and it writes to _Co only on a change. Top, Width and
+            ' Only left also keeps a copy of its value. Top, Width and
             ' Height go straight to _Co.
-            If value <> _left Then
-                _left = value
-                _Co.Left = value
-            End If
+            _left = value
+            _Co.Left = value
         End Set
     End Property
     Dim _left As Int32
