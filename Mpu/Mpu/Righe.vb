@@ -118,13 +118,13 @@ Public Class Righe
         If Selezionato Then
             Dim pe As New Pen(Brushes.Blue, 1)
             G.DrawRectangle(pe, r)
+            pe.Dispose()
         End If
 
         ' The guide sits MargineInferiore pixels above the bottom edge, e.g. Height 148 and margin
         ' 20 give y = 128.
         G.DrawLine(Pens.LightBlue, New PointF(0, Me.Height - RepProperty.MargineInferiore), New PointF(Me.Width, Me.Height - RepProperty.MargineInferiore))
 
-        G.Dispose()
         ' Each paint copies the control's bounds back into RepProperty. The Width and Height
         ' setters skip equal values, so this does not resize the control again.
         RepProperty.Left = Me.Left
@@ -136,7 +136,7 @@ Public Class Righe
     Friend WithEvents CMenu As ContextMenuStrip
     Sub InizializzaMenu()
         components = New System.ComponentModel.Container
-        CMenu = New System.Windows.Forms.ContextMenuStrip
+        CMenu = New System.Windows.Forms.ContextMenuStrip(components)
         CMenu.Items.Add("Ridimensiona")
         CMenu.Items.Add("Elimina")
         CMenu.Name = "CMenu"
