@@ -34,6 +34,7 @@ Public Class SelezionaModello
 
 
     Private Sub Apri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Apri.Click
+        If ListBox1.SelectedItem Is Nothing Then Exit Sub
         Modello = ListBox1.SelectedItem.ToString
         Me.Close()
     End Sub
