@@ -450,7 +450,7 @@ Partial Class Designer
         'SaveDialog
         '
         Me.SaveDialog.FileName = "*.mcr"
-        Me.SaveDialog.Filter = """Report WinCoge|*.mcr"""
+        Me.SaveDialog.Filter = "Report WinCoge|*.mcr"
         Me.SaveDialog.RestoreDirectory = True
         '
         'OpenDialog
