@@ -456,6 +456,7 @@ Partial Public Class Designer
         ' Otherwise it must be saved under another name.
         If Not D.NoMatch AndAlso (D.field("Fisso").value = True And GetSetting("TalreDor", "DaNoi", "DaNoi") <> "SI") Then
             MsgBox("non e' possibile modificare un modello standard, salvarlo con un altro nome")
+            D.Dispose()
             Return False
         End If
         ' Overwrite is confirmed only on Save As. A plain save of an existing model replaces it
@@ -468,6 +469,7 @@ Partial Public Class Designer
             D.Dispose()
             Return False
         End If
+        D.Dispose()
         D = Nothing
         Db.TransactionBegin()
 
@@ -526,6 +528,7 @@ Partial Public Class Designer
         Loop
         Db.TransactionCommit()
         D.Dispose()
+        Salvato = True
         Return True
     End Function
     Public Sub CreaTabella(ByVal Ds As DataSet, ByVal NomeTabe As String, ByVal Oggetto As Object)
@@ -588,13 +591,13 @@ Partial Public Class Designer
                 mys = mys + x.Field("Modello1").value
                 x.MoveNext()
             Loop
+            x.Dispose()
 
             Dim MyDs As New DataSet
             Dim sw As New System.IO.StringReader(mys)
             MyDs.ReadXml(sw, XmlReadMode.ReadSchema)
 
             sw.Close()
-            x.Dispose()
 
             CaricaTabella(MyDs, "Foglio")
             ' The Righe section must exist before Controlli is loaded, because rows whose
@@ -603,6 +606,8 @@ Partial Public Class Designer
             CaricaTabella(MyDs, "Controlli")
             Foglio1.Refresh()
 
+        Else
+            x.Dispose()
         End If
         RiempieListCampi()
 
@@ -733,7 +738,12 @@ Partial Public Class Designer
             End If
             ' Clearing also removes the Righe section and all its fields before the chosen model
             ' is loaded or a new one is started.
+            Dim Vecchi(Foglio1.Controls.Count - 1) As System.Windows.Forms.Control
+            Foglio1.Controls.CopyTo(Vecchi, 0)
             Foglio1.Controls.Clear()
+            For Each Vecchio As System.Windows.Forms.Control In Vecchi
+                Vecchio.Dispose()
+            Next
             If FormApri.NuovoModello = True Then
                 NuovoModello = True
                 Tipo = FormApri.Tipo
@@ -886,25 +896,27 @@ Partial Public Class Designer
 
         Next
         ListBox2.Items.Clear()
-        For Each obj As Object In Foglio1.Controls("Righe").Controls
-            If obj.GetType.Name = "TranspControl" Then
-                If obj.RepProperty.ID <> "" Then
-                    ListBox2.Items.Add(obj.RepProperty.ID)
+        If Foglio1.Controls("Righe") IsNot Nothing Then
+            For Each obj As Object In Foglio1.Controls("Righe").Controls
+                If obj.GetType.Name = "TranspControl" Then
+                    If obj.RepProperty.ID <> "" Then
+                        ListBox2.Items.Add(obj.RepProperty.ID)
+                    End If
                 End If
-            End If
 
-        Next
+            Next
+        End If
     End Sub
 
     Private Sub ListBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.Click
         Dim ls As ListBox = sender
         ' Clicking a name copies it to the clipboard.
-        My.Computer.Clipboard.SetText(ls.SelectedItems(0))
+        If ls.SelectedItems.Count > 0 Then My.Computer.Clipboard.SetText(ls.SelectedItems(0))
     End Sub
 
     Private Sub ListBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.Click
         Dim ls As ListBox = sender
-        My.Computer.Clipboard.SetText(ls.SelectedItems(0))
+        If ls.SelectedItems.Count > 0 Then My.Computer.Clipboard.SetText(ls.SelectedItems(0))
     End Sub
 
     Private Sub BtnCopiaWidth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCopiaWidth.Click
@@ -943,19 +955,23 @@ Partial Public Class Designer
         ' Both loops sit inside this test, so with no Righe section nothing is moved or locked.
         ' Button3 to Button7 behave the same way.
         If Rg IsNot Nothing Then
-            For i As Integer = 0 To Rg.Controls.Count - 1
-                If CObj(Rg.Controls(i)).repproperty.ID = "" Then
-                    Rg.Controls(i).SendToBack()
-                    CObj(Rg.Controls(i)).repproperty.bloccato = True
+            ' SendToBack moves a control to the end of the collection, so each loop walks a copy.
+            Dim Figli(Rg.Controls.Count - 1) As Control
+            Rg.Controls.CopyTo(Figli, 0)
+            For Each obj As Object In Figli
+                If obj.repproperty.ID = "" Then
+                    obj.SendToBack()
+                    obj.repproperty.bloccato = True
                 End If
             Next
-            For i As Integer = 0 To Foglio1.Controls.Count - 1
-                Dim obj As Object = Foglio1.Controls(i)
+            ReDim Figli(Foglio1.Controls.Count - 1)
+            Foglio1.Controls.CopyTo(Figli, 0)
+            For Each obj As Object In Figli
                 If obj.GetType.Name = "TranspControl" Then
                     If obj.repproperty.ID = "" Then
 
-                        Foglio1.Controls(i).SendToBack()
-                        CObj(Foglio1.Controls(i)).repproperty.bloccato = True
+                        obj.SendToBack()
+                        obj.repproperty.bloccato = True
                     End If
                 End If
             Next
