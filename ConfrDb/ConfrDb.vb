@@ -59,7 +59,6 @@ Public Class ConfrDb
             ProgrammaLotti = False
         End If
         If Not rk Is Nothing Then rk.Close()
-        Console.ReadLine()
     End Sub
 
     ' Questo codice è aggiunto da Visual Basic per implementare in modo corretto il modello Disposable.
@@ -162,39 +161,41 @@ Public Class ConfrDb
 
         ' Both connections stay open for the whole run and are closed only at the end of this
         ' method.
-        If Not ApreDb() Then
-            Err.Raise(3001, "ConfrDB", "Impossibile aprire il DataBase" & vbCrLf & DittaDaConfrontare & vbCrLf & "ver " & VerDittaDaConfrontare.ToString)
-        End If
+        Try
+            If Not ApreDb() Then
+                Err.Raise(3001, "ConfrDB", "Impossibile aprire il DataBase" & vbCrLf & DittaDaConfrontare & vbCrLf & "ver " & VerDittaDaConfrontare.ToString)
+            End If
 
-        ' The order matters. Tables must exist before columns are compared. Indexes are dropped
-        ' before ConfrontaTabelle because SQL Server refuses ALTER COLUMN on a column used by an
-        ' index. Fixed rows are copied before unique indexes come back. Views are rebuilt after
-        ' the columns are aligned, and the version patches run once the columns they update exist.
-        EliminaTabelle()
+            ' The order matters. Tables must exist before columns are compared. Indexes are dropped
+            ' before ConfrontaTabelle because SQL Server refuses ALTER COLUMN on a column used by an
+            ' index. Fixed rows are copied before unique indexes come back. Views are rebuilt after
+            ' the columns are aligned, and the version patches run once the columns they update exist.
+            EliminaTabelle()
 
-        VerificaTabelle()
+            VerificaTabelle()
 
-        EliminaIndici()
+            EliminaIndici()
 
-        ConfrontaTabelle()
+            ConfrontaTabelle()
 
-        CopiaRigheFisse()
+            CopiaRigheFisse()
 
-        CreaIndici()
+            CreaIndici()
 
-        ConfrontaQuery()
+            ConfrontaQuery()
 
-        ' The version patches run once the columns they update exist, and before ToglieNull.
-        VariazioniInBaseAllaVersione(VerDittaDaConfrontare)
+            ' The version patches run once the columns they update exist, and before ToglieNull.
+            VariazioniInBaseAllaVersione(VerDittaDaConfrontare)
 
-        EliminaCampi()
+            EliminaCampi()
 
-        ToglieNull()
+            ToglieNull()
 
-        Compatta(NomeDbDest, DirArchivi)
-
-        DbOrig.Close()
-        DbDest.Close()
+            Compatta(NomeDbDest, DirArchivi)
+        Finally
+            DbOrig.Close()
+            DbDest.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -431,7 +432,12 @@ Public Class ConfrDb
                             Dim sqlAggiunta As String = "ALTER TABLE " & NomeSql(rNew.Item("TABLE_NAME")) & " ADD " & vbCrLf
                             sqlAggiunta &= CreaSqlField(rowNew, rNew.Item("TABLE_NAME"))
                             Dim Comm As New SqlClient.SqlCommand(sqlAggiunta, DbDest)
-                            Comm.ExecuteNonQuery()
+                            Try
+                                Comm.ExecuteNonQuery()
+                            Catch ex As Exception
+                                mylogger.Error(ex, "")
+                                MsgBox("ConfrontaTabelle: " & ex.Message + vbCrLf + "Sql: " & sqlAggiunta)
+                            End Try
                         End If
                     Next
                 End If
@@ -535,6 +541,7 @@ Public Class ConfrDb
                 Dim dtIndici As DataTable = DbOrig.GetSchema("IndexColumns", {Nothing, Nothing, r.Item("TABLE_NAME")})
 
                 dtIndici.DefaultView.Sort = "TABLE_NAME,constraint_name"
+                dtIndici = dtIndici.DefaultView.ToTable()
                 Res &= vbCrLf & vbCrLf & "-----" & r.Item("TABLE_NAME") & " " & dtIndici.Rows.Count.ToString & " indici"
                 Dim constr As String = ""
                 ' A new CREATE INDEX starts when constraint_name changes. The inner loop then
@@ -608,12 +615,16 @@ Public Class ConfrDb
         Try
 
             Dim DaRipetere As Boolean = True
-            ' The view list is processed again in full whenever a failure matches the check in the
-            ' catch block. The loop ends only after a pass in which no failure matched it. Other
-            ' failures are shown and that view is skipped.
+            ' The views not yet created are processed again whenever one fails because an object
+            ' it references does not exist yet. When a pass creates none, one more pass shows those
+            ' failures and the loop ends. Other failures are shown and that view is skipped.
+            Dim ViewFatte As New List(Of String)
+            Dim UltimoGiro As Boolean = False
             Do While DaRipetere
                 DaRipetere = False
+                Dim Progresso As Boolean = False
                 For Each rSource As DataRow In dtViewsSource.Rows
+                    If ViewFatte.Contains(rSource.Item("TABLE_NAME").ToString) Then Continue For
                     ' The view name is placed in a string literal, so single quotes are doubled.
                     str = "SELECT OBJECT_DEFINITION (OBJECT_ID('" & rSource.Item("TABLE_NAME").ToString.Replace("'", "''") & "')) AS ObjectDefinition"
                     Dim Comm As New SqlClient.SqlCommand(str, DbOrig)
@@ -625,15 +636,17 @@ Public Class ConfrDb
                     Try
                         Dim CommSql As New SqlClient.SqlCommand(viewDefinition, DbDest)
                         CommSql.ExecuteNonQuery()
+                        ViewFatte.Add(rSource.Item("TABLE_NAME").ToString)
+                        Progresso = True
+                    Catch ex As SqlException When ex.Number = 208 AndAlso Not UltimoGiro
+                        DaRipetere = True
                     Catch ex As Exception
-                        If ex.GetHashCode = 54665284 Then
-                            DaRipetere = True
-                        Else
-                            MsgBox("ERRORE creazione query: " & rSource.Item("TABLE_NAME").ToString & vbCrLf & ex.Message)
-                        End If
+                        ViewFatte.Add(rSource.Item("TABLE_NAME").ToString)
+                        MsgBox("ERRORE creazione query: " & rSource.Item("TABLE_NAME").ToString & vbCrLf & ex.Message)
 
                     End Try
                 Next
+                If DaRipetere AndAlso Not Progresso Then UltimoGiro = True
             Loop
 
         Catch ex As Exception
@@ -770,8 +783,8 @@ Public Class ConfrDb
 
     Public Sub Compatta(StrConn As String, DirArchivi As String)
         Using mySqlServer As New SQLServer(Utility.Util.MasterCs())
+            mySqlServer.executeNonQueryWT("USE " & NomeSql(DbDest.Database) & "; DBCC SHRINKFILE(1, 0, TRUNCATEONLY)")
             ' The database name sits inside an N'' literal, so single quotes are doubled.
-            mySqlServer.executeNonQueryWT("DBCC SHRINKFILE(N'" & DbDest.Database.Replace("'", "''") & "', 0, TRUNCATEONLY)")
             mySqlServer.executeNonQueryWT("DBCC SHRINKDATABASE(N'" & DbDest.Database.Replace("'", "''") & "')")
         End Using
     End Sub
@@ -782,14 +795,15 @@ Public Class ConfrDb
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub VariazioniInBaseAllaVersione(Ver As Version)
-        Select Case Ver
-            Case Is <= New Version(2, 0, 1, 7)
-                DaVers2_0_1_7()
-            Case Is <= New Version(2, 0, 2, 2)
-                DaVers2_0_2_2()
-            Case Is <= New Version(2, 1, 5, 8)
-                DaVers2_1_5_8()
-        End Select
+        If Ver <= New Version(2, 0, 1, 7) Then
+            DaVers2_0_1_7()
+        End If
+        If Ver <= New Version(2, 0, 2, 2) Then
+            DaVers2_0_2_2()
+        End If
+        If Ver <= New Version(2, 1, 5, 8) Then
+            DaVers2_1_5_8()
+        End If
 
     End Sub
     ''' <summary>
