@@ -426,7 +426,7 @@ Partial Public Class FrmNewInstaller
             ' The instance name is the part after the backslash, for example ".\SQLEXPRESS" gives
             ' "SQLEXPRESS" and therefore the service "MSSQL$SQLEXPRESS".
             Dim instanceName As String = If(dataSource.Contains("\"), dataSource.Split("\"c)(1), dataSource)
-            Dim serviceName As String = $"MSSQL${instanceName}"
+            Dim serviceName As String = If(dataSource.Contains("\"), $"MSSQL${instanceName}", "MSSQLSERVER")
             Using sc As New System.ServiceProcess.ServiceController(serviceName)
                 If sc.Status <> ServiceProcess.ServiceControllerStatus.Running Then
                     Try
@@ -505,7 +505,7 @@ Partial Public Class FrmNewInstaller
             ' Source=.\SQLEXPRESS;Initial Catalog=X" yields ".\SQLEXPRESS", and a string without
             ' that key yields "".
             If part.Trim().StartsWith("Data Source=", StringComparison.OrdinalIgnoreCase) Then
-                Return part.Substring("Data Source=".Length).Trim()
+                Return part.Trim().Substring("Data Source=".Length).Trim()
             End If
         Next
         Return ""
