@@ -189,6 +189,7 @@ Partial Public Class FrmNewInstaller
     ''' </summary>
     Private Sub InstallTalreDorCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
         ' A Nothing or False result both take the error path.
+        If Not isInstalling Then Return
         If e.Result IsNot Nothing AndAlso CBool(e.Result) Then
             CompleteInstallation()
         Else
@@ -204,6 +205,7 @@ Partial Public Class FrmNewInstaller
         ' so the worker pauses until the labels are updated.
         If Me.InvokeRequired Then
             Me.Invoke(Sub() UpdateProgress(percentage, status))
+            If Not isInstalling Then Throw New OperationCanceledException("Installazione annullata dall'utente.")
             Return
         End If
 
@@ -668,9 +670,9 @@ Partial Public Class FrmNewInstaller
         Try
             Dim fullName = $"{Environment.MachineName}\{instanceShortName}"
             Dim existingInstances = GetInstalledSqlInstances()
-            ' The match is a substring test that ignores case, so any listed name containing
+            ' The match is an exact comparison that ignores case, so only a listed name equal to
             ' MACHINE\name counts as installed.
-            Return existingInstances.Any(Function(i) i.IndexOf(fullName, StringComparison.OrdinalIgnoreCase) >= 0)
+            Return existingInstances.Any(Function(i) String.Equals(i, fullName, StringComparison.OrdinalIgnoreCase))
         Catch
             Return False
         End Try
