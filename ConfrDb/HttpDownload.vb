@@ -53,7 +53,7 @@ Public Class HttpDownload
                             bytesReceivedFromRemote = remoteStream.Read(bytesBuffer, 0, BUFFER_SIZE)
                             localFile.Write(bytesBuffer, 0, bytesReceivedFromRemote)
                             lngBytesDownloaded += bytesReceivedFromRemote
-                            IntPercComp = (lngBytesDownloaded * 100 / lngFileSize)
+                            If lngFileSize > 0 Then IntPercComp = (lngBytesDownloaded * 100 / lngFileSize)
                             ' Clamped because the bytes received can exceed the announced length.
                             If IntPercComp > 100 Then IntPercComp = 100
                             RaiseEvent Perc(IntPercComp)
