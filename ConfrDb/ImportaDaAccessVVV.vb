@@ -33,8 +33,10 @@ Public Class ImportaDaAccessVVV
                 NomeDbOrig = DirArchivi + "\" + fi.ToString + "\WinCoge.accdb"
                 StrConn = GetSetting("TalreDor", "Cartelle", "DbGenerico", "")
                 StrConnDbDest = StrConn + ";Initial Catalog=" + fi.ToString
-                ApreDb(DirArchivi, fi.ToString)
-                VerificaTabelle()
+                If ApreDb(DirArchivi, fi.ToString) Then
+                    VerificaTabelle()
+                    DbOrig.Close()
+                End If
                 DbDest.Close()
             End If
         Next
@@ -48,8 +50,10 @@ Public Class ImportaDaAccessVVV
         NomeDitta += ".DIT"
         NomeDbOrig = DirArchivi + "\" + NomeDitta + "\WinCoge.accdb"
         StrConnDbDest = StrConn + ";Initial Catalog=" + NomeDitta
-        ApreDb(DirArchivi, NomeDitta)
-        VerificaTabelle()
+        If ApreDb(DirArchivi, NomeDitta) Then
+            VerificaTabelle()
+            DbOrig.Close()
+        End If
         DbDest.Close()
 
     End Sub
@@ -110,7 +114,7 @@ Public Class ImportaDaAccessVVV
     ''' </summary>
     Public Sub CreaTabella(ByVal NomeTaOrig As String)
         Dim te As TableDef = DbOrig.TableDefs(NomeTaOrig)
-        Dim rs As Recordset2 = DbOrig.OpenRecordset("Select * from " + NomeTaOrig)
+        Dim rs As Recordset2 = DbOrig.OpenRecordset("Select * from [" + NomeTaOrig + "]")
         Dim dc As String = "CREATE TABLE [" + te.Name.Replace("]", "]]") + "](" + vbCrLf
         Dim f As Field2
         For Each f In te.Fields
@@ -151,6 +155,7 @@ Public Class ImportaDaAccessVVV
                 .MoveNext()
             End With
         End While
+        rs.Close()
         ' Every row is in Added state, so Update sends one INSERT per source record.
         Dim cb As New SqlCommandBuilder(DsDe)
         DsDe.UpdateCommand = cb.GetUpdateCommand
@@ -167,7 +172,7 @@ Public Class ImportaDaAccessVVV
 
         Select Case Rs.Fields(Fi.Name).Type
             Case 8
-                St += "[Date] "
+                St += "[DateTime] "
             Case 2
                 St += "[tinyint] "
             Case 3, 4
@@ -183,6 +188,12 @@ Public Class ImportaDaAccessVVV
                 St += "[NVARCHAR] (" + 4000.ToString + ") "
             Case 5, 7, 20
                 St += "[Decimal] (" + 18.ToString + "," + 2.ToString + ") "
+            Case 6
+                St += "[real] "
+            Case 15
+                St += "[uniqueidentifier] "
+            Case 9, 11
+                St += "[varbinary] (max) "
             Case Else
                 MsgBox("ConfrDb: Tipo non previsto" + vbCrLf + Fi.Type.ToString + vbCrLf + Fi.Name)
         End Select
@@ -194,8 +205,8 @@ Public Class ImportaDaAccessVVV
         Return (St)
     End Function
     ''' <summary>
-    ''' Returns False only when the source cannot be opened; a destination error is shown but True
-    ''' is still returned.
+    ''' Returns False when the source or the destination cannot be opened; a destination error is
+    ''' also shown.
     ''' </summary>
     Public Function ApreDb(ByVal cartella As String, ByVal Ditta As String) As Boolean
         Try
@@ -267,7 +278,8 @@ Public Class ImportaDaAccessVVV
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Impossibile aprire il database destinazione" + vbCrLf + ex.Message)
-
+            DbOrig.Close()
+            Return False
         End Try
         Return True
     End Function
