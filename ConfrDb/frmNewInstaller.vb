@@ -77,7 +77,7 @@ Partial Public Class FrmNewInstaller
     ''' Each non-zero PIDL from SHBrowseForFolder must be freed exactly once, and only after
     ''' SHGetPathFromIDList has read it.
     ''' </summary>
-    Private Declare Sub CoTaskMemFree Lib "shell32.dll" (ByVal pidl As IntPtr)
+    Private Declare Sub CoTaskMemFree Lib "ole32.dll" (ByVal pidl As IntPtr)
 
 #End Region
 #Region "Declare"
