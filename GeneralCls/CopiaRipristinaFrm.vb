@@ -120,7 +120,7 @@ Public Class CopiaRipristinaFrm
             Exit Sub
         End If
 
-        ' The cursor goes back to default only at the end of the sub.
+        ' The cursor goes back to default when the backup ends, also after an error.
         Cursor = Cursors.WaitCursor
 
         '**************************************************************************
@@ -128,6 +128,7 @@ Public Class CopiaRipristinaFrm
         '**************************************************************************
 
         Dim CnBck As New SqlConnection()
+        Try
 
         CnBck.ConnectionString = StrConn
         CnBck.Open()
@@ -189,7 +190,7 @@ Public Class CopiaRipristinaFrm
         ' Database MPU (sempre incluso)
         Label2.Text = "Backup database MPU"
         Label2.Refresh()
-        ' MPU is backed up whichever companies are chosen. This runs outside any Try, so an error
+        ' MPU is backed up whichever companies are chosen. This runs outside the per-company Try, so an error
         ' here ends the sub before the zip is built.
         Dim cmdMpu As New SqlClient.SqlCommand("BACKUP DATABASE [MPU] TO  DISK = N'" & SqlTesto(DirArchivi & "\TalreDor\backup.bak") & "' WITH FORMAT, INIT,  NAME = N'MPU-Completo Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10", CnBck)
         cmdMpu.ExecuteNonQuery()
@@ -249,7 +250,10 @@ Public Class CopiaRipristinaFrm
 
         MsgBox("Backup completato." & vbCrLf & vbCrLf & "File: " & ZipFileName & vbCrLf & "Cartella: " & CartellaDestinazione)
 
-        Cursor = Cursors.Default
+        Finally
+            CnBck.Close()
+            Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
@@ -440,6 +444,7 @@ Public Class CopiaRipristinaFrm
                     Exit For
                 End If
             Next
+            z.Dispose()
             If ok = True Then
                 FileOrigRipristino.Text = openFileDialog1.FileName
                 Restore2.Enabled = True
@@ -470,9 +475,10 @@ Public Class CopiaRipristinaFrm
         End Try
         Directory.CreateDirectory(ArchiviDest)
 
-        Dim zip As New ZipFile(FileOrigRipristino.Text)
-        info = info & vbCrLf & "Estrazione: " & FileOrigRipristino.Text
-        zip.ExtractAll(ArchiviDest)
+        Using zip As New ZipFile(FileOrigRipristino.Text)
+            info = info & vbCrLf & "Estrazione: " & FileOrigRipristino.Text
+            zip.ExtractAll(ArchiviDest)
+        End Using
 
 
         'SE è STATA ESEGUITA UNA DUMP tools CONFR IN FORMATO SQLSERVER IL DB è memorizzatoin un file di estensioone .RAW
@@ -482,6 +488,7 @@ Public Class CopiaRipristinaFrm
         Dim Cn As New SqlConnection()
         Cn.ConnectionString = StrConn
         Cn.Open()
+        Try
         '**************************************************************************************
         '*********  La stringa Destinazione deve contenere 
         'il nome del file di fine eg c:\anyway\nome.dit
@@ -607,9 +614,10 @@ Public Class CopiaRipristinaFrm
                 End If
             End If
         Next
-        Cn.Close()
-
-        Cursor = Cursors.Default
+        Finally
+            Cn.Close()
+            Cursor = Cursors.Default
+        End Try
 
         ' Scrivo il log su file temporaneo e lo apro automaticamente
         Dim logPath As String = Path.GetTempPath() & "LogRestoreTalreDor.txt"
