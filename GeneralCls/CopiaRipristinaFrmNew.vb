@@ -287,8 +287,10 @@ Public Class CopiaRipristinaFrmNew
             Dim newLog As String = Path.Combine(logDir, $"{dbName}_log.ldf")
 
             ' Elimina eventuali file preesistenti
-            If File.Exists(newData) Then File.Delete(newData)
-            If File.Exists(newLog) Then File.Delete(newLog)
+            Using cmdDel As New SqlCommand("EXEC xp_cmdshell @cmd, no_output;", conn)
+                cmdDel.Parameters.AddWithValue("@cmd", String.Format("(if exist ""{0}"" del ""{0}"") & (if exist ""{1}"" del ""{1}"")", newData, newLog))
+                cmdDel.ExecuteNonQuery()
+            End Using
 
             ' Comando di ripristino: RESTORE con REPLACE e stats per feedback
             Dim sql As String = "
@@ -452,15 +454,16 @@ EXEC (@multi);"
                         cmd.ExecuteNonQuery()
                     End Using
 
-                    ' Costruisci il comando bcp per scrivere il file binario su disco
-                    Dim bcpCommand As String = "bcp ""SELECT BinData FROM tempdb..#TmpBakFile"" " & _
-                                              "queryout """ & destinationPath.Replace("\", "\\") & """ " & _
-                                              "-T -n -S " & Environment.MachineName
+                    ' Costruisci lo script per scrivere il file binario su disco
+                    Dim bcpCommand As String = "DECLARE @obj INT, @b VARBINARY(MAX); SELECT @b = BinData FROM #TmpBakFile; " & _
+                                              "EXEC sp_OACreate 'ADODB.Stream', @obj OUTPUT; EXEC sp_OASetProperty @obj, 'Type', 1; EXEC sp_OAMethod @obj, 'Open'; " & _
+                                              "EXEC sp_OAMethod @obj, 'Write', NULL, @b; EXEC sp_OAMethod @obj, 'SaveToFile', NULL, @path, 2; EXEC sp_OAMethod @obj, 'Close'; EXEC sp_OADestroy @obj;"
 
-                    ' Esegui il comando bcp con xp_cmdshell
-                    Dim executeBcp As String = "EXEC xp_cmdshell '" & bcpCommand.Replace("'", "''") & "';"
+                    ' Esegui lo script con Ole Automation nella stessa sessione
+                    Dim executeBcp As String = bcpCommand
 
                     Using cmd As New SqlCommand(executeBcp, conn)
+                        cmd.Parameters.AddWithValue("@path", destinationPath)
                         cmd.CommandTimeout = 0
                         cmd.ExecuteNonQuery()
                     End Using
