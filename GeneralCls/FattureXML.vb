@@ -10,10 +10,11 @@ Public Class FattureXML
     End Sub
     Private Sub InviaFattura(ByVal PI As String, ByVal NOP As String, ByVal NomeFile As String, ByVal Cartella As String)
         Ft.Connect()
+        Try
         Ft.ChangeWorkingDirectory("FattAtt")
         ' Set before the upload so the progress handler has the total to divide by.
         CurFileBytes = FileLen(Cartella & "\" & NomeFile)
-        Ft.UploadFile("FattAtt\" & NomeFile, Cartella & "\" & NomeFile)
+        Ft.UploadFile(NomeFile, Cartella & "\" & NomeFile)
         Ft.EventsEnabled = True
         For Each f As FTPFile In Ft.GetFileInfos
             If f.Name = NomeFile Then
@@ -26,7 +27,9 @@ Public Class FattureXML
                 End If
             End If
         Next
+        Finally
         Ft.Close()
+        End Try
     End Sub
     Private Sub Ft_BytesTransferred(ByVal sender As Object, ByVal e As EnterpriseDT.Net.Ftp.BytesTransferredEventArgs) Handles Ft.BytesTransferred
         ' Skips progress while no file length is recorded, which also avoids dividing by zero.
