@@ -73,12 +73,14 @@ Public Class SelezioneDitta
             Dim ssWCF As New StreamReader(DirArchivi & "\Db.ini")
 
             If GNCls.DaNoiCloud() Then
+                ssWCF.Close()
                 ssWCF = New StreamReader(DirArchivi & "\Dbcloud.ini")
             End If
 
             ' Keeps the text before the first ";" and drops "Data Source=". For example, "Data
             ' Source=SRV\SQLEXPRESS;..." shows as "SRV\SQLEXPRESS".
             Dim Str1 As String = ssWCF.ReadLine.Split(";")(0)
+            ssWCF.Close()
             Str1 = Str1.Replace("Data Source=", "")
 
             LabelDirTI.Text = "cartella di lavoro: " & Str1 & " (" & DirArchivi & "\Dbcloud.ini)"
@@ -266,6 +268,9 @@ Public Class SelezioneDitta
 
                 Else
                     MsgBox("Impossibile aprire la ditta: mancano dei files")
+                    R.Dispose()
+                    Db.mClose()
+                    Cursor = Cursors.Default
                     Err.Raise(1000, , "Impossibile aprire la ditta: mancano dei files")
                 End If
 
@@ -396,6 +401,7 @@ Public Class SelezioneDitta
         Dim di As StreamReader = New StreamReader(DirArchivi & "\Db.ini")
         Dim GnCls As New GeneralCls
         If GnCls.DaNoiCloud() Then
+            di.Close()
             di = New StreamReader(DirArchivi & "\Dbcloud.ini")
         End If
 
@@ -706,7 +712,7 @@ Public Class SelezioneDitta
         Try
 
 
-            Dim SqlConn As New SqlClient.SqlConnection
+            Using SqlConn As New SqlClient.SqlConnection
             Dim sCon As String
 
             sCon = DbDitta.DB
@@ -721,6 +727,7 @@ Public Class SelezioneDitta
             Mycommand.Parameters.AddWithValue("@NomeDb", LblDittaSelezionata.Text & ".DIT")
             Mycommand.ExecuteNonQuery()
             SqlConn.Close()
+            End Using
 
             Dim g As New GeneralCls
             ' The files are deleted only after the detach, while SQL Server no longer holds them
@@ -740,7 +747,7 @@ Public Class SelezioneDitta
         If LblDittaSelezionata.Text = "" Or LblDittaSelezionata.Text.ToUpper = "DITTAESEMPIO" Then Exit Sub
 
         Try
-            Dim SqlConn As New SqlClient.SqlConnection
+            Using SqlConn As New SqlClient.SqlConnection
             Dim sCon As String
 
             sCon = DbDitta.DB
@@ -758,6 +765,7 @@ Public Class SelezioneDitta
 
             Mycommand.ExecuteNonQuery()
             SqlConn.Close()
+            End Using
 
             Mskbox.ShowInformation("Database " & LblDittaSelezionata.Text & "  collegato", "")
         Catch ex As Exception
