@@ -35,7 +35,9 @@ Public Class ArcDoc
         DirArcDoc = DirArcDocX
         db = dbx
         ByteFattXmlNelDB = ByteFattXmlNelDBx
-        NomePdfTmp = Environ("Temp") & "\ArcDoc2" & Tipo & ".pdf"
+        ' One temp file per control, kept across Inits, so two controls of the same Tipo never
+        ' share it.
+        If NomePdfTmp = "" Then NomePdfTmp = Environ("Temp") & "\ArcDoc2" & Tipo & Guid.NewGuid().ToString("N") & ".pdf"
         ' A leftover temp file from an earlier use would otherwise look like this record's
         ' document.
         If IO.File.Exists(NomePdfTmp) Then Kill(NomePdfTmp)
@@ -85,6 +87,7 @@ Public Class ArcDoc
         Frm.NomePdfTmp = NomePdfTmp
         Frm.LbTipoId.Text = "Id " & Me.ID.ToString & " tipo " & Me.Tipo
         Frm.ShowDialog()
+        Frm.Dispose()
         myLogger.Debug("ArcDoc_MouseClick fatto Frm.ShowDialog NomePdfTmp=" & NomePdfTmp, "")
         ' After the dialog, the presence of the temp file alone decides whether a document exists.
         If Ge.EsisteFile(NomePdfTmp) Then
@@ -129,22 +132,24 @@ Public Class ArcDoc
 
                     Try
                         rs.Open(db, "select * from ByteArcDoc where " & Ge.Cw("tipo", "=", Tipo) & " and " & Ge.CW("IdTipo", "=", ID))
-                    Catch ex As Exception
-                    End Try
 
-                    ' One row per Tipo and IdTipo: an existing row is updated, otherwise a new one
-                    ' is added.
-                    If rs.NoMatch Then
-                        rs.AddNew()
-                    Else
-                        rs.Edit()
-                    End If
-                    rs.Field("Tipo").Value = Tipo
-                    rs.Field("IdTipo").Value = ID
-                    ArcDocByte = IO.File.ReadAllBytes(NomePdfTmp)
-                    rs.Field("ByteArcDoc").Value = ArcDocByte
-                    rs.Update()
-                    rs.Dispose()
+                        ' One row per Tipo and IdTipo: an existing row is updated, otherwise a new one
+                        ' is added.
+                        If rs.NoMatch Then
+                            rs.AddNew()
+                        Else
+                            rs.Edit()
+                        End If
+                        rs.Field("Tipo").Value = Tipo
+                        rs.Field("IdTipo").Value = ID
+                        ArcDocByte = IO.File.ReadAllBytes(NomePdfTmp)
+                        rs.Field("ByteArcDoc").Value = ArcDocByte
+                        rs.Update()
+                    Catch ex As Exception
+                        Throw
+                    Finally
+                        rs.Dispose()
+                    End Try
 
                 Else
                     db.Delete("ByteArcDoc", "IdTipo", ID, "Tipo", Tipo)
