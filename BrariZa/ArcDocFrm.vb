@@ -36,7 +36,7 @@ Public Class ArcDocFrm
         Dim f As New OpenFileDialog
 
         f.Filter = "(*.PDF)|*.PDF"
-        f.InitialDirectory = CStr(5)
+        f.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         f.FileName = ""
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.LiberaWb1()
