@@ -117,6 +117,7 @@ Public Class Frame
     End Sub
 
     Dim path As System.Drawing.Drawing2D.GraphicsPath
+    Dim paintErrorShown As Boolean = False
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub McContenitore_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
@@ -133,6 +134,7 @@ Public Class Frame
                 TheNewSize = 1
             End If
 
+            If path IsNot Nothing Then path.Dispose()
             If _Caption = "" Then
                 H = Me.Height
                 ' The path is inset by half the pen width so the whole stroke stays inside the
@@ -152,7 +154,9 @@ Public Class Frame
             ' At run time a thickness of 0 skips both the fill and the border, so zColore is not
             ' painted either.
             If _SpessoreBordo > 0 Or Me.DesignMode = True Then
-                grfx.FillPath(New SolidBrush(zColore), path)
+                Dim fillBrush As New SolidBrush(zColore)
+                grfx.FillPath(fillBrush, path)
+                fillBrush.Dispose()
                 Dim bordoPen As New Pen(zColoreLabel, _SpessoreBordo)
                 bordoPen.DashStyle = _StileBordo
                 If Me.DesignMode = True And _SpessoreBordo = 0 Then
@@ -160,6 +164,7 @@ Public Class Frame
                     bordoPen.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDotDot
                 End If
                 grfx.DrawPath(bordoPen, path)
+                bordoPen.Dispose()
             End If
 
             If _Caption <> "" Then
@@ -172,15 +177,23 @@ Public Class Frame
                 ' A 30-pixel line in the back colour, running from x 8 to the caption width plus
                 ' 10, hides the border behind the caption. Being centred on y 0, it covers rows 0
                 ' to 15.
-                grfx.DrawLine(New Pen(Me.BackColor, 30), 8, 0, N.Width + 8 + 2, 0)
+                Dim gapPen As New Pen(Me.BackColor, 30)
+                grfx.DrawLine(gapPen, 8, 0, N.Width + 8 + 2, 0)
+                gapPen.Dispose()
                 ' The text starts 2 pixels inside the gap and 3 pixels above the top, so it sits
                 ' on the border line.
-                grfx.DrawString(_Caption, _FontCaption, New SolidBrush(_ColoreLabel), 10, -3)
+                Dim textBrush As New SolidBrush(_ColoreLabel)
+                grfx.DrawString(_Caption, _FontCaption, textBrush, 10, -3)
+                textBrush.Dispose()
             End If
             cap = _Caption
+            paintErrorShown = False
         Catch ex As Exception
-            ' Errors appear in a message box, once for each paint that fails.
-            MsgBox(ex.Message)
+            ' Errors appear in a message box, once for each run of paints that fail.
+            If Not paintErrorShown Then
+                paintErrorShown = True
+                MsgBox(ex.Message)
+            End If
         End Try
     End Sub
 End Class
