@@ -75,7 +75,7 @@ Public Class FrmEmail
             m.Subject = Oggetto.Text
             m.Body = Corpo.Text
             'Sending...
-            client.Timeout = 0
+            client.Timeout = 100000
             client.Send(m)
             MsgBox("mail inviata")
             ' The form closes only after a successful send; on error it stays open with the
@@ -86,6 +86,7 @@ Public Class FrmEmail
         End Try
         ' Disposing the message also releases the attachment files it opened.
         m.Dispose()
+        client.Dispose()
         Cursor.Current = Cursors.Arrow
     End Sub
 
