@@ -73,6 +73,9 @@ Public Class FrmMsgBox
 
         ' The region clips the form to the path. Outside it nothing is drawn, and clicks go to the
         ' window below.
+        Dim oldRegion As Region = Me.Region
         Me.Region = New Region(path)
+        path.Dispose()
+        If oldRegion IsNot Nothing Then oldRegion.Dispose()
     End Sub
 End Class
