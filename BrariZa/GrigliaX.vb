@@ -346,7 +346,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                         If zValoreIniziale <> "" Then
                             Bs.Position = Bs.Find(zNomeCampoIngresso, zValoreIniziale)
                         End If
-                    Case "INT32", "LONG", "DECIMAL", "INT"
+                    Case "INT32", "LONG", "DECIMAL", "INT", "INT64"
                         Bs.Position = Bs.Find(zNomeCampoIngresso, zValoreIniziale)
                 End Select
             Else
@@ -355,12 +355,12 @@ Public Property zAdattaColonneAlTitolo() As Boolean
 
             Me.G1.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
             Label2.Text = "n.righe " & G1.Rows.Count.ToString
-
-            Me.G1.Visible = True
         Catch ex As Exception
             MsgBox("GrigliaX 'McRefresh1'" & vbCrLf & Err.Description)
         End Try
-        ' Runs even after an error. It clears the highlight but not Bs.Position.
+        ' Runs even after an error: the grid shows again, and the highlight is cleared but not
+        ' Bs.Position.
+        Me.G1.Visible = True
         G1.ClearSelection()
     End Sub
 
@@ -404,7 +404,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         If zAlternateColor = True Then
             Me.G1.AlternatingRowsDefaultCellStyle.BackColor = Color.LightYellow
         End If
-        Dim gx As Graphics = Me.G1.CreateGraphics
+        Using gx As Graphics = Me.G1.CreateGraphics
 
       If G1.Columns("AspRiga") Is Nothing = False Then G1.Columns("AspRiga").Visible = False : EsisteAspRiga = True
         For Each c As DataGridViewColumn In Me.G1.Columns
@@ -497,7 +497,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                 ' Any other field type raises error 2220, which stops the column setup. McRefresh1
                 ' catches it and shows it.
                 Case Else
-                    Err.Raise(2220, "GrigliaX", "GRIGLIAX: tipo non previsto: " & GetType(Short).Name)
+                    Err.Raise(2220, "GrigliaX", "GRIGLIAX: tipo non previsto: " & Rs.Field(c.HeaderText).tipo.Name)
             End Select
 
 
@@ -545,6 +545,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                 End If
             Next
         End If
+        End Using
         ' After a reload, the row with the previously selected ID becomes current again.
         If idselez > 0 Then
             Bs.Position = Bs.Find("ID", idselez)
@@ -562,7 +563,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             Dim MyQuery As String = Me.ZRecordSource
             Dim TableAlias As String = GetTableAlias(MyQuery)
             ' With query "SELECT * FROM dbo.A a ORDER BY x" and ID 5, the query becomes "SELECT *
-            ' FROM dbo.A a WHERE  dbo.A.ID = 5  ORDER BY x".
+            ' FROM dbo.A a WHERE  a.ID = 5  ORDER BY x".
             Dim Cnd As String = " " & TableAlias & ".ID = " & ID & " "
             Dim Select1 As String = ""
             ' The keywords are found only when surrounded by single spaces. The condition goes
@@ -571,15 +572,16 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             Dim PosGroup = MyQuery.IndexOf(" GROUP BY ", StringComparison.OrdinalIgnoreCase)
             Dim PosHaving = MyQuery.IndexOf(" HAVING ", StringComparison.OrdinalIgnoreCase)
             Dim PosOrder = MyQuery.IndexOf(" ORDER BY ", StringComparison.OrdinalIgnoreCase)
-            If MyQuery.IndexOf(" WHERE ", StringComparison.OrdinalIgnoreCase) > -1 Then 'Where già presente
+            Dim PosWhere = MyQuery.IndexOf(" WHERE ", StringComparison.OrdinalIgnoreCase)
+            If PosWhere > -1 Then 'Where già presente
                 'cerco l'indice della struttura dopo la quale aggiungere le condizioni
                 Dim Pos = PosGroup
                 If Pos = -1 OrElse (PosHaving > -1 AndAlso PosHaving < Pos) Then Pos = PosHaving
                 If Pos = -1 OrElse (PosOrder > -1 AndAlso PosOrder < Pos) Then Pos = PosOrder
                 If Pos = -1 Then
-                    Select1 = MyQuery & " AND " & Cnd
+                    Select1 = MyQuery.Insert(PosWhere + 7, "(") & ") AND " & Cnd
                 Else
-                    Select1 = MyQuery.Insert(Pos, " AND " & Cnd)
+                    Select1 = MyQuery.Insert(Pos, ") AND " & Cnd).Insert(PosWhere + 7, "(")
                 End If
             Else
                 'cerco l'indice della struttura dopo la quale aggiungere le condizioni
@@ -594,6 +596,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             End If
             'richiedo la riga al db
             Dim Rs As New MdbSQL.Recordset()
+            Try
             Rs.Open(Db, Select1, False, ZTabTemp, Nothing, False, False, Nothing, 30)
             Rs._RsGriglia = True
             ' An ID that returns no row makes Rows(0) throw, and the error comes back as the
@@ -613,7 +616,9 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                     Exit For
                 End If
             Next
+            Finally
             Rs.Dispose()
+            End Try
         Catch ex As Exception
             st = "Funz. AggiornaRiga Id=" & ID.ToString & vbCrLf & ex.Message
         End Try
@@ -621,9 +626,10 @@ Public Property zAdattaColonneAlTitolo() As Boolean
     End Function
 
     ''' <summary>
-    ''' Returns the first word after " FROM ", without trailing spaces. For "SELECT * FROM
-    ''' dbo.Clienti c WHERE x=1" the text after FROM is "dbo.Clienti c WHERE x=1", so the result is
-    ''' "dbo.Clienti". Without " FROM " the fixed name dbo.Ricon is returned.
+    ''' Returns the alias that follows the first word after " FROM ", or that word itself when there
+    ''' is no alias. For "SELECT * FROM dbo.Clienti c WHERE x=1" the result is "c"; for "SELECT *
+    ''' FROM dbo.Clienti WHERE x=1" it is "dbo.Clienti". Without " FROM " the fixed name dbo.Ricon is
+    ''' returned.
     ''' </summary>
     Private Function GetTableAlias(ByVal query As String) As String
         Dim PosFrom = query.IndexOf(" FROM ", StringComparison.OrdinalIgnoreCase)
@@ -636,12 +642,28 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             If PosDot > -1 And (PosSpace = -1 Or PosDot < PosSpace) Then
                 PosSpace = Qry.IndexOf(" ", PosDot)
                 If PosSpace = -1 Then PosSpace = Qry.Length
-                Return Qry.Substring(0, PosSpace).Trim
+                Return AliasTabella(Qry, PosSpace)
             Else
                 If PosSpace = -1 Then PosSpace = Qry.Length
-                Return Qry.Substring(0, PosSpace).Trim
+                Return AliasTabella(Qry, PosSpace)
             End If
         End If
+    End Function
+    Private Function AliasTabella(ByVal Qry As String, ByVal PosSpace As Integer) As String
+        Dim Tabella As String = Qry.Substring(0, PosSpace).Trim
+        If Tabella.EndsWith(",") Then Return Tabella
+        Dim Parole() As String = Qry.Substring(PosSpace).Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim I As Integer = 0
+        If Parole.Length > I AndAlso Parole(I).ToUpper = "AS" Then I += 1
+        If Parole.Length > I Then
+            Select Case Parole(I).ToUpper
+                Case "WHERE", "GROUP", "HAVING", "ORDER", "INNER", "LEFT", "RIGHT", "FULL", "CROSS", "OUTER", "JOIN", "WITH", "UNION", "ON"
+                Case Else
+                    Dim NomeAlias As String = Parole(I).TrimEnd(","c)
+                    If NomeAlias <> "" Then Return NomeAlias
+            End Select
+        End If
+        Return Tabella
     End Function
     Sub Posiziona(ByVal Valore As Object, Optional ByVal NomeCampo As String = "ID")
         Try
@@ -974,7 +996,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                         If zValoreIniziale <> "" Then
                             Me.G1.DataSource.Position = Me.G1.DataSource.Find(zNomeCampoIngresso, zValoreIniziale)
                         End If
-                    Case "INT32", "LONG", "DECIMAL", "INT"
+                    Case "INT32", "LONG", "DECIMAL", "INT", "INT64"
                         Me.G1.DataSource.Position = Me.G1.DataSource.Find(zNomeCampoIngresso, zValoreIniziale)
 
                 End Select
@@ -1008,7 +1030,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             End If
             Label3.Left = tCerca.Left - Label3.Width - 5
             Stampa.Left = tCerca.Left + tCerca.Width + 10
-            If e Is Nothing Then Exit Sub
+            If e Is Nothing Then Me.ResumeLayout() : Exit Sub
             'ROUNDED BORDER///////////////////////////////////////////////////////
             Dim g As Graphics = e.Graphics
             Dim Dimensioni As SizeF = g.MeasureString(_Caption, _FontCaption)
@@ -1042,17 +1064,27 @@ Public Property zAdattaColonneAlTitolo() As Boolean
             End If
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             Dim myPen As New Pen(_ColoreLabel, _SpessoreBordo)
-            g.FillPath(New SolidBrush(DefaultBackColor), roundedRect)
+            Using Sfondo As New SolidBrush(DefaultBackColor)
+                g.FillPath(Sfondo, roundedRect)
+            End Using
             If zCaption <> "" Then 'disegno il bordo tranne che per Label.Text
                 If _SpessoreBordo > 0 Then g.DrawPath(myPen, roundedRect)
                 ' These lines repaint the top border in the background colour behind the caption
                 ' text.
-                g.DrawLine(New Pen(DefaultBackColor, _SpessoreBordo + 11), CInt(_SpessoreBordo / 2) + 8, CInt(_SpessoreBordo / 2), Dimensioni.Width + 8 + 2, CInt(_SpessoreBordo / 2))
-                g.DrawLine(New Pen(DefaultBackColor, 9 - _SpessoreBordo), 0, CInt(_SpessoreBordo / 2), Me.Width, CInt(_SpessoreBordo / 2))
-                g.DrawString(_Caption, _FontCaption, New SolidBrush(_ColoreLabel), 10, -2)
+                Using Penna1 As New Pen(DefaultBackColor, _SpessoreBordo + 11)
+                    g.DrawLine(Penna1, CInt(_SpessoreBordo / 2) + 8, CInt(_SpessoreBordo / 2), Dimensioni.Width + 8 + 2, CInt(_SpessoreBordo / 2))
+                End Using
+                Using Penna2 As New Pen(DefaultBackColor, 9 - _SpessoreBordo)
+                    g.DrawLine(Penna2, 0, CInt(_SpessoreBordo / 2), Me.Width, CInt(_SpessoreBordo / 2))
+                End Using
+                Using Testo As New SolidBrush(_ColoreLabel)
+                    g.DrawString(_Caption, _FontCaption, Testo, 10, -2)
+                End Using
             Else
                 If _SpessoreBordo > 0 Then g.DrawPath(myPen, roundedRect)
             End If
+            myPen.Dispose()
+            roundedRect.Dispose()
             Me.ResumeLayout()
             ' Every repaint puts focus in the filter box; under Mono, which repaints while one types,
             ' not when a field outside the grid has it.
@@ -1083,6 +1115,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Dim Start As Long = 0
         Dim Fine As Long = 0
         Dim Paso As Integer = 0
+        If G1.SortedColumn Is Nothing Then Exit Sub
         Dim Tipo1 As String = G1.SortedColumn.ValueType.Name
         Select Case G1.SortOrder
             Case SortOrder.Ascending 'crescente
@@ -1102,7 +1135,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                 For I = Start To Fine Step Paso
                     ' Strings compare without case, as upper case.
                     valoreriga = G1.Rows(I).Cells(G1.SortedColumn.Name).Value.ToString.ToUpper
-                    If valoreriga >= tCerca.Text.ToUpper AndAlso I > 0 Then
+                    If valoreriga >= tCerca.Text.ToUpper Then
                         Me.G1.DataSource.Position = I
                         G1.FirstDisplayedScrollingRowIndex = I 'mette in visualizzare la riga j
                         Exit Sub
@@ -1113,7 +1146,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                     valoreriga = G1.Rows(I).Cells(G1.SortedColumn.Name).Value
                     Select Case Tipo1
                         Case "DateTime"
-                            If valoreriga >= tCerca.Text.ToDateTime AndAlso I > 0 Then
+                            If valoreriga >= tCerca.Text.ToDateTime Then
                                 Me.G1.DataSource.Position = I
                                 G1.FirstDisplayedScrollingRowIndex = I 'mette in visualizzare la riga j
                                 Exit Sub
@@ -1122,7 +1155,7 @@ Public Property zAdattaColonneAlTitolo() As Boolean
                         Case Else
                             ' Non-date columns compare against Val of the text, so "12abc"
                             ' searches for 12.
-                            If valoreriga >= Val(tCerca.Text) AndAlso I > 0 Then
+                            If valoreriga >= Val(tCerca.Text) Then
                                 Me.G1.DataSource.Position = I
                                 G1.FirstDisplayedScrollingRowIndex = I 'mette in visualizzare la riga j
                                 Exit Sub
