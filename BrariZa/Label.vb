@@ -16,7 +16,9 @@ Public Class Label
         Try
             ' The blue mark is drawn only in the designer.
             If Me.DesignMode Then
-                e.Graphics.DrawLine(New Pen(Brushes.LightBlue, 3), 2, Me.Height - 2, 10, Me.Height - 2)
+                Using p As New Pen(Brushes.LightBlue, 3)
+                    e.Graphics.DrawLine(p, 2, Me.Height - 2, 10, Me.Height - 2)
+                End Using
             End If
             ' The font is reapplied from zDimensione on every paint. A font set directly is
             ' overwritten at the next paint whenever zDimensione matches one of these cases.
