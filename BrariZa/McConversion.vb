@@ -14,7 +14,7 @@ Public NotInheritable Class McConversion
 
         Dim wordApplication = New Object()
         wordApplication = CreateObject("Word.application")
-        Dim wordDocument = CreateObject("Word.document")
+        Dim wordDocument As Object = Nothing
         Dim formatConverted = False
         Dim sourceDoc As Object = sourceDocPath
         Dim oMissing As Object = Type.Missing
