@@ -54,7 +54,7 @@ Public Class McHelpFrm
                 Application.DoEvents()
             Next
             System.Threading.Thread.Sleep(1500)
-            File.Delete(Cartella & "HTMLx\" & NomeFile)
+            File.Delete(Cartella & "HTMLx\" & NomeFile.Split("#"c)(0))
         End If
         Wb1.Refresh()
     End Sub
