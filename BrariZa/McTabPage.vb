@@ -142,6 +142,7 @@ Public Class McTabPage
         titleFormat.LineAlignment = StringAlignment.Near
         titleFormat.Alignment = StringAlignment.Near
         titleFormat.Trimming = StringTrimming.EllipsisCharacter
+        titleFormat.Dispose()
 
 
     End Sub
