@@ -40,6 +40,7 @@ Public Class McTotali
         End Set
     End Property
     Private _Dimensioni As Integer = 2
+    Private _DimensioneApplicata As Integer = -1
     <System.ComponentModel.Category(".Mc")> _
     Public Property zDimensione() As Varie.Dimensioni
         Get
@@ -93,6 +94,7 @@ Public Class McTotali
                 ' An empty caption falls back to "Totale".
                 Ldescr.Text = "Totale"
             End If
+            If _Dimensioni <> _DimensioneApplicata Then
             Select Case zDimensione
                 Case Dimensioni.MoltoPiccolo
                     ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 7.0!))
@@ -114,6 +116,8 @@ Public Class McTotali
                     ImpostaFont(Ldescr, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
                     ImpostaFont(Ltot, New System.Drawing.Font("Microsoft Sans Serif", 11.0!, System.Drawing.FontStyle.Bold))
             End Select
+                _DimensioneApplicata = _Dimensioni
+            End If
 
 
             Ldescr.Top = 0
