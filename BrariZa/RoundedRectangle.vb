@@ -77,8 +77,9 @@ Public MustInherit Class RoundedRectangle
             path.CloseFigure()
             Return path
         Catch ex As Exception
-            ' After the message the function ends without a Return and gives Nothing.
+            ' After the message the function gives an empty path, so callers can still draw or fill it.
             MsgBox("Frame 'Create'" & vbNewLine & Err.Description)
+            Return New Drawing2D.GraphicsPath
         End Try
 
     End Function
