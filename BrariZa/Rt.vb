@@ -443,6 +443,7 @@ Public Class Rt
                 Label2.Text = myDescr
 
             End If
+            RtG.Dispose()
             RtG = Nothing
             T1.Focus()
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -692,10 +693,10 @@ Public Class Rt
             Try
                 PRS.Open(Db, SQu, False, "", Nothing, False, False, Nothing)
             Catch ex As Exception
+                PRS.Dispose()
                 Err.Raise(2205, "RT", "Rt.TrovaRecord: probabilmente il RecordSource" & vbCrLf & _
                           "Recordsource:" & Me.zRecordSource & vbCrLf & _
                           "Nome controllo: " & Me.Name & " e' errato" & vbCrLf & ex.Message)
-                PRS.Dispose()
                 Return False
             End Try
             If PRS.RecordCount = 0 Then
@@ -707,11 +708,12 @@ Public Class Rt
             Try
                 If _NomeCampoDescr <> "" Then Label2.Text = PRS.Field(_NomeCampoDescr).Value
             Catch ex As Exception
+                PRS.Dispose()
                 Err.Raise(2205, "RT", "RT-TrovaRecord: " & Me.Name & vbCrLf & "campo NomeCampoDescr: " & _NomeCampoDescr & vbCrLf & "Probabilmente non esiste")
             End Try
             Try
                 If GeneraTrovato Then
-                    RaiseEvent Trovato(PRS.Field("ID").Value, PRS.Field(_NomeCampoDescr).Value.ToString, T1.Text)
+                    RaiseEvent Trovato(PRS.Field("ID").Value, If(_NomeCampoDescr <> "", PRS.Field(_NomeCampoDescr).Value.ToString, ""), T1.Text)
                 End If
             Finally
                 ' Also when a Trovato handler throws: an open recordset stops the database closing.
