@@ -95,6 +95,7 @@ Public Class RtCombo
                     ' Tag keeps the previous code, but the getter still returns "" because it
                     ' checks Text first.
                     T1.Text = ""
+                    If _T1Invisible Then Me.Label1.Text = ""
                 End If
             End If
         End Set
@@ -186,6 +187,7 @@ Public Class RtCombo
             ss = _RecordSource.ToUpper
             rs = New Recordset
             Try
+            Try
                 rs.Open(Db, ss, False, "", Nothing, False, False, Nothing, 30)
             Catch ex As Exception
                 Err.Raise(2210, "RtCombo", "RtCombo.McRefresh: Probabilmente il RecordSource" & vbCrLf & _
@@ -206,7 +208,9 @@ Public Class RtCombo
 
                 rs.MoveNext()
             End While
+            Finally
             rs.Dispose()
+            End Try
         End If
     End Sub
 
@@ -263,10 +267,10 @@ Public Class RtCombo
             If _T1Invisible Then
                 Me.T1.Width = 0
                 Me.T1.Visible = False
-                ' With T1 hidden, the caption takes everything but the button, and this overwrites
-                ' _LunLabel. For example, 167 - 24 = 143, which zLunLabel then reads back.
-                _LunLabel = Me.Width - Me.Button1.Width
-                Me.T1.Left = _LunLabel
+                ' With T1 hidden, the caption takes everything but the button. For example,
+                ' 167 - 24 = 143, while _LunLabel keeps its value.
+                Me.Label1.Width = Me.Width - Me.Button1.Width
+                Me.T1.Left = Me.Label1.Width
             Else
                 Me.T1.Visible = True
             End If
@@ -290,7 +294,7 @@ Public Class RtCombo
         ' ToString of a ToolStripItem returns its Text.
         Me.T1.Text = e.ClickedItem.ToString
         Me.T1.Tag = e.ClickedItem.Tag.ToString
-        Dim c As New ToolTip
+        Static c As New ToolTip(components)
         ' The tooltip shows the code of the chosen item.
         c.SetToolTip(Me.T1, Me.T1.Tag)
         If _T1Invisible Then Me.Label1.Text = Me.T1.Text
