@@ -21,6 +21,7 @@ Public Class ScannerFrm
         ' On Error Resume Next covers a form closed before any image was shown.
         P1.Image.Dispose()
         P1.Invalidate()
+        DevMan.Close()
         On Error GoTo 0
     End Sub
 
@@ -121,12 +122,13 @@ Public Class ScannerFrm
 
             ' Ends only when ScanFinished, ScanCanceled or ScanFailed clears InCorso.
             While (InCorso)
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(200)
             End While
         End If
 
         ' Close the device.
-        Device.Close()
+        If Device IsNot Nothing Then Device.Close()
         AggiornaImmagine()
         AddPagina.Enabled = True
     End Sub
@@ -224,7 +226,9 @@ Public Class ScannerFrm
             McPdfTmp.MergePDF(NomePdfTmpAx66, NomePdfTmp)
             MsgBox("Pagina aggiunta")
 
-            P1.CreateGraphics.Clear(P1.BackColor)
+            Using g As Graphics = P1.CreateGraphics()
+                g.Clear(P1.BackColor)
+            End Using
 
             ' Clearing the images and disabling AddPagina means each scan can be added only once.
             ' A new scan is needed for the next page.
@@ -255,7 +259,7 @@ Public Class ScannerFrm
     Private Sub ApriImmagine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApriImmagine.Click
         Dim openFileDialog1 As New OpenFileDialog()
         openFileDialog1.Filter = "Immagini(*.BMP;*.JPG;*.GIF)|*.BMP;*.JPG;*.GIF"
-        openFileDialog1.InitialDirectory = Environment.SpecialFolder.MyDocuments
+        openFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         openFileDialog1.FileName = ""
         If openFileDialog1.ShowDialog() = DialogResult.OK Then
             Try

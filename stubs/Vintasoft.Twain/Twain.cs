@@ -24,6 +24,7 @@ namespace Vintasoft.Twain
 
         // Looks for TWAIN data sources; this machine has none, so Devices stays empty.
         public void Open() { devices.Clear(); }
+        public void Close() { devices.Clear(); }
     }
 
     public class DeviceCollection
