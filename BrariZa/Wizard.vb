@@ -109,6 +109,8 @@ Partial Public Class Wizard
             ' setter, so AltezzaCaption stays 0 until a font is assigned. The Single height is
             ' rounded on assignment.
             AltezzaCaption = size.Height
+            g.Dispose()
+            MygrafLbl.Dispose()
             Me.Refresh()
         End Set
     End Property
@@ -586,9 +588,8 @@ Public Property BTNNextText() As String
     Private Sub Mresize()
         If Not (m_selectedPage) Is Nothing Then
             Dim TOP As Integer = 2
-            ' The top offset here is a fixed 10 whenever a caption is set, not the caption-height
-            ' value used in ActivatePage.
-            If _Caption <> "" Then TOP = 10
+            ' The top offset here uses the same caption-height value as ActivatePage.
+            If _Caption <> "" Then TOP = (AltezzaCaption / 2) + 5
             m_selectedPage.SetBounds(2, 0 + TOP, Me.Width - 4, Me.Height - 1 - TOP - FOOTER_AREA_HEIGHT)
         End If
 
@@ -624,11 +625,14 @@ Public Property BTNNextText() As String
         End If
         g.SmoothingMode = SmoothingMode.HighQuality
 
-        g.FillPath(New SolidBrush(Color.Transparent), myGraphicsPath)
+        Using TransparentBrush As New SolidBrush(Color.Transparent)
+            g.FillPath(TransparentBrush, myGraphicsPath)
+        End Using
         ' A thickness of 0 draws no border at all.
         If _SpessoreBordo > 0 Then
             Dim MyPen As Pen = New Pen(zColoreLabel, _SpessoreBordo)
             g.DrawPath(MyPen, myGraphicsPath)
+            MyPen.Dispose()
         End If
         If _Caption <> "" Then
             Dimensione = g.MeasureString(_Caption, _FontCaption, 10000)
@@ -640,9 +644,14 @@ Public Property BTNNextText() As String
             End If
             ' A 30-pixel line in DefaultBackColor along y = 0 blanks the border behind the
             ' caption, from x 8 to width + 10. The text itself starts at x 10.
-            g.DrawLine(New Pen(DefaultBackColor, 30), 8, 0, Dimensione.Width + 8 + OffSetCaption, 0)
-            g.DrawString(_Caption, _FontCaption, New SolidBrush(_ColoreLabel), 10, 0 - 3)
+            Using BackPen As New Pen(DefaultBackColor, 30)
+                g.DrawLine(BackPen, 8, 0, Dimensione.Width + 8 + OffSetCaption, 0)
+            End Using
+            Using CaptionBrush As New SolidBrush(_ColoreLabel)
+                g.DrawString(_Caption, _FontCaption, CaptionBrush, 10, 0 - 3)
+            End Using
         End If
+        myGraphicsPath.Dispose()
     End Sub
 
 
