@@ -475,7 +475,9 @@ Public Class iDatiText
                 Me.Ck1.Height = Me.Height
 
                 If _RsData <> "" AndAlso Me.DesignMode = True Then
-                    e.Graphics.FillRectangle(New SolidBrush(Varie.ColSeCollegatoConTaInte), 2, 2, 5, 5)
+                    Using Br As New SolidBrush(Varie.ColSeCollegatoConTaInte)
+                        e.Graphics.FillRectangle(Br, 2, 2, 5, 5)
+                    End Using
                 End If
                 ' Reads Visible through TypeDescriptor, the value the designer holds for the
                 ' component, and greys out hidden fields.
