@@ -11,6 +11,10 @@ Public Class FrmDesigner
     Public Ds As New DataSet
     Private Fr As New Report
     Private ReportXML As String = ""
+    ' The handlers are kept so that closing removes the very delegates that Load added.
+    Private ApriH As FastReport.Design.OpenSaveReportEventHandler = AddressOf Apri
+    Private SalvaH As FastReport.Design.OpenSaveDialogEventHandler = AddressOf Salva
+    Private Salva1H As FastReport.Design.OpenSaveReportEventHandler = AddressOf Salva1
 
 
     Public Sub New()
@@ -80,9 +84,9 @@ Public Class FrmDesigner
         Dc1.Report = Fr
         ' These handlers go on FastReport's shared configuration, so they apply to every designer
         ' in the process.
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, AddressOf Apri
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, AddressOf Salva
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, AddressOf Salva1
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, ApriH
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, SalvaH
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, Salva1H
 
         RiempieComboModelli()
 
@@ -134,6 +138,7 @@ Public Class FrmDesigner
 
         'COMBO SDOPPIO
         db.Open(En, DbDitta.LannodexStrConn)
+        ComboSdoppia.Items.Clear()
         Rs1 = New MdbSQL.Recordset(db, "SELECT Tipo,Modello FROM Report order by tipo,modello")
         Rs1.MoveFirst()
         Do While Rs1.Eof = False
@@ -238,7 +243,6 @@ Public Class FrmDesigner
         Fr.GetDataSource("TaReport").Enabled = True
         Fr.Dictionary.Relations(0).Enabled = True
         Try
-            Dc1 = New FastReport.Design.StandardDesigner.DesignerControl
             Dc1.Report = Fr
 
         Catch ex As Exception
@@ -262,8 +266,11 @@ Public Class FrmDesigner
             End If
         End If
 
-        ' A selection is required; with none, sp has a single element and sp(1) fails.
+        ' A selection is required; with none, sp has a single element and nothing is copied.
         Dim sp() As String = CStr(ComboSdoppia.SelectedItem).Split("*"c)
+        If sp.Length < 2 Then
+            Exit Sub
+        End If
         db.Open(En, DbDitta.LannodexStrConn)
         Dim rs1 As New MdbSQL.Recordset(db, "SELECT Report FROM Report WHERE Tipo='" + Replace(sp(0), "'", "''") + "' and Modello='" & Replace(sp(1), "'", "''") & "'")
         ReportXML = rs1.Field("Report").Value
@@ -284,6 +291,12 @@ Public Class FrmDesigner
     End Sub
 
     Private Sub FrmDesigner_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.Cancel Then
+            Exit Sub
+        End If
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, ApriH
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, SalvaH
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, Salva1H
         Dc1.Report.Clear()
         Dc1.Report.Dispose()
         Dc1.Dispose()
