@@ -227,7 +227,6 @@ Public Class AnnoEdEercizi
                GoTo Fine
             End If
          End If
-         If rs1.NoMatch Then
 
             Dim d As String = Ge.DtToString(DaData.Value) & " " & Ge.DtToString(AaData.Value.date)
             ' Refuses to delete the only remaining accounting period.
@@ -240,7 +239,6 @@ Public Class AnnoEdEercizi
                GoTo Fine
             End If
             rs.Dispose()
-         End If
          rs1.Dispose()
 
          s = "delete from esercizicontabili "
