@@ -36,6 +36,7 @@ Partial Public Class CertifCU
         strsql += " ORDER BY RIVA,CFP,CONTO,DT DESC,nprot DESC,est"
         Dim rsM As New MdbSQL.Recordset
         rsM.Open(db, strsql, False, "", Nothing, False, True, Nothing, 30)
+        Try
         Dim tot As Decimal, totImp As Decimal, totIva As Decimal, totIvaInd As Decimal
         Dim segno As Integer
         Dim TipoRit As String
@@ -96,9 +97,8 @@ Partial Public Class CertifCU
                 rsz.Dispose()
                 Dim ImpiRit As Integer, ImpiNoRit As Integer
                 ImpiRit = 0 : ImpiNoRit = 0
-                ' Imp, ImpR and TipoR are used from index 1. One IVA row can hold at most three
-                ' tiporiga 0 movements and two non-Enasarco withholding movements; one more raises
-                ' IndexOutOfRangeException.
+                ' Imp, ImpR and TipoR are used from index 1. Movements beyond three tiporiga 0 or
+                ' two non-Enasarco withholding ones are added into the last slot.
                 Dim Imp(3) As Decimal
                 Imp(1) = 0 : Imp(2) = 0 : Imp(3) = 0
                 Dim TipoR(2) As String
@@ -126,15 +126,15 @@ Partial Public Class CertifCU
                     End If
                     If rsz.Field("tiporiga").Value = 0 Then
                         ImpiNoRit += 1
-                        Imp(ImpiNoRit) = ImporToSegnato
+                        Imp(Math.Min(ImpiNoRit, 3)) += ImporToSegnato
                     End If
                     If rsz.Field("tiporiga").Value = 3 Then
                         ' Enasarco withholdings are left out of the amount and the code, so they
                         ' never trigger the mixed-code warning.
                         If db.RicTabN("Ritenute", "Enasarco", "Cod", rsz.Field("rit").Value) = False Then
                             ImpiRit += 1
-                            ImpR(ImpiRit) = ImporToSegnato
-                            TipoR(ImpiRit) = rsz.Field("rit").Value
+                            ImpR(Math.Min(ImpiRit, 2)) += ImporToSegnato
+                            If ImpiRit <= 2 OrElse TipoR(2) = TipoR(1) Then TipoR(Math.Min(ImpiRit, 2)) = rsz.Field("rit").Value
                         End If
                     End If
                     rsz.MoveNext()
@@ -183,10 +183,10 @@ NonMettereInCU:
             ElseIf OptSoloRitenNONPagata.Checked And ritgiaversata = True Then
                 GoTo NonMostrareRigaNoRitNonPagata
             End If
-            ' Recalculation needs a single known code. With TipoRit empty, the row-based
+            ' Recalculation needs a single known code. With TipoRit empty or "Err", the row-based
             ' calculated figures are kept.
             If CalcoloSoggRitPerDifferenza.Value = True Then
-                If TipoRit <> "" Then
+                If TipoRit <> "" AndAlso TipoRit <> "Err" Then
                     'prende le perc dalla tabella Ritenute
                     Dim Rit As Decimal = db.RicTabN("Ritenute", "Perc", "Cod", TipoRit)
                     Dim PercImp As Decimal = db.RicTabN("Ritenute", "PercImp", "Cod", TipoRit)
@@ -302,9 +302,14 @@ nonCalcolanteF24:
 FuoriIntervalloDate:
             rsM.MoveNext()
         End While
-        rsM.Dispose()
-        rs.Dispose()
-        rsE.Dispose()
+        Catch
+            Me.Cursor = Cursors.Default
+            Throw
+        Finally
+            rsM.Dispose()
+            rs.Dispose()
+            rsE.Dispose()
+        End Try
         ' The two queries differ only in showing CauDescr again as EstremiPagam when payments are
         ' included.
         If AnchePagam.Value = False Then
