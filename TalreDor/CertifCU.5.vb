@@ -35,6 +35,7 @@ Partial Public Class CertifCU
         s = "SELECT * FROM articoli"
         s = s & " WHERE " & Ge.Cw("riva", Riva)
         s = s & " AND " & Ge.Cw("CFP", CfpRif)
+        s = s & " AND " & Ge.Cw("anno", "=", AnnoRif)
         If Conto <> "" Then s = s & " AND " & Ge.Cw("CONTO", Conto)
         s = s & " ORDER BY RIVA,CFP,CONTO,nprot,est"
         Dim A As New Recordset
@@ -97,11 +98,12 @@ Partial Public Class CertifCU
                         s &= " where " & Ge.Cw("anno", "=", A.Field("anno").Value) & " and " & Ge.Cw("articolo", "=", A.Field("articolo").Value)
                         s &= " and " & Ge.Cw("tiporiga", "=", 3) & " and " & Ge.Cw("PosiRigaIva", "=", Bc.Field("posi").Value)
                         B1.Open(db, s, False, "")
-                        ' The line's imponibile is added once for every withholding movement on it
-                        ' that carries a code.
+                        ' The line's imponibile is added once if any withholding movement on it
+                        ' carries a code.
                         While Not B1.NoMatch
                             If B1.Field("Rit").Value <> "" Then
                                 ImpSogRit += (Bc.Field("imponibile").Value * Segno)
+                                Exit While
                             End If
                             B1.MoveNext()
                         End While
