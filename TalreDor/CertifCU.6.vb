@@ -74,7 +74,6 @@ Partial Public Class CertifCU
             CertifCU.CodFisc = Ge.ReadINIfile(db, "DatiCU", "CuCodFiscFornitore", "")
         End If
 
-        ControllaCampo("Codice Fiscale Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscFornitore", ""), True)
         CertifCU.CodFiscSostituto = Ge.ReadINIfile(db, "DatiCU", "CuCodFiscSostituto", "")
         ControllaCampo("Denominazione Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuDenominazione", ""), True)
         CertifCU.DenominazioneSostituto = Ge.ReadINIfile(db, "DatiCU", "CuDenominazione", "")
@@ -127,6 +126,7 @@ Partial Public Class CertifCU
             ControllaCampo("Nome Rappresentate", Ge.ReadINIfile(db, "DatiCU", "CuNomeRappresentante", ""), True)
             ControllaCampo("Partita IVA Dichiarante", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscDichiarante", ""), True)
         End If
+        ControllaCampo("Codice Fiscale Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscSostituto", ""), True)
 
 
         If MessaggioErrore <> "" Then
@@ -158,6 +158,7 @@ Partial Public Class CertifCU
                 Dim PersonaFisica As Object = (db.RicTabN("Anagrafiche", "PersonaFisica", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value))
                 Dim CodFisc As String = db.RicTabN("Anagrafiche", "CodFisc", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
                 Dim Piva As String = db.RicTabN("Anagrafiche", "Piva", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
+                Dim Escluso As Boolean = False
                 ' A 16-character tax code marks a natural person, whatever the PersonaFisica flag
                 ' says.
                 If CodFisc.Length = 16 Then
@@ -172,25 +173,27 @@ Partial Public Class CertifCU
 
                     CUDati.SessoPercettore = db.RicTabN("Anagrafiche", "Sesso", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
 
-                    ' A missing or invalid birth date is swallowed, which leaves
-                    ' DataNascitaPercettore unset.
+                    ' A missing or invalid birth date leaves DataNascitaPercettore unset and is
+                    ' listed in StrErrori.
                     Try
                         Dim dataNascita As Date = db.RicTabN("Anagrafiche", "DataNascita", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
                         CUDati.DataNascitaPercettore = DataLunga(dataNascita).Replace("/", "").Replace("/", "")
                     Catch ex As Exception
-
+                        StrErrori = StrErrori + ControlChars.NewLine + " Il conto " + x("conto").Value + " " + CUDati.CognomePercettore + ": Manca la data di nascita oppure non è valida"
                     End Try
 
                     CUDati.ComunePercettore = db.RicTabN("Anagrafiche", "LuogoNascita", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
                     CUDati.ProvinciaPercettore = db.RicTabN("Anagrafiche", "ProvNascita", "Cod", x("Conto").Value, "Cfp", x("Cfp").Value)
 
-                    ' These checks only add text to StrErrori. The loop still builds and appends
-                    ' the D and H records for this account.
+                    ' These checks add text to StrErrori and mark the account, so its D and H
+                    ' records are not written.
                     If CodFisc = "" Then
                         StrErrori = StrErrori + ControlChars.NewLine + " Il conto " + x("conto").Value + " " + CUDati.CognomePercettore + " viene escluso dalla CU: Manca il codice fiscale"
+                        Escluso = True
                     End If
                     If CodFisc.Contains(" ") Then
                         StrErrori = StrErrori + ControlChars.NewLine + " Il conto " + x("conto").Value + " " + CUDati.CognomePercettore + " viene escluso dalla CU: Il codice fiscale contiene degli spazi."
+                        Escluso = True
                     End If
 
                 Else
@@ -203,6 +206,7 @@ Partial Public Class CertifCU
                     End If
                     If Piva = "" Then
                         StrErrori = StrErrori + ControlChars.NewLine + " Il conto " + x("conto").Value + " " + CUDati.CognomePercettore + " viene escluso dalla CU: Manca la partita IVA oppure non è selezionato persona fisica"
+                        Escluso = True
                     End If
 
 
@@ -252,6 +256,11 @@ Partial Public Class CertifCU
                     CUDati.Ritenuta = Format(x("ImportoRit").Value, "########0.00")
                 End If
 
+                If Escluso Then
+                    Contatore = Contatore - 1
+                    x.MoveNext()
+                    Continue While
+                End If
                 Dim RecordD As String = CUDati.CreaRecordD(Contatore)
                 Dim RecordH As String = CUDati.CreaRecordH(Contatore)
 
@@ -263,6 +272,9 @@ Partial Public Class CertifCU
 
             ' With no rows to certify, no file is written.
             If Contatore = 0 Then
+                If StrErrori <> "" Then
+                    MsgBox(StrErrori)
+                End If
                 x.Dispose()
                 Me.Cursor = Cursors.Default
                 Exit Sub
