@@ -6,6 +6,7 @@ Imports FunzioniComuni
 Imports System.Data.OleDb
 Imports System.String
 Imports MccFunzioniFatture
+Imports System.Linq
 
 Partial Public Class CertifCU
     Inherits System.Windows.Forms.Form
@@ -222,6 +223,7 @@ Partial Public Class CertifCU
                         If Aus.Field("tiporiga").Value = 0 Then
 
                             RigheIva = RigheIva + 1
+                            If RigheIva > UBound(ImpFam) Then ReDim Preserve ImpFam(RigheIva)
                             ImpFam(RigheIva) = ImpRit
                         End If
 
@@ -230,6 +232,10 @@ Partial Public Class CertifCU
                             ' ImpRitArticolo and never set TipoRit.
                             If db.RicTabN("Ritenute", "Enasarco", "Cod", Aus.Field("rit").Value) = False Then
                                 RigheRit = RigheRit + 1
+                                If RigheRit > UBound(RitFam) Then
+                                    ReDim Preserve RitFam(RigheRit)
+                                    ReDim Preserve ImpRitFam(RigheRit)
+                                End If
                                 ImpRitFam(RigheRit) = ImpRit
                                 RitFam(RigheRit) = Aus.Field("rit").Value
                             End If
@@ -239,10 +245,10 @@ Partial Public Class CertifCU
                     Loop
                     Aus.Dispose()
 
-                    ' ImpRitArticolo adds both slots of every VAT line, so it is the invoice's
+                    ' ImpRitArticolo adds every slot of every VAT line, so it is the invoice's
                     ' whole non-Enasarco withholding. Example: 100 on one line and 50 on another
                     ' gives 150.
-                    ImpRitArticolo = ImpRitArticolo + ImpRitFam(1) + ImpRitFam(2)
+                    ImpRitArticolo = ImpRitArticolo + ImpRitFam.Sum()
                     ' Two different codes on one VAT line trigger a warning and mark the invoice
                     ' "Err".
                     Select Case RigheRit
@@ -300,6 +306,7 @@ Partial Public Class CertifCU
                     Imp = ""
                     NoSogRit = 0
                     SogRit = 0
+                    If CalcoloSoggRitPerDifferenza.Value = True And TipoRit <> "" Then SogRit = SogRitApplicata
                     Dat.AddNew()
                     Dat.Field("NProt").Value = MovIva.Field("NProt").Value
                     Dat.Field("Est").Value = MovIva.Field("est").Value
