@@ -533,6 +533,7 @@ Fine:
                     ArticoloX = ArticoloX + 1
 
                     Dim NProtX As Long = FunzioniComuni.AssegnaNProt(CInt(AnnoX.Value), "", "", db)
+                    Try
 
                     Dim Somma As Decimal
                     Somma = 0
@@ -666,6 +667,12 @@ Fine:
                     ' The commit comes before the table is unlocked, so the new number and its
                     ' movements become visible together.
                     db.TransactionCommit()
+                    Catch ex As Exception
+                        db.TransactionRollback()
+                        db.UnLockTabella("articoli")
+                        Cursor = Cursors.Default
+                        Throw
+                    End Try
                     db.UnLockTabella("articoli")
 
                     Cursor = Cursors.Default
