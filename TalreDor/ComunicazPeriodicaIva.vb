@@ -35,6 +35,7 @@ Public Class ComunicazPeriodicaIva
         ' If another session holds the lock, the form is disposed before it locks anything.
         ' Otherwise the lock taken below is released in FormClosing.
         If VerificaSeTabellaLockkata(db, "LiqIva", Me.Text) Then
+            db.mClose()
             MyBase.Dispose()
             Exit Sub
         End If
