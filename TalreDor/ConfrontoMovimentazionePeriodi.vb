@@ -182,6 +182,9 @@ Public Class ConfrontoMovimentazionePeriodi
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Quantita_A", DecQ))
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Quantita_B", DecQ))
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Qua_A-B", DecQ))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Importo_A", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Importo_B", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Imp_A-B", DecP))
 
         VisGriglia.GrigliaMov.McRefresh1(False)
 
