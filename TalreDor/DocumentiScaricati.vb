@@ -371,7 +371,7 @@ next1:
         Cursor = Cursors.Default
 
         dif = DateDiff(DateInterval.Second, d1, Now)
-        LabelArticolo.Text = dif.ToString
+        LabelArticolo.Text = ""
 
 
     End Sub
@@ -689,7 +689,7 @@ next1:
     ''' </summary>
     Private Sub EstraeDescrEdEstremiDoc(ByVal Descrizione As String, ByRef Descr As String, ByRef EstremiDoc As String)
         Dim ss As String()
-        ss = Descrizione.Split("documento: ")
+        ss = Descrizione.Split(New String() {"documento: "}, StringSplitOptions.None)
         Descr = ss(0)
         If ss.Length >= 2 Then
             EstremiDoc = ss(1)
