@@ -268,7 +268,7 @@ Public Class ElencoProdotti
         VisGriglia.GrigliaMov.zColonne.Add(New GrigliaX.Colonne(C__PrezzoUltimo.zCaption, DecP))
         VisGriglia.GrigliaMov.zColonne.Add(New GrigliaX.Colonne(C__PrezzoMedio.zCaption, DecP))
         VisGriglia.GrigliaMov.zColonne.Add(New GrigliaX.Colonne(C_XGiacenza.zCaption, DecQ))
-        VisGriglia.GrigliaMov.zColonne.Add(New GrigliaX.Colonne(C_XAcqPrezzo.zCaption, DecQ))
+        VisGriglia.GrigliaMov.zColonne.Add(New GrigliaX.Colonne(C_XAcqPrezzo.zCaption, DecP))
         VisGriglia.Label1.Text = "doppio click per aprire il dettaglio movimentazione"
         VisGriglia.GrigliaMov.McRefresh1(False)
         VisGriglia.GrigliaMov.Visible = True
@@ -319,7 +319,7 @@ Public Class ElencoProdotti
             Dim SitCosti As New SituazCostiCls(db, Rs("cod").Value, DataInizioMovMag.Value, AaData.Value)
 
 
-            ' For products excluded from stock movements, only the quantities are zeroed. Since
+            ' For products excluded from stock movements, the quantities and costs are zeroed. Since
             ' Giacenza is 0, all four valuations below also come out 0.
             If Rs("NoMovMag").Value <> True Then
                 SituazMag = SitMag.LeggeSituazMag(Rs("cod").Value)
@@ -330,6 +330,7 @@ Public Class ElencoProdotti
                 SituazMag.Giacenza = 0D
                 SituazOrdinatoFor.Ordinato = 0D
                 SituazOrdinato.Ordinato = 0D
+                Costi = New SituazCostiCls.SituazCostiStruct
             End If
 
 
