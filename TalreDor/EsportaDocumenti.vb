@@ -669,7 +669,7 @@ Avanti:
                         End If
                         If la2 = "N4" Then
                             Aliquota = "1"
-                        Else
+                        ElseIf la2 = "N2" Then
                             Aliquota = "2"
                         End If
                     End If
