@@ -153,6 +153,8 @@ Public Class FrmAiAssociaConto
 
     Private Sub RiempiGriglia()
         grid.Rows.Clear()
+        ContoScelto = ""
+        btnApplica.Enabled = False
         If consigli Is Nothing Then Return
         For Each c As ConsiglioContoAi In consigli
             ' Confidenza is scaled by 100 and rounded to a whole number, so 0.834 shows as "83%".
