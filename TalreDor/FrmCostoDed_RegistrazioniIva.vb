@@ -32,7 +32,7 @@ Public Class FrmRisconti_RegistrazioniIva
             ' The +1 counts both the start day and 31 December.
             GGaV = DateDiff(DateInterval.Day, CDate(dal.Value), data1) + 1
 
-            data1 = New DateTime(Year(Aal.Value), 1, 1)
+            data1 = New DateTime(Year(dal.Value) + 1, 1, 1)
             GGaM = DateDiff(DateInterval.Day, data1, CDate(Aal.Value)) + 1
 
             GG = GGaV + GGaM
