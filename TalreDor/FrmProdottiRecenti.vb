@@ -206,6 +206,8 @@ Public Class FrmProdottiRecenti
         If TipoDoc.Value <> "" Then
             SQL += " and " & Ge.Cw("Fatture.TipoDoc", "=", TipoDoc.Value)
         End If
+        ' Wrapped, so the lookup can add its WHERE on Cod to the grouped query.
+        CodiceRiga.zRecordSource = "Select * From (" & SQL & ") Codici"
 
     End Sub
 End Class
