@@ -418,9 +418,6 @@ Rec42:
             Rs.MoveNext()
         End While
         Rs.Dispose()
-        ' This delete has no account filter, so after the loop RiconColleg is emptied for every
-        ' account, while AspRiga is reset only on this account's rows.
-        db.Execute("DELETE FROM RiconColleg where 1=1", True)
     End Sub
 
     Private Sub pCollegaRegistrazioni_Click(sender As Object, e As EventArgs) Handles pCollegaRegistrazioni.Click
@@ -583,7 +580,7 @@ Rec42:
         Dim SQL As String
 
         SQL = GrigliaRicon.ZRecordSource
-        If Not SQL.Contains("order by") Then SQL = GrigliaRicon.ZRecordSource & " order by id"
+        If SQL.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then SQL = GrigliaRicon.ZRecordSource & " order by id"
         Rs.Open(GrigliaRicon.Db, SQL, False, "", Nothing, False, False, Nothing, 30)
         Dim tuttocsv As Boolean = Ge.LicenzaValida()
         Me.Cursor = Cursors.WaitCursor
@@ -610,7 +607,7 @@ Rec42:
         End If
         Dim SQL As String
         SQL = GrigliaRicon.ZRecordSource
-        If Not SQL.Contains("order by") Then SQL = GrigliaRicon.ZRecordSource & " order by id"
+        If SQL.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then SQL = GrigliaRicon.ZRecordSource & " order by id"
         MpuWin.StampaTabella(GrigliaRicon.Db, SQL, 8.25F, True, Titolo, "")
     End Sub
 
