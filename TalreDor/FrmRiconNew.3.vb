@@ -174,7 +174,7 @@ Partial Public Class FrmRiconNew
 
         Dim rs As New MdbSQL.Recordset
         rs.Open(db, "Select * from Ricon order by id")
-        If Not rs.NoMatch Then
+        If db.Esiste("Ricon", {"conto", LbConto.Text}) Then
             MsgBox("Le nuove operazioni verranno accodate a quelle precedentemente importate.", MsgBoxStyle.Information)
         End If
         Dim Rigaimp As String = ""
@@ -202,8 +202,9 @@ Partial Public Class FrmRiconNew
         End Try
 
         For Giro As Integer = 1 To LineeFileTxt.Length - 1
-            ' Every line needs at least 18 fields (Campi(17)). This loop has no Try, so a shorter
-            ' line throws out of the method.
+            Try
+            ' Every line needs at least 18 fields (Campi(17)). A shorter line is reported in the
+            ' log and skipped.
             Campi = SplitCSVLine(LineeFileTxt(Giro), Separatore)
             ' A non-EUR line is still imported after the warning. Its currency code is prefixed to
             ' CausaleEsterna.
@@ -249,6 +250,9 @@ Partial Public Class FrmRiconNew
 
 
             End If
+            Catch ex As Exception
+                Nf = Nf & vbCrLf & "Impossibile importare riga " & Giro
+            End Try
 
             If RaggiuntoMaxMovimentiInProva() Then
                 Exit For
@@ -461,12 +465,12 @@ Partial Public Class FrmRiconNew
                 Do
                     CodRec = LeggeRigaSucc(Riga, LineeFileTxt)
                     ' If the file ends right after a 62 record or its 63 records, the movement is
-                    ' written here and the jump passes over the write below. The result is not
-                    ' checked, so the balance row is still written.
+                    ' written here and the jump passes over the write below. A failed write is
+                    ' flagged as in the write below.
                     If CodRec = "EOF" Then
-                        ScriveMovimentoSutabellaRicon(DtgOraInizImport, rs, TipoImportRicon.Value, NomeFileDaBanca.Text, RigaMov, CodFlussoCBI, 0, 0,
+                        If ScriveMovimentoSutabellaRicon(DtgOraInizImport, rs, TipoImportRicon.Value, NomeFileDaBanca.Text, RigaMov, CodFlussoCBI, 0, 0,
                                         DtMov, DtReg, Importo, TipoMovimento, CodiceAbi, CodiceCab, CodiceCc,
-                                        CausaleEsterna, CausaleEstesa1, CausaleEstesa2, CausaleEstesa3, Nf)
+                                        CausaleEsterna, CausaleEstesa1, CausaleEstesa2, CausaleEstesa3, Nf) Then ExitDoForConcError = True
                         GoTo FineFileCbi
                     End If
                     ' The code that ends the 63 run is kept in CodRec and dispatched by the outer
