@@ -302,7 +302,7 @@ Partial Public Class FrmRiconNew
         Dim MDt As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(txt, "(\d{2}[./-]\d{2}[./-]\d{2,4})")
         Dim Dt As Date
         If MDt.Success AndAlso ParseDataRiconXls(MDt.Groups(1).Value, Dt) Then DtSaldo = Dt
-        Dim M As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(txt.Replace(ChrW(&HA0), " "), "([+-]?\d{1,3}(?:[.\s]\d{3})*(?:,\d{2})|\d+,\d{2})")
+        Dim M As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(txt.Replace(ChrW(&HA0), " "), "(\((?:[+-]?\d{1,3}(?:[.\s]\d{3})*(?:,\d{2})|\d+,\d{2})\)|(?:[+-]?\d{1,3}(?:[.\s]\d{3})*(?:,\d{2})|\d+,\d{2})-?)")
         If Not M.Success Then Return False
         Dim Importo As Decimal
         If Not ParseImportoRiconXls(M.Groups(1).Value, Importo) Then Return False
