@@ -449,8 +449,8 @@ Partial Public Class FrmRiconNew
                 Saldo.Value = Aa("importo").Value
                 DtSaldo.Value = Aa("dtreg").Value
                 FrameInserisciSaldo.Visible = True
+                GrigliaRicon.Enabled = False
             End If
-            GrigliaRicon.Enabled = False
             Aa.Dispose()
             Exit Sub
         End If
