@@ -434,8 +434,7 @@ esci:
     Private Sub pForzaRicon1_Click(sender As Object, e As EventArgs) Handles pForzaRicon1.Click
         ' VerificaQuantiMovBanSelezionati already shows its own message when nothing, or more than
         ' one line, is selected.
-        If VerificaQuantiMovBanSelezionati() = 0 Then
-            MsgBox("Bisogna selezionare un movimento bancario", MsgBoxStyle.Information)
+        If VerificaQuantiMovBanSelezionati() <> 1 Then
             Exit Sub
         End If
         ' The amount shown for confirmation is the on-screen selected total, not a value read from
@@ -538,7 +537,7 @@ esci:
 
         If Not rs2.NoMatch Then
             Do Until rs2.NoMatch
-                Dim IdMov As Long = rs1("Id").Value
+                Dim IdMov As Long = 0
                 Dim IdRegCont As Long = rs2("Id").Value
                 rsCR.AddNew()
                 rsCR("IdMov").Value = IdRegCont
