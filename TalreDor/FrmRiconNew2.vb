@@ -70,7 +70,8 @@ Partial Public Class FrmRiconNew
         ' Index 0 is skipped and the last two lines are never imported as movements. With fewer
         ' than four lines the loop does not run, and only the balance row is written.
         For i As Integer = 1 To linee.Length - 3
-            Campi = linee(i).Split(",")
+            Try
+            Campi = SplitCSVLine(linee(i), ","c)
             Dim Causale As String = Campi(0)
             Dim Divisa As String = Campi(1)
             Dim Conto As String = Campi(2)
@@ -81,7 +82,6 @@ Partial Public Class FrmRiconNew
             Dim Tipo As String = Campi(7)
             Dim Descr3 As String = Campi(8)
             For j As Integer = 0 To Campi.Length - 1
-                ' Quotes are removed only after the line has been split on commas.
                 Campi(j) = CType(Campi(j), String).Replace("""", "")
             Next
             ' Td is refreshed for each row, so every movement carries its own timestamp.
@@ -111,6 +111,10 @@ Partial Public Class FrmRiconNew
                 TestoMovimento = TestoMovimento & Campi(8) & " "
             End If
             TestoMovimento = TestoMovimento & Campi(3)
+            Catch ex As Exception
+                Rep = Rep & vbCrLf & "Impossibile importare riga " & i
+                Continue For
+            End Try
 
             Dim ContoOrigine As String = ""
             Dim DescrOrigine As String = ""
@@ -469,12 +473,11 @@ Partial Public Class FrmRiconNew
             Dim DescrOrigine As String = ""
             Dim Iban As String = ""
 
-            ' The arguments after the amount are not in the same order as in the Sella calls.
-            ' TestoMovimento comes right after the amount and Sezione is passed where those calls
-            ' pass "". Check the parameter list before copying a call between importers.
+            ' Sezione is passed where the Sella calls pass "". Check the parameter list before
+            ' copying a call between importers.
             If ScriveMovimentoSutabellaRicon(Td, rs, CType(TipoImportRicon.Value, String), NomeFileDaBanca.Text, NumRiga,
                                              RifBanca, 0, 0, DataReg, ValData, ImportoOriginaleInEuro,
-                                             TestoMovimento, ImportoOriginale, ValutaOriginale, CodFid, Sezione,
+                                             ImportoOriginale, ValutaOriginale, CodFid, Sezione, TestoMovimento,
                                              ContoOrigine, DescrOrigine, Iban, Rep) Then
                 ' A True result stops the loop and sends the import to the delete branch below.
                 FoundSaldoFin = True
