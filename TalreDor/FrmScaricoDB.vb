@@ -264,6 +264,7 @@ Public Class FrmScaricoDB
             GrigliaSelezLotti.Focus()
         Else
             Rimanenza.Value = LeggeRimanenza(rs.Field("CodFiglio").Value)
+            NuovoScarico.Value = Fabbisogno.Value - LeggeSommatoriaDiNuovoscarico(PosiDb.Value)
             Lotto.Value = ""
             NLlottoScar.Value = 0
             ArtlottoScar.Value = 0
@@ -348,8 +349,12 @@ Public Class FrmScaricoDB
                 Dim RsSelez As New Recordset
                 RsSelez.Open(db, StSql, False, "", Nothing, False, False, Nothing, 30)
                 Do While RsSelez.NoMatch = False
-                    If RsSelez.Field("Rimanenza").Value < NuovoScarico.Value Then
-                        NuovoScarico.Value = RsSelez.Field("Rimanenza").Value
+                    Dim DispLotto As Decimal = RsSelez.Field("Rimanenza").Value - db.RicTabN("zTmpLottiSelezionatiRaggNlLottoScar", "NuovoScarico", "NLlottoScar", RsSelez.Field("NL").Value)
+                    If DispLotto < 0 Then
+                        DispLotto = 0
+                    End If
+                    If DispLotto < NuovoScarico.Value Then
+                        NuovoScarico.Value = DispLotto
                     End If
                     If NuovoScarico.Value <> 0 Then
                         Lotto.Value = RsSelez.Field("lotto").Value
