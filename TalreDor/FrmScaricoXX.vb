@@ -243,6 +243,7 @@ Public Class FrmScaricoXX
         Rs.Field("DtScad").Value = DtScad.Value
         Rs.Field("Posi").Value = Posi.Value
         Rs.Update()
+        Rs.Dispose()
 
         FrameAggiungiProdotto.Visible = False
 
@@ -363,7 +364,7 @@ Public Class FrmScaricoXX
             FrmRegFatture.CSCorpo.Value = "C"
             St = "Scarico distinta base componente " + RsProdRic.Field("codice").Value
             If FrmRegFatture.FunzConfermaRigaCorpo(St, False, "", True, False) = 0 Then
-                MsgBox("La riga " + CodiceDaScaricare.Value + " non può essere inserita", MsgBoxStyle.Information)
+                MsgBox("La riga " + RsProdRic.Field("codice").Value + " non può essere inserita", MsgBoxStyle.Information)
                 FrmRegFatture.FunzEliminaRigaCorpo()
             End If
 
