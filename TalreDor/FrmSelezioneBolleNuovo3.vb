@@ -205,6 +205,7 @@ Public Class FrmSelezioneBolleNuovo3
             Case Else
                 MsgBox("Tipologia " + TipoLogiaDoc.Value + " non prevista")
                 RsTmp.Dispose()
+                RsTmpRighe.Dispose()
                 Cursor = Cursors.Default
                 Exit Sub
         End Select
@@ -339,7 +340,8 @@ Public Class FrmSelezioneBolleNuovo3
             New Mdb.TabTemp("DtScad", GetType(Date), 0),
             New Mdb.TabTemp("CdC", GetType(String), 12),
             New Mdb.TabTemp("NlLottoScar", GetType(Long), 0),
-            New Mdb.TabTemp("ArtLottoScar", GetType(Long), 0)})
+            New Mdb.TabTemp("ArtLottoScar", GetType(Long), 0),
+            New Mdb.TabTemp("VarieUmx", GetType(Decimal), 0)})
 
 
         Dim RsTmpRighe As New Recordset
