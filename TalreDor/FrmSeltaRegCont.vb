@@ -210,7 +210,7 @@ Public Class FrmSeltaRegCont
 			FfRiconColleg("RegContCollegata").Value = S
 			FfRiconColleg("Nreg").Value = RsM("articolo").Value
 			FfRiconColleg("posi").Value = RsM("posi").Value
-			FfRiconColleg("IdMov").Value = RsM("Id").Value
+			FfRiconColleg("IdMov").Value = RsM("Idmov").Value
 			FfRiconColleg("IdRicon").Value = MemoIDRicon
 			FfRiconColleg.Update()
 			FfRiconColleg.Dispose()
