@@ -84,8 +84,8 @@ Public Class FrmVisNotifiche
                 inTreeNode.Nodes.Add(tNode)
                 AddNode(tv, xNode, tNode)
             Next
-        Else
-            ' A node with no children (usually a text node) is folded into its parent: <A>x</A>
+        ElseIf inXmlNode.NodeType <> XmlNodeType.Element Then
+            ' A non-element node with no children (usually a text node) is folded into its parent: <A>x</A>
             ' shows as "A = x", and the extra tree node is dropped.
             If Colorize Then inTreeNode.Parent.ForeColor = Color.Blue
             inTreeNode.Parent.Text += " = " + inXmlNode.InnerText.ToString
