@@ -7,9 +7,9 @@ Partial Module FunzioniComuni
     ''' </summary>
     Public Sub CreaRigheIvaCliFor_Nuovo(ByVal Riva As String, ByVal TipoRiva As String, ByVal CFPInte As String, ByVal ContoInte As String, ByVal ep As Boolean, ByVal NotaVar As String, ByVal PaImportoSc As Decimal, ByVal ContoPaImportoSc As String,
                                         TaRigheMov As MdbSQL.Recordset, TaRigheIva As MdbSQL.Recordset, db As MdbSQL.Mdb, Articolo As Long)
-        ' Old VAT, total and withholding-total lines (tiporiga 4, 5, 6) are removed first, so
-        ' running this again rebuilds them instead of adding duplicates.
-        db.Execute("delete from movimenti where (tiporiga=4 or tiporiga=5 or tiporiga=6) and " & Ge.Cw("Articolo", "=", Articolo), True)
+        ' Old VAT, total, withholding-total and split-payment lines (tiporiga 4, 5, 6, 8, 9) are
+        ' removed first, so running this again rebuilds them instead of adding duplicates.
+        db.Execute("delete from movimenti where (tiporiga=4 or tiporiga=5 or tiporiga=6 or tiporiga=8 or tiporiga=9) and " & Ge.Cw("Articolo", "=", Articolo), True)
 
         Dim ImpoDare As Decimal = Nothing
         Dim ImpoAvere As Decimal = Nothing
