@@ -182,8 +182,13 @@ Partial Module FunzioniComuni
             TaRigheMov("DtCorrisp").Value = DtCorrisp
             TaRigheMov.Update()
             If ControValIndetr <> 0 Then
-                ' At most one withholding line is written per call, so a fixed position is enough.
-                Pos = 600000000
+                ' Same numbering rule as the VAT line, in the band from 600000000.
+                Pos = db.UltimoValore("Movimenti", "Posi", New Object() {"Tiporiga", 6, "Articolo", Articolo}, False)
+                If Pos = 0 Then
+                    Pos = 600000000
+                Else
+                    Pos += 1
+                End If
                 TaRigheMov.AddNew()
                 TaRigheMov("Posi").Value = Pos
                 TaRigheMov("CFP").Value = CFPInte
@@ -342,6 +347,7 @@ Partial Module FunzioniComuni
     End Sub
     Public Sub ImpostaTabIndexNonUsato(ByVal Frm)
         Dim controlLst As New ListBox
+        controlLst.Sorted = True
         Dim Controllo As Control
         controlLst.Items.Clear()
         For Each Controllo In Frm.Controls
