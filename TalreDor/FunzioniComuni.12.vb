@@ -133,7 +133,7 @@ Partial Module FunzioniComuni
                     Ge.Cw("Articoli.CausaleArt", "=", "APE")
             Sql &= " or " &
                     Ge.Cw("Articoli.CausaleArt", "=", "APEX") & ")"
-            Sql &= " GROUP BY Movimenti.CFP, Movimenti.Conto, Articoli.CausaleArt"
+            Sql &= " GROUP BY Movimenti.CFP, Movimenti.Conto"
             Rs.Open(db, Sql)
             If Not Rs.NoMatch Then
                 SaldoIniz = Rs.Field("SommaDiImpoDare").Value - Rs.Field("SommaDiImpoAvere").Value
@@ -179,11 +179,12 @@ Partial Module FunzioniComuni
                         Ge.Cw("Articoli.dt", ">=", DaData)
                 Sql &= " AND " &
                         Ge.Cw("Articoli.dt", "<=", AaData)
+                Sql &= cwChiusureAutomatiche(EscludoChiusure)
                 Sql &= " AND ( " &
                         Ge.Cw("Articoli.CausaleArt", "=", "APE")
                 Sql &= " or " &
                         Ge.Cw("Articoli.CausaleArt", "=", "APEX") & ")"
-                Sql &= " GROUP BY Movimenti.CFP, Movimenti.Conto, Articoli.CausaleArt"
+                Sql &= " GROUP BY Movimenti.CFP, Movimenti.Conto"
                 Rs.Open(db, Sql)
                 If Not Rs.NoMatch Then
                     SaldoIniz += Rs.Field("SommaDiImpoDare").Value - Rs.Field("SommaDiImpoAvere").Value
@@ -200,6 +201,7 @@ Partial Module FunzioniComuni
                         Ge.Cw("Articoli.dt", ">=", DaData)
                 Sql &= " AND " &
                         Ge.Cw("Articoli.dt", "<=", AaData)
+                Sql &= cwChiusureAutomatiche(EscludoChiusure)
                 Sql &= " AND " &
                         Ge.Cw("Articoli.CausaleArt", "<>", "APE")
                 Sql &= " AND " &
@@ -234,14 +236,14 @@ Partial Module FunzioniComuni
         If Tpct <> "C" And Tpct <> "F" Then
             'È Un Conto Di Primanota
             Sql = "SELECT Sum(Scadenze.Importo) AS SommaDiImporto, Sum(Pagamenti.ImportoPagato) AS SommaDiImportoPagato, Sum(Pagamenti.Arrot) AS SommaDiArrot, Scadenze.AP, Scadenze.CFP, Scadenze.Conto"
-            Sql &= " FROM Scadenze LEFT JOIN Pagamenti ON Scadenze.nl = Pagamenti.nlScadenza"
+            Sql &= " FROM Scadenze LEFT JOIN (SELECT Pagamenti.nlScadenza, Sum(Pagamenti.ImportoPagato) AS ImportoPagato, Sum(Pagamenti.Arrot) AS Arrot FROM Pagamenti GROUP BY Pagamenti.nlScadenza) AS Pagamenti ON Scadenze.nl = Pagamenti.nlScadenza"
             ' Only due dates not yet settled (Saldo=False) count. Each one adds its amount less
             ' what has been paid on it.
             Sql &= " WHERE Scadenze.Saldo=False "
             Sql &= "  AND " & Ge.Cw("Scadenze.cfp", "=", cfp) & " AND " & Ge.Cw("Scadenze.conto", "=", Conto)
             Sql &= " GROUP BY Scadenze.AP, Scadenze.CFP, Scadenze.Conto;"
             Rs.Open(db, Sql)
-            If Not Rs.NoMatch Then
+            While Not Rs.NoMatch
                 ' AP splits the open amount between SaldoScadA for "A" rows and everything else,
                 ' which goes to SaldoScadP.
                 If Rs.Field("AP").Value = "A" Then
@@ -249,7 +251,8 @@ Partial Module FunzioniComuni
                 Else
                     SaldoScadP = (SaldoScadP + Rs.Field("SommaDiImporto").Value) - Rs.Field("SommaDiImportoPagato").Value
                 End If
-            End If
+                Rs.MoveNext()
+            End While
             Rs.Dispose()
         Else
             'è Un Conto Anagrafico (fra C e F)
@@ -260,7 +263,7 @@ Partial Module FunzioniComuni
             ' Each linked anagrafica can return one row per AP value, so all rows are read.
             While Not Rs1.NoMatch
                 Sql = "SELECT Sum(Scadenze.Importo) AS SommaDiImporto, Sum(Pagamenti.ImportoPagato) AS SommaDiImportoPagato, Sum(Pagamenti.Arrot) AS SommaDiArrot, Scadenze.AP, Scadenze.CFP, Scadenze.Conto"
-                Sql &= " FROM Scadenze LEFT JOIN Pagamenti ON Scadenze.nl = Pagamenti.nlScadenza"
+                Sql &= " FROM Scadenze LEFT JOIN (SELECT Pagamenti.nlScadenza, Sum(Pagamenti.ImportoPagato) AS ImportoPagato, Sum(Pagamenti.Arrot) AS Arrot FROM Pagamenti GROUP BY Pagamenti.nlScadenza) AS Pagamenti ON Scadenze.nl = Pagamenti.nlScadenza"
                 Sql &= " WHERE Scadenze.Saldo=False "
                 Sql &= "  AND " & Ge.Cw("Scadenze.cfp", "=", Rs1.Field("cfp").Value) & " AND " & Ge.Cw("Scadenze.conto", "=", Rs1.Field("COD").Value)
                 Sql &= " GROUP BY Scadenze.AP, Scadenze.CFP, Scadenze.Conto;"
