@@ -297,9 +297,9 @@ Partial Module FunzioniComuni
             Sql2 = Sql2 & " where " & Ge.Cw("anno", "=", RsPerCONTOElenchiF.Field("anno").Value) & " and " & Ge.Cw("articolo", "=", RsPerCONTOElenchiF.Field("articolo").Value)
             Sql2 = Sql2 & " and " & Ge.Cw("tiporiga", "=", 3)
             Sql2 = Sql2 & " and " & Ge.Cw("rit", "=", SoloRit)
-            ' The grouping also splits by artpagrit, but only the first group is read into TipoRit
+            ' The grouping by RIT gives one row for the requested code, read into TipoRit
             ' and ImpRit.
-            Sql2 = Sql2 & " group by RIT,artpagrit"
+            Sql2 = Sql2 & " group by RIT"
 
             RsApp.Open(db, Sql2)
 
