@@ -369,9 +369,7 @@ Partial Module FunzioniComuni
         Return False
     End Function
 
-    Public Function InsertInto(ByVal RS As MdbSQL.Recordset, ByVal Tabella As String) As String
-        Dim cmd As SqlCommand
-        cmd = New SqlCommand
+    Public Function InsertInto(ByVal RS As MdbSQL.Recordset, ByVal Tabella As String, ByVal cmd As SqlCommand) As String
         InsertInto = "INSERT INTO " & Tabella & " ("
         Dim i As Integer
         For i = 0 To RS.Fields.Count - 1
