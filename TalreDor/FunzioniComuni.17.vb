@@ -7,7 +7,7 @@ Partial Module FunzioniComuni
 
     ''' <summary>
     ''' TipoRiva "03" reads the supplier (cedentePrestatore) and "01" reads the customer
-    ''' (cessionarioCommittente). It returns False only in bulk import, when the invoice is missing,
+    ''' (cessionarioCommittente). It returns False when a new record cannot be saved, and in bulk import when the invoice is missing,
     ''' the P.IVA has no IdPaese, or no code can be assigned. Interactive skips still return True.
     ''' ContoInteValue receives the code used, or "" when nothing was written.
     ''' </summary>
@@ -368,14 +368,20 @@ Partial Module FunzioniComuni
         ' Ep is rewritten on every import, for new and existing records alike.
         Record.Field("Ep").Value = IvaPerCassa
 
-        ' A failed save is only shown and reported. The function still returns True and passes
-        ' NewCod back as ContoInteValue.
+        ' A failed save is shown and reported. For a new record the function returns False with
+        ' an empty ContoInteValue; an existing record keeps its code.
         Try
             Record.Update()
         Catch ex As Exception
             Dim stringa As String = "Impossibile codificare il cliente/fornitore con il codice " + Record.Field("Cod").Value + vbCrLf + Err.Description
             MsgBox(stringa, MsgBoxStyle.Information)
             CC(StringaReport, stringa)
+            If Record.Field("ID").Value = 0 Then
+                Record.Dispose()
+                ContoInteValue = ""
+                InserisciModificaFornitoreNuovo = False
+                Exit Function
+            End If
         End Try
 
 ' All interactive skips and the normal end meet here. The recordset is released and the result is
