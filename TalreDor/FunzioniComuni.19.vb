@@ -53,8 +53,8 @@ Partial Module FunzioniComuni
                 Dim coniban As String, coniban1 As String, consost As String, resto As String
 
                 alfabeto = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-                ' Chars 5-27 are the 23-character Italian BBAN; chars past 27 are ignored, and
-                ' shorter input gives a shorter string that fails the checksum.
+                ' Chars 5-27 are the 23-character Italian BBAN; any length other than 27 is
+                ' rejected below together with the checksum.
                 coniban = Mid(orig_iban, 5, 23)
                 consost = Mid(orig_iban, 3, 2)
                 ' The country code goes to the end with check digits "00", as the mod-97 IBAN
@@ -84,7 +84,7 @@ Partial Module FunzioniComuni
                 Next
                 '
                 sChk = Microsoft.VisualBasic.Right("0" & Trim(Str(98 - Val(s))), 2)
-                If consost <> sChk Then
+                If consost <> sChk Or Len(orig_iban) <> 27 Then
                     ret = False
                     Risultato = "Iban " & orig_iban & " errato"
                     GoTo fine
@@ -128,7 +128,7 @@ Partial Module FunzioniComuni
                     ret = True
                     GoTo fine
                 End If
-            Case "AL", "AZ", "BJ", "DI", "BF", "CY", "CI", "SV", "GT", "HN", "LB", "ML", "MA", "NE", "PL", "DO", "SM", "TG", "HU"
+            Case "AL", "AZ", "BJ", "DI", "BF", "CY", "CI", "SV", "GT", "HN", "LB", "ML", "MA", "NE", "PL", "DO", "TG", "HU"
                 'Verifichiamo la lunghezza
                 If Len(orig_iban) <> 28 Then
                     ret = False
@@ -137,7 +137,7 @@ Partial Module FunzioniComuni
                     ret = True
                     GoTo fine
                 End If
-            Case "CM", "TD", "KM", "CG", "FR", "GA", "DJ", "GR", "GQ", "MG", "MR", "MC", "CF"
+            Case "CM", "TD", "KM", "CG", "FR", "GA", "DJ", "GR", "GQ", "MG", "MR", "MC", "CF", "SM"
                 'Verifichiamo la lunghezza
                 If Len(orig_iban) <> 27 Then
                     ret = False
