@@ -145,8 +145,8 @@ Partial Module FunzioniComuni
             Else
                 Ret = 2
             End If
-            MsgDocApertoX = Ret
         End If
+        MsgDocApertoX = Ret
     End Function
 
     Public Function RigaAperta(FrameRiga As Object, TaRighe As Recordset, Optional ByVal Descrizione As String = "",
