@@ -224,6 +224,7 @@ Partial Module FunzioniComuni
         StringaXml &= CedentePrestatore(IdTrasmittenteIdPaese, IdTrasmittenteIdCod, CodFiscTrasmittente, DenominazioneTrasmittente, RegimeFiscTrasmittente, IndirizzoTrasmittente, CapTrasmittente, LocalTrasmittente, ProvTrasmittente,
                                         IdPaeseSede, NumeroREA, NumeroREASede, StatoLiquidaz, CapSociale, SocioUnico, CodCommFornitore, TelMittente, EmailMittente, StringaErrori)
         '---------------------------------------------
+        RsClie.Dispose()
         StringaXml &= CessionarioCommittente(IdPaeseCessionario, IdCodiceCessionario, CodFiscCessionario, RagSocCessionario, IndirizzoCessionario, CapCessionario, LocalCessionario, ProvCessionario, SedeDitNazioneCliente, StringaErrori)
         '-------------------------------
         'se TD16 IdLoc del cedente deve essere diversa dall IdLoc del cessionario committente   
@@ -450,6 +451,7 @@ Partial Module FunzioniComuni
             cessionarioNazione = "IT"
         End If
 
+        RsClie.Dispose()
         ' --- CedentePrestatore ---
         sb.Append(CedentePrestatore(cedenteFatturaIdPaese, cedenteIdFiscaleIVAIdCodice, cedenteCodiceFiscale, cedenteDenominazione,
                                         cedenteRFRegimeFiscale, cedenteIndirizzo, cedenteCap, cedenteComune, cedenteProv, cedenteNazione,
