@@ -98,7 +98,7 @@ Partial Module FunzioniComuni
                                         CodiceCUP As String, CodiceCIG As String) As String
         Dim Stringa As String = ""
 
-        If IdDocumento & CodiceCIG & CodiceCIG <> "" Then
+        If IdDocumento & CodiceCIG & CodiceCUP <> "" Then
             Stringa = "<DatiFattureCollegate>" & vbNewLine
 
             Stringa += FunzioniComuni.X_X(IdDocumento, "IdDocumento")
