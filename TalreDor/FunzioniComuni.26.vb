@@ -269,9 +269,11 @@ Partial Module FunzioniComuni
                 dbMDitta = New MdbSQL.Mdb
 
                 dbMDitta.Open(enginer, DbDitta.StrConn, Start, Nothing, Nothing, False, False)
-                dbMDitta.UpDtTabN("ARTICOLI", "NomeFileXml", NomeFileXml, "Articolo", longBysome)
-
-                dbMDitta.mClose()
+                Try
+                    dbMDitta.UpDtTabN("ARTICOLI", "NomeFileXml", NomeFileXml, "Articolo", longBysome)
+                Finally
+                    dbMDitta.mClose()
+                End Try
             End If
         End If
 
@@ -324,20 +326,24 @@ Partial Module FunzioniComuni
         Try
             rs.Open(db, "select * from ByteFattXml where " & Ge.Cw("articolo", "=", Articolo), False, "", Nothing, False, False, Nothing, 30)
         Catch ex As Exception
-
+            MsgRest &= vbCrLf & vbCrLf & "Funz.SalvaFileXmlNelDB: " & ex.Message
+            Exit Function
         End Try
         If rs.NoMatch Then
             rs.AddNew()
         Else
             rs.Edit()
         End If
-        rs("Articolo").Value = Articolo
-        rs("NomeFileXml").Value = Path.GetFileName(Percorso_e_NomeFileXml)
-        byts = File.ReadAllBytes(Percorso_e_NomeFileXml)
-        rs("ByteXml2").Value = byts
-        rs.Update()
-        '
-        rs.Dispose()
+        Try
+            rs("Articolo").Value = Articolo
+            rs("NomeFileXml").Value = Path.GetFileName(Percorso_e_NomeFileXml)
+            byts = File.ReadAllBytes(Percorso_e_NomeFileXml)
+            rs("ByteXml2").Value = byts
+            rs.Update()
+            '
+        Finally
+            rs.Dispose()
+        End Try
     End Function
     Public Function CaricaFileXmlDalDB(ByVal Articolo As Long, ByVal db As MdbSQL.Mdb) As String
         'Serve per caricare dal db, sennò devo sempre ritrasformare in file il campo ByteXml come da fattura elettronica
@@ -385,7 +391,7 @@ Partial Module FunzioniComuni
         'Affinchè nel titolo appaia il conto metto anche cfp e conto
         Temporaneo = ""
         If ByteFattXmlNelDB = True Then
-            NomeFileXml = CaricaFileXmlDalDB(Articolo, db)
+            NomeFileXmlCompleto = CaricaFileXmlDalDB(Articolo, db)
             Temporaneo = "DB"
         End If
         Temporaneo &= CfpConto
