@@ -28,6 +28,7 @@ Partial Module FunzioniComuni
 
         Dim rs As New MdbSQL.Recordset
         rs.Open(db, "Select * from Anagrafiche order by cfp,cod")
+        Try
 
         Dim codice As String = StringaCampi(1)
         Dim IdPaese As String = StringaCampi(2)
@@ -68,6 +69,7 @@ Partial Module FunzioniComuni
             Else
                 If IsNumeric(codice) And Len(codice) < CodiceAutoCliForLunCod Then
                     codice = Ge.RiempieDiZeriSx(CLng(Val(codice)), CodiceAutoCliForLunCod)
+                    StringaCampi(1) = codice
                 End If
             End If
         End If
@@ -170,7 +172,9 @@ Partial Module FunzioniComuni
 
 ' Every exit path passes here, so the recordset is always disposed.
 endform:
-        rs.Dispose()
+        Finally
+            rs.Dispose()
+        End Try
         Return ritorno
 
     End Function
@@ -196,7 +200,7 @@ endform:
                 If StringaCampi(Colonna) <> "" Then
                     ' Removes one pair of enclosing double quotes, e.g. "ABC" with its quotes
                     ' becomes ABC, before the length check.
-                    If (StringaCampi(Colonna)).First = Chr(34) And (StringaCampi(Colonna)).Last = Chr(34) Then
+                    If (StringaCampi(Colonna)).First = Chr(34) And (StringaCampi(Colonna)).Last = Chr(34) And StringaCampi(Colonna).Length > 1 Then
                         StringaCampi(Colonna) = StringaCampi(Colonna).Substring(1, StringaCampi(Colonna).Length - 2)
                     End If
                 End If
