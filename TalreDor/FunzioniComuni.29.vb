@@ -77,7 +77,7 @@ Partial Module FunzioniComuni
         CollegAuladifa += If(pippo(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
                                      Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
         Rs.Dispose()
-        If CollegAuladifa <= 0 Then
+        If CollegAuladifa = 0 Then
             '----provo all'indietro, cerco data precedente
             str = "Select * from Q_MovPerRicon "
 
