@@ -48,16 +48,22 @@ Partial Module FunzioniComuni
     Public Sub SettaLabelChius(LabelChius As BrariZa.LabelMultiLine, EscludoChiusure As BrariZa.iDatiText, EsercizioContabileDaData As Date, EsercizioContabileAaData As Date, db As MdbSQL.Mdb)
         EscludoChiusure.Enabled = False
         LabelChius.zText = "Scritture di CHIUSURA non ancora effettuate"
+        Dim ChiusEconFatta As Boolean = False
 
         ' The exclusion control is enabled only when some automatic closing entry exists in the
         ' year.
         If VerifSeCiSonoRegistrazioniAutomaticheChiusura("ChiusEcon", EsercizioContabileDaData, EsercizioContabileAaData, db) = True Then
             LabelChius.zText = "Scritture di CHIUSURA conto economico già effettuate"
+            ChiusEconFatta = True
             EscludoChiusure.Enabled = True
         End If
 
         If VerifSeCiSonoRegistrazioniAutomaticheChiusura("ChiusPatr", EsercizioContabileDaData, EsercizioContabileAaData, db) = True Then
-            LabelChius.zText = LabelChius.zText & vbLf & "Scritture di CHIUSURA patrimoniali già effettuate"
+            If ChiusEconFatta = True Then
+                LabelChius.zText = LabelChius.zText & vbLf & "Scritture di CHIUSURA patrimoniali già effettuate"
+            Else
+                LabelChius.zText = "Scritture di CHIUSURA patrimoniali già effettuate"
+            End If
             EscludoChiusure.Enabled = True
         End If
 
@@ -130,8 +136,8 @@ Partial Module FunzioniComuni
         ' Zero discounts are skipped and the rest are joined with "+", e.g. Sc1 10, Sc2 5, Sc3 0
         ' give "10+5".
         If RsFatt_r.Field("Sc1").Value <> 0 Then StrSco = CStr(Val(RsFatt_r.Field("Sc1").Value))
-        If RsFatt_r.Field("Sc2").Value <> 0 Then StrSco = StrSco + "+" + CStr(Val(RsFatt_r.Field("Sc2").Value))
-        If RsFatt_r.Field("Sc3").Value <> 0 Then StrSco = StrSco + "+" + CStr(Val(RsFatt_r.Field("Sc3").Value))
+        If RsFatt_r.Field("Sc2").Value <> 0 Then StrSco = StrSco + If(StrSco = "", "", "+") + CStr(Val(RsFatt_r.Field("Sc2").Value))
+        If RsFatt_r.Field("Sc3").Value <> 0 Then StrSco = StrSco + If(StrSco = "", "", "+") + CStr(Val(RsFatt_r.Field("Sc3").Value))
         StringaSconti = StrSco
     End Function
 
@@ -295,11 +301,11 @@ Partial Module FunzioniComuni
         Dim Rs As New MdbSQL.Recordset
         Rs.Open(db, sql)
         Do While Not Rs.NoMatch
-            If Rs.Field("Articolo").Value = 0 Then
-                StrPagam = StrPagam + "(incongruenza tra pagamento e scadenza: registrazione pagamento eliminata dall'utente)"
-            End If
             If StrPagam <> "" Then
                 StrPagam = StrPagam & vbLf
+            End If
+            If Rs.Field("Articolo").Value = 0 Then
+                StrPagam = StrPagam + "(incongruenza tra pagamento e scadenza: registrazione pagamento eliminata dall'utente)"
             End If
             ' The "###,###,##0.00" format takes its separators from the current culture.
             StrPagam = StrPagam & Ge.DtToString(Rs.Field("DT").Value) & " " & Format(Rs.Field("IMPORTOPAGATO").Value, "###,###,##0.00")
@@ -443,11 +449,10 @@ Partial Module FunzioniComuni
                     sqlf = "select * from articoli where " & Ge.Cw("articolo", Rs.Field("ARTICOLOFATTPAGATA").Value)
                     RsFat.Open(db, sqlf)
                     If RsFat.NoMatch = False Then
-
+                        If stiInfo <> "" Then stiInfo = stiInfo & Chr(10)
+                        stiInfo = stiInfo + "n. " + RsFat.Field("ndoc").Value + " del " + Ge.DtToString(RsFat.Field("dtdoc").Value) + " n.prot." + RsFat.Field("nprot").Value.ToString() + " reg.iva " + RsFat.Field("riva").Value
                     Else 'ho trovato un pagamento ma non trovo la fattura pagata
                     End If
-                    If stiInfo <> "" Then stiInfo = stiInfo & Chr(10)
-                    stiInfo = stiInfo + "n. " + RsFat.Field("ndoc").Value + " del " + Ge.DtToString(RsFat.Field("dtdoc").Value) + " n.prot." + RsFat.Field("nprot").Value.ToString() + " reg.iva " + RsFat.Field("riva").Value
 
                     RsFat.Dispose()
 
