@@ -329,7 +329,7 @@ Partial Module FunzioniComuni
         TaInte1.Open(db, Sql)
         If TaInte1.NoMatch = False Then
             MaxDiNProt = TaInte1.Field("MaxDiNProt").Value
-            Dim Est As String = db.UltimoValore("ARTICOLI", "EST", New Object() {"RIVA", Rivax, "NPROT", MaxDiNProt, "Anno", Annox}, False)
+            Dim Est As String = db.UltimoValore("ARTICOLI", "EST", New Object() {"TIPODOC", TipoDocx, "RIVA", Rivax, "NPROT", MaxDiNProt, "Anno", Annox}, False)
             NprotEst = MaxDiNProt.ToString
             ' In VB, Nothing compares equal to "" for strings, so the suffix is added only when
             ' Est is not empty.
