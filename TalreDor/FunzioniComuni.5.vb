@@ -91,6 +91,9 @@ Partial Module FunzioniComuni
         Sql = "update ARTICOLI SET EST='' "
         Sql = Sql & " where " & Ge.Cw("est", "=", "ZZZ")
         db.Execute(Sql, True)
+        Sql = "update FATTURE SET EST='' "
+        Sql = Sql & " where " & Ge.Cw("est", "=", "ZZZ")
+        db.Execute(Sql, True)
         db.TransactionCommit()
         MsgBox("riprotocollo in ordine di data registrazione effettuato" & vbLf & "è necessario stampare i registri iva e rilevare i nuovi numeri di protocollo da annotare sui documenti", MsgBoxStyle.Information)
     End Sub
