@@ -185,9 +185,9 @@ PagamentoScad:
         End If
 
         ' When no payment registration is created, ImpPagamento keeps the value passed in and is
-        ' still counted against the rates' total.
+        ' not counted against the rates' total.
         CreaScadenze(TotDaPagare - TotAnticipi,
-                     ImpPagamento,
+                     If(CKPagamentoChecked, ImpPagamento, 0D),
                      DtDoc,
                      CLng(TaInte.Field("Articolo").Value),
                      TipoRiva,
