@@ -88,7 +88,7 @@ Partial Module FunzioniComuni
                 TaRigheMov("impoavere").Value = 0
             End If
             TaRigheMov("CFPControp").Value = "P"
-            TaRigheMov("ContoControp").Value = Conto1GiroCorrisp
+            TaRigheMov("ContoControp").Value = If(Conto1GiroCorrisp <> "", Conto1GiroCorrisp, Conto2GiroCorrisp)
             TaRigheMov("TipoRiga").Value = 0
             ' DiversiControp is set only when both accounts are present, because the row then has
             ' more than one counterpart.
