@@ -102,6 +102,8 @@ Partial Module FunzioniComuni
             rs.Dispose()
             RsTmpAnticipi.Dispose()
 
+        End If
+
             ' #TmpAnticipi is a session temporary table, so the grid has to query through the same
             ' connection that filled it.
             GrigliaAnticipi.Db = db
@@ -111,8 +113,6 @@ Partial Module FunzioniComuni
 
             GrigliaAnticipi.ZRecordSource = Selezione
             GrigliaAnticipi.McRefresh1()
-
-        End If
 
     End Sub
 
@@ -138,8 +138,8 @@ Partial Module FunzioniComuni
                         TotAnticipi = TotAnticipi + RsTmpAnticipi.Field("importopagato").Value
                         RsTmpAnticipi.Field("antfatt").Value = True
                         ' TotAnticipi already includes this advance here. Example: 1000 to pay and
-                        ' a 400 advance leave 600, and 400 < 600 gives Saldo False.
-                        If RsTmpAnticipi.Field("importopagato").Value < (TotDaPagare - TotAnticipi) Then
+                        ' a 400 advance leave 600, which is above 0 and gives Saldo False.
+                        If (TotDaPagare - TotAnticipi) > 0 Then
                             RsTmpAnticipi.Field("saldo").Value = False
                         Else
                             RsTmpAnticipi.Field("saldo").Value = True
