@@ -36,7 +36,7 @@ Partial Class ImportazMassivaCorrisp
         '
         'Sfoglia
         '
-        Me.Sfoglia.AccessibleRole = System.Windows.Forms.AccessibleRole.Caret
+        Me.Sfoglia.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Sfoglia.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Sfoglia.Location = New System.Drawing.Point(696, 80)
         Me.Sfoglia.Name = "Sfoglia"
