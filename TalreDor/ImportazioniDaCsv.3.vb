@@ -166,6 +166,7 @@ Partial Public Class ImportazioniDaCsv
                 Rs1.AddNew()
                 Nuovo = True
             Else
+                Rs1.Find(New Object() {"CodPadre", "Categorie", "CodFiglio", C(0)})
                 Rs1.Edit()
                 Nuovo = False
             End If
@@ -248,6 +249,7 @@ Partial Public Class ImportazioniDaCsv
 
         Cursor = Cursors.WaitCursor
         Rs1.Open(db, "Select * from Listini_R WHERE " & Ge.Cw("COD", CodList.Value) & " ORDER BY CODICERIGA")
+        Try
         ' New rows take consecutive positions after this starting value; starting from 7, two new
         ' rows get 8 and 9. Existing rows keep their own Posi.
         Dim Posi As Integer = db.RicTabN("Listini_r", "Posi", "COD", CodList.Value)
@@ -259,7 +261,7 @@ Partial Public Class ImportazioniDaCsv
             LabelAvanzamento.Text = "Importazione in corso ... " & I.ToString
             LabelAvanzamento.Refresh()
             C = Lin(I).Split(";")
-            Stringa = Stringa & vbCrLf & "====================== Riga " & I.ToString & " " & C(0) & " " & C(1) & " ==========================="
+            Stringa = Stringa & vbCrLf & "====================== Riga " & I.ToString & " " & C(0) & " " & If(C.Length > 1, C(1), "") & " ==========================="
 
             Dim PosiNuova As Integer = 0
             ' Nuovo is always reassigned by the Find result below.
@@ -315,7 +317,10 @@ Partial Public Class ImportazioniDaCsv
                 End If
             End If
         Next
-        Rs1.Dispose()
+        Finally
+            Rs1.Dispose()
+            Cursor = Cursors.Default
+        End Try
         Stringa = Stringa & vbCrLf & "------------DDDDDDD---------------------------------------------------------------------x"
         Dim FileTxt As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\LogImportazAnagraficaProdotti.txt"
         Dim Fil As New System.IO.StreamWriter(FileTxt, False)
@@ -420,7 +425,7 @@ Partial Public Class ImportazioniDaCsv
         If T Is GetType(String) Then
             ' Removes one pair of enclosing double quotes, so "ABC" in quotes is stored as ABC;
             ' inner quotes are kept.
-            If StringaCampi(Colonna) <> "" AndAlso (StringaCampi(Colonna).First = Chr(34) And StringaCampi(Colonna).Last = Chr(34)) Then
+            If StringaCampi(Colonna).Length > 1 AndAlso (StringaCampi(Colonna).First = Chr(34) And StringaCampi(Colonna).Last = Chr(34)) Then
                 StringaCampi(Colonna) = StringaCampi(Colonna).Substring(1, StringaCampi(Colonna).Length - 2)
             End If
             ' Length is checked before the Trim below, so surrounding spaces count toward the
