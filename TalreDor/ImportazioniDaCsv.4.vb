@@ -83,6 +83,7 @@ Partial Public Class ImportazioniDaCsv
             End If
 
             Riscritto = False
+            nc = 0
 
             ' Column indexes map directly to fields. Column 0 is the code itself, written back
             ' onto the found record.
@@ -90,7 +91,7 @@ Partial Public Class ImportazioniDaCsv
             nc += Verifica_e_setta_Campo(Riscritto, 1, "Descrizione", Rs, elem, riga, Errori)
             nc += Verifica_e_setta_Campo(Riscritto, 2, "XAcqPrezzo", Rs, elem, riga, Errori)
 
-            ' The record is saved only while the running total nc is zero.
+            ' The record is saved only when this row's error count nc is zero.
             If nc = 0 Then
                 Rs.Update()
                 If Riscritto Then
@@ -172,6 +173,7 @@ Partial Public Class ImportazioniDaCsv
             ' "importazione eseguita" instead of the update message.
             Rs.Find("Cod", elem(0))
             Riscritto = False
+            nc = 0
             If Rs.NoMatch Then
                 Rs.AddNew()
                 Riscritto = True
@@ -181,6 +183,11 @@ Partial Public Class ImportazioniDaCsv
 
             If elem(0).Trim = "" Then
                 Errori &= vbCrLf & " manca il codice: impossibile importare"
+                Continue For
+            End If
+            ' Columns up to index 6 are read below.
+            If elem.Length < 7 Then
+                Errori &= vbCrLf & " sulla riga esistono " & elem.Length.ToString & " anzichè 7"
                 Continue For
             End If
 
@@ -297,8 +304,8 @@ Partial Public Class ImportazioniDaCsv
                 ' The chosen summary account depends on whether the row is for a customer or a
                 ' supplier.
                 Dim ContoRiep As String
-                If elem(0) = "C" Then ContoRiep = ContoRiepCli.Value
-                If elem(0) = "F" Then ContoRiep = ContoRiepFor.Value
+                If elem(0).Trim = "C" Then ContoRiep = ContoRiepCli.Value
+                If elem(0).Trim = "F" Then ContoRiep = ContoRiepFor.Value
 
                 FunzioniComuni.ImportaCliFor(elem(0), riga, elem, ContoRiep, Errori, db)
             Catch ex As Exception
@@ -429,6 +436,7 @@ Partial Public Class ImportazioniDaCsv
 
             Rs.Find("Cod", elem(2))
             Dim Riscritto As Boolean
+            nc = 0
             If Rs.NoMatch Then
                 Rs.AddNew()
                 Riscritto = True
