@@ -67,9 +67,15 @@ Partial Public Class ImportazioniDaCsv
                 matchval = occorrenza.Value.Replace(";", "")
                 Riga(rigaNelFile) = Riga(rigaNelFile).Replace(occorrenza.Value, matchval)
             Next
-            ' Each row needs at least 16 fields, because columns up to index 15 are read below
-            ' with no length check.
+            ' Columns up to index 15 are read below, so a shorter row is padded with empty fields.
             c = Riga(rigaNelFile).Split(";")
+            If c.Length < 16 Then
+                Dim n As Integer = c.Length
+                Array.Resize(c, 16)
+                For k As Integer = n To 15
+                    c(k) = ""
+                Next
+            End If
             If c(6) = "" Then
                 c(6) = "Cespite senza descrizione sul csv"
             End If
@@ -84,7 +90,10 @@ Partial Public Class ImportazioniDaCsv
             End If
             ' Descrizione holds at most 80 characters: 77 characters plus "...".
             If c(6).Length > 80 Then
-                c(6) = Mid(c(6), 1, 77) + "..."
+                c(6) = Trim(c(6))
+                If c(6).Length > 80 Then
+                    c(6) = Mid(c(6), 1, 77) + "..."
+                End If
             End If
             Verifica_e_setta_Campo_New("Descrizione", 6, rigaNelFile, c, RsCespiti, strRep)
             ' An empty or zero month in column 3 becomes January.
