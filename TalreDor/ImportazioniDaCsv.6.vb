@@ -178,6 +178,7 @@ Partial Public Class ImportazioniDaCsv
         ' Record codes sit in the first three characters, leading space included. Headers and 64
         ' are skipped, 61 sets the account for the movements after it, and 62 starts a movement.
         ' Any other code stops the import, and later lines are not read.
+        Try
         Do While True
             If Linea <> "EOF" Then
                 If Linea = " RH" Or Linea = " EC" Or Linea = " EF" Then
@@ -248,11 +249,16 @@ Partial Public Class ImportazioniDaCsv
                 Exit Do
             End If
         Loop
+        Catch ex As Exception
+            RsRicon.Dispose()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            Throw
+        End Try
 
         RsRicon.Dispose()
 
         StrRiconc = StrRiconc & vbCrLf & "lavoro eseguito"
-        LocLog = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogImportazCategorieCesp " &
+        LocLog = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogImportazRicon " &
                  DbDitta.NomeDitta & ".txt"
         Dim Fw As StreamWriter
 
