@@ -187,7 +187,7 @@ Public Class ImpostazioniFattElett
 
         If IscrizRea.Value <> "" Then
             Dim ProvincIscrizRea As String = Mid(IscrizRea.Value.ToString, 1, 2)
-            Dim NumeroIscrizRea As String = Mid(IscrizRea.Value.ToString, 4)
+            Dim NumeroIscrizRea As String = Mid(IscrizRea.Value.ToString, 3)
             ' The first two characters must match a Cod in the Province table.
             If Not db.Esiste("Province", "Cod", ProvincIscrizRea) Then
                 Errori &= vbCrLf & "- " & IscrizRea.zCaption & " provincia errata"
