@@ -99,7 +99,7 @@ Public Class ImpostazioniUtenti
         End If
 
 
-        If NuovaRiga Then
+        If NuovaRiga OrElse Me.U.Value <> TaRigheDB.Field("U").Value Then
             If TaRigheDB.VerificaValoreDoppio("U", Me.U.Value, TaRigheDB.Field("U").Value) Then
                 MsgBox("utente già presente", MsgBoxStyle.Information)
                 Exit Sub
