@@ -59,6 +59,10 @@ Partial Public Class ImpostazioniVarie
             ' the N'...' literal.
             db.Execute("EXEC master.dbo.sp_detach_db @dbname = N'" & Replace(DbDitta.NomeDitta, "'", "''") & ".DIT'", True)
         Catch ex As Exception
+            Try
+                db.Execute("ALTER DATABASE [" & Replace(DbDitta.NomeDitta, "]", "]]") & ".DIT] SET MULTI_USER", True)
+            Catch
+            End Try
             MsgBox("DETACH Non riesco a eliminare la ditta : [" & DbDitta.DirDittaCorrente & "]" & vbCrLf & ex.Message) : GoTo ToExit
         End Try
         Try
