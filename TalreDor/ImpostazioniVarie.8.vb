@@ -86,6 +86,7 @@ Partial Public Class ImpostazioniVarie
 
         Dim R As New Recordset
 
+        Try
         StringaSql = "Select * FROM ARTICOLI where 1=1"
         ' The range includes both ends. Entries are processed from the highest number down.
         StringaSql = StringaSql & " And " & Ge.Cw("Articolo", ">=", DaArticolo.Value) & " And " & Ge.Cw("Articolo", "<=", AaArticolo.Value)
@@ -355,6 +356,16 @@ salta:
             R.MoveNext()
         End While
         R.Dispose()
+        Catch ex As Exception
+            R.Dispose()
+            db.TransactionRollback()
+            CC(StringaReport, "Operazione interrotta per errore: " & ex.Message)
+            Me.Cursor = Cursors.Default
+            LabelAvanzamento.Visible = False
+            SalvaReport(StringaReport, "EliminazioneRegistrazioni", True)
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
 #End Region
 
