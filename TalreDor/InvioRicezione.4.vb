@@ -29,6 +29,7 @@ Partial Public Class InvioRicezione
         ' The lock on articoli is held for the whole batch and released only after the report is
         ' saved.
         db.LockTabella("articoli")
+        Try
 
         ' For any other partner the label keeps its previous text.
         Select Case PartnerScelto
@@ -52,6 +53,7 @@ Partial Public Class InvioRicezione
         Dim RsListaFatture As New MdbSQL.Recordset
         ' Invoices are sent in protocol-number order.
         RsListaFatture.Open(db, GrFatDainviare.ZRecordSource & " order by nprot")
+        Try
         While Not RsListaFatture.NoMatch
             If RsListaFatture("selezionato").Value = "X" Then
                 UnvioEseguito = True
@@ -70,6 +72,7 @@ Partial Public Class InvioRicezione
                         RsFatt.Dispose()
                         RsArticoli.Dispose()
                     Else
+                        Try
                         If VerifichePreInvio(RsArticoli, RsFatt, StringaReport) Then
                             'inviare fattura
                             Dim IntestReportFattureInviate = "Fattura:N.prot." & RsArticoli("NProt").Value.ToString & RsArticoli("Est").Value & " " & RsArticoli("Dt").Value.date & " - " & N_e_DT_Doc3(RsArticoli)
@@ -81,14 +84,18 @@ Partial Public Class InvioRicezione
                                 InvioEseguito = True
                             End If
                         End If
+                        Finally
                         RsFatt.Dispose()
                         RsArticoli.Dispose()
+                        End Try
                     End If
                 End If
             End If
             RsListaFatture.MoveNext()
         End While
+        Finally
         RsListaFatture.Dispose()
+        End Try
         If UnvioEseguito = False Then
             StringaReport = StringaReport & vbCrLf & "NESSUNA FATTURA SELEZIONATA"
         Else
@@ -107,8 +114,10 @@ Partial Public Class InvioRicezione
         LabelAvanzamentoFatDaInv.Visible = False
         FunzioniComuni.SalvaReport(StringaReport, "InvioFattureXml", True)
         TracciaReportCliente("InvioFattureXml", StringaReport)
-        Cursor = Cursors.Default
-        db.UnLockTabella("articoli")
+        Finally
+            Cursor = Cursors.Default
+            db.UnLockTabella("articoli")
+        End Try
         ' Switches to the sent invoices tab and runs its page-switch handler directly.
         McTab1.SelectedPage = McTabFattureInviate
         McTab1_AfterSwitchPages(Nothing, Nothing)
@@ -134,9 +143,11 @@ Partial Public Class InvioRicezione
             Esito = False
 
         End If
-        ' The missing-file check only writes text into the report. It never changes Esito, so only
-        ' the file name and state checks above can block the send.
-        StringaReport = StringaReport & vbCrLf & VerificaSeEsistefileXml(RsArticoli)
+        ' The missing-file check writes text into the report. It blocks the send only when the
+        ' bytes are read from the folder rather than from the database.
+        Dim ErroreFile As String = VerificaSeEsistefileXml(RsArticoli)
+        StringaReport = StringaReport & vbCrLf & ErroreFile
+        If ErroreFile <> "" AndAlso Not ByteFattXmlNelDB Then Esito = False
         Return Esito
 
     End Function
