@@ -63,6 +63,7 @@ Partial Public Class InvioRicezione
 
         Me.Cursor = Cursors.WaitCursor
         db.LockTabella("articoli")
+        Try
 
         Dim RsFattureInviate As New MdbSQL.Recordset
         Dim RsArticoli As New MdbSQL.Recordset
@@ -73,8 +74,9 @@ Partial Public Class InvioRicezione
         selectSql += " and " & Ge.Cw("Anno", "=", Anno.Value)
         selectSql += " and ( "
         ' Rows already in one of the listed statuses are left out, so each refresh only queries
-        ' invoices whose status can still change.
-        selectSql += " (" & Ge.Cw("PA", "=", True) & " And (statoxml<>'9100' and statoxml<>'9200' and statoxml <>'8000') )"     'Questo gruppetto si aggiorna con getStatus
+        ' invoices whose status can still change. 8000 is final (decorrenza termini) except on the
+        ' hub, where it means waiting for acceptance.
+        selectSql += " (" & Ge.Cw("PA", "=", True) & " And (statoxml<>'9100' and statoxml<>'9200'" & If(PartnerScelto = FunzioniComuni.PartnerSdi.HubSdiApi, "", " and statoxml <>'8000'") & ") )"     'Questo gruppetto si aggiorna con getStatus
         selectSql += " Or (" & Ge.Cw("PA", "=", False) & " And (StatoXml <>'9000' and statoxml<>'6000' and statoxml<>'7000' )) " 'Questo gruppetto si aggiorna con getReceipts
         selectSql += " ) "
         selectSql += " order by ID desc "
@@ -109,7 +111,13 @@ Continua:
             RsFattureInviate.MoveNext()
         Loop
         RsFattureInviate.Dispose()
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            db.UnLockTabella("articoli")
+            Throw
+        End Try
 FineRoutine:
+        Try
         If ContatoreFattureAggrnate = 0 Then
             RitornoReport += vbCrLf & "NESSUN NUOVO AGGIORNAMENTO DI STATO SULLE FATTURE ANNO " & Anno.Value.ToString
         Else
@@ -132,8 +140,10 @@ FineRoutine:
         SalvaReport(RitornoReport, "RefreshFattureInviate", False)
         TracciaReportCliente("RefreshFattureInviate", RitornoReport)
 
+        Finally
         Me.Cursor = Cursors.Default
         db.UnLockTabella("articoli")
+        End Try
     End Sub
 
 
