@@ -299,6 +299,13 @@ Partial Public Class InvioRicezione
 
             If tmpList.ListaFatture.Count = 0 Then
                 SelnoraAttesaCaricaPagMin(t) ' per tempo richiesto al server
+                PaginaCorrente = nPaginaCorrente
+                Label4.Text = "pagina " + PaginaCorrente.ToString + " di " + Int(iTot / Me.RighePerPagina.Value + 0.99999).ToString + " (tot." + iTot.ToString + " fatture )"
+                SettaRecordSourceGridTmpFatXmlRic()
+                PagSucc.Enabled = False
+                CercaPerPaginaBtn.Enabled = False
+                PagPrec.Enabled = (PaginaCorrente > 1)
+                PrimaPag.Enabled = (PaginaCorrente > 1)
             End If
 
             ' Elapsed seconds cover the whole refresh, including the record lookups, not only the
