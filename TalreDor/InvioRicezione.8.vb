@@ -232,13 +232,16 @@ Partial Public Class InvioRicezione
   End Sub
 
   ''' <summary>
-  ''' Empties the table and deletes every file in the passive invoices folder. VB Kill raises an
-  ''' error when no file matches the pattern.
+  ''' Empties the table and deletes every file in the passive invoices folder. An empty folder is
+  ''' passed over, where VB Kill raises an error because no file matches the pattern.
   ''' </summary>
   Private Sub pDanoiPulisci_Click(sender As Object, e As EventArgs) Handles pDanoiPulisci.Click
     db.Execute("Truncate Table FattureXmlRicevute", True)
     SettaRecordSourceGrigliaFatRicevuteOld()
-    Kill(Ge.CartFattElettrPassive(DbDitta.DirDittaCorrente) & "/*.*")
+    Try
+      Kill(Ge.CartFattElettrPassive(DbDitta.DirDittaCorrente) & "/*.*")
+    Catch ex As FileNotFoundException
+    End Try
   End Sub
 
   Private Sub CkAncheGiaContabilizzateOld_CheckedChanged(sender As Object, e As EventArgs) Handles CkAncheGiaContabilizzateOld.CheckedChanged
