@@ -33,7 +33,7 @@ Partial Class InvioRicezione
                   ' The server copy is deleted only outside DaNoi mode, and only after both local
                   ' copies exist. That way a failed local write never loses the only copy.
                   If (ge.DaNoi() = False) AndAlso (IO.File.Exists(percorsi(0))) AndAlso (IO.File.Exists(percorsi(1))) Then
-                    DeleteFileSFTP(file.Name)
+                    sftp.DeleteFile(remoteFilePath)
                   End If
                 End Using
               End If
@@ -163,6 +163,7 @@ Partial Class InvioRicezione
         Using response = CType(request.GetResponse(), Net.FtpWebResponse)
         End Using
       Catch ex As Exception
+        Throw
       End Try
     End Sub
     Public Sub DownloadFile(remoteFileName As String, localPath As String)
@@ -178,6 +179,7 @@ Partial Class InvioRicezione
           End Using
         End Using
       Catch ex As Exception
+        Throw
       End Try
     End Sub
     End Class
