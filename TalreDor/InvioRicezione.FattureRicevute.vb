@@ -53,7 +53,9 @@ Partial Public Class InvioRicezione
                     rsG.MoveNext()
                 Loop
                 rsG.Dispose()
-            Catch
+            Catch exG As Exception
+                MsgBox("Errore lettura fatture contabilizzate: " & exG.Message, MsgBoxStyle.Exclamation)
+                GoTo NoNcItems
             End Try
 
             ' Paging advances by the count actually returned, not by PAGE_SIZE. The total is taken
