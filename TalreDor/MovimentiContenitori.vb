@@ -53,6 +53,10 @@ Public Class MovimentiContenitori
 
     Private Sub pVisualizzaSuGriglia_Click(sender As Object, e As EventArgs) Handles pVisualizzaSuGriglia.Click
         Dim RsTmpGrMovimentiPerProdotto As New MdbSQL.Recordset
+        If DaData.Value < DataInizioMovMag.Value Then
+            MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Cursor = Cursors.WaitCursor
         Dim StX As New Mpu
         ' The table is emptied first because the grid shows the whole table. Leftover rows from an
@@ -143,8 +147,8 @@ Public Class MovimentiContenitori
     ''' temporary table.
     ''' </summary>
     Private Sub LeggeMovPerProdotto(ByVal RsCodiciRiga As Recordset, ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal St As Mpu)
-        ' Checked again for every product, so a start date before the stock start date shows this
-        ' message once per product and writes no rows for any of them.
+        ' Checked again for every product. The grid button already checks this once before any
+        ' product is read, so from there this message is not reached.
         If DaData.Value < DataInizioMovMag.Value Then
             MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
             Exit Sub
