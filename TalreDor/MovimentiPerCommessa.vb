@@ -334,7 +334,7 @@ Public Class MovimentiPerCommessa
 
         ApreVisGriglia(stmp)
         VisGriglia.GrigliaMov.Db = db
-        VisGriglia.TabellaPerAprireConDoppioClick.Text = "TmpGrMovimentiPerProdotto"
+        VisGriglia.TabellaPerAprireConDoppioClick.Text = "TmpGrMovimentiContCdC"
 
 
 
@@ -478,6 +478,7 @@ Public Class MovimentiPerCommessa
                     TmpGrMovimentiContCdC.Field("DescrConto").Value = "totali " & UtlDescrRiva
                     TmpGrMovimentiContCdC.Field("ImpoDare").Value = ImpoDare
                     TmpGrMovimentiContCdC.Field("ImpoAvere").Value = ImpoAvere
+                    TmpGrMovimentiContCdC.Field("AspRiga").Value = 1
                     TmpGrMovimentiContCdC.Update()
                 End If
             Next
