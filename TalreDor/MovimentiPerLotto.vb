@@ -724,7 +724,7 @@ Public Class MovimentiPerLotto
 
             Strut.FineRiga()
             If n.FirstNode IsNot Nothing Then
-                xx = xx + RichiamaTutto(n, Strut, xx)
+                xx = RichiamaTutto(n, Strut, xx)
             End If
         Next
         Strut.NuovaRiga()
@@ -756,7 +756,7 @@ Public Class MovimentiPerLotto
             ST.StCampo("descrFont8", EstremiDoc, "", False)
             ST.FineRiga()
             If Nd.FirstNode IsNot Nothing Then
-                xx = xx + RichiamaTutto(Nd, ST, xx)
+                xx = RichiamaTutto(Nd, ST, xx)
             End If
         Next
         Return xx
