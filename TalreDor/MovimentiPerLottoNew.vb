@@ -66,6 +66,7 @@ Public Class MovimentiPerLottoNew
         AzzeraGrigliaLottiEntrati()
         TvTrac.Nodes.Clear()
         AzzeraGrigliaLottiUsciti()
+        TvRin.Nodes.Clear()
         TabControl1.Enabled = False
 
     End Sub
@@ -173,6 +174,7 @@ Public Class MovimentiPerLottoNew
         If rs.NoMatch Then
             MsgBox("tabella Q_LottiEntrati ID " & ID.ToString & "NON TROVATO")
             rs.Dispose()
+            Cursor = Cursors.Default
             Exit Sub
         End If
         ' BeginUpdate stops the tree from redrawing for every node added during the recursion.
@@ -234,7 +236,7 @@ Public Class MovimentiPerLottoNew
             ' on the same level. KeyX is one shared array, so the recursion writes its deeper keys
             ' into the same slots the caller uses.
             livello = livello + 1
-            KeyX(livello) = SettaKeyX(rs.Field("TipoDoc").Value, CType(rs.Field("Articolo").Value.ToString, Long), CType(rs.Field("posi").Value.ToString, Integer))
+            If livello <= UBound(KeyX) Then KeyX(livello) = SettaKeyX(rs.Field("TipoDoc").Value, CType(rs.Field("Articolo").Value.ToString, Long), CType(rs.Field("posi").Value.ToString, Integer))
             ' Node texts must contain "documento: " before the document details.
             ' EstraeDescrEdEstremiDoc splits on that marker when printing.
             Descrizione = "(" & rs.Field("CS").Value & ") " & "Scarico " & rs.Field("Codiceriga").Value & " " & rs.Field("Descrizione").Value & " " & rs.Field("um").Value & " " & Format(rs.Field("Quantita").Value, MascheraQ)
@@ -254,7 +256,7 @@ Public Class MovimentiPerLottoNew
                 ' a leaf and a message names the id.
                 If Not rs2.NoMatch Then 'dovrebbe essere equivalente a NOT RS.NOMATCH
                     livello = livello + 1
-                    KeyX(livello) = SettaKeyX(rs2.Field("TipoDoc").Value, CType(rs2.Field("Articolo").Value.ToString, Long), CType(rs2.Field("posi").Value.ToString, Integer))
+                    If livello <= UBound(KeyX) Then KeyX(livello) = SettaKeyX(rs2.Field("TipoDoc").Value, CType(rs2.Field("Articolo").Value.ToString, Long), CType(rs2.Field("posi").Value.ToString, Integer))
                     Descrizione = " per produrre " & rs2.Field("CodiceRiga").Value & " " & rs2.Field("descrizione").Value
                     Descrizione = Descrizione & vbNewLine & " " & rs2.Field("um").Value & " " & Format(rs2.Field("Quantita").Value, MascheraQ) & " Lotto " & rs2.Field("Lotto").Value & " "
 
@@ -314,6 +316,7 @@ Public Class MovimentiPerLottoNew
         If rs.NoMatch Then
             MsgBox("tabella Q_LottiUsciti ID " & ID.ToString & "NON TROVATO")
             rs.Dispose()
+            Cursor = Cursors.Default
             Exit Sub
         End If
         TvRin.BeginUpdate()
