@@ -20,7 +20,7 @@ Public Class MovimentiPerProdotto
         DecP = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "DecP", ""))
 
         ' The date fields set here must leave DaData no earlier than DataInizioMovMag, or
-        ' LeggeMovPerProdotto refuses every product.
+        ' LeggeAnagraficaProdotti refuses the run.
         RestPrimaEdUltimaDataMovMag(DataInizioMovMag.Value, DaData.Value, AaData.Value, "CS", db)
         AncheEstremiScarichi.Value = False
         ' This preloads the full product range, from the first to the last code in CodiciRiga.
@@ -120,6 +120,10 @@ Public Class MovimentiPerProdotto
         Dim RsCodiciRiga As Recordset
         Dim Sql As String
 
+        If DaData.Value < DataInizioMovMag.Value Then
+            MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Sql = "select * from CodiciRiga Where 1=1"
         ' An empty AaProdotto means a single product, DaProdotto; otherwise the range is inclusive
         ' at both ends. The title built in pVisualizzaSuGriglia_Click follows the same rule.
@@ -145,8 +149,8 @@ Public Class MovimentiPerProdotto
     End Sub
 
     Private Sub LeggeMovPerProdotto(ByVal RsCodiciRiga As Recordset, ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal St As MpuRe2.Mpu)
-        ' This check runs once for every product, so an invalid DaData shows the message once per
-        ' product and no product gets rows.
+        ' LeggeAnagraficaProdotti runs the same check once before the product loop, so an invalid
+        ' DaData shows the message once and no product gets rows.
         If DaData.Value < DataInizioMovMag.Value Then
             MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
             Exit Sub
