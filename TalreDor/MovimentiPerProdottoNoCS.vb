@@ -508,7 +508,19 @@ vf:
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Qua_NOV", DecQ))
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Qua_DIC", DecQ))
         VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("TotQua", DecQ))
-        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prezzo", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_GEN", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_FEB", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_MAR", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_APR", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_MAG", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_GIU", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_LUG", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_AGO", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_SET", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_OTT", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_NOV", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("Prez_DIC", DecP))
+        VisGriglia.GrigliaMov.zColonne.Add(New BrariZa.GrigliaX.Colonne("TotPrez", DecP))
         VisGriglia.GrigliaMov.McRefresh1(False)
         VisGriglia.GrigliaMov.Visible = True
     End Sub
@@ -566,10 +578,10 @@ vf:
             GoTo vf
 ve:
             ' Rows come ordered by code, then year, so any new product/year pair shows as a
-            ' greater code or a greater year. The first row always opens a group through Anno > 0,
+            ' different code or a different year. The first row always opens a group through Anno <> 0,
             ' because AnnoPrec starts at 0.
-            If TmpGrPerMese.Field("CodiceRiga").Value > NomePrec Or
-                TmpGrPerMese.Field("Anno").Value > AnnoPrec Then
+            If TmpGrPerMese.Field("CodiceRiga").Value <> NomePrec Or
+                TmpGrPerMese.Field("Anno").Value <> AnnoPrec Then
                 ' The pending product/year row is written before the arrays are reset, otherwise
                 ' its values would be lost.
                 If NomePrec <> "▲" Then
