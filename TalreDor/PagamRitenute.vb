@@ -167,6 +167,8 @@ Public Class PagamRitenute
         db.TransactionBegin()
         Dim TT1 As New Recordset
         Dim TA As New Recordset
+        Dim TTC As New Recordset
+        Try
         ' Both recordsets are opened empty and are used only to add new rows.
         TT1.Open(db, "select * from movimenti where 1=0")
         TA.Open(db, "Select * from Articoli where 1=0", True)
@@ -179,7 +181,6 @@ Public Class PagamRitenute
 
         Dim SumImpoVersata As Decimal = 0
 
-        Dim TTC As New Recordset
         Dim CFP1 As String = ""
         Dim CONTO1 As String = ""
         TTC.Open(db, "select * from TmpCertifRiten where " + Ge.Cw("Selezionato", "=", "X"))
@@ -296,6 +297,17 @@ Public Class PagamRitenute
         TA.Dispose()
 
         db.TransactionCommit()
+        Catch ex As Exception
+            db.TransactionRollback()
+            ' Only recordsets still open are disposed; Dispose fails on one closed or never opened.
+            If TT IsNot Nothing AndAlso TT.Name <> "" Then TT.Dispose()
+            If TTC.Name <> "" Then TTC.Dispose()
+            If TT1.Name <> "" Then TT1.Dispose()
+            If TA.Name <> "" Then TA.Dispose()
+            db.UnLockTabella("articoli")
+            Cursor = Cursors.Default
+            Throw
+        End Try
         db.UnLockTabella("articoli")
         Cursor = Cursors.Default
         MsgBox("CREATA REGISTRAZIONE CONTABILE PAGAMENTO RITENUTE" & vbLf & "N.Protocollo NI " & NProt.ToString, MsgBoxStyle.Information)
