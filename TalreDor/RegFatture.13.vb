@@ -432,7 +432,7 @@ Partial Public Class RegFatture
     Private Sub FunzCreaRigheDaDb(ByVal Codice As String, ByVal Quantita As Decimal)
         Dim rs As New Recordset
         Dim Id As Long
-        Dim CodicePadre As String
+        Dim CodicePadre As String = Codice
         rs.Open(db, "select * from DB_r where " & Ge.Cw("CodPadre", "=", Codice))
         If Not rs.NoMatch Then
             If MsgBox("Il codice " & Codice & "ha la distinta base:" & vbCrLf & "inserisco I componenti ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -456,6 +456,7 @@ Partial Public Class RegFatture
                         MsgBox(CodicePadre & vbLf & "impossibile inserire la riga", MsgBoxStyle.Information)
                         FunzEliminaRigaCorpo()
                         Me.Cursor = Cursors.Default
+                        rs.Dispose()
                         Exit Sub
                     End If
                     rs.MoveNext()
