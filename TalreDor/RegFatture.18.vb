@@ -467,7 +467,7 @@ Partial Public Class RegFatture
         Else
             If VerificaProtGiaEsistenteBolle(NuovoDoc, AnnoX.Value, TipoLogiaDoc, TipoDocX.Value, NProt, Est, NDoc, TaInteFatt, db) Then
                 If db.RicTabN("registriiva", "nfatauto", "cod", RIvaX.Value) = True Then
-                    NDoc.Value = pTipoRiva.ToString
+                    NDoc.Value = NProt.Value.ToString
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
                 NDoc.Value = AggiungeTipoDocAlNdoc(NDoc.Value, TipoDocX.Value, db)
