@@ -205,7 +205,7 @@ Partial Public Class RegFatture
                 ' Runs only when TipoRiva is set. Advances tied to this invoice are flagged as not
                 ' invoiced in the temporary table before ScaricaAnticipi runs for the same
                 ' document.
-                db.Execute("UPDATE #TmpAnticipi SET ANTFATT=FALSE where " & Ge.Cw("Articolo", "=", TaInte("Articolo").Value), True)
+                db.Execute("UPDATE #TmpAnticipi SET ANTFATT=FALSE where " & Ge.Cw("Articolo", "=", ArticoloX.Value), True)
                 ScaricaAnticipi(Articolo.Value, db)
             End If
 
@@ -379,13 +379,13 @@ Partial Public Class RegFatture
             Dim emailTo As String = ""
             Dim OggettoMail As String = ""
             Dim CorpoMailX As String = ""
-            ' Recipient, subject and body come back through ByRef arguments and are set on the job
-            ' before any row.
-            SettaDatiEmailDestinatario(Testa.Field("TipoDoc").Value, rs.Field("Ndoc").Value, rs.Field("DtDoc").Value, rs.Field("CFP").Value, rs.Field("Conto").Value, db, emailTo, OggettoMail, CorpoMailX)
-            st.Email(emailTo, OggettoMail, CorpoMailX)
             '*********************
             Dim StampaDdt As Boolean = False
             If Not rs.NoMatch Then
+                ' Recipient, subject and body come back through ByRef arguments and are set on the job
+                ' before any row.
+                SettaDatiEmailDestinatario(Testa.Field("TipoDoc").Value, rs.Field("Ndoc").Value, rs.Field("DtDoc").Value, rs.Field("CFP").Value, rs.Field("Conto").Value, db, emailTo, OggettoMail, CorpoMailX)
+                st.Email(emailTo, OggettoMail, CorpoMailX)
                 ' Copy prompts apply only to DDT typology with a transport code, when
                 ' StampoMittDestVett is set, and only on the first layout. Carrier "V" offers 3
                 ' copies, any code other than "V" and "Z" offers 2, and "Z" never prompts. The
