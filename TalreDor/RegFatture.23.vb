@@ -28,7 +28,7 @@ Partial Public Class RegFatture
             MsgBox("Data ddt emessi maggiore di data emissione fatture")
             Exit Sub
         ElseIf DtFatture.Value.Year <> AnnoX.Value Then
-            FunzioniComuni.MsgBlu(Data, "data " + Ge.DtToString(DdtFinoAl.Value) + " riferita ad anno diverso da " + AnnoX.Value.ToString, Me, 0, 0)
+            FunzioniComuni.MsgBlu(Data, "data " + Ge.DtToString(DtFatture.Value) + " riferita ad anno diverso da " + AnnoX.Value.ToString, Me, 0, 0)
             Exit Sub
         End If
 
@@ -121,10 +121,6 @@ Partial Public Class RegFatture
                 End If
                 If DocumentoGiaFatturato = 0 Then
                     RsTmpDocDaFatturare.AddNew()
-
-                    If rs.Field("Cfp").Value <> "C" Then
-                        MsgBox("pippo")
-                    End If
 
                     RsTmpDocDaFatturare.Field("Articolo").Value = rs.Field("Articolo").Value
                     RsTmpDocDaFatturare.Field("TipoDoc").Value = rs.Field("TipoDoc").Value
@@ -282,18 +278,6 @@ Partial Public Class RegFatture
                 ' This builds a short reference from the number, day and month without leading
                 ' zeros. Document 12 of 5 March gives "  12-5/3".
                 Dim Rif As String = "  " + rs.Field("NDOC").Value + "-" + DatePart("d", rs.Field("DTDOC").Value).ToString + "/" + DatePart("m", rs.Field("DTDOC").Value).ToString
-                ' References fill a first buffer until it reaches 900 characters, then a second
-                ' one. Once both are full, each further document adds only " ...".
-                If ddtfin.Length < 900 Then
-                    ddtfin = ddtfin & Rif
-                Else
-                    If ddtaccodati.Length < 900 Then
-                        ddtaccodati = ddtaccodati & Rif
-                    Else
-                        ddtaccodati = ddtaccodati & " ..."
-                    End If
-                End If
-
                 If Stampodest.Value = True Then
                     Dim DestSuDdt As String
                     DestSuDdt = db.RicTabN("Anagrafiche_r", "RagSocB", "Cfp", rs.Field("Cfp").Value, "Cod", rs.Field("Conto").Value, "CodDest", (rs.Field("CodDest").Value))
@@ -322,6 +306,7 @@ Partial Public Class RegFatture
                                 MsgBox(RiferimPerFatturazione + Chr(13) & Chr(10) + "impossibile inserire riga con indirizzo destinazione ")
                                 FunzEliminaRigaCorpo()
                                 rs.Dispose()
+                                Art(Cnt) = 0
                                 Continue For
                             End If
                         End If
@@ -335,12 +320,25 @@ Partial Public Class RegFatture
                 ' as one document adds rows, and the invoice is kept or discarded on that flag.
                 TestataCreata = CreaIntestazioneFatturaDaDdt(Art(Cnt), rs, RiferimPerFatturazione)
                 If TestataCreata Then
+                    ' References fill a first buffer until it reaches 900 characters, then a second
+                    ' one. Once both are full, each further document adds only " ...".
+                    If ddtfin.Length < 900 Then
+                        ddtfin = ddtfin & Rif
+                    Else
+                        If ddtaccodati.Length < 900 Then
+                            ddtaccodati = ddtaccodati & Rif
+                        Else
+                            ddtaccodati = ddtaccodati & " ..."
+                        End If
+                    End If
                     If DividoPerDest.Value = True Then
                         CodDest.Value = rs.Field("CodDest").Value
                     End If
                     If CreaRigheFatturaDaDdt(Art(Cnt), rs, RiferimPerFatturazione, QuantResiInVarieUmx) Then
                         documenti = True
                     End If
+                Else
+                    Art(Cnt) = 0
                 End If
 
                 rs.Dispose()
@@ -391,6 +389,7 @@ Partial Public Class RegFatture
                     End If
 
                     For cnt = 1 To TotDdt
+                        If Art(cnt) = 0 Then Continue For
                         NuovaRigaCorpo = True
                         FunzNuovaRigaCorpo()
                         ArtDdtFat.Value = Art(cnt)
