@@ -281,9 +281,9 @@ fuori:
             Case Else
                 NDocX = NumDoc
         End Select
-        FormatoDdt = ""
+        FormatoDdt = VariantType.Empty
         Select Case FormatoDdt
-            Case ""
+            Case VariantType.Empty
                 Result = "DDT n." & NDocX & " del " & DtDoc
             Case Else
                 If Len(FormatoDdt + " " + CStr(NumDoc) + " del " + Ge.DtToString(DtDoc)) < 41 Then
