@@ -126,10 +126,12 @@ Partial Public Class RegFatture
             m = Mid(campi(2), 3, 2)
             a = Mid(campi(2), 5, 4)
             Dim DataDocumento As Date
-            ' The ddmmyyyy text is rebuilt as dd/mm/yyyy and converted implicitly to Date using
-            ' the current culture. Day and month only land correctly where the regional settings
-            ' read day first.
-            DataDocumento = day & "/" & m & "/" & a
+            ' The ddmmyyyy text is read with a fixed day-month-year format, whatever the regional
+            ' settings.
+            If Not Date.TryParseExact(day & m & a, "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, DataDocumento) Then
+                Avanzamento = Avanzamento & Chr(13) + Chr(10) & "Riga " & (i + 1).ToString & " *** Data documento " & campi(2) & " non valida"
+                Exit Do
+            End If
             Data.Value = DataDocumento
             DtDocSt = " Fatt." & campi(1) & " del " & DataDocumento & " "
             ' Only the year is checked against AnnoX; day and month are not.
@@ -151,10 +153,9 @@ Partial Public Class RegFatture
             End If
             Dim Tot1 As Decimal = 0
             Try
-                ' Val never throws. It reads up to the first character it cannot parse and always
-                ' uses a dot as the decimal separator, so "123,45" yields 123 and text yields 0.
-                ' The total check below then catches the mismatch.
-                Tot1 = Val(campi(5))
+                ' CDec follows the current culture, like the body amounts below. Text that is not a
+                ' number is reported and leaves 0, so the total check below then catches the mismatch.
+                Tot1 = CDec(campi(5))
             Catch ex As Exception
                 Avanzamento = Avanzamento & Chr(13) + Chr(10) & "Riga " & (i + 1).ToString & DtDocSt & campi(1) & " campo 5 " & Err.Description
             End Try
@@ -173,7 +174,7 @@ Partial Public Class RegFatture
             'ELEMENTO 2 data del ordine
             'ELEMENTO 3 CIG
             'ELEMENTO 4 CUP
-            If campi(0) = 21 Then
+            If campi(0) = "21" Then
                 PaOrdine.Value = campi(1)
                 day = Mid(campi(2), 1, 2)
                 m = Mid(campi(2), 3, 2)
@@ -205,8 +206,7 @@ Partial Public Class RegFatture
                 ' An empty amount counts as zero.
                 If campi(8) = "" Then campi(8) = 0
                 Try
-                    ' CDbl follows the current culture, unlike Val above, so the same text can
-                    ' give a different number here than in the header total.
+                    ' CDbl follows the current culture, as CDec does for the header total above.
                     TotDettaglioDaImportare = CDbl(TotDettaglioDaImportare) + CDbl(campi(8))
                 Catch ex As Exception
                     Avanzamento = Avanzamento & Chr(13) + Chr(10) & "Riga " & (i + 1).ToString & DtDocSt & " Campo 9 " & Err.Description
