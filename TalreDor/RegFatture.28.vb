@@ -60,6 +60,7 @@ Partial Public Class RegFatture
 
         ' Each rejection below logs a message starting with asterisks, deletes the fatture_r and
         ' scadenze rows for ArticoloX, calls FunzElimina and moves on to the next file.
+        Try
         For Each File As String In MyFiles
             k = k + 1
             LabelAvanzamentoImportaz.Text = "Importazione In corso ... " & File
@@ -98,6 +99,7 @@ Partial Public Class RegFatture
                     img = img & vbCrLf & "****** " & Infodoc & " IL NUMERO FATTURA POTREBBE NON ESSERE NEL FORMATO PREVISTO"
                     NProt.Value = Val(NDoc.Value)
                 End Try
+                Infodoc = " Fatt." & NDoc.Value & " del " & DtDoc.Value & " (nprot." & NProt.Value.ToString & ") "
                 If NProt.Value = 0 Then
                     img = img & vbCrLf & "****FATTURA NON IMPORTATA: " & Infodoc & " n.fattura o n.protocollo = ZERO"
                     db.Delete("fatture_r", "Articolo", ArticoloX.Value)
@@ -373,6 +375,14 @@ Partial Public Class RegFatture
 
 
         Next
+        Catch
+            db.TransactionRollback()
+            db.UnLockTabella("articoli")
+            LabelAvanzamentoImportaz.Text = ""
+            OperazAutomInCorso = 0
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
         Dim Message As String = ""
         ' With nothing imported, the rollback also discards the supplier records created or
         ' updated above.
