@@ -147,6 +147,7 @@ Partial Public Class RegFatture
             End If
             If IsNumeric(CodClifor) And Len(CodClifor) < 4 Then
                 CodClifor = Ge.RiempieDiZeriSx(Val(CodClifor), 4)
+                StringaCampi(1) = CodClifor
             End If
         End If
 
@@ -162,7 +163,7 @@ Partial Public Class RegFatture
         End If
 
 
-        ' Looks up by the raw CSV column 1, not by CodClifor as padded above.
+        ' Looks up by CSV column 1, which holds CodClifor as padded above when padding applies.
         Rs.Find(New Object() {"Cfp", "C", "Cod", StringaCampi(1)})
         If Rs.NoMatch = True Then
             Rs.AddNew()
