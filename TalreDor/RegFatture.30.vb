@@ -125,10 +125,9 @@ Partial Public Class RegFatture
                                     + Osserv + " impossibile inserire riga " + " (" + CodiceRigaCorpo.Value _
                                     + " " + DescrizioneCorpo.Value + ")"
                     FunzEliminaRigaCorpo()
-                    ' Exit Do leaves the outer loop over standing orders, not just this While, so
-                    ' the remaining orders are skipped and execution goes straight to the commit
-                    ' or rollback step.
-                    Exit Do
+                    ' Exit While leaves only the loop over this order's body rows, so the document
+                    ' is completed with the rows already written and the next order is processed.
+                    Exit While
                 End If
                 If Osserv <> "" Then
                     ResLog = ResLog + vbCrLf _
@@ -334,17 +333,14 @@ NonInserireRigaCorpo:
     ''' Each Dispose is wrapped because the tables may not have been opened.
     ''' </summary>
     Private Sub ChiudeTabelle()
-        Try
-            TaInte.Dispose()
-            TaInteFatt.Dispose()
-            TaRigheCorpo.Dispose()
-            TaRigheADG.Dispose()
-            TaRigheIva.Dispose()
-            TaRigheMov.Dispose()
-            TaRigheScad.Dispose()
-        Catch ex As Exception
-            ' potrebbero non essere aperte
-        End Try
+        ' potrebbero non essere aperte
+        Try : TaInte.Dispose() : Catch : End Try
+        Try : TaInteFatt.Dispose() : Catch : End Try
+        Try : TaRigheCorpo.Dispose() : Catch : End Try
+        Try : TaRigheADG.Dispose() : Catch : End Try
+        Try : TaRigheIva.Dispose() : Catch : End Try
+        Try : TaRigheMov.Dispose() : Catch : End Try
+        Try : TaRigheScad.Dispose() : Catch : End Try
     End Sub
 
 
@@ -397,6 +393,8 @@ NonInserireRigaCorpo:
         If Rs.NoMatch Then
             Rs.Dispose()
             db.TransactionRollback()
+            LabelAvanzamScaricoDB.Text = ""
+            OperazAutomInCorso = 0
             Me.Cursor = Cursors.Default
 
             MsgBox("In data " + Ge.DtToString(ScaricoDBData.Value) + " non esiste alcun documento di tipo " + TipoDocCollegato.Value, MsgBoxStyle.Information)
