@@ -307,6 +307,13 @@ Partial Public Class ImportazioniDaCsv
                 Riga(rigaNelFile) = Riga(rigaNelFile).Replace(occorrenza.Value, matchval)
             Next
             c = Riga(rigaNelFile).Split(";")
+            If c.Length < 16 Then
+                Dim n As Integer = c.Length
+                Array.Resize(c, 16)
+                For k As Integer = n To 15
+                    c(k) = ""
+                Next
+            End If
             If c(6) = "" Then
                 c(6) = "Cespite senza descrizione sul csv"
             End If
