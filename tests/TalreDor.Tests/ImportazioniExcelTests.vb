@@ -67,4 +67,42 @@ Public Class ImportazioniExcelTests
         Assert.Equal({"02/03/2026 00:00:00 Bonifico da Rossi 150,25", "05/03/2026 00:00:00 Pagamento Enel -80,50", "05/03/2026 00:00:00 Saldo c/c al 05/03/26 1069,75"},
                      D.Righe("select dtreg, descrmov, importo from Ricon where conto='01.010' order by id"))
     End Sub
+
+    ' Categorie da csv, una già presente: si aggiorna la sua riga e le altre categorie restano.
+    <Fact>
+    Public Sub CsvCategorie_CategoriaPresente_AggiornaSoloLaSua()
+        D.Db.Execute("insert into CategorieMag (CodPadre, CodFiglio, Posi, Fisso, DescrizioneEstesa) values ('Categorie', 'ZA1', 900, 0, 'Prima')", True)
+        D.Db.Execute("insert into CategorieMag (CodPadre, CodFiglio, Posi, Fisso, DescrizioneEstesa) values ('Categorie', 'ZB2', 910, 0, 'Seconda')", True)
+        Dim Codici As String = "select codpadre, codfiglio from CategorieMag order by codpadre, codfiglio"
+        Dim Prima As String() = D.Righe(Codici)
+        Dim Csv As String = Path.Combine(D.Archivi, "categorie.csv")
+        File.WriteAllText(Csv, "ZB2;Seconda nuova" & vbCrLf)
+        D.Usa(Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv"), "FileCsv", Csv, "pConfermaCategorie_Click", Nothing)
+        Assert.Equal(Prima, D.Righe(Codici))
+        Assert.Equal({"ZA1 Prima", "ZB2 Seconda nuova"}, D.Righe("select codfiglio, descrizioneestesa from CategorieMag where codfiglio in ('ZA1','ZB2') order by codfiglio"))
+    End Sub
+
+    ' Clienti da csv con la codifica automatica a 6 cifre: il codice 12 aggiorna il cliente 000012, senza
+    ' un doppione 12.
+    <Fact>
+    Public Sub CsvClienti_CodificaAutomatica_AggiornaIlCodiceConGliZeri()
+        Dim Ge As New GeneralCls.GeneralCls
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, RagSoc1) values ('C', '000012', 'Rossi')", True)
+        Ge.WriteINIfile(D.Db, "ImpostazioniVarie", "CodificaAutoCliFor", "1")
+        Ge.WriteINIfile(D.Db, "ImpostazioniVarie", "CodificaAutoCliForLunCod", "6")
+        Dim Csv As String = Path.Combine(D.Archivi, "clienti.csv")
+        File.WriteAllText(Csv, "C;12;;;;Rossi Nuovo" & vbCrLf)
+        D.Usa(Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv"), "FileCsv", Csv, "PImportaCliFor_Click", Nothing)
+        Ge.WriteINIfile(D.Db, "ImpostazioniVarie", "CodificaAutoCliFor", "0")
+        Assert.Equal({"000012 Rossi Nuovo"}, D.Righe("select cod, ragsoc1 from Anagrafiche where cfp='C' and cod in ('12','000012')"))
+    End Sub
+
+    ' Cespiti da csv con le ultime colonne vuote tolte dal foglio: la riga si importa.
+    <Fact>
+    Public Sub CsvCespiti_RigaSenzaLeColonneVuoteFinali_Importata()
+        Dim Csv As String = Path.Combine(D.Archivi, "cespiti.csv")
+        File.WriteAllText(Csv, "1;2345;;3;2020;;Server di prova" & vbCrLf)
+        D.Usa(Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv"), "FileCsv", Csv, "pImportaCespiti_Click", Nothing)
+        Assert.Equal({"Server di prova 012345"}, D.Righe("select descrizione, categoria from Cespiti where descrizione='Server di prova'"))
+    End Sub
 End Class
