@@ -180,7 +180,10 @@ Partial Public Class RegFatture
                 m = Mid(campi(2), 3, 2)
                 a = Mid(campi(2), 5, 4)
                 Dim DtOrd As Date
-                DtOrd = day & "/" & m & "/" & a
+                If Not Date.TryParseExact(day & m & a, "ddMMyyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, DtOrd) Then
+                    Avanzamento = Avanzamento & Chr(13) + Chr(10) & "Riga " & (i + 1).ToString & " *** Data ordine " & campi(2) & " non valida"
+                    Exit Do
+                End If
                 PaDataOrdine.Value = DtOrd
                 PaCig.Value = campi(3)
                 PaCup.Value = campi(4)
