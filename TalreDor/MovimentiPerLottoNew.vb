@@ -370,7 +370,7 @@ Public Class MovimentiPerLottoNew
         rs.Open(db, st, False, "", Nothing, False, False, Nothing, 30)
         While Not rs.NoMatch
             livello = livello + 1
-            KeyX(livello) = SettaKeyX(rs.Field("TipoDoc").Value, CType(rs.Field("Articolo").Value.ToString, Long), CType(rs.Field("posi").Value.ToString, Integer))
+            If livello <= UBound(KeyX) Then KeyX(livello) = SettaKeyX(rs.Field("TipoDoc").Value, CType(rs.Field("Articolo").Value.ToString, Long), CType(rs.Field("posi").Value.ToString, Integer))
             Descrizione = "(" & rs.Field("CS").Value & ") " & "Carico " & rs.Field("codiceriga").Value & " " & rs.Field("um").Value & " " & Format(rs.Field("Quantita").Value, MascheraQ)
             Descrizione = Descrizione & " Lotto " & rs.Field("Lotto").Value & " "
             Dim Estremi1 As String = ""
@@ -388,7 +388,7 @@ Public Class MovimentiPerLottoNew
 
             While Not rs2.NoMatch
                 livello = livello + 1
-                KeyX(livello) = SettaKeyX(rs2.Field("TipoDoc").Value, CType(rs2.Field("Articolo").Value.ToString, Long), CType(rs2.Field("posi").Value.ToString, Integer))
+                If livello <= UBound(KeyX) Then KeyX(livello) = SettaKeyX(rs2.Field("TipoDoc").Value, CType(rs2.Field("Articolo").Value.ToString, Long), CType(rs2.Field("posi").Value.ToString, Integer))
 
                 Dim Descrizione2 As String
                 Descrizione2 = TagliaStringa(rs2.Field("descrizione").Value, MaxLunDescr.Value)
