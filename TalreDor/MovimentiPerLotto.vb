@@ -296,7 +296,7 @@ Public Class MovimentiPerLotto
         While Not RsLottoScar.NoMatch
             'istanzio Treenode
             livello = livello + 1
-            Keyx(livello) = SettaKeyX(RsLottoScar)
+            If livello <= UBound(Keyx) Then Keyx(livello) = SettaKeyX(RsLottoScar)
             TestoLottoCaricato = "(" & RsLottoScar.Field("CS").Value & ") " & "Scarico" _
                 & " " & RsLottoScar.Field("um").Value & " " _
                 & Format(RsLottoScar.Field("Quantita").Value, MascheraQ)
@@ -315,7 +315,7 @@ Public Class MovimentiPerLotto
                     ' The produced load sits one level below the movement that consumed this lot.
                     ' The decrement after the recursive call restores the movement's depth.
                     livello = livello + 1
-                    Keyx(livello) = SettaKeyX(RsLottoComposto)
+                    If livello <= UBound(Keyx) Then Keyx(livello) = SettaKeyX(RsLottoComposto)
                     Tras = TagliaStringa(RsLottoComposto.Field("descrizione").Value, 40)
                     TestoLottoCaricato = "(" & RsLottoComposto.Field("CS").Value & ")" _
                          & " per produrre " & RsLottoComposto.Field("CodiceRiga").Value & " " & Tras
