@@ -31,6 +31,22 @@ Public Class ProdottiEIvaTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Magazzino > prodotti movimentati per mese: VT_1 e VTA, nell'ordine della ditta (VT_1 prima),
+    ' scaricati dallo stesso Ddt: ciascuno ha la sua riga con la sua quantita'.
+    <Fact>
+    Public Sub MovimentiPerMese_DueProdotti_UnaRigaCiascuno()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900311, 2026, '2026-04-01', 11, '', '', 'C31', 'DDT11', '2026-04-01', 'C', 'C3')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900311, 2026, 'C31', 11, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900311, 2026, 1, 900311, 'C31', 'VT_1', 'Vite', 'NR', 2, 1, 2, 'S'), (900311, 2026, 2, 900312, 'C31', 'VTA', 'Vite', 'NR', 3, 1, 3, 'S')", True)
+        Using F As New TalreDor.MovimentiPerProdottoNoCS
+            F.Show()
+            D.Usa(F, "SoloTipoDocX", "C31", "AnnoX", 2026, "DaProdotto", "VT_1", "AaProdotto", "VTA", "pConferma2_Click", 0)
+            CType(M(Programma.GetType("TalreDor.My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), "VisGriglia"), Form).Close()
+            F.Close()
+        End Using
+        Assert.Equal({"VT_1 2", "VTA 3"}, D.Righe("select CodiceRiga, cast(TotQ as int) from TmpGrPerMese where CodiceRiga like 'VT%' order by CodiceRiga"))
+    End Sub
+
     ' Contabilita' > registrazioni IVA, dal menu: si apre con l'anno proposto e senza i messaggi dei
     ' campo Anno obbligatorio lasciato vuoto (sotto Mono il fuoco si sposta gia' nel Load). Il
     ' registro proposto V1 della ditta d'esempio non ha il conto IVA: il programma lo dice e lo toglie.
