@@ -234,7 +234,7 @@ Public Class Mpu
             Dim Fs As System.IO.FileStream
             Try
                 Fs = New System.IO.FileStream(PercorsoIMM, IO.FileMode.Open, IO.FileAccess.Read)
-                Dim MyData(Fs.Length) As Byte
+                Dim MyData(Fs.Length - 1) As Byte
                 Dim Risultato As Integer = Fs.Read(MyData, 0, Fs.Length)
                 TaReport.AsEnumerable()(0).Item("Immagine") = MyData
                 Fs.Close()
@@ -245,10 +245,14 @@ Public Class Mpu
                 g = Graphics.FromImage(X)
 
                 g.FillRectangle(Brushes.Black, 1, 1, 245, 145)
-                g.DrawString(ex.Message, New Font("Arial", 11), Brushes.White, New Rectangle(0, 0, 245, 145))
+                Using Fnt As New Font("Arial", 11)
+                    g.DrawString(ex.Message, Fnt, Brushes.White, New Rectangle(0, 0, 245, 145))
+                End Using
+                g.Dispose()
 
                 Dim ms = New MemoryStream()
                 X.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+                X.Dispose()
                 TaReport.AsEnumerable()(0).Item("Immagine") = ms.ToArray
                 ms.Close()
             End Try
