@@ -295,7 +295,7 @@ Partial Public Class ComunFattureDll
         End If
 
         ' This is only a warning; the import still succeeds with more than 1000 rows.
-        If TaRighe.Rows.Count > 999 Then
+        If TaRighe.Rows.Count > 1000 Then
             S = "Attenzione: Il file xml può contenere massimo 1000 fatture"
             Fi.WriteLine(S)
         End If
