@@ -452,9 +452,9 @@ USCITA:
         Try
             ' StreamWriter(path) writes UTF-8 without a BOM, which matches the declaration above.
             ' An existing file with the same name is overwritten.
-            Dim w As New System.IO.StreamWriter(NomeFile)
-            w.Write(S)
-            w.Close()
+            Using w As New System.IO.StreamWriter(NomeFile)
+                w.Write(S)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & "non riesco a scrivere il file " & NomeFile)
             Exit Sub
