@@ -317,9 +317,9 @@ recordX:
 
         ' This constructor overwrites an existing file and writes UTF-8 without a byte order mark,
         ' matching the encoding declared in the header.
-        Dim SW As New System.IO.StreamWriter(NomeFile)
-        SW.Write(S)
-        SW.Close()
+        Using SW As New System.IO.StreamWriter(NomeFile)
+            SW.Write(S)
+        End Using
 
         ' Stored only after the file is written, so a cancelled dialog stores nothing. The value
         ' is saved as used and is not incremented here.
