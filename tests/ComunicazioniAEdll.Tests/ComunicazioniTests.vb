@@ -64,6 +64,50 @@ Public Class ComunicazioniTests
     End Sub
 
     <Fact>
+    Public Sub ComunFatture_CsvConEstensioneMinuscola_SiImporta()
+        Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt minuscolo.csv")
+        File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf &
+            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;" & vbCrLf)
+        Dim F As New Form, C As New ComunFattureDll
+        F.Controls.Add(C)
+        F.Show()
+        Dim T As Timer = Rispondi(F)
+        C.OptDTEx.Checked = True
+        C.NomeFileCsvDaTalreDor.Text = Csv
+        C.pImportaCsv_Click(Nothing, Nothing)
+        T.Stop()
+        Assert.EndsWith("TrasmFatt minuscolo", CStr(CType(C.Controls.Find("Descrizione", True)(0), iDatiX).Value))
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ComunFatture_EliminaRigaConGrigliaOrdinata_TogliLaRigaAperta()
+        Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt due.CSV")
+        File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf &
+            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;" & vbCrLf &
+            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-16;2018-01-16;2;500.00;22.00;;110.00;0.00;;I;" & vbCrLf)
+        Dim F As New Form, C As New ComunFattureDll
+        F.Controls.Add(C)
+        F.Show()
+        Dim T As Timer = Rispondi(F)
+        C.OptDTEx.Checked = True
+        C.NomeFileCsvDaTalreDor.Text = Csv
+        C.pImportaCsv_Click(Nothing, Nothing)
+        T.Stop()
+        CType(C.Controls.Find("pDatiFatture", True)(0), Button).PerformClick()
+        Dim Grd As DataGridView = CType(C.Controls.Find("GrRighe", True)(0), DataGridView)
+        Dim Righe As Object() = Grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray
+        ' Sorted by Riga descending, the first grid row is the second invoice: that one is opened
+        ' and deleted.
+        Grd.Sort(Grd.Columns(0), ComponentModel.ListSortDirection.Descending)
+        Grd.Rows(0).Selected = True
+        GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grd, {New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+        CType(C.Controls.Find("pEliminaRiga", True)(0), Button).PerformClick()
+        Assert.Equal({Righe(0)}, Grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+        F.Close()
+    End Sub
+
+    <Fact>
     Public Sub ComunLiqIva_CampiDellaLiquidazione_DiventanoIlFileXml()
         Dim Cartella As String = Path.Combine(Path.GetTempPath(), "ComunLiqIvaTest")
         If Directory.Exists(Cartella) Then Directory.Delete(Cartella, True)
