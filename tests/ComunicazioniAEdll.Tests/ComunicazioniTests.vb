@@ -64,6 +64,25 @@ Public Class ComunicazioniTests
     End Sub
 
     <Fact>
+    Public Sub ComunFatture_FileDiAnnullamento_PortaIlProgressivoDelSuoNome()
+        Dim F As New Form, C As New ComunFattureDll
+        F.Controls.Add(C)
+        F.Show()
+        CType(C.Controls.Find("PivaAnnullamento", True)(0), BrariZa.iDatiText).Value = "01234567897"
+        CType(C.Controls.Find("IdFileAnnullamento", True)(0), BrariZa.iDatiText).Value = "123456"
+        Dim T As Timer = Rispondi(F)
+        CType(C.Controls.Find("pAnnuallamento", True)(0), Button).PerformClick()
+        T.Stop()
+        F.Close()
+
+        Dim Progressivo As Integer = Val(GetSetting("TalreDor", "Cartelle", "ProgressivoInvioFileFatture", ""))
+        Dim NomeXml As String = DirArchivi & "IT01234567897_DF_" & Format(Progressivo, "00000") & ".xml"
+        Dim Header As XElement = XDocument.Load(NomeXml).Root.Element("DatiFatturaHeader")
+        File.Delete(NomeXml)
+        Assert.Equal(CStr(Progressivo), Header.Element("ProgressivoInvio").Value)
+    End Sub
+
+    <Fact>
     Public Sub ComunFatture_CsvConEstensioneMinuscola_SiImporta()
         Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt minuscolo.csv")
         File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf &
