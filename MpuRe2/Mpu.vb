@@ -368,16 +368,19 @@ Public Class Mpu
         Dim Tb As Recordset
         Dim Modelli() As String
         Dim UltimoModello As Integer
-        Tb = New Recordset(db, "select Modello from report where tipo='" & Replace(Tipo, "'", "''") & "' order by Modello")
-        Tb.MoveFirst()
-        While Not Tb.Eof
-            ReDim Preserve Modelli(UltimoModello)
-            Modelli(UltimoModello) = (CStr(Tb.Field("Modello").Value)).ToString
-            Tb.MoveNext()
-            UltimoModello += 1
-        End While
-        Tb.Dispose()
-        db.mClose()
+        Try
+            Tb = New Recordset(db, "select Modello from report where tipo='" & Replace(Tipo, "'", "''") & "' order by Modello")
+            Tb.MoveFirst()
+            While Not Tb.Eof
+                ReDim Preserve Modelli(UltimoModello)
+                Modelli(UltimoModello) = (CStr(Tb.Field("Modello").Value)).ToString
+                Tb.MoveNext()
+                UltimoModello += 1
+            End While
+        Finally
+            If Tb IsNot Nothing Then Tb.Dispose()
+            db.mClose()
+        End Try
         Return Modelli
     End Function
 
