@@ -287,7 +287,6 @@ Inherits Control
         End If
         ' A small red mark shows on fields with no ID.
         If Me.RepProperty.ID = "" Then G.DrawRectangle(Pens.Red, 1, 1, 3, 1)
-        G.Dispose()
 
 
     End Sub
