@@ -106,7 +106,9 @@ Public Class Righe
         If ControlColore <> Color.Transparent Or drag Then
             G.FillRectangle(MyBrush, r)
         Else
-            G.FillRectangle(New SolidBrush(Color.FromArgb(1, Color.White)), r)
+            Using WB As New SolidBrush(Color.FromArgb(1, Color.White))
+                G.FillRectangle(WB, r)
+            End Using
         End If
 
         G.DrawRectangle(MyPen, r)
