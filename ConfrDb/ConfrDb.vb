@@ -507,12 +507,14 @@ Public Class ConfrDb
             If Mid(rOld("TABLE_NAME").toupper, 1, 3) <> "SYS" Then
                 ' Every destination table is scanned, including those not in the origin.
                 Dim dtIndici As DataTable = DbDest.GetSchema("IndexColumns", {Nothing, Nothing, rOld("TABLE_NAME")})
+                dtIndici.DefaultView.Sort = "constraint_name"
+                dtIndici = dtIndici.DefaultView.ToTable()
                 Dim constrOLD As String = ""
                 For Each rowIndOld As DataRow In dtIndici.Rows
-                    ' IndexColumns returns one row per indexed column. constrOLD stops a
-                    ' multi-column index from being dropped once per column, but only while its
-                    ' rows come one after another. Names starting with "PK_", in any case, are
-                    ' kept, which is why CreaTabella names its key PK_<table>.
+                    ' IndexColumns returns one row per indexed column, sorted above by name, so
+                    ' constrOLD stops a multi-column index from being dropped once per column.
+                    ' Names starting with "PK_", in any case, are kept, which is why CreaTabella
+                    ' names its key PK_<table>.
                     If Mid(rowIndOld("constraint_name"), 1, 3).ToUpper <> "PK_" _
                     And constrOLD <> rowIndOld("constraint_name") Then
                         Dim Comm As New SqlClient.SqlCommand("DROP INDEX " & NomeSql(rowIndOld("constraint_name")) & " ON " & NomeSql(rOld("TABLE_NAME")), DbDest)
