@@ -193,6 +193,7 @@ Public Class ImportaDaAccessFrm
             Next
             Rs.MoveNext()
         Loop
+        Rs.Close()
 
   
         Dim SCb As New SqlCommandBuilder(da)
@@ -211,7 +212,7 @@ Public Class ImportaDaAccessFrm
         Select Case Rs.Fields(Fi.Name).Type
 
             Case DAO.DataTypeEnum.dbDate
-                FiSql &= "[Date] "
+                FiSql &= "[DateTime] "
             Case DAO.DataTypeEnum.dbByte
                 FiSql &= "[tinyint] "
 
@@ -232,6 +233,12 @@ Public Class ImportaDaAccessFrm
                 ' Currency, Double and Decimal all become decimal(18,2), so SQL Server rounds
                 ' values to two decimals.
                 FiSql &= "[Decimal] (" & 18.ToString & "," & 2.ToString & ") "
+            Case DAO.DataTypeEnum.dbSingle
+                FiSql &= "[real] "
+            Case DAO.DataTypeEnum.dbGUID
+                FiSql &= "[uniqueidentifier] "
+            Case DAO.DataTypeEnum.dbBinary, DAO.DataTypeEnum.dbLongBinary
+                FiSql &= "[varbinary] (max) "
             ' The column gets no SQL type here, so the CREATE TABLE fails and VerificaTabelle
             ' shows the error.
             Case Else
@@ -329,11 +336,12 @@ Public Class ImportaDaAccessFrm
         Catch ex As Exception
             MsgBox("Impossibile aprire il database destinazione" & vbNewLine &
                     ex.Message)
+            DbOrig.Close()
+            Return False
         End Try
 
 
-        ' Returns False only when the Access file cannot be opened. Errors on the SQL Server side
-        ' are shown and still return True.
+        ' Returns False when the Access file or the database on SQL Server cannot be opened.
         Return True
 
     End Function

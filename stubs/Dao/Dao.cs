@@ -17,8 +17,8 @@ namespace Microsoft.Office.Interop.Access.Dao
 {
     public enum DataTypeEnum
     {
-        dbBoolean = 1, dbByte = 2, dbInteger = 3, dbLong = 4, dbCurrency = 5, dbDouble = 7, dbDate = 8,
-        dbText = 10, dbMemo = 12, dbDecimal = 20
+        dbBoolean = 1, dbByte = 2, dbInteger = 3, dbLong = 4, dbCurrency = 5, dbSingle = 6, dbDouble = 7, dbDate = 8,
+        dbBinary = 9, dbText = 10, dbLongBinary = 11, dbMemo = 12, dbGUID = 15, dbDecimal = 20
     }
 
     public enum DatabaseTypeEnum
