@@ -47,6 +47,36 @@ Public Class ImportaDaAccessTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Un'ora nella data e un campo Single arrivano sul server come erano.
+    <Fact>
+    Public Sub ArchivioAccess_OraESingle_ArrivanoSulServer()
+        Dim Nome As String = D.Nome & "O", Mdb As String = Path.Combine(D.Archivi, Nome & ".DIT", "WinCoge.accdb")
+        Directory.CreateDirectory(Mdb & ".d")
+        File.WriteAllText(Mdb, "")
+        File.WriteAllText(Mdb & ".d/Note.schema", "CREATE TABLE [Note]" & vbLf & " (" & vbLf & vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Quando]" & vbTab & "DateTime, " & vbLf & vbTab & "[Peso]" & vbTab & "Single" & vbLf & ");" & vbLf)
+        File.WriteAllText(Mdb & ".d/Note.csv", "ID,Quando,Peso" & vbLf & "4,2019-03-15 10:30:00,2.5" & vbLf)
+        Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools"), Percorso As String = Environment.GetEnvironmentVariable("PATH")
+        Directory.CreateDirectory(Strumenti)
+        For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
+            File.WriteAllText(Path.Combine(Strumenti, Strumento), "#!/bin/sh" & vbLf & "eval f=\${$(($# - 1))}; eval t=\${$#}; [ $(basename $0) = mdb-tables ] && f=$t" & vbLf & "[ -f ""$f"" ] || { echo File not found >&2; exit 1; }" & vbLf &
+                              "case $(basename $0) in mdb-tables) cd ""$f.d"" && ls *.csv | sed 's/.csv$//';; mdb-schema) cat ""$f.d/$2.schema"";; mdb-export) cat ""$f.d/$t.csv"";; esac" & vbLf)
+        Next
+        Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Percorso)
+        Using F As New ConfrDb.ImportaDaAccessFrm
+            F.ImportaSingoloArchivio(D.Archivi, Nome, Ditta.Server)
+            F.Show()
+        End Using
+        Environment.SetEnvironmentVariable("PATH", Percorso)
+        Dim T As New DataTable
+        Using Cn As New SqlClient.SqlConnection(Ditta.Server & ";Initial Catalog=" & Nome & ".DIT")
+            Call New SqlClient.SqlDataAdapter("select Quando, Peso from Note", Cn).Fill(T)
+        End Using
+        D.Db.Execute("DROP DATABASE [" & Nome & ".DIT]", True)
+        Assert.Equal({"15/03/2019 10:30:00 2,5"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
+        Assert.Empty(D.Errori)
+    End Sub
+
     ' Una cartella senza l'archivio Access: il messaggio del programma, nessun database creato e la
     ' finestra si chiude senza eccezioni.
     <Fact>
