@@ -79,7 +79,7 @@ Inherits Control
     Private components As System.ComponentModel.IContainer
     Public Sub InizializzaMenu()
         components = New System.ComponentModel.Container
-        CMenu = New ContextMenuStrip
+        CMenu = New ContextMenuStrip(components)
         CMenu.Items.Add("Ridimensiona").Name = "Ridimensiona"
         CMenu.Items.Add("Porta in primo piano").Name = "Porta_in_primo_piano"
         CMenu.Items.Add("Porta in secondo piano").Name = "Porta_in_secondo_piano"
@@ -87,6 +87,11 @@ Inherits Control
         CMenu.Items.Add("Scala immagine").Name = "Scala_immagine"
         CMenu.Items.Add("Altezza 100%").Name = "Altezza_100"
         CMenu.Name = "CMenu"
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        MyBase.Dispose(disposing)
     End Sub
 
     Public Sub New()
