@@ -29,6 +29,7 @@ Public Class ArcDocFrm
         FormScanner.NomePdfTmp = Me.NomePdfTmp
         FormScanner.Ge = Me.Ge
         FormScanner.ShowDialog()
+        FormScanner.Dispose()
         Me.Anteprima()
     End Sub
 
@@ -75,6 +76,7 @@ Public Class ArcDocFrm
         Dim f = New FrmEmail()
         f.Allegato = Me.NomePdfTmp
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Public Sub Anteprima()
