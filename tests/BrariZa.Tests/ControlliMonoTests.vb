@@ -27,7 +27,7 @@ Public Class ControlliMonoTests
     End Function
 
     ' I messaggi (MsgBox) mostrati mentre Azione gira: un Timer li legge e li chiude.
-    Private Shared Function Messaggi(Azione As Action) As List(Of String)
+    Friend Shared Function Messaggi(Azione As Action) As List(Of String)
         Dim Letti As New List(Of String), Clic As New Timer With {.Interval = 100}
         AddHandler Clic.Tick, Sub()
                                   For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray
@@ -58,24 +58,44 @@ Public Class ControlliMonoTests
         F.Close()
     End Sub
 
-    ' Un gestore di Trovato che dà errore: l'errore si mostra, e la ditta poi si chiude senza
-    ' "Recordset aperto".
-    <Fact>
-    Public Sub Rt_TrovatoConErrore_IlRecordsetSiChiude()
+    ' La tabella Tipi con il solo codice A1 (ID 1).
+    Private Shared Function ApreTipi() As MdbSQL.Mdb
         Using C As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Password=x")
             C.Open()
             Call New SqlCommand("IF DB_ID('BrariZaTest') IS NULL CREATE DATABASE BrariZaTest", C).ExecuteNonQuery()
         End Using
-        Dim Db As New MdbSQL.Mdb, F As New Form
+        Dim Db As New MdbSQL.Mdb
         Db.Open(New MdbSQL.Mengine, "Data Source=127.0.0.1;Initial Catalog=BrariZaTest;User ID=sa;Password=x")
         Db.Execute("IF OBJECT_ID('Tipi') IS NOT NULL DROP TABLE Tipi")
         Db.Execute("CREATE TABLE Tipi (ID int IDENTITY(1,1) PRIMARY KEY, Cod nvarchar(10), Descrizione nvarchar(50))")
         Db.Execute("INSERT INTO Tipi (Cod, Descrizione) VALUES ('A1', 'Alfa')")
+        Return Db
+    End Function
+
+    ' Un gestore di Trovato che dà errore: l'errore si mostra, e la ditta poi si chiude senza
+    ' "Recordset aperto".
+    <Fact>
+    Public Sub Rt_TrovatoConErrore_IlRecordsetSiChiude()
+        Dim Db = ApreTipi(), F As New Form
         Dim R As New Rt With {.zTipo = GetType(String), .zRecordSource = "select * from Tipi", .zNomeCampoIngresso = "Cod", .zNomeCampoDescr = "Descrizione", .Db = Db}
         F.Controls.Add(R)
         F.Show()
         AddHandler R.Trovato, Sub() Throw New InvalidOperationException("tipo non gestito")
         Assert.Equal({"Rt 'TrovaRecord'" & vbCrLf & "tipo non gestito"}, Messaggi(Sub() R.Value = "A1"))
+        F.Close()
+        Db.mClose()
+    End Sub
+
+    ' Senza zNomeCampoDescr un codice trovato dà Trovato, senza messaggi.
+    <Fact>
+    Public Sub Rt_SenzaCampoDescr_GeneraTrovato()
+        Dim Db = ApreTipi(), F As New Form, Trovato As Long
+        Dim R As New Rt With {.zTipo = GetType(String), .zRecordSource = "select * from Tipi", .zNomeCampoIngresso = "Cod", .Db = Db}
+        F.Controls.Add(R)
+        F.Show()
+        AddHandler R.Trovato, Sub(ID, Descr, Cod) Trovato = ID
+        Assert.Empty(Messaggi(Sub() R.Value = "A1"))
+        Assert.Equal(1, Trovato)
         F.Close()
         Db.mClose()
     End Sub

@@ -41,4 +41,21 @@ Public Class DatiTests
         F.Close()
     End Sub
 
+    ' AggiornaRiga on a query with a table alias and an OR in its WHERE re-reads just that row.
+    <Fact>
+    Public Sub Dati_GrigliaXAggiornaRiga_ConAliasEOr()
+        Dim Db = ApreDb(), F As New Form
+        Dim G As New GrigliaX With {.Db = Db, .ZRecordSource = "select * from Clienti c where c.Cod = 'A1' or c.Cod = 'B2'"}
+        F.Controls.Add(G)
+        F.Show()
+        G.McRefresh1()
+        Db.Execute("UPDATE Clienti SET Descrizione = 'Beta2' WHERE ID = 2")
+        Dim Esito As String = Nothing
+        Assert.Empty(ControlliMonoTests.Messaggi(Sub() Esito = G.AggiornaRiga(2)))
+        Assert.Equal("", Esito)
+        Dim Griglia = CType(G.Controls.Find("G1", True)(0), DataGridView)
+        Assert.Equal({"1 Alfa", "2 Beta2"}, Griglia.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells("ID").Value & " " & R.Cells("Descrizione").Value).ToArray)
+        F.Close()
+    End Sub
+
 End Class

@@ -64,6 +64,19 @@ Public Class McPdfClsTests
         Assert.False(Doc.EsisteNomePdf)
     End Sub
 
+    ' Two records of the same Tipo open at once: the second Init leaves the first one's document.
+    <Fact>
+    Public Sub ArcDoc_DueControlliDelloStessoTipo_TengonoCiascunoIlSuo()
+        Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Environment.SetEnvironmentVariable("Temp", Dir)
+        Directory.CreateDirectory(Path.Combine(Dir, "Arc", "A", "7"))
+        Crea(Path.Combine(Dir, "Arc", "A", "7", "15.pdf"), 1)
+        Dim Doc1 As New ArcDoc, Doc2 As New ArcDoc
+        Doc1.Init(Path.Combine(Dir, "Arc"), New GeProva, "A", 7, 15, False, Nothing)
+        Doc2.Init(Path.Combine(Dir, "Arc"), New GeProva, "A", 7, 16, False, Nothing)
+        Assert.Equal(1, Pagine(Doc1.NomePdfTmp))
+    End Sub
+
     ' Un .docx (i suoi paragrafi in word/document.xml) diventa un PDF con il suo testo.
     <Fact>
     Public Sub ConvertWordToPdf_IlPdfHaIParagrafiDelDocumento()
