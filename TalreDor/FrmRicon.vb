@@ -268,7 +268,7 @@ Rec42:
         RsRicon.Dispose()
         LogOperazione &= vbCrLf & "lavoro eseguito"
         ' The log file is overwritten on each import, since append is False.
-        Dim LogPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogImportazCategorieCesp " & DbDitta.NomeDitta & ".txt"
+        Dim LogPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogImportazRicon " & DbDitta.NomeDitta & ".txt"
         Dim objWriter As New System.IO.StreamWriter(LogPath, False)
         objWriter.Write(LogOperazione)
         objWriter.Close()
