@@ -74,6 +74,14 @@ Public Class ContabilitaTests
                      D.Righe("select nome, valore from INIFILE where sezione='DatiDitta' and nome in ('PaRagSoc','PaIndirizzo','PaCap','IscrizRea','CodFiscDatiTrasm') order by nome"))
     End Sub
 
+    ' Un'iscrizione REA di un solo carattere, scritta a metà: il salvataggio avvisa, come per la
+    ' provincia errata, e non si ferma con un errore.
+    <Fact>
+    Public Sub ImpostazioniFatturaElettronica_ReaDiUnCarattere_Avvisa()
+        Dim F As Form = Apre("ImpostazioniToolStripMenuItem_Click", "ImpostazioniVarie")
+        Assert.Contains("provincia errata", D.Usa(F, "IscrizRea", "R", "PSalvaImpostazioni_Click", 0))
+    End Sub
+
     ' Categorie cespiti e la loro stampa; la percentuale va da 0 a 100.
     <Fact>
     Public Sub CategorieCespiti_SalvaDueCategorieEStampa_RifiutaLaPercentualeOltre100()
