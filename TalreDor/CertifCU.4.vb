@@ -89,9 +89,9 @@ Partial Public Class CertifCU
                 strsql += " and " & Ge.Cw("tiporiga", "=", 3) & " and " & Ge.Cw("PosiRigaIva", "=", rsRig.Field("posi").Value)
                 rsz.Open(db, strsql, False, "", Nothing, False, False, Nothing, 30)
                 While Not rsz.NoMatch
-                    ' The row's taxable amount is added once per withholding movement with a code.
-                    ' Two such movements for the same row count it twice.
-                    If rsz.Field("Rit").Value <> "" Then SoggRitCalcolato += rsRig.Field("imponibile").Value * segno
+                    ' The row's taxable amount is added once if any withholding movement on it
+                    ' carries a code.
+                    If rsz.Field("Rit").Value <> "" Then SoggRitCalcolato += rsRig.Field("imponibile").Value * segno : Exit While
                     rsz.MoveNext()
                 End While
                 rsz.Dispose()
