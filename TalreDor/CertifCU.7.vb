@@ -87,6 +87,7 @@ Partial Public Class CertifCU
         MovIva = New Recordset
 
         MovIva.Open(db, Sql, False, "", Nothing, False, True, Nothing, 30)
+        Try
         Do While Not MovIva.NoMatch
 
             SoggCU = db.RicTabN("Anagrafiche", "SoggCU", "cod", MovIva.Field("conto").Value, "cfp", MovIva.Field("cfp").Value)
@@ -374,8 +375,13 @@ Partial Public Class CertifCU
 pperr:
             MovIva.MoveNext()
         Loop
-        MovIva.Dispose()
-        Dat.Dispose()
+        Catch
+            Cursor = Cursors.Default
+            Throw
+        Finally
+            MovIva.Dispose()
+            Dat.Dispose()
+        End Try
 
 
         ' Both queries feed the same grid and differ only in whether CauDescr also appears as
