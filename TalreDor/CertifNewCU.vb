@@ -783,7 +783,6 @@ Fine:
             CuHeader.cur = "CUR" & AnnoCU.Value.ToString & "10"
             CuHeader.CodFisc = Ge.ReadINIfile(db, "DatiCU", "CuCodFiscFornitore", "")
         End If
-        ControllaCampo("Codice Fiscale Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscFornitore", ""), True)
         CuHeader.CodFiscSostituto = Ge.ReadINIfile(db, "DatiCU", "CuCodFiscSostituto", "")
         ControllaCampo("Denominazione Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuDenominazione", ""), True)
         CuHeader.DenominazioneSostituto = Ge.ReadINIfile(db, "DatiCU", "CuDenominazione", "")
@@ -818,7 +817,8 @@ Fine:
             Exit Sub
         ElseIf CodiceCaricaSostituto = 0 Then
             ' Resetting MessaggioErrore throws away the results of the checks above. Only the
-            ' checks in this branch decide whether the file is built.
+            ' checks in this branch, and the Sostituto check after it, decide whether the file is
+            ' built.
             MessaggioErrore = ""
             ControllaCampo("Codice Fiscale Dichiarante", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscFornitore", ""), True)
             ControllaCampo("Cognome ", Ge.ReadINIfile(db, "DatiCU", "CuCognomeRappresentante", ""), True)
@@ -832,6 +832,7 @@ Fine:
             ControllaCampo("Nome Rappresentate", Ge.ReadINIfile(db, "DatiCU", "CuNomeRappresentante", ""), True)
             ControllaCampo("Partita IVA Dichiarante", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscDichiarante", ""), True)
         End If
+        ControllaCampo("Codice Fiscale Sostituto", Ge.ReadINIfile(db, "DatiCU", "CuCodFiscSostituto", ""), True)
 
         If Not MessaggioErrore = "" Then
             Me.Cursor = Cursors.Default
@@ -862,6 +863,7 @@ Fine:
             Dim Persfisica As Object = db.RicTabN("Anagrafiche", "PersonaFisica", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
             Dim CodFisc As String = db.RicTabN("Anagrafiche", "CodFisc", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
             Dim PartIva As String = db.RicTabN("Anagrafiche", "Piva", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
+            Dim Escluso As Boolean = False
             ' A 16-character tax code is treated as a natural person whatever the PersonaFisica
             ' flag says.
             If CodFisc.Length = 16 Then Persfisica = True
@@ -872,22 +874,24 @@ Fine:
                 CuHdati.NomePercettore = db.RicTabN("Anagrafiche", "RagSoc2", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
                 CuHdati.SessoPercettore = db.RicTabN("Anagrafiche", "Sesso", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
                 ' If reading or formatting the birth date fails, the birth date is left unset and
-                ' the record is still built.
+                ' this is listed in the final message.
                 Try
                     Dim datanascita As Date = db.RicTabN("Anagrafiche", "DataNascita", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
                     CuHdati.DataNascitaPercettore = DataLunga(datanascita).Replace("/", "").Replace("/", "")
                 Catch ex As Exception
-
+                    StrSoggettiEscluiCU &= vbCrLf & " Il conto " & RsCU.Field("conto").Value & " " & CuHdati.CognomePercettore & ": Manca la data di nascita oppure non è valida"
                 End Try
                 CuHdati.ComunePercettore = db.RicTabN("Anagrafiche", "LuogoNascita", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
                 CuHdati.ProvinciaPercettore = db.RicTabN("Anagrafiche", "ProvNascita", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
-                ' These checks only add text to the final message. They do not stop the loop or
-                ' skip the supplier's records.
+                ' These checks add text to the final message and mark the supplier, so its records
+                ' are not written.
                 If CodFisc = "" Then
                     StrSoggettiEscluiCU &= vbCrLf & " Il conto " & RsCU.Field("conto").Value & " " & CuHdati.CognomePercettore & " viene escluso dalla CU: Manca il codice fiscale"
+                    Escluso = True
                 End If
                 If CodFisc.Contains(" ") Then
                     StrSoggettiEscluiCU &= vbCrLf & " Il conto " & RsCU.Field("conto").Value & " " & CuHdati.CognomePercettore & " viene escluso dalla CU: Il codice fiscale contiene degli spazi."
+                    Escluso = True
                 End If
             Else
                 CuHdati.CodFiscPercettore = PartIva
@@ -896,6 +900,7 @@ Fine:
                 If Not db.RicTabN("Anagrafiche", "RagSoc1", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value) = "" Then CuHdati.CognomePercettore = CuHdati.CognomePercettore & " " & db.RicTabN("Anagrafiche", "RagSoc2", "Cod", RsCU.Field("Conto").Value, "Cfp", RsCU.Field("Cfp").Value)
                 If PartIva = "" Then
                     StrSoggettiEscluiCU &= vbCrLf & " Il conto " & RsCU.Field("conto").Value & " " & CuHdati.CognomePercettore & " viene escluso dalla CU: Manca la partita IVA oppure non è selezionato persona fisica"
+                    Escluso = True
                 End If
             End If
 
@@ -932,6 +937,11 @@ Fine:
             CuHdati.AmmontareLordo = Format(AmmLordo, "########0.00")
 
             If Not Format(RsCU.Field("ImportoRit").Value, "########0.00") = "0,00" Then CuHdati.Ritenuta = Format(RsCU.Field("ImportoRit").Value, "########0.00")
+            If Escluso Then
+                NumRecordSoggCU = NumRecordSoggCU - 1
+                RsCU.MoveNext()
+                Continue Do
+            End If
             ' NumRecordSoggCU is the record's progressive number, starting at 1. The D and H
             ' records of one supplier share it.
             Dim StrRecD As String = CuHdati.CreaRecordD(NumRecordSoggCU)
@@ -945,8 +955,10 @@ Fine:
             RsCU.MoveNext()
         Loop
 
-        ' If nothing was grouped, the method returns without writing a file.
+        ' If nothing was grouped, or every supplier was excluded, the method returns without
+        ' writing a file.
         If NumRecordSoggCU = 0 Then
+            If Not StrSoggettiEscluiCU = "" Then MsgBox(StrSoggettiEscluiCU, MsgBoxStyle.OkOnly)
             RsCU.Dispose()
             Me.Cursor = Cursors.Default
             Exit Sub
