@@ -36,6 +36,7 @@ Public Class StLiqIva
         ' If another session holds the lock on LiqIva, the form is closed at once. Otherwise the
         ' lock is taken here and released in FormClosing.
         If VerificaSeTabellaLockkata(db, "LiqIva", Me.Text) Then
+            db.mClose()
             Dispose()
             Return
         End If
