@@ -21,6 +21,7 @@ Partial Public Class StRegistriIvaN
         ' If another session holds the lock on LiqIva, the form closes before opening anything.
         ' Otherwise the lock is held until FormClosing releases it.
         If VerificaSeTabellaLockkata(db, "LiqIva", Me.Text) Then
+            db.mClose()
             Dispose()
             Return
         End If
