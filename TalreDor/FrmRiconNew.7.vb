@@ -571,8 +571,8 @@ esci:
         Dim SqlSrc As String
         Dim tabRs As New Recordset
         SqlSrc = GrigliaRicon.ZRecordSource
-        ' The check is case-sensitive, so only a lowercase "order by" counts as already present.
-        If Not SqlSrc.Contains("order by") Then
+        ' An "order by" already present, in any case, is kept.
+        If SqlSrc.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then
             SqlSrc = GrigliaRicon.ZRecordSource & " order by id"
         End If
         tabRs.Open(GrigliaRicon.Db, SqlSrc)
@@ -600,7 +600,7 @@ esci:
             Titolo = Titolo & "   " & Now.ToString
         End If
         Dim SqlScr = GrigliaRicon.ZRecordSource
-        If Not SqlScr.Contains("order by") Then
+        If SqlScr.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then
             SqlScr = GrigliaRicon.ZRecordSource & " order by id"
         End If
         mpiu.StampaTabella(GrigliaRicon.Db, SqlScr, , , Titolo)
