@@ -36,10 +36,10 @@ Partial Public Class FrmRiconNew
         LabelAvanzamento.Refresh()
 
         Dim rs As New Recordset
-        ' The recordset is opened on the whole table and new rows are appended to it. When NoMatch
-        ' is False the table already holds rows, and they are kept.
+        ' The recordset is opened on the whole table and new rows are appended to it. Rows the
+        ' account already holds are kept.
         rs.Open(db, "Select * from Ricon order by id", False, "", Nothing, False, False, Nothing, 30)
-        If Not rs.NoMatch Then
+        If db.Esiste("Ricon", {"conto", LbConto.Text}) Then
             MsgBox("Le nuove operazioni verranno accodate a quelle precedentemente importate.",
                    vbInformation)
         End If
@@ -213,7 +213,7 @@ Partial Public Class FrmRiconNew
 
             Dim rs As New Recordset
             rs.Open(db, "Select * from Ricon order by id", False, "", Nothing, False, False, Nothing, 30)
-            If Not rs.NoMatch Then
+            If db.Esiste("Ricon", {"conto", LbConto.Text}) Then
                 MsgBox("Le nuove operazioni verranno accodate a quelle precedentemente importate.",
                        vbInformation)
             End If
@@ -404,7 +404,7 @@ Partial Public Class FrmRiconNew
 
         Dim rs As New Recordset
         rs.Open(db, "Select * from Ricon order by id", False, "", Nothing, False, False, Nothing, 30)
-        If Not rs.NoMatch Then
+        If db.Esiste("Ricon", {"conto", LbConto.Text}) Then
             MsgBox("Le nuove operazioni verranno accodate a quelle precedentemente importate.",
                    vbInformation)
         End If
