@@ -142,6 +142,18 @@ Public Class ContabilitaTests
         End Try
     End Sub
 
+    ' Esercizi contabili: l'unico esercizio, con registrazioni, non si elimina nemmeno col sì.
+    <Fact>
+    Public Sub EserciziContabili_EliminaLUnicoConRegistrazioni_LoTiene()
+        Registrazioni()
+        Dim F As Form = Apre("AperturaNuovoAnnoEdImpostazioniEsercizioContabileToolStripMenuItem_Click", "AnnoEdEercizi")
+        Chiama(F, "GrigliaEsercizi_Trovato", CLng(D.Db.RicTabN("EserciziContabili", "id", "cod", "2026")))
+        RispondeSi(F)
+        Assert.EndsWith("deve esistere almeno un esercizio contabile", D.Usa(F, "Elimina_Click", 0))
+        F.Close()
+        Assert.Equal({"2026"}, D.Righe("select cod from EserciziContabili"))
+    End Sub
+
     ' Tracciatura ordini > ddt > fatture: l'albero di un ordine di due righe, la prima evasa dal
     ' ddt 5 e fatturata con la fattura 9, con le righe come le scrive il programma (TipologiaDoc vuota).
     <Fact>
