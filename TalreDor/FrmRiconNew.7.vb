@@ -446,8 +446,7 @@ esci:
     End Sub
 
     Private Sub pForzaRicon2_Click(sender As Object, e As EventArgs) Handles pForzaRicon2.Click
-        If VerificaQuanteRegContSelezionate() = 0 Then
-            MsgBox("Bisogna selezionare una registrazione contabile", MsgBoxStyle.Information)
+        If VerificaQuanteRegContSelezionate() <> 1 Then
             Exit Sub
         End If
         Dim Imp As String = Format(TotRegSel.Value, "########0.00")
