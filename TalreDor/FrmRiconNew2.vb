@@ -448,10 +448,12 @@ Partial Public Class FrmRiconNew
 
 
         For i As Integer = 4 To linee.Length() - 1
+            Dim Sezione As String = ""
+            Try
             Dim Campi() As String = linee(i).Split(";")
             Dim DataOp As String = Campi(0)
             Dim DataVal As String = Campi(1)
-            Dim Sezione As String = Campi(2)
+            Sezione = Campi(2)
             Dim Importo As String = Campi(3)
             Dim Descrizione As String = Campi(4)
 
@@ -469,6 +471,10 @@ Partial Public Class FrmRiconNew
             CodFid = ""
             TestoMovimento = ""
             TestoMovimento = Campi(4)
+            Catch ex As Exception
+                Rep = Rep & vbCrLf & "Impossibile importare riga " & i
+                Continue For
+            End Try
             Dim ContoOrigine As String = ""
             Dim DescrOrigine As String = ""
             Dim Iban As String = ""
