@@ -51,6 +51,24 @@ Public Class LottiTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' FP06 x 8, con FP03 in due posizioni della distinta e il solo lotto L03 di FP03 che ne tiene 10: lo
+    ' scarico automatico ne prende 8 per la prima posizione e i 2 rimasti per la seconda. Prendeva 8 e 8
+    ' dallo stesso lotto, oltre quanto tiene.
+    <Fact>
+    Public Sub ScaricoAutomatico_StessoComponenteInDuePosizioni_NonSuperaIlLotto()
+        D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, GestLotti, NoMovMag, Fisso) values ('FP03','Componente tre','NR',-1,0,0), ('FP06','Prodotto doppio','NR',-1,0,0)", True)
+        D.Db.Execute("insert into DB_r (CodPadre, CodFiglio, QuantitaDb, Posi) values ('FP06','FP03',1,10), ('FP06','FP03',1,20)", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, TipoDoc, Posi, Nl, CodiceRiga, Quantita, Prezzo, Importo, Lotto, CS) values (900001,'F31',30,900003,'FP03',10,1,10,'L03','C')", True)
+        Dim Scelti As Decimal() = Nothing
+        Dim F As Form = ScaricoDistintaBase(Sub(S)
+                                                D.Usa(S, "CodiceConDB", "FP06", "Quantita", 8D, "LottoInEntrata", "FT002", "pProcedo_Click", 0, "pScaricoAutomatico_Click", 0)
+                                                Scelti = CType(M(M(S, "GrigliaLottiSelezionati"), "G1"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(R) CDec(R.Cells("NuovoScarico").Value)).ToArray
+                                                D.Usa(S, "PChiudi_Click", 0)
+                                            End Sub)
+        F.Close()
+        Assert.Equal({8D, 2D}, Scelti)
+    End Sub
+
     ' La finestra di scarico distinta base si apre con la sua misura: Conferma e chiudi, in fondo,
     ' stanno dentro di essa (sotto Mono la scala del font la riduceva a 581 punti di altezza su 629).
     <Fact>
