@@ -105,4 +105,36 @@ Public Class ImportazioniExcelTests
         D.Usa(Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv"), "FileCsv", Csv, "pImportaCespiti_Click", Nothing)
         Assert.Equal({"Server di prova 012345"}, D.Righe("select descrizione, categoria from Cespiti where descrizione='Server di prova'"))
     End Sub
+
+    ' R000XLS senza colonna Saldo, col saldo scritto in fondo come testo e il meno dopo la cifra: il
+    ' saldo è negativo. Il meno restava fuori dalla cifra letta e il saldo entrava positivo.
+    <Fact>
+    Public Sub RiconR000Xls_SaldoTestualeColMenoInFondo_ENegativo()
+        D.Db.Execute("insert into Banche (Cod, Descrizione, Conto, Iban, TipoImportRicon) values ('BY', 'Banca Excel due', '01.011', 'IT60X0542811101000000123457', 'R000XLS')", True)
+        Dim F As Form = Apre("RiconciliazioneBancariaToolStripMenuItem_Click", "FrmRiconNew")
+        M(F, "Banca").Value = "BY"
+        Chiama(M(F, "Banca"), "TrovaRecord", False)
+        M(F, "NomeFileDaBanca").Text = Xlsx("banca2.xlsx", {"Data", "Descrizione", "Importo"}, {"02/03/2026", "Bonifico da Rossi", 150.25}, {"Saldo contabile al 05/03/2026 1.069,75-"})
+        Chiama(F, "ImportaDaFileXls")
+        F.Close()
+        Assert.Equal({"-1069,75"}, D.Righe("select importo from Ricon where conto='01.011' and descrmov like 'Saldo%'"))
+    End Sub
+
+    ' Riconciliazione bancaria, una banca col tipo Unicredit (R188861, campi separati da ";"): il
+    ' movimento entra con la sua descrizione. La chiamata spostava gli argomenti di un posto e come
+    ' descrizione entrava la sezione.
+    <Fact>
+    Public Sub RiconUnicredit_IlMovimentoHaLaSuaDescrizione()
+        D.Db.Execute("insert into Banche (Cod, Descrizione, Conto, Iban, TipoImportRicon) values ('BU', 'Banca Unicredit', '01.012', 'IT60X0542811101000000123458', 'R188861')", True)
+        Dim F As Form = Apre("RiconciliazioneBancariaToolStripMenuItem_Click", "FrmRiconNew")
+        M(F, "Banca").Value = "BU"
+        Chiama(M(F, "Banca"), "TrovaRecord", False)
+        Dim Nome As String = Path.Combine(D.Archivi, "unicredit.csv")
+        File.WriteAllLines(Nome, {"Saldo finale  05/03/2026", "Saldo c/c: " & "1069,75".PadLeft(15) & "a CREDITO", "Intestazione", "Data;Valuta;Sezione;Importo;Descrizione",
+                                  "02/03/2026;02/03/2026;A;150,25;Bonifico da Rossi"})
+        M(F, "NomeFileDaBanca").Text = Nome
+        Chiama(F, "ImportaDaFileCsvUnicredit")
+        F.Close()
+        Assert.Equal({"Bonifico da Rossi 150,25"}, D.Righe("select descrmov, importo from Ricon where conto='01.012' and descrmov not like 'Saldo%'"))
+    End Sub
 End Class
