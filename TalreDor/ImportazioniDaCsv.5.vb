@@ -69,13 +69,7 @@ Partial Public Class ImportazioniDaCsv
             Next
             ' Columns up to index 15 are read below, so a shorter row is padded with empty fields.
             c = Riga(rigaNelFile).Split(";")
-            If c.Length < 16 Then
-                Dim n As Integer = c.Length
-                Array.Resize(c, 16)
-                For k As Integer = n To 15
-                    c(k) = ""
-                Next
-            End If
+            If c.Length < 16 Then c = (Riga(rigaNelFile) & New String(";"c, 16 - c.Length)).Split(";")
             If c(6) = "" Then
                 c(6) = "Cespite senza descrizione sul csv"
             End If
@@ -307,13 +301,7 @@ Partial Public Class ImportazioniDaCsv
                 Riga(rigaNelFile) = Riga(rigaNelFile).Replace(occorrenza.Value, matchval)
             Next
             c = Riga(rigaNelFile).Split(";")
-            If c.Length < 16 Then
-                Dim n As Integer = c.Length
-                Array.Resize(c, 16)
-                For k As Integer = n To 15
-                    c(k) = ""
-                Next
-            End If
+            If c.Length < 16 Then c = (Riga(rigaNelFile) & New String(";"c, 16 - c.Length)).Split(";")
             If c(6) = "" Then
                 c(6) = "Cespite senza descrizione sul csv"
             End If
