@@ -147,12 +147,6 @@ Public Class MovimentiContenitori
     ''' temporary table.
     ''' </summary>
     Private Sub LeggeMovPerProdotto(ByVal RsCodiciRiga As Recordset, ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal St As Mpu)
-        ' Checked again for every product. The grid button already checks this once before any
-        ' product is read, so from there this message is not reached.
-        If DaData.Value < DataInizioMovMag.Value Then
-            MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
-            Exit Sub
-        End If
         Dim In1 As String
         Dim Lotto As String
         Dim TotCarichi As Decimal = 0

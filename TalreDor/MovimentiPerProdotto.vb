@@ -149,12 +149,6 @@ Public Class MovimentiPerProdotto
     End Sub
 
     Private Sub LeggeMovPerProdotto(ByVal RsCodiciRiga As Recordset, ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal St As MpuRe2.Mpu)
-        ' LeggeAnagraficaProdotti runs the same check once before the product loop, so an invalid
-        ' DaData shows the message once and no product gets rows.
-        If DaData.Value < DataInizioMovMag.Value Then
-            MsgBox("Da data=" & Ge.DtToString(DaData.Value) & " non può essere antecedente la data inizio movimentazione=" & Ge.DtToString(DataInizioMovMag.Value), MsgBoxStyle.Information)
-            Exit Sub
-        End If
         Dim RsTAdocumenti_DaConto As Recordset
         Dim Sql As String
         Dim TotCarichi As Decimal
