@@ -18,24 +18,13 @@ Module Funzioni
         FontStyle1 = Split(2)
         FontStyle2 = Split(3)
 
-        Dim Font1 As New Font(FontName1, FontSize1)
-        ' Each flag is ORed onto the current style, so bold and italic combine.
-        If FontStyle1 Then
-            Dim Precedente As Font = Font1
-            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Bold)
-            Precedente.Dispose()
-        End If
-        If FontStyle2 Then
-            Dim Precedente As Font = Font1
-            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Italic)
-            Precedente.Dispose()
-        End If
+        ' Each flag is ORed onto the style, so bold and italic combine; the font is made once.
+        Dim Stile As FontStyle = FontStyle.Regular
+        If FontStyle1 Then Stile = Stile Or FontStyle.Bold
+        If FontStyle2 Then Stile = Stile Or FontStyle.Italic
         Dim Sottolineato As String = Split(4)
-        If Sottolineato Then
-            Dim Precedente As Font = Font1
-            Font1 = New Font(Precedente, Precedente.Style Or FontStyle.Underline)
-            Precedente.Dispose()
-        End If
+        If Sottolineato Then Stile = Stile Or FontStyle.Underline
+        Dim Font1 As New Font(FontName1, CSng(FontSize1), Stile)
 
         'sottolineato (4)
         'barrato     (5)
