@@ -54,8 +54,8 @@ Partial Public Class ImpostazioniVarie
         If Me.IscrizRea.Value <> "" Then
             ' The REA registration is expected as a two-letter province code immediately followed
             ' by the number. For example, "RM123456" splits into "RM" and "123456".
-            Dim StPr As String = Me.IscrizRea.Value.ToString.Substring(0, Math.Min(2, Me.IscrizRea.Value.ToString.Length))
-            Dim StNumIscrRea As String = Me.IscrizRea.Value.ToString.Substring(Math.Min(2, Me.IscrizRea.Value.ToString.Length))
+            Dim StPr As String = Mid(Me.IscrizRea.Value.ToString, 1, 2)
+            Dim StNumIscrRea As String = Mid(Me.IscrizRea.Value.ToString, 3)
             If Not db.Esiste("Province", "Cod", StPr) Then AvvertimentoDt &= vbNewLine & "- " & IscrizRea.zCaption & " provincia errata"
             If Not IsNumeric(StNumIscrRea) Then AvvertimentoDt &= vbNewLine & "- " & IscrizRea.zCaption & " numero errato (è necessario inserirlo di seguito alla provincia senza spazi, trattini, ecc."
         End If
