@@ -455,14 +455,12 @@ EXEC (@multi);"
                     End Using
 
                     ' Costruisci lo script per scrivere il file binario su disco
-                    Dim bcpCommand As String = "DECLARE @obj INT, @b VARBINARY(MAX); SELECT @b = BinData FROM #TmpBakFile; " & _
+                    Dim scriptScrittura As String = "DECLARE @obj INT, @b VARBINARY(MAX); SELECT @b = BinData FROM #TmpBakFile; " & _
                                               "EXEC sp_OACreate 'ADODB.Stream', @obj OUTPUT; EXEC sp_OASetProperty @obj, 'Type', 1; EXEC sp_OAMethod @obj, 'Open'; " & _
                                               "EXEC sp_OAMethod @obj, 'Write', NULL, @b; EXEC sp_OAMethod @obj, 'SaveToFile', NULL, @path, 2; EXEC sp_OAMethod @obj, 'Close'; EXEC sp_OADestroy @obj;"
 
                     ' Esegui lo script con Ole Automation nella stessa sessione
-                    Dim executeBcp As String = bcpCommand
-
-                    Using cmd As New SqlCommand(executeBcp, conn)
+                    Using cmd As New SqlCommand(scriptScrittura, conn)
                         cmd.Parameters.AddWithValue("@path", destinationPath)
                         cmd.CommandTimeout = 0
                         cmd.ExecuteNonQuery()
