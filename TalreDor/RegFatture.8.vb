@@ -141,7 +141,8 @@ Partial Public Class RegFatture
         LabelPiva.Text = ""
 
         ' The transaction is opened here only when no automatic operation is running. Every early
-        ' exit below disposes its recordsets and rolls back before returning.
+        ' exit below disposes its recordsets and rolls back the transaction opened here, if any,
+        ' before returning.
         If OperazAutomInCorso = 0 Then
             db.TransactionBegin()
         End If
@@ -160,7 +161,7 @@ Partial Public Class RegFatture
                 TaTipiDoc.Dispose()
                 TaRegIva.Dispose()
                 VideataIniziale(2)
-                db.TransactionRollback()
+                If OperazAutomInCorso = 0 Then db.TransactionRollback()
                 Exit Sub
             End If
 
@@ -172,7 +173,7 @@ Partial Public Class RegFatture
                 TaRegIva.Dispose()
                 TaInte.Dispose()
                 VideataIniziale(2)
-                db.TransactionRollback()
+                If OperazAutomInCorso = 0 Then db.TransactionRollback()
                 Exit Sub
             End If
 
@@ -187,7 +188,7 @@ Partial Public Class RegFatture
                 TaTipiDoc.Dispose()
                 TaRegIva.Dispose()
                 VideataIniziale(2)
-                db.TransactionRollback()
+                If OperazAutomInCorso = 0 Then db.TransactionRollback()
                 Exit Sub
             End If
 
@@ -195,7 +196,7 @@ Partial Public Class RegFatture
             ' the user can pick the type named in the message.
             If TaInteFatt.Field("tipodoc").Value <> TipoDocXValue Then
                 MsgBox("Per aprire la registrazione è necessario selezionare il tipo documento: " & vbLf & _
-                       TaInteFatt.Field("tipodoc").Value & " " & TaTipiDoc.Field("descrizione").Value, vbInformation)
+                       TaInteFatt.Field("tipodoc").Value & " " & db.RicTabN("TIPIFATTURE", "descrizione", "COD", TaInteFatt.Field("tipodoc").Value), vbInformation)
 
                 TaInteFatt.Dispose()
                 TaInte.Dispose()
@@ -203,7 +204,7 @@ Partial Public Class RegFatture
                 TaRegIva.Dispose()
                 VideataIniziale(2)
                 TipoDocX.Focus()
-                db.TransactionRollback()
+                If OperazAutomInCorso = 0 Then db.TransactionRollback()
                 Exit Sub
             End If
 
