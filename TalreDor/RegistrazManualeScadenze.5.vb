@@ -23,7 +23,7 @@ Partial Public Class RegistrazManualeScadenze
             If Not ControlliAllaConfermaDelleRegistrazioniN(False, Data, DtDoc, AnnoX.Value, CausaleArt, db, Me, 0, 0) Then Exit Sub
             If GiaStampSuGiornale(Data.Value, AnnoX.Value, False, Me.Text, db) Then Exit Sub
             If Not EsisteConto("P", Contropartita, db, Me, 0, 0, True) Then
-                ContoInte.Focus()
+                Contropartita.Focus()
                 Exit Sub
             End If
         Else
@@ -111,6 +111,7 @@ Partial Public Class RegistrazManualeScadenze
         End If
 
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, RIvaX.Value, "", NProt, Est, TaInte, db) Then
+            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If
@@ -207,12 +208,13 @@ Partial Public Class RegistrazManualeScadenze
         TaInte.Dispose()
         NprotEst.Value = ""
         NprotX.Value = ""
+        Dim ArtEliminato = ArticoloX.Value
         ArticoloX.Value = ""
         LabelDescrArt.zText = ""
         VideataIniziale(1)
 
 
-        AggiornaFrmRiconNew(ArticoloX.Value, db)
+        AggiornaFrmRiconNew(ArtEliminato, db)
 
     End Sub
 
