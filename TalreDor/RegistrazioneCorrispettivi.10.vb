@@ -136,6 +136,8 @@ Partial Public Class RegistrazioneCorrispettivi
             db.Delete("moviva", "articolo", ArticoloRevChargeAutofattura.Value)
             db.Delete("movimenti", "articolo", ArticoloRevChargeAutofattura.Value)
             db.Delete("articoli", "articolo", ArticoloRevChargeAutofattura.Value)
+            db.Delete("movimenti", "articolo", ArticoloRevChargeCosto.Value)
+            db.Delete("articoli", "articolo", ArticoloRevChargeCosto.Value)
         End If
 
         If CKRevChargeAutofattura.Checked Then
@@ -439,6 +441,8 @@ Partial Public Class RegistrazioneCorrispettivi
 
                 MsgSalvato = MsgSalvato & vbCrLf & "- 'Costo a Fornitore'" & " N.Protocollo " & NProtRevChargeCosto.Value.ToString() & " dei movimenti non iva   (" & ArticoloRevChargeCosto.Value.ToString() & ")"
 
+            Else
+                TaMov.Dispose()
             End If
 
             ' This gives the cost rows and the rebuilt total rows their NL, in the same way as the
