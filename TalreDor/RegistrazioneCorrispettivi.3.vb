@@ -140,9 +140,11 @@ Partial Public Class RegistrazioneCorrispettivi
         PNuovo.Enabled = True
         PApri.Enabled = True
         ' Only register types 02, 07 and 09 get past this check. The tabs and buttons enabled
-        ' above stay enabled when the message is shown.
+        ' above stay enabled, but the register is cleared when the message is shown.
         If TipoRiva <> "02" And TipoRiva <> "07" And TipoRiva <> "09" Then
             MsgBox("Sono accettati solo registri iva di tipo 'corrispettivi' (tipi 02,07 e 09)", MsgBoxStyle.Information)
+            RIvaX.Value = ""
+            RIvaX.Focus()
             Exit Sub
         Else
             Dim Messaggio As String
