@@ -81,6 +81,7 @@ Partial Public Class RegistrazioneCorrispettivi
                     Exit Sub
                 End If
             End If
+            TaRigheIva.MoveFirst()
             Do While Not TaRigheIva.NoMatch
                 If Not db.Esiste("codiciiva", "COD", TaRigheIva.Field("Codiva").Value) Then
                     MsgBox("codice iva " + TaRigheIva.Field("Codiva").Value + " non esistente")
@@ -259,6 +260,7 @@ Partial Public Class RegistrazioneCorrispettivi
             ' movimenti rows still filed under it are then moved to each new entry, one takings
             ' date at a time.
             OldArticolo = TaInte.Field("Articolo").Value
+            Ritorno = Mid(Ritorno, 2, 250)
             For P = 0 To Indici.Count - 1
                 ' Articolo is the highest number in the whole table plus one. NProt is numbered
                 ' separately for each year and VAT register. For example, if the last NProt for
@@ -279,7 +281,6 @@ Partial Public Class RegistrazioneCorrispettivi
                 TaInte.AggiornaDati(Me)
                 FunzioniComuni.CorrispDiversiX_Sql(Articolo.Value, TaInte.Field("CfpD").Value, TaInte.Field("ContoD").Value, TaInte.Field("CfpA").Value, TaInte.Field("ContoA").Value, db, Indici(P))
                 'riporta in Registrazione correlate
-                Ritorno = Mid(Ritorno, 2, 250)
                 ' The collected notes (withholding tax, reverse charge, payment, due dates) are
                 ' stored here for information only.
                 TaInte.Field("RegistrazioniCorrelate").Value = Ritorno 'campo esistente: note aggiuntive 1
