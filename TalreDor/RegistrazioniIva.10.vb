@@ -11,7 +11,7 @@ Partial Public Class RegistrazioniIva
     ''' and simplified-invoice checks still show their own message box.
     ''' </summary>
     Private Function VerifichePreliminariImportazCorrispXml(FattElettr As FatturaElettronica, zzNomeFileXmlOriginale As String, ByRef StringaReport As String, ImportazMassiva As Boolean) As Boolean
-        StringaReport = "File " & System.IO.Path.GetFileName(NomeFileXmlOriginale.Text)
+        StringaReport = "File " & System.IO.Path.GetFileName(zzNomeFileXmlOriginale)
         Dim mm As String
         mm = ""
         Dim ErroreOAvvertimento As Boolean
