@@ -215,7 +215,7 @@ Partial Public Class RegistrazioniIva
                     Dim CauCU = db.RicTabN("anagrafiche", "causalecu", "cfp", CFPInte.Value, "cod", ContoInte.Value)
                     If CauCU <> Ca2 Then
                         If CauCU = "" Then
-                            db.UpDtTabN("anagrafiche", "causalecu", Ca1, "cfp", CFPInte.Value, "cod", ContoInte.Value)
+                            db.UpDtTabN("anagrafiche", "causalecu", Ca2, "cfp", CFPInte.Value, "cod", ContoInte.Value)
                         Else
                             Str &= vbCrLf & "       ATTENZIONE: la causale pagamento è diversa da quella in anagrafica fornitore, la compilazione della certificazione CU potrebbe non essere corretta"
                             MsgBox("ATTENZIONE: la causale pagamento è diversa da quella in anagrafica fornitore, la compilazione della certificazione CU potrebbe non essere corretta", MsgBoxStyle.Information)
