@@ -122,7 +122,7 @@ Partial Public Class RegistrazioniIva
                     ContoR3.Value = TaRigheMov.Field("conto").Value
                     ImportoR3.Value = ImportoRitenuta
                     CdCR3.Value = TaRigheMov.Field("CdC").Value
-                    CassaPrevR2.Value = TaRigheMov.Field("CassaPrev").Value 'questo lo manteniamo!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!
+                    CassaPrevR3.Value = TaRigheMov.Field("CassaPrev").Value 'questo lo manteniamo!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!!
                 End If
 
 
