@@ -149,10 +149,12 @@ Partial Public Class RegistrazioniIva
         Loop
         rtIva.Dispose()
 
-        ' When no row codes are found, LabelRighi keeps its previous text. LostFocus clears it
+        ' When no row codes are found, LabelRighi is emptied. LostFocus clears it
         ' only when CodIva is empty.
         If CodR <> "" Then
             LabelRighi.Text = CodR & ""
+        Else
+            LabelRighi.Text = ""
         End If
     End Sub
 #End Region
