@@ -390,8 +390,8 @@ Partial Public Class RegistrazioniIva
             End If
 
             ' The articoli lock covers the article, protocol and document-number checks and every
-            ' write up to the commit. It is released at 452. The early exits at 357 and 375
-            ' release it themselves.
+            ' write up to the commit. It is released after the commit. The early exits release
+            ' it themselves.
             db.LockTabella("articoli")
 
             If ControlliNArticolo(NuovoDoc, Articolo.Value, TaInte, AnnoX.Value, db) = False Then
@@ -408,6 +408,7 @@ Partial Public Class RegistrazioniIva
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
 
+                db.UnLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return 0
 
@@ -498,7 +499,7 @@ Partial Public Class RegistrazioniIva
 
             SettaNlDappertutto(db)
             ' When the invoice bytes are kept in the database, the file is saved before the commit
-            ' so it joins the same transaction. Otherwise it is saved after the commit at 450.
+            ' so it joins the same transaction. Otherwise it is saved after the commit.
             ' During automatic operations no commit is made here.
             If ByteFattXmlNelDB = True Then ArcDoc1.Salva(rc)
             If OperazAutomInCorso = False Then db.TransactionCommit()
