@@ -246,9 +246,9 @@ Partial Public Class RegistrazioniIva
 
             Dim DaRendereIndeducibile As Integer = 0
             ' This holds 100 minus the non-deductible percentage. The VAT code is tried only when
-            ' the account gives 0, meaning an account percentage of 100.
+            ' the account gives 100, meaning the account has no percentage set.
             DaRendereIndeducibile = 100 - db.RicTabN("anagrafiche", "PercCostoNonDed", "cfp", cfpR1.Value, "cod", ContoR1.Value) 'Calcola il costo  parzialmente non deducibile'
-            If DaRendereIndeducibile = 0 Then DaRendereIndeducibile = 100 - db.RicTabN("codiciiva", "PercCostoNonDed", "cod", CodIva.Value)
+            If DaRendereIndeducibile = 100 Then DaRendereIndeducibile = 100 - db.RicTabN("codiciiva", "PercCostoNonDed", "cod", CodIva.Value)
             ' This only informs and does not stop. With no percentage found, ImportoR2 becomes
             ' 0.00 and ImportoR1 keeps the whole amount.
             If ContoPerImporto = "" Or DaRendereIndeducibile = 100 Then MsgBox("E'necessario inserire in anagrafica del conto " + ContoR1.Value + " la percentuale di indeducibilità ed un conto riservato ai costi indeducibili", MsgBoxStyle.Information, "Calcolo costo parzialmente non deducibile")
