@@ -157,7 +157,7 @@ Partial Public Class RegistrazioniIva
                 PanelTotLordo.Visible = True
                 PanelImponibileIva.Visible = False
                 PanelIvaInd.Visible = False
-
+                PanelRipAcq.Visible = False
                 CheckRit.Visible = False
 
                 CodIva.Enabled = False
