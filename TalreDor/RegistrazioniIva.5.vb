@@ -3,6 +3,7 @@ Partial Public Class RegistrazioniIva
 
     Public Sub SettaDati()
         Dim TaReg1 As New MdbSQL.Recordset
+        Dim PagamentoRiconciliato As Boolean = False
 
         Call TaReg1.Open(db, "Select * from registriIva where " & Ge.Cw("COD", RIvaX.Value))
 
@@ -68,7 +69,8 @@ Partial Public Class RegistrazioniIva
         LabelNoElenco.Text = ""
 
         ' A transaction is opened here unless an automatic operation is running. Each early exit
-        ' below calls VideataIniziale(2), rolls back and disposes TaReg1 before leaving.
+        ' below calls VideataIniziale(2), rolls back any transaction opened here and disposes
+        ' TaReg1 before leaving.
         If Not OperazAutomInCorso Then db.TransactionBegin()
         If NuovoDoc Then
             ' The 1=0 filter returns no rows, only the table layout, so AddNew starts a blank
@@ -83,7 +85,7 @@ Partial Public Class RegistrazioniIva
                 MsgBox("Selezionare una registrazione")
 
                 VideataIniziale(2)
-                db.TransactionRollback()
+                If Not OperazAutomInCorso Then db.TransactionRollback()
                 TaReg1.Dispose()
                 Exit Sub
             End If
@@ -94,7 +96,7 @@ Partial Public Class RegistrazioniIva
                 TaInte.Dispose()
 
                 VideataIniziale(2)
-                db.TransactionRollback()
+                If Not OperazAutomInCorso Then db.TransactionRollback()
                 TaReg1.Dispose()
                 Exit Sub
             Else
@@ -108,7 +110,7 @@ Partial Public Class RegistrazioniIva
                     TaInte.Dispose()
 
                     VideataIniziale(2)
-                    db.TransactionRollback()
+                    If Not OperazAutomInCorso Then db.TransactionRollback()
                     TaReg1.Dispose()
                     Exit Sub
                 End If
@@ -162,6 +164,7 @@ Partial Public Class RegistrazioniIva
                 Dim TaMov1 As New MdbSQL.Recordset()
                 Call TaMov1.Open(db, "Select * from movimenti where " & Ge.Cw("Articolo", "=", ArticoloPagamento.Value))
                 If VerifSeRicon(TaMov1, db) Then
+                    PagamentoRiconciliato = True
                     PConferma.Enabled = False
                     PElimina.Enabled = False
                 End If
@@ -221,8 +224,8 @@ Partial Public Class RegistrazioniIva
 
         pImpostaPagamento_e_scadenze.Enabled = True
         CFPInte.Enabled = True : ContoInte.Enabled = True
-        PElimina.Enabled = True
-        PConferma.Enabled = True
+        PElimina.Enabled = Not PagamentoRiconciliato
+        PConferma.Enabled = Not PagamentoRiconciliato
 
         ' Advances depend on the party and on NotaVar, so the payment difference is recalculated
         ' right after loading them.
