@@ -236,7 +236,7 @@ Partial Class RegistrazioniIva
         Me.ContoRitR1A.zRsData = ""
         Me.ContoRitR1A.zSt = Nothing
         Me.ContoRitR1A.zTipo = GetType(String)
-        Me.ContoRitR1A.zTitolo = "Inrerrogazione tipi ritenute"
+        Me.ContoRitR1A.zTitolo = "Inrerrogazione conti"
         Me.ContoRitR1A.zToolTipDescrizione = Nothing
         Me.ContoRitR1A.zTrePt = False
         '
