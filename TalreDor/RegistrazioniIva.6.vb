@@ -150,7 +150,7 @@ L_Ret:
         UltimaRegImportazMassiva = 0
         Dim Ancora As Boolean = False
 
-        Dim foImportMassava As ImportazMassivaFattXml = New ImportazMassivaFattXml
+        Using foImportMassava As ImportazMassivaFattXml = New ImportazMassivaFattXml
         foImportMassava.ShowDialog()
 
         ' An empty folder means the bulk-import dialog was closed without a choice, so nothing is
@@ -169,7 +169,7 @@ L_Ret:
 
             For Each fi As System.IO.FileInfo In di.GetFiles("*.xml*")
                 If fi.Name.ToLower.Contains("nota_di_credito_elettronica_") Then
-                    Dim newName As String = fi.FullName.Replace("nota_di_credito_elettronica_", "fattura_elettronica_")
+                    Dim newName As String = Path.Combine(fi.DirectoryName, System.Text.RegularExpressions.Regex.Replace(fi.Name, "nota_di_credito_elettronica_", "fattura_elettronica_", System.Text.RegularExpressions.RegexOptions.IgnoreCase))
                     fi.MoveTo(newName)
                     Ancora = True
                 End If
@@ -234,6 +234,7 @@ L_Ret:
         ' All files of the run share one transaction, so a simulation can register every invoice
         ' and then discard them all with the rollback below.
         db.TransactionBegin()
+        Try
         Dim i As Integer
         For i = 0 To fiArr.Length - 1
 
@@ -371,6 +372,7 @@ L_Ret:
             If Not FunzConferma(rriorgan) Then
                 msgOK = msgOK + ControlChars.NewLine + "NON IMPORTATA" + ControlChars.NewLine + "IMPORTATA N.prot. " + NProt.Value.ToString + Est.Value.ToString + " N.doc." + NDoc.Value + ControlChars.NewLine + "-----------------------------------------------------------------"
                 FunzElimina()
+                GoTo L_FineFor
             End If
 
             msgOK = msgOK + ControlChars.NewLine + "IMPORTATA N.prot. " + NProt.Value.ToString + Est.Value.ToString + " N.doc." + NDoc.Value + " n.reg." + Articolo.Value.ToString + ControlChars.NewLine + "-----------------------------------------------------------------"
@@ -389,6 +391,12 @@ L_FineFor:
 
             Me.Visible = True
         Next i
+        Catch
+            db.TransactionRollback()
+            OperazAutomInCorso = False
+            Label1ImprotMassivaInCorso.Visible = False
+            Throw
+        End Try
 
         ' A simulation rolls back everything, including registrations that reported IMPORTATA. The
         ' fields showing the last protocol and registration number are cleared because those
@@ -413,6 +421,7 @@ L_FineFor:
         Label1ImprotMassivaInCorso.Visible = False
         CC(msgFinale, "=================================================================")
         SalvaReport(msgFinale, "ImportazFatture", True)
+        End Using
     End Sub
 
     ''' <summary>
