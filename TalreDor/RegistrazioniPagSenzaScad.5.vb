@@ -39,6 +39,7 @@ Partial Public Class RegistrazioniPagSenzaScad
         Else
             MsgBox("Non trovo la registrazione " & TaArt.Field("Articolo").Value.ToString, MsgBoxStyle.Exclamation)
             TaArtAgg.Dispose()
+            TaArt.Dispose()
             Exit Sub
         End If
         TaArtAgg.Dispose()
@@ -325,6 +326,7 @@ Partial Public Class RegistrazioniPagSenzaScad
         End If
 
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, "", RIvaX.Value, NProt, Est, TaInte, db) = True Then
+            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If
@@ -403,6 +405,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                     TaPag.Open(db, "Select * from Pagamenti where " & Ge.Cw("ArticoloFattPagata", "=", TaRighePag.Field("ArticoloFattPagata").Value) & " and Saldo=true", False)
                     If TaPag.Field("SALDO").Value = True Then
                         MsgBox("non è possibile eliminare un pagamento in acconto in quanto esiste un altro pagamento a saldo")
+                        TaPag.Dispose()
                         Exit Sub
                     End If
                     TaPag.Dispose()
