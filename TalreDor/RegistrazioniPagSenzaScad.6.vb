@@ -319,7 +319,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 TaRigheMov.Field("Conto").Value = ContoSpese.Value
                 TaRigheMov.Field("impodare").Value = ImportoSpese.Value
                 TaRigheMov.Field("impoavere").Value = 0
-                TaRigheMov.Field("tiporiga").Value = 15
+                TaRigheMov.Field("tiporiga").Value = 0
                 TaRigheMov.Field("descrizione").Value = ""
                 TaRigheMov.Field("CFPControp").Value = ""
                 TaRigheMov.Field("ContoControp").Value = ""
@@ -333,7 +333,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 TaRigheMov.Field("Conto").Value = ContoCassaBanca.Value
                 TaRigheMov.Field("impodare").Value = 0
                 TaRigheMov.Field("impoavere").Value = ImportoSpese.Value
-                TaRigheMov.Field("tiporiga").Value = 0
+                TaRigheMov.Field("tiporiga").Value = 15
                 TaRigheMov.Field("descrizione").Value = ""
                 TaRigheMov.Field("CFPControp").Value = ""
                 TaRigheMov.Field("ContoControp").Value = ""
