@@ -361,8 +361,13 @@ Partial Public Class RegistrazioniPagamNew
   Private Sub PConfermaRigaPagamento_Click(sender As Object, e As System.EventArgs) Handles PConfermaRigaPagamento.Click
     If Arrot.Value <> 0 AndAlso Not EsisteConto("P", ContoArrot, db, Me, 0, 0, False) Then
       MsgBox("Prima di selezionare scadenze con arrotondamento inserire il conto arrotondamenti nella schermata 'dati intestazione'")
-      ' Without a rounding account the pending row is dropped rather than saved with rounding.
-      pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing)
+      ' Without a rounding account a pending new row is dropped, and a pending edit of a saved row
+      ' is discarded, rather than saved with rounding.
+      If NuovaRigaPagamento Then
+        pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing)
+      Else
+        FrameRigaPagamento.Visible = False
+      End If
       Exit Sub
     End If
     If TaRighePag.VerificaPosiDoppia(PosiPagamento.Value, TaRighePag.Field("Posi").Value) Then Exit Sub
