@@ -619,7 +619,7 @@ Partial Class RegistrazioniPrimaNota
         Me.ImpoDare.zMaxLength = 32767
         Me.ImpoDare.zMultiLine = False
         Me.ImpoDare.zNomeCampoField = Nothing
-        Me.ImpoDare.zNumDecimali = 0
+        Me.ImpoDare.zNumDecimali = 2
         Me.ImpoDare.zPriorita = 0
         Me.ImpoDare.zRsData = "TaRigheMov"
         Me.ImpoDare.zTipo = GetType(Decimal)
