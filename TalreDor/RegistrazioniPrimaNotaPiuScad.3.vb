@@ -143,6 +143,8 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
             GoTo exitpt
         End If
 
+        SettaRecordSourceNProtX()
+
 exitpt:
 
     End Sub
