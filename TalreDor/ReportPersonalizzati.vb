@@ -147,7 +147,7 @@ Public Class ReportPersonalizzati
             ' A missing destination code only shows a message. The row is still written and the
             ' loop goes on, so one message appears per affected line.
             If RsDoc.Field("CODDEST").Value = "" Then
-                MsgBox("Documento" + RsDoc.Field("TipoDoc").Value + " " + RsDoc.Field("NDoc").Value + vbCrLf + "Codice destinazione mancante")
+                MsgBox("Documento" & RsDoc.Field("TipoDoc").Value & " " & RsDoc.Field("NDoc").Value & vbCrLf & "Codice destinazione mancante")
             End If
             RsTmpGrRsMovimentiPerTipoDoc.Field("CodDest").Value = RsDoc.Field("CODDEST").Value
             RsTmpGrRsMovimentiPerTipoDoc.Field("Codiceriga").Value = RsDoc.Field("Codiceriga").Value
