@@ -343,6 +343,7 @@ Partial Public Class ResistrazioniPagamento
             Exit Sub
         End If
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, "", RIvaX.Value, NProt, Est, TaInte, db) Then
+            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If
