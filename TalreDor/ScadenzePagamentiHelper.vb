@@ -75,7 +75,7 @@ Public Module ScadenzePagamentiHelper
         Dim cg As New GeneralCls.GeneralCls
         RsP.Open(db, "select * from PAGAMENTI where " & cg.Cw("NLSCADENZA", "=", NlScadenza) & " and " & cg.Cw("Articolo", "<>", ArticoloCorrente))
         Do While Not RsP.NoMatch
-            LeggePagatoPrecedente += RsP.Field("importoPagato").value
+            LeggePagatoPrecedente += RsP.Field("importoPagato").value + RsP.Field("Arrot").value
             RsP.MoveNext()
         Loop
         RsP.Dispose()
