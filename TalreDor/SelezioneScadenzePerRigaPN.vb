@@ -86,15 +86,15 @@ Public Class SelezioneScadenzePerRigaPN
         ' The account belongs to the previous C/F, so it is cleared before reloading.
         FunzioniComuni.CFPTrovato(CFPInte.Value, ContoInte, True)
         ContoInte.Value = ""
-        RicaricaGrigliaScadenze()
+        If Not FrameRigaPagamento.Visible Then RicaricaGrigliaScadenze()
     End Sub
 
     Private Sub ContoInte_Trovato(ByVal ID As Int64, ByVal Descr As String, ByVal CampoIngresso As String) Handles ContoInte.Trovato
-        RicaricaGrigliaScadenze()
+        If Not FrameRigaPagamento.Visible Then RicaricaGrigliaScadenze()
     End Sub
 
     Private Sub ContoInte_zInBianco() Handles ContoInte.zInBianco
-        RicaricaGrigliaScadenze()
+        If Not FrameRigaPagamento.Visible Then RicaricaGrigliaScadenze()
     End Sub
 #End Region
 
@@ -371,6 +371,7 @@ Public Class SelezioneScadenzePerRigaPN
             R.Residuo = ImportoX - ScadenzePagamentiHelper.LeggePagatoPrecedente(db, R.NlScadenza, ArticoloCorrente)
         Next
         ScadenzePagamentiHelper.ScriviPagamentiDiPosi(db, ArticoloCorrente, AnnoCorrente, PosiMovimento, Snapshot, ErrMsg)
+        If ErrMsg <> "" Then MsgBox(ErrMsg, MsgBoxStyle.Exclamation)
     End Sub
 #End Region
 
