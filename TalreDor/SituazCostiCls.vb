@@ -45,6 +45,7 @@ Public Class SituazCostiCls
         Sql = "Select CodiceRiga, Dt, Prezzo, sc1, sc2, sc3, Importo, nl From dbo.Q_MovimentiPerProdotto Where (Dt ="
         Sql = Sql & "     (Select Max(Dt) As MaxDiDt From dbo.Q_MovimentiPerProdotto AS Q_MovimentiPerProdotto_1 "
         Sql = Sql & "      Where CS = 'C' AND NoVal = 0 and " & Ge.Cw("DT", ">=", DataInizioMovMag) & " and " & Ge.Cw("DT", "<=", AaData)
+        Sql = Sql & " and Q_MovimentiPerProdotto_1.CodiceRiga = dbo.Q_MovimentiPerProdotto.CodiceRiga"
         If CodiceRiga <> "" Then
             Sql = Sql & " and " & Ge.Cw("CodiceRiga", "=", CodiceRiga)
         End If
@@ -59,6 +60,7 @@ Public Class SituazCostiCls
         Sql = "Select CodiceRiga, Dt, Prezzo, sc1, sc2, sc3, Importo, nl From dbo.Q_MovimentiPerProdotto Where (Dt ="
         Sql = Sql & "     (Select Max(Dt) As MaxDiDt From dbo.Q_MovimentiPerProdotto AS Q_MovimentiPerProdotto_1 "
         Sql = Sql & "      Where CS = 'S' AND NoVal = 0 and " & Ge.Cw("DT", ">=", DataInizioMovMag) & " and " & Ge.Cw("DT", "<=", AaData)
+        Sql = Sql & " and Q_MovimentiPerProdotto_1.CodiceRiga = dbo.Q_MovimentiPerProdotto.CodiceRiga"
         If CodiceRiga <> "" Then
             Sql = Sql & " and " & Ge.Cw("CodiceRiga", "=", CodiceRiga)
         End If
