@@ -36,7 +36,7 @@ Public Class SituazOrdinatoCls
         SituazOrdinato.Ordinato = 0
         RsStuazioneOrdini.Find("Codiceriga", CodiceRiga)
         ' Relies on ORDER BY CodiceRiga so that one article's order lines are contiguous.
-        Do While Not RsStuazioneOrdini.NoMatch And RsStuazioneOrdini("CodiceRiga").Value = CodiceRiga
+        Do While Not RsStuazioneOrdini.NoMatch AndAlso RsStuazioneOrdini("CodiceRiga").Value = CodiceRiga
             Dim Consegnato As Decimal = 0
             Dim SaldatoCF As Boolean = False
             Dim RsOrdScar As New Recordset
