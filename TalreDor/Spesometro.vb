@@ -248,6 +248,7 @@ Public Class Spesometro
                 TotIvaCliFor = TotIvaCliFor + TotImp + TotIvaInd
 
                 TaArtFat2.Field("quadro").Value = RsFatt.Field("quadro").Value
+                TaArtFat2.Field("autofat").Value = RsFatt.Field("autofat").Value
                 TaArtFat2.Field("oprevch").Value = RsFatt.Field("oprevch").Value
                 TaArtFat2.Field("docriep").Value = RsFatt.Field("docriep").Value
 
@@ -268,7 +269,7 @@ Public Class Spesometro
 
         If OptPerCliFor.Checked Then
             If rip <> "" Then
-                If RsFatt.Field("cfp").Value + RsFatt.Field("conto").Value <> rip Then
+                If RsFatt.NoMatch Then
                     ''''inserisco riga cli-for
                     TaArtFat2.AddNew()
                     TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
@@ -284,7 +285,7 @@ Public Class Spesometro
                     TotIvaCliFor = 0
                 End If
             End If
-            rip = RsFatt.Field("cfp").Value + RsFatt.Field("conto").Value
+            rip = ""
         End If
 
         RsFatt.Dispose()
@@ -477,7 +478,7 @@ Public Class Spesometro
         Dim Arti As New Recordset
         Arti.Open(db, "select * from articoli order by articolo", False, "", Nothing, False, True, Nothing, 30)
         Dim TA As New Recordset
-        TA.Open(db, "select * from TmpGrSpesometro where 1=1", False, "", Nothing, False, False, Nothing, 30)
+        TA.Open(db, "select * from TmpGrSpesometro where riva<>''", False, "", Nothing, False, False, Nothing, 30)
         While Not TA.NoMatch
             Arti.Find("ARTICOLO", TA.Field("nreg").Value)
             ' Only a row whose articolo equals nreg is changed. Otherwise the number is reported
@@ -747,7 +748,7 @@ Public Class Spesometro
 
         If OptPerCliFor.Checked Then
             If rip <> "" Then
-                If RsFatt.Field("cfp").Value + RsFatt.Field("conto").Value <> rip Then
+                If RsFatt.NoMatch Then
                     ''''inserisco riga cli-for
                     TaArtFat2.AddNew()
                     TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
@@ -763,7 +764,7 @@ Public Class Spesometro
                     TotIvaCliFor = 0
                 End If
             End If
-            rip = RsFatt.Field("cfp").Value + RsFatt.Field("conto").Value
+            rip = ""
         End If
 
         RsFatt.Dispose()
