@@ -950,6 +950,7 @@ Public Class StArticoli
                             DescrAux = DescrAux & "FATT."
                         End If
                     End If
+                    Riga.StCampo("Controp", DescrAux, "")
 
                     Riga.FineRiga()
 
