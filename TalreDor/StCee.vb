@@ -99,7 +99,7 @@ Public Class StCee
             Cursor = System.Windows.Forms.Cursors.Default
 
 
-            rsb.Open(db, "select CodXbrl,Descrizione,Importo,ImportoPrec from zTmpGrCee ORDER BY ID", False, "", Nothing, False, False, Nothing, 30)
+            rsb.Open(db, "select CodXbrl,Descrizione,Importo,ImportoPrec from #TmpGrCee ORDER BY ID", False, "", Nothing, False, False, Nothing, 30)
             rsb.MoveFirst()
             rsb.EsportaCSV("", "", True, True, False, ",", False, "xls", False)
 
