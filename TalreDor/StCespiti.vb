@@ -556,7 +556,7 @@ NextCesp:
             ' result reaches the caller.
             If rsa.Field("Causale").Value = "300" Then
                 FondoPrecX += rsa.Field("StornoFondoDismParz").Value
-                CostoOrigRespX = rsa.Field("StornoCostoStorico").Value
+                CostoOrigRespX += rsa.Field("StornoCostoStorico").Value
                 DismtX = rsa.Field("StornoCostoStorico").Value - rsa.Field("StornoFondoDismParz").Value - rsa.Field("Importo").Value
                 DismtX = DismtX * -1
                 CreaRigaRsSkCespX(rsTmpGr, 2, "", rsa.Field("annoriga").Value, rsa.Field("Causale").Value, "Minusvalenza/Plusvalenza", "", DismtX, 0, 0, 0, 0, 0, rsa.Field("Posi").Value, RsCespiti.Field("Categoria").Value, RsCespiti.Field("Cod").Value, 0, db, Nothing, "", False)
@@ -795,7 +795,7 @@ NextCesp:
         Dim rs As New Recordset
 
         ' Rows are read back by id, so the print follows id order, not category or asset code.
-        txtSql = "select * from TmpGrSkCespPerStampa where 1=1 " & "ORDER by id"
+        txtSql = "select * from #TmpGrSkCespPerStampa where 1=1 " & "ORDER by id"
         rs.Open(db, txtSql, False, "", Nothing, False, True, Nothing, 30)
         Do Until rs.NoMatch = True
 
