@@ -34,7 +34,7 @@ Public Class StElencoFatturexMese
 
         ' This runs after the connection is open and CFP is set, so the default range is filled
         ' for customers.
-        pTutti.PerformClick()
+        pTutti_Click(pTutti, EventArgs.Empty)
 
     End Sub
 
@@ -62,6 +62,7 @@ Public Class StElencoFatturexMese
         ' For general accounts ('P'), the summary-account filter is hidden.
         If CFP.Value = "P" Then
             SoloContoRiep.Visible = False
+            SoloContoRiep.Value = ""
         Else
             SoloContoRiep.Visible = True
             SoloContoRiep.Value = ""
