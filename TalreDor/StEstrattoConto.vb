@@ -41,10 +41,6 @@ Public Class StEstrattoConto
                 Dim filename As String = file.Remove(0, file.LastIndexOf("\") + 1).ToUpper
                 ComboImmagini.Items.Add(filename)
             Next
-            If ComboImmagini.SelectedItem <> UCase(EcImmagineIntestazione.Value) Then
-                MsgBox("Non esiste più l'immagine " + EcImmagineIntestazione.Value + " di intestazione", MsgBoxStyle.Information)
-                EcImmagineIntestazione.Value = ""
-            End If
         Else
             Dim rs As New MdbSQL.Recordset
             ' Only rows of type INTE are listed. The print step reads the image bytes with the
@@ -62,6 +58,12 @@ Public Class StEstrattoConto
         ' so index 0 is set first as the fallback.
         ComboImmagini.SelectedIndex = 0
         ComboImmagini.SelectedItem = UCase(EcImmagineIntestazione.Value)
+        If ByteFilesImmaginiNelDb = False Then
+            If ComboImmagini.SelectedItem <> UCase(EcImmagineIntestazione.Value) Then
+                MsgBox("Non esiste più l'immagine " + EcImmagineIntestazione.Value + " di intestazione", MsgBoxStyle.Information)
+                EcImmagineIntestazione.Value = ""
+            End If
+        End If
     End Sub
     '
     Private Sub StEstrattoConto_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -138,6 +140,8 @@ Public Class StEstrattoConto
                 If rs.NoMatch Then
                     MsgBox("Non trovo ImmagineIntestazione=" & immagine, MsgBoxStyle.Critical)
                     rs.Dispose()
+                    Me.Cursor = Cursors.Default
+                    pStampaScadPerConto.Enabled = True
                     Exit Sub
                 End If
                 Dim bb As Byte() = rs.Field("Bytex").Value
@@ -189,6 +193,8 @@ Public Class StEstrattoConto
             ' OptTutto is checked by default, so instalments are read unless another option is
             ' set.
             If OptTutto.Checked Or OptSoloScadenze.Checked Then LeggeScadPerConto(RsAnagrafiche, StX)
+            If OptTutto.Checked Then LeggeFatturePerConto(RsAnagrafiche, StX)
+            If OptTutto.Checked Then LeggeAnticipiPerConto(RsAnagrafiche, StX)
             RsAnagrafiche.MoveNext()
         End While
         RsAnagrafiche.Dispose()
@@ -303,9 +309,9 @@ Public Class StEstrattoConto
                     End If
                     St.StCampo("AP", RsScad("AP").Value.ToString, "", False)
                     If GGritardo.Value = True Then
-                        ' TotalDays is a Double. It is negative when the due date is later than
+                        ' Whole days, times dropped. It is negative when the due date is later than
                         ' the emission date.
-                        Dim PP = (DataEmissione.Value - RsScad.Field("DATASCAD").Value).TotalDays
+                        Dim PP = GiorniTraDate(RsScad.Field("DATASCAD").Value, DataEmissione.Value)
                         St.StCampo("GGritardo", PP.ToString, "", False)
                     End If
                     St.FineRiga()
@@ -448,7 +454,7 @@ Prossimo:
                     St.StCampo("tipo", "", "", False)
                     St.StCampo("Importo", ImportoART, "", False)
                     St.StCampo("Pagato", PagatoART, "", False)
-                    St.StCampo("DaPagare", ImportoART - (PagatoART + ArrotART), "", False)
+                    St.StCampo("DaPagare", ImportoART - PagatoART, "", False)
                     If RsFatt.Field("SALDO").Value = True Then
                         St.StCampo("Saldo", "X", "", False)
                     Else
