@@ -638,7 +638,7 @@ Partial Class StMovimentiPerTipoDocTest
         Me.SoloPaOrdine.zOrderBy = "PaOrdine"
         Me.SoloPaOrdine.zOrdineDescrescente = True
         Me.SoloPaOrdine.zPriorita = 0
-        Me.SoloPaOrdine.zRecordSource = "SELECT  Ordine, id from Fatture"
+        Me.SoloPaOrdine.zRecordSource = "SELECT  PaOrdine, id from Fatture"
         Me.SoloPaOrdine.zRsData = "TaInteFatt"
         Me.SoloPaOrdine.zSt = Nothing
         Me.SoloPaOrdine.zTipo = GetType(String)
