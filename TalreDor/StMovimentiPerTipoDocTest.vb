@@ -485,8 +485,8 @@ Public Class StMovimentiPerTipoDocTest
                     ' ScaricoRest 4 give a unit value of 20, so 80 is shipped and 6 * 20 = 120
                     ' remains. When Quantita is 0 both parts stay 0, which avoids dividing by
                     ' zero.
-                    PrezzoScarico = ScaricoRest * (ImportoRow / RsArticoli_R("Quantita").Value) * Segno
-                    PrezzoRimanenza = QuantitàScarico * (ImportoRow / RsArticoli_R("Quantita").Value) * Segno
+                    PrezzoScarico = ScaricoRest * (ImportoRow / RsArticoli_R("Quantita").Value)
+                    PrezzoRimanenza = QuantitàScarico * (ImportoRow / RsArticoli_R("Quantita").Value)
                 End If
 
                 Importo = Importo + ImportoRow
@@ -510,7 +510,7 @@ Public Class StMovimentiPerTipoDocTest
                     ' Text longer than 999 characters is cut to 995 characters followed by " ...",
                     ' 999 characters in all.
                     If EstremiOrdineLotto.Length > 999 Then
-                        EstremiOrdineLotto = EstremiOrdineLotto.Substring(1, 995) & " ..."
+                        EstremiOrdineLotto = EstremiOrdineLotto.Substring(0, 995) & " ..."
                     End If
                     RsTmpGrRsMovimentiPerTipoDoc("EstremiOrdiniDdtLotti").Value = EstremiOrdineLotto
                 End If
