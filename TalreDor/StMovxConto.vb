@@ -503,7 +503,7 @@ ProssimoMovimento:
                 St.FineRiga()
             End If
 
-            St.StCampo("TotDescrizione", "totali al " + Me.AaData.Value.date, "", False)
+            St.StCampo("TotDescrizione", "totali al " & xxAaData.Date, "", False)
 
             St.StCampo("TotDare", TotDare + TotDarePeriodoPrec, "", False)
             St.StCampo("TotAvere", TotAvere + TotAverePeriodoPrec, "", False)
