@@ -314,8 +314,8 @@ Partial Public Class StRegistriIvaN
                 End If
                 RsTmpArtic.Update()
 
-                If NonStampaRighe = False Then
-                    'se non è la stampa dei soli totali
+                If NonStampaRighe = False Or TotPerControp.Value = True Then
+                    'se non è la stampa dei soli totali o servono i totali per contropartita
                     'movimenti dare avere della riga iva
                     Dim PrimaRigaMovimenti As Boolean = True
                     CriterioDate = "select * from movimenti where " & _
@@ -327,9 +327,10 @@ Partial Public Class StRegistriIvaN
                     ' With no movements the VAT line row is closed here. Otherwise the first
                     ' movement continues that row and each later one opens a new row.
                     If Rmovimenti.NoMatch = True Then
-                        St.FineRiga()
+                        If NonStampaRighe = False Then St.FineRiga()
                     Else
                         Do Until Rmovimenti.NoMatch
+                            If NonStampaRighe = False Then
                             'intestazione
                             If PrimaRigaMovimenti = False Then
                                 St.NuovaRiga()
@@ -357,6 +358,7 @@ Partial Public Class StRegistriIvaN
                             St.StCampo("importo", ImportoRiga)
                             St.StCampo("rit", Rmovimenti("rit").Value)
                             St.FineRiga()
+                            End If
 
                             ' Per-account data is collected only for non-commission registers,
                             ' matching the per-account totals below.
@@ -374,7 +376,7 @@ Partial Public Class StRegistriIvaN
                         Loop
                     End If
                     Rmovimenti.Dispose()
-                End If 'NonStampaRighe = False
+                End If 'NonStampaRighe = False Or TotPerControp
 
                 Rsmoviva2.MoveNext()
             Loop
