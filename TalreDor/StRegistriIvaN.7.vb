@@ -127,6 +127,8 @@ Partial Public Class StRegistriIvaN
                 RsTotAcquisti.Open(db, StringaSql)
                 Dim Perc As Decimal
                 Dim RsCol As New Recordset
+                Dim AcqCumulati As Decimal = 0
+                Dim LordoPrec As Decimal = 0
                 ' Opens an empty recordset on the table only so that AddNew has its columns.
                 RsCol.Open(db, "select * from TmpRivaDettaglio where 1=0")
                 Do Until RsTotAcquisti.NoMatch
@@ -149,10 +151,13 @@ Partial Public Class StRegistriIvaN
                     'In questo caso dovrebbe sempre essere uguale a 100 perchè tutti gli acquisti sono ssupposti essere ventilabili,
                     'se non si arriva a 100 significa che alcuni acquisti sono per errore con codice senza ventilazione,
                     ' oppure che alcuni acquisti sono più recenti della data richiesta
-                    TotLordo = Arrotonda(TotCorrispettivo * Perc / 100, 2, 3)                          'questo è il totalordo della riga
-                    ' Each share is rounded on its own to 2 decimals, so the row totals can differ
-                    ' from TotCorrispettivo by a few cents. For example, 100 split into three
-                    ' equal shares gives 33.33 each, which adds up to 99.99.
+                    AcqCumulati += RsTotAcquisti("SImponibile").Value + RsTotAcquisti("SIva").Value
+                    Dim LordoCum As Decimal = Arrotonda(TotCorrispettivo * AcqCumulati / TotAcquisti, 2, 3)
+                    TotLordo = LordoCum - LordoPrec                          'questo è il totalordo della riga
+                    LordoPrec = LordoCum
+                    ' The running total is rounded to 2 decimals and each row takes the difference,
+                    ' so the row totals add up to TotCorrispettivo. For example, 100 split into three
+                    ' equal shares gives 33.33, 33.34 and 33.33.
                     RsCol("totlordo").Value = TotLordo
                     'scorpora
                     Imponibile = Arrotonda(TotLordo / (1 + (IvaPerc * 0.01)), 2, 3)
@@ -281,9 +286,7 @@ Partial Public Class StRegistriIvaN
         Dim DescrizioneIva As String
         Dim PercIva As String
 
-        ' Only register types 01 and 03 are mapped. For any other type the row is still written,
-        ' with empty Tipo and Tipo2 and without the type-dependent blocks, so it has fewer
-        ' columns.
+        ' Only register types 01 and 03 are mapped. For any other type no row is written.
         Select Case TipoRiva
             Case "01"       'fattura
                 Tipo = "MWS"
@@ -293,6 +296,7 @@ Partial Public Class StRegistriIvaN
                 Tipo2 = "A"
             Case Else
                 MsgBox("Impossibile creare esportazione per registro di tipo" & TipoRiva)
+                Exit Sub
         End Select
 
         RagSoc1 = db.RicTabN("anagrafiche", "ragsoc1", "cfp", RsArticoli("cfp").Value, "cod", RsArticoli("conto").Value)
