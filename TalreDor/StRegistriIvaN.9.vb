@@ -26,7 +26,7 @@ Partial Public Class StRegistriIvaN
             Case "01"
                 DTstart = DateSerial(AnnoX.Value, 1, 31)
             Case "02"
-                DTstart = DateSerial(AnnoX.Value, 2, 28)
+                DTstart = DateSerial(AnnoX.Value, 3, 0)
             Case "03"
                 DTstart = DateSerial(AnnoX.Value, 3, 31)
             Case "04"
