@@ -307,7 +307,6 @@ Public Class StRegistroIncPagNew
 
                 '------ Stampo i movimenti
                 SqlSt = "select * from movimenti where " & Ge.Cw("Articolo", "=", RsRegDettaglio.Field("ArticoloFattPagata").Value)
-                SqlSt &= " and (TipoRiga=0 OR TipoRiga=3)"
                 SqlSt &= " and (TipoRiga=0 OR TipoRiga=3 OR TipoRiga=9)"
                 SqlSt &= " ORDER BY POSI"
                 Dim rsMovimenti As New Recordset
