@@ -1058,7 +1058,7 @@ Succ:
                     St.StCampo("tipo", "NoScad")
                     St.StCampo("Importo", Importo)
                     St.StCampo("Pagato", ImportoOk)
-                    St.StCampo("DaPagare", Importo - (ImportoOk + ImportoArrot))
+                    St.StCampo("DaPagare", Importo - ImportoOk)
                     If RsArt.Field("SALDO").Value = True Then St.StCampo("Saldo", "X") Else St.StCampo("Saldo", "")
                     St.FineRiga()
                 End If
@@ -1071,7 +1071,7 @@ Succ:
                     RsTmpGr.Field("tipo").Value = "NoScad"
                     RsTmpGr.Field("IMPORTO").Value = Importo
                     RsTmpGr.Field("PAGATO").Value = ImportoOk
-                    RsTmpGr.Field("DAPAGARE").Value = Importo - (ImportoOk + ImportoArrot)
+                    RsTmpGr.Field("DAPAGARE").Value = Importo - ImportoOk
                     RsTmpGr.Field("saldo").Value = RsArt.Field("SALDO").Value
                     RsTmpGr.Field("nreg").Value = RsArt.Field("ARTicolo").Value
                     RsTmpGr.Update()
