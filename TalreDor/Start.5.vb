@@ -328,16 +328,16 @@ Partial Public Class Start
     End Sub
     Private Sub RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrazioniNonIvascrittureVariePrimaNotaToolStripMenuItem.Click
 
-        If VerifAperturaForm(RegistrazioniIva, StRegistriIvaN, True) Then Exit Sub
-        If VerifAperturaForm(RegistrazioniIva, StLiqIva, True) Then Exit Sub
+        If VerifAperturaForm(RegistrazioniPrimaNota, StRegistriIvaN, True) Then Exit Sub
+        If VerifAperturaForm(RegistrazioniPrimaNota, StLiqIva, True) Then Exit Sub
 
         ApreForm(RegistrazioniPrimaNota, Me, True, True)
 
     End Sub
     Private Sub PrimaNotaPiuScadenzeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaNotaPiuScadenzeToolStripMenuItem.Click
 
-        If VerifAperturaForm(RegistrazioniIva, StRegistriIvaN, True) Then Exit Sub
-        If VerifAperturaForm(RegistrazioniIva, StLiqIva, True) Then Exit Sub
+        If VerifAperturaForm(RegistrazioniPrimaNotaPiuScad, StRegistriIvaN, True) Then Exit Sub
+        If VerifAperturaForm(RegistrazioniPrimaNotaPiuScad, StLiqIva, True) Then Exit Sub
 
         ApreForm(RegistrazioniPrimaNotaPiuScad, Me, True, True)
 
@@ -349,6 +349,7 @@ Partial Public Class Start
     End Sub
     Private Sub RegistrazionePagamentoRitenuteDaccontoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrazionePagamentoRitenuteDaccontoToolStripMenuItem.Click
 
+        If VerifAperturaForm(PagamRitenute, RegFatture) Then Exit Sub
         ApreForm(PagamRitenute, Me, True, True)
 
     End Sub
