@@ -151,7 +151,7 @@ Public Class StuazioneOrdini
         Try
             ' The aggregate is opened before the separator and heading rows are added below, so
             ' those rows are not in the sums.
-            Dim query = "SELECT CodiceRiga, Descrizione, SUM(DaConsegnare) AS TotDaConsegnare FROM TmpGrStuazioneOrdini GROUP BY CodiceRiga, Descrizione order by CodiceRiga"
+            Dim query = "SELECT CodiceRiga, Descrizione, SUM(DaConsegnare) AS TotDaConsegnare FROM TmpGrStuazioneOrdini WHERE CodiceRiga IS NOT NULL AND CodiceRiga <> '' GROUP BY CodiceRiga, Descrizione order by CodiceRiga"
 
             Dim rsAggregato As New Recordset
             rsAggregato.Open(db, query, False, "", Nothing, False, False, Nothing, 30)
@@ -214,6 +214,8 @@ Public Class StuazioneOrdini
         End If
         If TipoDocX.Value <> "" Then
             s = s & " and " & Ge.Cw("TipoDoc", "=", TipoDocX.Value)
+        Else
+            s = s & " and TipologiaDoc IN ('c-ORD','f-ORD','c-OFF','f-OFF') "
         End If
         ' CFP is always filtered, so only customer or only supplier documents are read.
         s = s & " And " & Ge.Cw("CFP", "=", CFP.Value)
@@ -241,6 +243,7 @@ Public Class StuazioneOrdini
             Dim RsScaricato As New Recordset
             ' Delivered quantity and the settled flag come from OrdiniScaricati for orders and
             ' OfferteScaricate for offers, matched on this line's NL.
+            If TipoDocX.Value = "" Then TipoDocumento = RsTa.Field("TipologiaDoc").Value.ToString
             If TipoDocumento = "c-ORD" Or TipoDocumento = "f-ORD" Then
                 RsScaricato.Open(db, "Select * from OrdiniScaricati Where " & Ge.Cw("NlordFat", "=", RsTa.Field("NL").Value), False, "", Nothing, False, False, Nothing, 30)
             End If
