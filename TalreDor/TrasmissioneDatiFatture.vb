@@ -125,6 +125,7 @@ Public Class TrasmissioneDatiFatture
         ' The log in My Documents is overwritten on each run. Fi must stay open until 689, because
         ' every check function called from RiempieGriglia writes to it.
         Fi = New StreamWriter(LogNF, False)
+        Try
 
         Fi.WriteLine("TALREDOR")
         Fi.WriteLine(Me.Text + " Registro Iva " + RIvaX.Value + " dal " + Ge.DtToString(DaData.Value) + " al " + Ge.DtToString(AaData.Value))
@@ -189,9 +190,11 @@ Public Class TrasmissioneDatiFatture
         RsAnagrafiche.Dispose()
 
         Fi.WriteLine("Fine controllo errori")
+        Finally
         Fi.Close()
 
         Cursor = Cursors.Default
+        End Try
 
         MsgBox("completato" & vbLf & "Verificare il file " & LogNF & vbLf & "contenente il report degli errori", MsgBoxStyle.Information)
         ' Opens the log file with the program associated to it.
