@@ -19,7 +19,7 @@ Public Class UtilitaDataBase
     End Sub
     Private Sub RiempieListTabelle()
         ListBox1.Items.Clear()
-        ListBox1.Items.Add("------VISTE------")
+        ListBox1.Items.Add("------TABELLE------")
         Dim SchemaAccesso As Data.DataTable
         ' The fourth restriction keeps only base tables; views are fetched separately below.
         ' Sorting the view and calling ToTable gives the rows in name order.
@@ -60,10 +60,10 @@ Public Class UtilitaDataBase
         If TrovatoId Then
             ' The ID_ alias gives the grid a column that G1_Click reads to fill IdSelezionato;
             ' "Where 1=1" lets extra conditions be appended with " and ...".
-            SqlGriglia.Text = "Select ID as ID_,* from " + ListBox1.SelectedItems(0) + " Where 1=1 "
+            SqlGriglia.Text = "Select ID as ID_,* from [" + ListBox1.SelectedItems(0) + "] Where 1=1 "
 
         Else
-            SqlGriglia.Text = "Select * from " + ListBox1.SelectedItems(0) + " Where 1=1 "
+            SqlGriglia.Text = "Select * from [" + ListBox1.SelectedItems(0) + "] Where 1=1 "
         End If
         TestoDaCopiare.Text = ListBox1.SelectedItems(0)
     End Sub
@@ -149,7 +149,7 @@ Public Class UtilitaDataBase
                     If col.Name.ToUpper = "SC1" Or col.Name.ToUpper = "SC2" Or col.Name.ToUpper = "SC3" Then
                         col.Width /= 2
                     End If
-                ElseIf Tipo Is GetType(System.Int64) OrElse Tipo Is GetType(System.Int32) Then
+                ElseIf Tipo Is GetType(System.Int64) OrElse Tipo Is GetType(System.Int32) OrElse Tipo Is GetType(System.Byte) Then
                     col.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
                     col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                     col.DefaultCellStyle.Format = "####0"
@@ -168,12 +168,15 @@ Public Class UtilitaDataBase
                     col.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
                     col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     col.Width = 20
+                ElseIf Tipo Is GetType(System.Double) OrElse Tipo Is GetType(System.Single) Then
+                    col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 Else
                     ' Any other field type stops the formatting loop at that column with error
                     ' 2220.
                     Err.Raise(2220, "GrigliaX", "GRIGLIAX: tipo non previsto: " + Tipo.Name)
                 End If
             Next
+            Gr.Dispose()
         End If
         Rs.Dispose()
         ' AllowUserToAddRows is False, so RowCount has no empty new-row line to subtract.
@@ -203,6 +206,7 @@ Public Class UtilitaDataBase
 
     Private Sub OptDelete_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptDelete.CheckedChanged
         If OptDelete.Checked Then
+            If ListBox1.SelectedItems.Count = 0 Then Exit Sub
             ' Needs a table selected in ListBox1, and IdSelezionato set by a grid click, before
             ' the option is checked.
             SqlDeleteUpdate.Text = "Delete from " + ListBox1.SelectedItems(0) + " Where ID=" + IdSelezionato.Text
@@ -211,6 +215,7 @@ Public Class UtilitaDataBase
 
     Private Sub OptUpdate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptUpdate.CheckedChanged
         If OptUpdate.Checked Then
+            If ListBox1.SelectedItems.Count = 0 Then Exit Sub
             SqlDeleteUpdate.Text = "Update " + ListBox1.SelectedItems(0) + " set XXX=111 " + " Where ID=" + IdSelezionato.Text
         End If
     End Sub
