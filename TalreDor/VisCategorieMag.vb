@@ -70,6 +70,7 @@ Public Class VisCategorieMag
 
             If Nodo.Name = "ID=" & PosizionaSuID.ToString Then
                 Nodo.BackColor = Color.Yellow
+                Nodo.EnsureVisible
                 Exit For
             Else
                 PosizionaSuNodoRecursive (Nodo, PosizionaSuID)
@@ -100,7 +101,7 @@ Public Class VisCategorieMag
                 Padre(Liv) = OldPadre
                 LeggeDbRecursive(Rs.Field("CodFiglio").Value, Padre, Liv, Keyx)
                 Liv -= 1
-            Else
+            ElseIf db.Esiste("CategorieMag", "CodPadre", Rs.Field("CodFiglio").Value) Then
                 MsgBox("Troppi livelli" & vbLf &
                        "(il problema può essere cuasato in seguito sll'inserimento della medesima categoria a livelli diversi)", MsgBoxStyle.Critical)
             End If
