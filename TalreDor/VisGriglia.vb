@@ -140,9 +140,9 @@ Public Class VisGriglia
     Private Sub PEsportaCsv_Click(sender As Object, e As EventArgs) Handles PEsportaCsv.Click
         Dim rs As New MdbSQL.Recordset
         Dim zRecordSource As String = GrigliaMov.ZRecordSource
-        ' Without an explicit "order by", the export follows ID order. The check is
-        ' case-sensitive, so only a lowercase "order by" is recognised.
-        If Not zRecordSource.Contains("order by") Then zRecordSource = GrigliaMov.ZRecordSource & " order by id"
+        ' Without an explicit "order by", the export follows ID order. The check ignores
+        ' case, so "order by" is recognised in any mix of upper and lower case.
+        If zRecordSource.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then zRecordSource = GrigliaMov.ZRecordSource & " order by id"
 
         rs.Open(GrigliaMov.Db, zRecordSource, False, "", Nothing, False, False, Nothing, 30)
         Dim licValida As Boolean = Ge.LicenzaValida(GeneralCls.GeneralCls.TipiLic.SoloStampePdf)
@@ -183,7 +183,7 @@ Public Class VisGriglia
         Dim zRecordSource As String = GrigliaMov.ZRecordSource
         ' This uses the same ordering rule as the export, so printed rows come out in the same
         ' order as the CSV rows.
-        If Not zRecordSource.Contains("order by") Then zRecordSource = GrigliaMov.ZRecordSource & " order by id"
+        If zRecordSource.IndexOf("order by", StringComparison.OrdinalIgnoreCase) < 0 Then zRecordSource = GrigliaMov.ZRecordSource & " order by id"
 
         MpuR.StampaTabella(GrigliaMov.Db, zRecordSource, 8.25, True, TestoIniStampa, "")
     End Sub
