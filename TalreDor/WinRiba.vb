@@ -58,7 +58,7 @@ Public Class WinRiba
         End If
 
         ' The refresh also clears any marks left in Scadenze.
-        pRefresh.PerformClick()
+        pRefresh_Click(pRefresh, EventArgs.Empty)
     End Sub
     Private Sub LeggeDalFileIni()
         ' OptRiba.Checked is set in InitializeComponent, which raises CheckedChanged before Load
@@ -296,10 +296,12 @@ Public Class WinRiba
 
 
         ' From here on the articoli table is locked and a transaction is open. Every path below
-        ' ends in TransactionCommit or TransactionRollback followed by UnLockTabella, so an early
-        ' Exit Sub in between would leave both held. nart is read after the lock is taken.
+        ' ends in TransactionCommit or TransactionRollback followed by UnLockTabella; if an
+        ' exception comes first, the Finally block releases both. nart is read after the lock is taken.
         db.LockTabella("articoli")
         db.TransactionBegin()
+        Dim transazioneAperta As Boolean = True
+        Try
         Dim TaMovimenti As New Recordset
         TaMovimenti.Open(db, "select * from movimenti where 1=0")
 
@@ -684,6 +686,7 @@ Public Class WinRiba
             If MsgBox("Distinta riba definitiva?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 db.TransactionCommit()
                 db.UnLockTabella("articoli")
+                transazioneAperta = False
 
                 Dim messaggiocreazionefile As String = ""
                 Try
@@ -718,6 +721,7 @@ Public Class WinRiba
                 ' same number.
                 db.TransactionRollback()
                 db.UnLockTabella("articoli")
+                transazioneAperta = False
 
                 Dim pathtemp As String
                 pathtemp = Cartella.Text + "\" + "RibaNonDefinitivo" + ".txt"
@@ -731,9 +735,17 @@ Public Class WinRiba
             ' Declining the report rolls everything back and writes no file at all.
             db.TransactionRollback()
             db.UnLockTabella("articoli")
+            transazioneAperta = False
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
+        Finally
+            If transazioneAperta Then
+                db.TransactionRollback()
+                db.UnLockTabella("articoli")
+                Me.Cursor = Cursors.Default
+            End If
+        End Try
 
     End Sub
     Private Function X(ByVal StringaPrec As String, ByVal stringa As String) As String
