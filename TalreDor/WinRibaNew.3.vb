@@ -399,6 +399,7 @@ Partial Public Class WinRibaNew
                 If OptRiba.Checked Then
                     IbanX = rsRS.Field("IbanFatt").Value
                     BancaX = rsRS.Field("BancaFatt").Value
+                    If IbanX = "" Then IbanX = rsRS.Field("IbanAnag").Value
                 Else
                     IbanX = rsRS.Field("IbanAnag").Value
                     BancaX = rsRS.Field("BancaAnag").Value
