@@ -91,7 +91,7 @@ Partial Public Class WinRibaNew
         bb = db.RicTabN("BANCHE", "CODSIA", New Object() {"COD", Banca.Value})
         ' NomeDistBb is reused as MsgId, as PmtInfId and as the prefix of every EndToEndId, so it
         ' must stay unique per batch.
-        Dim NomeDistBb As String = Banca.Value + nDistinta.Value.ToString + "-" + Format(Now, "yyyy-mm-dd-hh-nn-ss")
+        Dim NomeDistBb As String = Banca.Value + nDistinta.Value.ToString + "-" + Format(Now, "yyyy-MM-dd-HH-mm-ss")
         Dim PIVA As String = Ge.ReadINIfile(db, "DatiDitta", "PIVA", "")
         Dim IbanBanca As String = db.RicTabN("Banche", "Iban", New Object() {"COD", Banca.Value})
         Dim CodCuc As String = db.RicTabN("Banche", "CODCUC", New Object() {"COD", Banca.Value})
@@ -225,10 +225,13 @@ Partial Public Class WinRibaNew
 
                 ' The articoli table is locked and the transaction opened before the next article
                 ' and protocol numbers are taken, so that nArt and NProt stay reserved until
-                ' commit or rollback. Each exit from here on has to roll back and unlock. The two
-                ' exits that do so are the blocking-error exit and the "not definitive" answer.
+                ' commit or rollback. Each exit from here on has to roll back and unlock: the
+                ' blocking-error exit, the "not definitive" answer and any exception do so.
                 db.LockTabella("articoli")
                 db.TransactionBegin()
+                Dim Confermata As Boolean = False
+                Dim Sbloccata As Boolean = False
+                Try
 
                 ' where 1=0 opens empty recordsets that are used only to append rows.
                 rsMov.Open(db, "select * from movimenti where 1=0", False, "", Nothing, False, False, Nothing, 30)
@@ -712,9 +715,8 @@ Partial Public Class WinRibaNew
                     StrFileXmlBonif += Format(DtCreaz.Value, "dd''MM''yy")
                     StrFileXmlBonif += creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""), 26)
                     StrFileXmlBonif += inseriscizeriprimadelnumero(nPagam, 7)
-                    ' The total is written in cents. Totals above 21,474,836.47 overflow CInt and
-                    ' throw.
-                    StrFileXmlBonif += inseriscizeriprimadelnumero(CInt(TotImportoRib * 100), 15)
+                    ' The total is written in cents, padded with zeros to 15 digits.
+                    StrFileXmlBonif += Format(Math.Round(TotImportoRib * 100), "000000000000000")
                     StrFileXmlBonif += inseriscizeriprimadelnumero(0, 15)
                     ' The record count is seven records per receipt (14, 20, 30, 40, 50, 51, 70)
                     ' plus the IB and EF records. For example, 3 receipts give 7*3+2 = 23.
@@ -856,6 +858,7 @@ Partial Public Class WinRibaNew
                     End If
 
                     db.TransactionCommit()
+                    Confermata = True
 
 
                     If Not ByteFattXmlNelDB Then
@@ -867,6 +870,7 @@ Partial Public Class WinRibaNew
                     End If
 
                     db.UnLockTabella("articoli")
+                    Sbloccata = True
 
                     Dim Report2 As String = ""
                     Try
@@ -907,6 +911,12 @@ Partial Public Class WinRibaNew
                     db.UnLockTabella("articoli")
                     Me.Cursor = Cursors.Default
                 End If
+                Catch ex As Exception
+                    If Not Confermata Then db.TransactionRollback()
+                    If Not Sbloccata Then db.UnLockTabella("articoli")
+                    Me.Cursor = Cursors.Default
+                    Throw
+                End Try
             End If
         End If
     End Sub
