@@ -97,7 +97,7 @@ Partial Public Class WinRibaNew
         If segno = -1 Then Lun = Lun - 1
         If app.Length > Lun Then
             MsgBox("dato numerico " & Descr & " " & Str(Numero) & " più lungo di" & Str(Lun) & " verrà troncato")
-            app = Mid(app, Lun)
+            app = Mid(app, 1, Lun)
         End If
         If app.Length < Lun Then
             app = Ge.RiempieDiZeriSx(CLng(app), Lun)
@@ -181,9 +181,9 @@ Partial Public Class WinRibaNew
     End Sub
 
     Public Sub ArcodocSalvaSpecialePerRiBa(ID As Long, Nome_e_persorso_FilePdf As String)
+        Dim dbRs As New MdbSQL.Recordset
         Try
 
-            Dim dbRs As New MdbSQL.Recordset
             dbRs.Open(db, "select * from ByteArcDoc where 1=1")
             dbRs.AddNew()
             dbRs.Field("Tipo").Value = "RegistrazioniPagamento"
@@ -193,9 +193,10 @@ Partial Public Class WinRibaNew
             Dim f() As Byte = File.ReadAllBytes(Nome_e_persorso_FilePdf)
             dbRs.Field("ByteArcDoc").Value = f
             dbRs.Update()
-            dbRs.Dispose()
         Catch ex As Exception
             MsgBox("Impossibile allegare file " & Nome_e_persorso_FilePdf & vbCrLf & ex.Message)
+        Finally
+            dbRs.Dispose()
         End Try
     End Sub
     Private Function FormattaNumeroConDueDecimaliSeparatiDaPunto(Importo As Decimal) As String
