@@ -48,8 +48,8 @@ Partial Public Class zTipiFatture
                 MsgBlu(Riva, "Sul tipo documento 'riservato autofatture' " + TipoLogiaDoc.Value + " non bisogna impostare il registro iva", Me) : Riva.Value = "" : Exit Sub
             End If
             Dim tipoRegistro As String = db.RicTabN("registriIva", "tipo", "cod", Riva.Value)
-            ' Only VAT registers of type 01 or 03 are accepted.
-            If tipoRegistro <> "01" And tipoRegistro <> "03" Then
+            ' Only VAT registers of type 01, 03 or 09 are accepted.
+            If tipoRegistro <> "01" And tipoRegistro <> "03" And tipoRegistro <> "09" Then
                 MsgBlu(Riva, "tipo di registro iva non consentito", Me)
                 Exit Sub
             End If
