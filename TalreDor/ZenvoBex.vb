@@ -284,6 +284,7 @@ nessera431:
         Catch ex As Exception
             MsgBox("Impossibile scrivere il file " & NomeCompleto _
                       & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
 
         End Try
 
@@ -330,8 +331,8 @@ nessera431:
 
         '*** Preparazione stringhe di testata
         If AllDXPuntoConsZenvoBex.Value = True Then
-            CodFornDdt = Space(15 - Len(CodFornDdt)) & CodFornDdt
-            CodDestDdt = Space(15 - Len(CodDestDdt)) & CodDestDdt
+            If Len(CodFornDdt) < 15 Then CodFornDdt = Space(15 - Len(CodFornDdt)) & CodFornDdt
+            If Len(CodDestDdt) < 15 Then CodDestDdt = Space(15 - Len(CodDestDdt)) & CodDestDdt
 
         End If
 
