@@ -31,6 +31,8 @@ Public Class TvRiempiXml
             ' parent; Level may never exceed that depth.
             If item.Level = lastNodes.Count Then
                 lastNodes.Add(lastNodes(lastNodes.Count - 1).LastNode)
+            ElseIf item.Level > 0 Then
+                lastNodes(item.Level) = lastNodes(item.Level - 1).LastNode
             End If
             lastNodes(item.Level).Nodes.Add(item.Name)
         Next
