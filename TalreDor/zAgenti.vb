@@ -156,8 +156,17 @@ Public Class zAgenti
                 Exit Sub
             End If
         End If
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+        Catch ex As Exception
+            db.TransactionRollback()
+            db.UnLockTabella(Tabe)
+            TaInte.Dispose()
+            MsgBox("Impossibile salvare Agenti " + Cod.Value + vbLf + ex.Message, MsgBoxStyle.Exclamation)
+            VideataIniziale(1)
+            Exit Sub
+        End Try
         db.TransactionCommit()
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
