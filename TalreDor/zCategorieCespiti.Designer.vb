@@ -236,7 +236,7 @@ Partial Class zCategorieCespiti
         Me.Perc1.zNumDecimali = 2
         Me.Perc1.zPriorita = 0
         Me.Perc1.zRsData = "TaInte"
-        Me.Perc1.zTipo = GetType(Short)
+        Me.Perc1.zTipo = GetType(Decimal)
         '
         'Perc
         '
