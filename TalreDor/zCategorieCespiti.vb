@@ -221,7 +221,7 @@ Public Class zCategorieCespiti
 
     Private Sub PConfermaStCodiva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PConfermaStCodiva.Click
         Dim mpu As New SelriTix.Mpu
-        mpu.Apri(DbDitta, "StCodIva", "base", False, 1, "Codici Iva", 1, False, False)
+        mpu.Apri(DbDitta, "StCodIva", "base", False, 1, "Categorie Cespiti", 1, False, False)
         mpu.InizioSezione(1D)
         IntestaFoglio(db, mpu, "", "", "", "", "Pag.", False)
         mpu.SaltaRighe(2)
