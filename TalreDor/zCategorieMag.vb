@@ -95,7 +95,7 @@ Public Class zCategorieMag
                 Padre(Liv) = TagRoot
                 LeggeDbRecursive(rs1.Field("CodFiglio").Value, Padre, Liv, Keyx)
                 Liv += -1
-            Else
+            ElseIf db.Esiste("CategorieMag", "CodPadre", rs1.Field("CodFiglio").Value) = True Then
                 MsgBox("Troppi livelli" & vbLf & "(il problema può essere cuasato in seguito sll'inserimento della medesima categoria a livelli diversi)", MsgBoxStyle.Critical)
             End If
 
@@ -328,6 +328,11 @@ Finito:
                 End If
                 If db.Esiste("CategorieMag", "CodPadre", CodPadre.Value, "CodFiglio", CodFiglio.Value) = True Then
                     MsgBox("Impossibile modificare " + RsCategorieMag.Field("CodFiglio").Value + " in " + CodFiglio.Value + vbLf + "esiste già in " + CodPadre.Value)
+                    CodFiglio.Value = RsCategorieMag.Field("CodFiglio").Value
+                    Exit Sub
+                End If
+                If db.Esiste("CategorieMag", "CodFiglio", CodFiglio.Value) = True Then
+                    MsgBox("Impossibile modificare CodFiglio " + RsCategorieMag.Field("CodFiglio").Value + " in " + CodFiglio.Value + vbLf + "perchè esiste già")
                     CodFiglio.Value = RsCategorieMag.Field("CodFiglio").Value
                     Exit Sub
                 End If
