@@ -92,16 +92,19 @@ Partial Public Class zCausaliArticoli
 
         If (AutoPrimaNota.Value = True) And (RegPreImp.Value = True) Then
             MsgBox("Non si puo selezionare entrambe le caselle 'Registrazione preimpostata sempice' e 'Registrazione preimpostata complessa'", vbInformation)
+            db.UnLockTabella(Tabe)
             Exit Sub
         End If
         ' Still looks up CausaliArt_r under the old code, because the preset lines are moved to
         ' the new code only further down.
         If (RegPreImp.Value = True) And (db.Esiste("CausaliArt_r", New Object() {"Cod", TaInte.Field("cod").Value}) = False) Then
             MsgBox("E'selezionato 'Registrazione preimpostata complessa' ma la registrazione non è inserita", vbInformation)
+            db.UnLockTabella(Tabe)
             Exit Sub
         ElseIf (RegPreImp.Value = False) And (db.Esiste("CausaliArt_r", New Object() {"Cod", TaInte.Field("cod").Value}) = True) Then
             Select Case MsgBox("E'inserita una Registrazione preimpostata complessa ma la casella 'Registrazione preimpostata complessa' non è selezionata" & vbCrLf & "proseguo ugualmente", vbQuestion + vbYesNo + vbDefaultButton2)
                 Case vbNo
+                    db.UnLockTabella(Tabe)
                     Exit Sub
             End Select
         End If
