@@ -178,7 +178,7 @@ Partial Public Class zCespiti
                 If .Field("Causale").Value = "100" Then CostoAnno = CostoAnno + .Field("Importo").Value
                 If .Field("Causale").Value = "300" Then
                     StoFo = StoFo + .Field("StornoFondoDismParz").Value
-                    StoCo = .Field("StornoCostoStorico").Value
+                    StoCo = StoCo + .Field("StornoCostoStorico").Value
 
                     ' This is Importo + StornoFondoDismParz - StornoCostoStorico: the sale amount
                     ' minus the net value of the part disposed, positive for a gain. For example,
