@@ -110,6 +110,8 @@ Partial Public Class zCespiti
             TabControlInserimentoDati.Visible = True
 
 
+        Else
+            TabControlInserimentoDati.Visible = True
         End If
 
     End Sub
