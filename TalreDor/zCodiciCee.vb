@@ -106,7 +106,7 @@ Public Class zCodiciCee
             rsCee.Dispose()
             If MsgBox("Per inserire o modificare bisogna prima importare la codifica predisposta nella DittaEsempio" & vbLf _
                    & "Si vuole importare adesso?" _
-                   , vbQuestion + vbCritical + vbYesNo) = vbYes Then
+                   , vbQuestion + vbYesNo) = vbYes Then
                 Me.ImportaCee.PerformClick()
             End If
         Else
