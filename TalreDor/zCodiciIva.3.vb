@@ -237,8 +237,8 @@ Partial Public Class zCodiciIva
             Dim x As New MdbSQL.Recordset
             Dim wh As String = "select * from codiciiva where " & Ge.Cw("cod", "<>", TaInte.Field("cod").value) _
                     & " and " & Ge.Cw("PredefPerImportXml", "=", True) _
-                    & " and " & Ge.Cw("Perc", TaInte.Field("perc").value) _
-                    & " and " & Ge.Cw("Natura", TaInte.Field("Natura").value)
+                    & " and " & Ge.Cw("Perc", Perc.Value) _
+                    & " and " & Ge.Cw("Natura", Natura.Value)
             x.Open(db, wh)
             If Not x.NoMatch Then
                 MsgBox("Esiste già il codice " + x.Field("COD").Value + " " + x.Field("descrizione").Value + vbLf + " predefinito per impartazione fatture xml emesse", MsgBoxStyle.Information)
@@ -251,8 +251,8 @@ Partial Public Class zCodiciIva
             Dim x As New MdbSQL.Recordset
             Dim wh As String = "select * from codiciiva where " & Ge.Cw("cod", "<>", TaInte.Field("cod").value) _
                     & " and " & Ge.Cw("PredefPerImportXmlRicevute", "=", True) _
-                    & " and " & Ge.Cw("Perc", TaInte.Field("perc").value) _
-                    & " and " & Ge.Cw("Natura", TaInte.Field("Natura").value)
+                    & " and " & Ge.Cw("Perc", Perc.Value) _
+                    & " and " & Ge.Cw("Natura", Natura.Value)
 
             x.Open(db, wh)
             If Not x.NoMatch Then
