@@ -182,8 +182,8 @@ Rich:
                 RsTmpGrCodIva("SplitPay").Value = RsRighiR("SplitPay").Value
                 RsTmpGrCodIva("Note").Value = RsRighiR("Note").Value
                 RsTmpGrCodIva("TipoRiva").Value = RsRighiR("TipoRiva").Value
-                ' The line description is looked up by code only, with no year filter.
-                RsTmpGrCodIva("DescrizioneRigo").Value = db.RicTabN("Righi", "Descrizione", "cod", RsRighiR("cod").Value)
+                ' The line description is looked up by code and year of the link.
+                RsTmpGrCodIva("DescrizioneRigo").Value = db.RicTabN("Righi", "Descrizione", "cod", RsRighiR("cod").Value, "Anno", RsRighiR("Anno").Value)
                 RsTmpGrCodIva.Update()
 
                 RsRighiR.MoveNext()
@@ -207,9 +207,9 @@ Rich:
     Private Sub pConfermaImportazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pConfermaImportazione.Click
         Track("", DbDitta, "IMPORTAZ.CODICI IVA", Utility.OperazioneTracciatura.Elaborazione)
 
-        ' The check is on the directory text, so importing a company onto itself is refused before
+        ' The check is on the company name, so importing a company onto itself is refused before
         ' the transaction starts.
-        If DbDitta.DirDittaCorrente.Contains(ListDitteX.SelectedItems(0)) Then
+        If String.Equals(ListDitteX.SelectedItems(0).ToString, DbDitta.NomeDitta, StringComparison.OrdinalIgnoreCase) Then
             MsgBox("Non è possibile importare sulla ditta corrente da se stessa", vbExclamation)
             Exit Sub
         End If
