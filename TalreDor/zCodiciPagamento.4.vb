@@ -243,8 +243,8 @@ Partial Public Class zCodiciPagamento
 
                         If TaRigheX.Field("GiornoFisso").Value = True Then
                             AddTmp = AddTmp + "al "
-                            If TaRigheX.Field("GiornoFisso").Value <> 0 Then
-                                AddTmp = AddTmp + CStr(GGFisso.Value)
+                            If TaRigheX.Field("GGFisso").Value <> 0 Then
+                                AddTmp = AddTmp + CStr(TaRigheX.Field("GGFisso").Value)
                             End If
                         End If
                         AddTmp = AddTmp + " "
