@@ -122,7 +122,6 @@ Partial Public Class zCodiciRiga
 
 
         XAcqPrezzo.zMaxDecimali = DecP.Value
-        XGiacenza.zMaxDecimali = DecQ.Value
 
         GrigliaListini_r.zColonne.Add(New BrariZa.GrigliaX.Colonne("PREZZO", DecP.Value))
         GrigliaListini_r.zColonne.Add(New BrariZa.GrigliaX.Colonne("PRPREC", DecP.Value))
@@ -134,6 +133,7 @@ Partial Public Class zCodiciRiga
         GrigliaImplosioneDB.zColonne.Add(New BrariZa.GrigliaX.Colonne("QuantitaDb", DecQ.Value))
 
         QuantitaDB.zMaxDecimali = DecQ.Value
+        XGiacenza.zMaxDecimali = DecQ.Value
 
         QuantitaDaProdurre.zMaxDecimali = DecQ.Value
     End Sub
