@@ -86,7 +86,7 @@ Partial Public Class zCodiciRiga
             PrezzoQ08List.Value = TaRigheListFor.Field("PrezzoQ08").Value
             PrezzoQ09List.Value = TaRigheListFor.Field("PrezzoQ09").Value
             PrezzoQ10List.Value = TaRigheListFor.Field("PrezzoQ10").Value
-            PrPrecList.Value = TaRigheListFor.Field("Prezzo").Value
+            PrPrecList.Value = TaRigheListFor.Field("PrPrec").Value
             Sc1List.Value = TaRigheListFor.Field("Sc1").Value
             Sc2List.Value = TaRigheListFor.Field("Sc2").Value
             Sc3List.Value = TaRigheListFor.Field("Sc3").Value
@@ -231,11 +231,13 @@ Partial Public Class zCodiciRiga
         ' The discounts follow the quantity pricing flag as in the add path.
         If PrPerQList.Value = False Then
             PanelPrPerQ.Visible = False
+            PrezzoList.Enabled = True
             Sc1List.Enabled = True
             Sc2List.Enabled = True
             Sc3List.Enabled = True
         Else
             PanelPrPerQ.Visible = True
+            PrezzoList.Enabled = False
             Sc1List.Enabled = False
             Sc2List.Enabled = False
             Sc3List.Enabled = False
