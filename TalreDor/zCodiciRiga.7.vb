@@ -258,9 +258,15 @@ Partial Public Class zCodiciRiga
         Dim p As Integer = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "DecP", ""))
 
         rec = New Recordset
-        ' The restore covers every row in Codiciriga. It does not use the code range or category
-        ' that the variation used.
-        rec.Open(db, "select * from Codiciriga order by cod", False, "", Nothing, False, True, Nothing, 30)
+        ' The restore covers the code range and category currently set in the filter fields, as
+        ' the variation does.
+        Str = "select * from Codiciriga "
+        Str = Str & " WHERE " & Ge.Cw("Cod", ">=", DaProdotto.Value) & " And " & Ge.Cw("Cod", "<=", AaProdotto.Value)
+        If SoloCategoriaMag.Value <> "" Then
+            Str = Str & " and " & Ge.Cw("CategoriaMag", "=", SoloCategoriaMag.Value)
+        End If
+        Str = Str & " order by cod"
+        rec.Open(db, Str, False, "", Nothing, False, True, Nothing, 30)
 
 
         Do While rec.NoMatch = False
