@@ -306,9 +306,9 @@ Partial Public Class zImportazioni
             ' The source's Cod is the product, so it goes to Codiceriga, while the supplier code
             ' becomes the list's cod.
             rs.Field("Codiceriga").Value = dv(I)("Cod")
-            ' The position is the posi that RicTabN returns for this supplier's rows, plus 10. For
+            ' The position is the highest posi of this supplier's rows, plus 10. For
             ' example, 30 gives 40.
-            rs.Field("Posi").Value = db.RicTabN("Listini_r", "posi", "CFP", "F", "cod", dv(I)("Fornitore")) + 10
+            rs.Field("Posi").Value = db.UltimoValore("Listini_r", "posi", "CFP", "F", "cod", dv(I)("Fornitore")) + 10
             ' The supplier's own product code is stored in the CodPrCli column shared with
             ' customer lists.
             rs.Field("CodPrCli").Value = dv(I)("CodPrFor")
