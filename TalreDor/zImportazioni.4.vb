@@ -59,7 +59,7 @@ Partial Public Class zImportazioni
                         Dim lazioni As Boolean = False
                         If Not db.Esiste("anagrafiche", {"cfp", DvMov.Item(J).Item("CFP"), "cod", DvMov.Item(J).Item("Conto")}) Then
                             MemLog("***   conto " + DvMov.Item(J).Item("CFP") + DvMov.Item(J).Item("Conto") + " non esistente: la registrazione non viene importata", DvDoc.Item(Dc).Item("NUMDOC"), DvDoc.Item(Dc).Item("Riva"), DvDoc.Item(Dc).Item("NProt"))
-                            lazioni = False
+                            lazioni = True
                         End If
                         If lazioni Then GoTo ProssimaRegistrazione
                 End Select
@@ -138,7 +138,6 @@ Partial Public Class zImportazioni
                 RsArticolo.Item("NProt").Value = nArti
                 RsArticolo.Item("Est").Value = ""
                 If DvDoc.Item(Dc).Item("Nfat") <> "" Then RsArticolo.Item("NDoc").Value = DvDoc.Item(Dc).Item("Nfat") Else RsArticolo.Item("NDoc").Value = ""
-                RsArticolo.Item("NDoc").Value = ""
                 RsArticolo.Item("DtDoc").Value = DvDoc.Item(Dc).Item("Dtfat")
                 ' When the source holds the Ge.Dt010180 value, the document date falls back to the
                 ' registration date.
