@@ -23,6 +23,7 @@ Partial Public Class zImportazioni
         Dv.Sort = "ncesp"
 
         Tb = New Recordset
+        Try
         Tb.Open(db, "select * from " & NomeTab & " where 1=0", False, "", Nothing, False, False, Nothing, 30)
         MemLog("Importazione " & NomeTab.ToUpper, 0, "", 0)
         For i = 0 To Dv.Count - 1
@@ -34,12 +35,12 @@ Partial Public Class zImportazioni
             Else
                 Tb.AddNew()
                 Tb("Cod").Value = Ge.RiempieDiZeriSx(CLng(Dv(i)("Ncesp")), 4)
-                Des = CStr(Dv(i)("Descrizione"))
-                If Dv(i)("codice") <> "" Then Des = CStr(Des & " cod. " + Dv(i)("codice"))
-                If Dv(i)("SN") <> "" Then Des = CStr(Des & " S/N " + Dv(i)("SN"))
+                Des = Dv(i)("Descrizione").ToString
+                If Dv(i)("codice").ToString <> "" Then Des = CStr(Des & " cod. " & Dv(i)("codice").ToString)
+                If Dv(i)("SN").ToString <> "" Then Des = CStr(Des & " S/N " & Dv(i)("SN").ToString)
                 If Dv(i)("usato") = True Then Des &= " BENE USATO "
-                If Dv(i)("ubicaz") <> "" Then Des = CStr(Des & " Ubicaz. " + Dv(i)("Ubicaz"))
-                If Dv(i)("CespCorr") <> 0 Then Des &= " Cesp.correlato " & Ge.RiempieDiZeriSx(CLng(Dv(i)("cespcorr")), 4)
+                If Dv(i)("ubicaz").ToString <> "" Then Des = CStr(Des & " Ubicaz. " & Dv(i)("Ubicaz").ToString)
+                If Not IsDBNull(Dv(i)("CespCorr")) AndAlso Dv(i)("CespCorr") <> 0 Then Des &= " Cesp.correlato " & Ge.RiempieDiZeriSx(CLng(Dv(i)("cespcorr")), 4)
                 Dim xDes As String = Des
                 If xDes.Length > 80 Then xDes = xDes.Substring(0, 80)
                 Tb("Descrizione").Value = xDes
@@ -58,7 +59,9 @@ Partial Public Class zImportazioni
                 Label1.Refresh()
             End If
         Next
-        Tb.Dispose()
+        Finally
+            Tb.Dispose()
+        End Try
         Dv.Dispose()
         Dt.Dispose()
 
