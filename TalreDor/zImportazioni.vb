@@ -45,6 +45,7 @@ Partial Public Class zImportazioni
     ' SCADENZARIO=. The keys are compared case-insensitively, and any other layout rejects the
     ' file before an import step runs.
     FileOpen(1, CartellaTIContabilita + "\" + ComboDitte.SelectedItem, OpenMode.Binary)
+    Try
     Dim Linea As String = LineInput(1)
     If UCase(Linea) <> "[ARCHIVI]" Then
       FileClose(1)
@@ -81,6 +82,11 @@ Partial Public Class zImportazioni
       NomeFileScad32 = Mid(Linea, 13, 1000)
     End If
     FileClose(1)
+    Catch ex As IO.EndOfStreamException
+      FileClose(1)
+      MsgBox("file incompatibile", MsgBoxStyle.Information)
+      Exit Sub
+    End Try
 
     If Ge.EsisteFile(NomeFileCont32) = False Then
       MsgBox("Il file " & NomeFileCont32 & " non esiste", MsgBoxStyle.Information)
@@ -107,6 +113,7 @@ Partial Public Class zImportazioni
       Me.Cursor = Cursors.WaitCursor
       ' False overwrites the report of an earlier import of the same company.
       Fi = New IO.StreamWriter(NomeFileLog, False)
+      Try
       Fi.WriteLine("Importazione da WinCoge a TALREDOR")
       Fi.WriteLine("File origine " + NomeFileCont32)
       Fi.WriteLine("File origine " + NomeFileScad32)
@@ -148,8 +155,10 @@ Partial Public Class zImportazioni
       End If
 
       Fi.WriteLine("Importazione completata")
+      Finally
       Fi.Close()
       Me.Cursor = Cursors.Default
+      End Try
       MsgBox("Importazione completata" & vbLf & "Verificare il file " + NomeFileLog + vbLf + "contenente il report dell'importazione", MsgBoxStyle.Information)
       Label1.Text = "Importazione completata"
       ' apro il file
