@@ -102,6 +102,7 @@ Public Class zMastri
             If TaInte.NoMatch Then
                 MsgBox(Scritta & " non esistente", vbInformation)
                 TaInte.Dispose()
+                db.TransactionRollback()
                 VideataIniziale(2)
                 Exit Sub
             End If
@@ -111,6 +112,7 @@ Public Class zMastri
                 ' edit it.
                 If Not Ge.DaNoi Then
                     TaInte.Dispose()
+                    db.TransactionRollback()
                     VideataIniziale(2)
                     Exit Sub
                 End If
