@@ -93,7 +93,7 @@ Partial Public Class zOrdiniSettimanali
             End Select
             ' Every row of OrdSett_R is updated, for all customers and destinations, not just the
             ' order that is open.
-            Sql &= "Where 1=1"
+            Sql &= " Where 1=1"
             db.Execute(Sql, True)
             MsgBox("quantità temporanee azzerate")
         End If
