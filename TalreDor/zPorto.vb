@@ -154,9 +154,14 @@ Public Class zPorto
                 Exit Sub
             End If
         End If
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " + Scritta + " " + Cod.Value, MsgBoxStyle.Information)
