@@ -190,7 +190,7 @@ Public Class zRegistriIva
             Exit Sub
         End If
 
-        If Mid(Cod.Value, 1, 1) > "X" Or Mid(Cod.Value, 1, 1) = "Y" Or Mid(Cod.Value, 1, 1) = "Z" Then
+        If Mid(Cod.Value, 1, 1) = "X" Or Mid(Cod.Value, 1, 1) = "Y" Or Mid(Cod.Value, 1, 1) = "Z" Then
             MsgBox("Non è possibile inserire un regisro iva che inizia con X,Y,Z", MsgBoxStyle.OkOnly)
             Exit Sub
         End If
