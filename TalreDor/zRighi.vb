@@ -227,6 +227,10 @@ Public Class zRighi
             RS1.Field("Note").Value = Rs2.Field("Note").Value
             RS1.Field("Formula").Value = Rs2.Field("Formula").Value
             RS1.Field("Fisso").Value = Rs2.Field("Fisso").Value
+            RS1.Field("CkImponibile").Value = Rs2.Field("CkImponibile").Value
+            RS1.Field("CkIva").Value = Rs2.Field("CkIva").Value
+            RS1.Field("CkImponibileInd").Value = Rs2.Field("CkImponibileInd").Value
+            RS1.Field("CkIvaInd").Value = Rs2.Field("CkIvaInd").Value
             RS1.Update()
             Rs2.MoveNext()
         Loop
@@ -409,7 +413,7 @@ Public Class zRighi
             ' result of 0 is taken as no match.
             Dim NumRiga As Integer = db.RicTabN("Righi_r", "Posi", "Cod", TaInte.Field("Cod").Value, "Anno", AnnoX.Value, "TipoRiva", TipoRiva.Value, "Splitpay", SplitPay.Value, "Codiva", CodIva.Value)
             If NumRiga <> 0 Then
-                If NumRiga <> Posi.Value Then
+                If NumRiga <> TaRigheX.Field("Posi").Value Then
                     FunzioniComuni.MsgBlu(CodIva, "Codice iva già inserito", Me)
                     ' Puts back the stored code so the rejected value is not saved by mistake.
                     CodIva.Value = TaRigheX.Field("Codiva").Value
