@@ -264,9 +264,9 @@ Partial Public Class zzAnagrafiche
         End If
         If CodDest.Value = "" Then
             If MsgBox("Bisogna inserire un codice (nel caso di ZENVOBEX inserire il codice del punto di consegna):" & vbCrLf & "si vuole assegnare il codice automaticamente?", MsgBoxStyle.YesNo + MsgBoxStyle.Information) = MsgBoxResult.Yes Then
-                ' The automatic code is the header code, a dash and the row's stored position. For
+                ' The automatic code is the header code, a dash and the row's position. For
                 ' example, code C001 and position 3 give "C001-3".
-                CodDest.Value = TaInte.Field("cod").Value + "-" + TaRigheX.Field("posi").Value.ToString
+                CodDest.Value = TaInte.Field("cod").Value + "-" + Posi.Value.ToString
             Else
                 Exit Sub
             End If
