@@ -144,8 +144,9 @@ Partial Public Class zzAnagrafiche
                 Dim ControlloCFPCodice As Boolean = db.Esiste("movimenti", "cfp", CFP.Value, "conto", TaInte.Field("cod").Value)
                 Dim ControlloCFPCodiceContrp As Boolean = db.Esiste("movimenti", "cfpcontrop", CFP.Value, "contocontrop", TaInte.Field("cod").Value)
                 ' The comparison is with the values stored when the record was loaded. The
-                ' question is asked only when movements already use this code as a counterpart.
-                If ControlloCFPCodiceContrp Then
+                ' question is asked only when movements already use this code as main account or
+                ' counterpart.
+                If ControlloCFPCodice OrElse ControlloCFPCodiceContrp Then
                     If Piva.Value <> TaInte.Field("piva").Value Then
                         If MsgBox("Attenzione: ci sono già registrazioni contabili attibuite al codice " + TaInte.Field("cod").Value + vbLf + "sei sicuro di voler modificare la partita iva", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then
                             Exit Sub
