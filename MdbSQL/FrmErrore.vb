@@ -73,14 +73,22 @@ Public Class FrmErrore
 
 
         'Ionic.Zip
-        Dim ZipN As New Ionic.Zip.ZipFile
+        Try
+            Using ZipN As New Ionic.Zip.ZipFile
 
-        ' The folder's files go under a TI2 folder inside the archive.
-        ZipN.AddDirectory(Dir, "TI2")
-        ZipN.CompressionMethod = Ionic.Zip.CompressionMethod.BZip2
-        ' -1 turns off parallel deflate.
-        ZipN.ParallelDeflateThreshold = -1
-        ZipN.Save(Path.GetTempPath & "TI2.zip")
+                ' The folder's files go under a TI2 folder inside the archive.
+                ZipN.AddDirectory(Dir, "TI2")
+                ZipN.CompressionMethod = Ionic.Zip.CompressionMethod.BZip2
+                ' -1 turns off parallel deflate.
+                ZipN.ParallelDeflateThreshold = -1
+                ZipN.Save(Path.GetTempPath & "TI2.zip")
+            End Using
+        Catch ex As Exception
+            Label3.Visible = False
+            Me.Cursor = Cursors.Default
+            Call MsgBox(ex.ToString)
+            Exit Sub
+        End Try
         ' Size in thousands of bytes, truncated: 2,345,678 bytes shows 2345.
         Label4.Text = Int(New System.IO.FileInfo(Path.GetTempPath & "TI2.zip").Length / 1000).ToString
         Label4.Visible = True : Label4.Refresh()
@@ -108,6 +116,9 @@ Public Class FrmErrore
             Me.Close()
         Catch ex As Exception
             Call MsgBox(ex.ToString)
+        Finally
+            Email.Dispose()
+            Mail.Dispose()
         End Try
         ' The form closes whether or not sending succeeded.
         Me.Close()
