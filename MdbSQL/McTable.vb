@@ -30,8 +30,8 @@ Public Class MCDataColumn
         Me.ColumnName = Nome
         Me.DataType = Tipo
         Me.Caption = Caption
-        ' Zero or negative leaves MaxLength at the DataColumn default, which is unlimited.
-        If Lunghezza > 0 Then Me.MaxLength = Lunghezza
+        ' Zero or negative, or a non-string type, leaves MaxLength at the DataColumn default, which is unlimited.
+        If Lunghezza > 0 AndAlso (Tipo Is GetType(String) OrElse Tipo Is GetType(System.Data.SqlTypes.SqlString)) Then Me.MaxLength = Lunghezza
     End Sub
 
 End Class
