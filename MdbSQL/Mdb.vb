@@ -62,6 +62,7 @@ Public Class Mdb
         Dim Cn As New SqlClient.SqlConnection
         Cn.ConnectionString = StrConn
         Cn.Open()
+        Try
 
         Dim CMD As New SqlCommand(Sql, Cn)
         Dim R As SqlDataReader = CMD.ExecuteReader()
@@ -87,6 +88,9 @@ Public Class Mdb
             Cn.Close()
             Return False
         End If
+        Finally
+            Cn.Dispose()
+        End Try
 
     End Function
 
@@ -127,7 +131,7 @@ Public Class Mdb
         Dim RsTmp As Recordset
 
         Dim Sql As String = "Select top 1 " & CampoRitorno & " FROM " & Tabella & " "
-        If NomeCampo IsNot Nothing Then
+        If NomeCampo IsNot Nothing AndAlso NomeCampo.Length > 0 Then
             Where = " WHERE "
             For I = 0 To UBound(NomeCampo) Step 2
                 Where = Where & Cw(NomeCampo(I), "=", NomeCampo(I + 1)) & " And "
@@ -211,7 +215,7 @@ Public Class Mdb
             Using cmd As New SqlCommand("SELECT TOP 1 [" & Campo & "] FROM [" & Tabella & "]", Cn)
                 If Trans IsNot Nothing Then cmd.Transaction = Trans
                 Using rdr = cmd.ExecuteReader(CommandBehavior.SchemaOnly)
-                    If rdr.HasRows Then
+                    If rdr.FieldCount > 0 Then
                         Dim schema As DataTable = rdr.GetSchemaTable()
                         If schema.Rows.Count > 0 Then
                             Return CType(schema.Rows(0)("DataType"), System.Type)
@@ -295,7 +299,8 @@ Public Class Mdb
             Else
                 Idout = Mid(Idout, 4, 999999)
             End If
-            sql = Mid(sql, 1, InStr(sql.ToUpper, "WHERE") + 5) & Idout
+            If X = 0 And Mid(sql.ToUpper, 1, 6) = "UPDATE" Then sql = sql & " WHERE "
+            If InStr(sql.ToUpper, "WHERE") > 0 Then sql = Mid(sql, 1, InStr(sql.ToUpper, "WHERE") + 5) & Idout
         End If
         If sql.ToUpper.Contains("WHERE") = False And sql.ToUpper.Contains("DELETE") Then
             MsgBox("MDB.EXECUTE senza where: " & sql)
@@ -390,7 +395,7 @@ Public Class Mdb
 
         Dim Sql = "update " & Tabella & " set " & Cw(NomeCampoDaAggiornare, "=", ValoreCampoDaAggiornare) & " "
 
-        If NomeCampo IsNot Nothing Then
+        If NomeCampo IsNot Nothing AndAlso NomeCampo.Length > 0 Then
             Sql = Sql & "where "
             For I = 0 To UBound(NomeCampo) Step 2
                 Sql = Sql & Cw(NomeCampo(I), "=", NomeCampo(I + 1)) & " and "
@@ -468,6 +473,7 @@ Public Class Mdb
             Call New System.Data.SqlClient.SqlCommand(Sql, Me.Cn, Me.Trans).ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & vbCrLf & Sql)
+            Throw
         End Try
 
         Return Nothing
