@@ -139,9 +139,10 @@ Public Class Mengine
     ''' </summary>
     Public Function ConverteInDataTable(StrConn As String, Tabella As String) As DataTable
         Dim daoengine As PrivDBEngineClass
-        Dim db As Database, tabelle As Recordset2, colonna As Field2
+        Dim db As Database = Nothing, tabelle As Recordset2 = Nothing, colonna As Field2
         Dim t As New DataTable, newcol As DataColumn
         daoengine = New PrivDBEngineClass()
+        Try
         db = daoengine.OpenDatabase(StrConn)
         tabelle = db.OpenRecordset(Tabella)
         ' Any field type not listed raises error 2102 before a single row is read.
@@ -151,6 +152,14 @@ Public Class Mengine
                     t.Columns.Add(colonna.Name, GetType(System.Int32))
                 Case DataTypeEnum.dbCurrency, DataTypeEnum.dbDecimal     ' 5 , 20
                     t.Columns.Add(colonna.Name, GetType(System.Decimal))
+                Case DataTypeEnum.dbDouble
+                    t.Columns.Add(colonna.Name, GetType(System.Double))
+                Case DataTypeEnum.dbSingle
+                    t.Columns.Add(colonna.Name, GetType(System.Single))
+                Case DataTypeEnum.dbByte
+                    t.Columns.Add(colonna.Name, GetType(System.Byte))
+                Case DataTypeEnum.dbGUID
+                    t.Columns.Add(colonna.Name, GetType(String))
                 Case DataTypeEnum.dbText        ' il tipo Text di ACCESS
                     newcol = t.Columns.Add(colonna.Name, GetType(String))
                     ' A Text field reporting Size 0 gets the same 500000 cap as Memo.
@@ -182,9 +191,11 @@ Public Class Mengine
             t.Rows.Add(NewRow)
             tabelle.MoveNext()
         End While
-        tabelle.Close()
-        db.Close()
         Return t
+        Finally
+            If tabelle IsNot Nothing Then tabelle.Close()
+            If db IsNot Nothing Then db.Close()
+        End Try
     End Function
 
     Public Function Compatta(ByVal StrConn As String) As Boolean
