@@ -18,7 +18,7 @@ Module Modulo
         End If
         If TypeOf Valore Is Byte() Then
             Dim st As String = NomeCampo & " " & Operatore & Format(Valore, "G") & " "
-            s = NomeCampo + " " + Operatore + "'" + Valore + "'" + " "
+            s = NomeCampo + " " + Operatore + "0x" + BitConverter.ToString(CType(Valore, Byte())).Replace("-", "") + " "
             s = s.Replace(",", ".")
         End If
         If TypeOf Valore Is String Then
