@@ -80,9 +80,8 @@ Public Class Recordset
         Dim TabellaSenzaOrder As String
         Dim Segnalo As Boolean = False
 
-        ' The first occurrence of the text ORDER, wherever it appears in the query, ends the part
-        ' used to find the WHERE condition.
-        PosOrder = InStr(SourceTable.ToUpper(), "ORDER")
+        ' The last ORDER BY clause in the query ends the part used to find the WHERE condition.
+        PosOrder = InStrRev(SourceTable.ToUpper(), "ORDER BY")
         If PosOrder > 0 Then
             TabellaSenzaOrder = Mid(SourceTable.ToUpper(), 1, PosOrder - 1)
         Else
@@ -139,6 +138,7 @@ Public Class Recordset
         ' Mi memorizzo la query per altri usi
         Me.SqlString = SQL
 
+        Dim LockPreso As Boolean = False
         Try
             ' ******* lock del record  lock *********
             Me.Lo = Me.mMdb.Lo 'gestore unico di lock per questo mMdb
@@ -146,6 +146,7 @@ Public Class Recordset
             ' shared by this Mdb, keyed on the table and WHERE condition.
             If Me.LockRecordA = True Then
                 Me.Lo.LockRecord(Me.tabella, WHEREPART, MdbX.StrConn)
+                LockPreso = True
             End If
             ' ******** fine lock *****************
 
@@ -163,6 +164,8 @@ Public Class Recordset
             Da.FillSchema(SchemaSQL, SchemaType.Source)
         Catch ex As Exception
             MsgBox("Recordset.Open" & vbCrLf & ex.Message & vbCrLf & SQL)
+            If LockPreso Then Me.Lo.UnLockRecord(Me.tabella)
+            Me.LockRecordA = False
             Err.Raise(9999, "Recordset.Open", ex.Message)
         End Try
 
@@ -287,6 +290,12 @@ Public Class Recordset
                                 Me.Field(i).Value = Ta(Me.CurRow)(i)
                             Else
                                 Me.Field(i).Value = False
+                            End If
+                        Case GetType(Byte())
+                            If Ta(Me.CurRow)(i) IsNot DBNull.Value Then
+                                Me.Field(i).Value = Ta(Me.CurRow)(i)
+                            Else
+                                Me.Field(i).Value = Nothing
                             End If
                         Case Else
                             MsgBox("sssssssssss")
@@ -649,7 +658,7 @@ Public Class Recordset
                     End If
 
                     ' Controllo valore inserito con valore nel datatable
-                    If Me(i).tipo IsNot GetType(Byte()) Then
+                    If Me(i).tipo IsNot GetType(Byte()) AndAlso Me.Ta.Rows(Me.CurRow)(Me(i).Name) IsNot DBNull.Value Then
                         ' This comparison only shows a message and never stops the save. Field
                         ' values edited after the row was loaded will trigger it.
                         If Me.Field(i).Value <> Me.Ta.Rows(Me.CurRow)(Me(i).Name) Then
@@ -990,6 +999,7 @@ Crea:
 
         '  scarico dati
         Dim x As String, Campo As Integer
+        Try
         Me.MoveFirst()
         Do Until Me.Eof
             ' Positions 0 through 15 are written, which is 16 data rows without a licence.
@@ -1048,6 +1058,10 @@ Dai:
 
             Me.MoveNext()
         Loop
+        Catch
+            w1.Close()
+            Throw
+        End Try
 
         Try ' salvo il file
             w1.Close()
@@ -1609,7 +1623,7 @@ Crea:
             Dim Ta As String = Me.tabella
 
             ' tolgo dalla collection
-            Me.mMdb.MRecordsets.Remove(Me.mRecordsetsItem)
+            If Me.mRecordsetsItem IsNot Nothing Then Me.mMdb.MRecordsets.Remove(Me.mRecordsetsItem)
 
             ' The slot is removed by value, so the bar number becomes free for the next recordset.
             If Me.Progress > 0 Then
@@ -1636,7 +1650,7 @@ Crea:
         ' caller's forms. This method returns immediately.
         Dim Ta As New Thread(AddressOf TmpVisualizzaX)
 
-        Ta.SetApartmentState(ApartmentState.MTA)  ' Add this line to set thread state
+        Ta.SetApartmentState(ApartmentState.STA)  ' Add this line to set thread state
 
         Dim P As New Parameters
         P.NomeTabella = NomeTabella
