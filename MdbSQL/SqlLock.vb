@@ -77,7 +77,7 @@ Public Class SqlLock
         Next
         Dt2.Clear()
         Da2.Dispose()
-        WhereLock = Mid(WhereLock, 5, 9999)
+        WhereLock = Mid(WhereLock, 5)
 
         If WhereLock <> "" Then
             'Controlla se guesti documenti erano già utilizzati da un altro utente
@@ -85,7 +85,7 @@ Public Class SqlLock
             Dim Ris As Integer = 1
             Do While (Ris > 0)
                 Sql = "SELECT top 99999 count(*) as Num FROM Lock with (NOLOCK) where Tabella=@Tabella AND SessioneLock<>" & SessioneLock.ToString
-                If WhereLock <> "" Then Sql = Sql & " and " & WhereLock
+                If WhereLock <> "" Then Sql = Sql & " and (" & WhereLock & ")"
                 Dim Cm As New SqlClient.SqlCommand(Sql, CnLock, Trans)
                 Cm.Parameters.AddWithValue("@Tabella", Tabella)
                 Dim Da As New SqlClient.SqlDataAdapter(Cm)
@@ -156,7 +156,7 @@ Public Class SqlLock
         Try
             Dim Sql As String
             If NomeTabella <> "" Then
-                Sql = "select * from Lock where Tabella=@Tabella"
+                Sql = "select * from Lock where SessioneLock=" & SessioneLock & " AND Tabella=@Tabella"
                 Dim Cm As New SqlClient.SqlCommand(Sql, CnLock, Trans)
                 Cm.Parameters.AddWithValue("@Tabella", NomeTabella)
                 Dim Da As New SqlClient.SqlDataAdapter(Cm)
@@ -188,7 +188,7 @@ Public Class SqlLock
     Public Sub New()
         'Mette a valore il numero di sessione del lock non dovrà mai collidere,
         'ma metto un numero alto per risicare
-        Dim Ra As New Random(Date.Now.Millisecond)
+        Dim Ra As New Random(Guid.NewGuid().GetHashCode())
         SessioneLock = Ra.Next(1, 9999999)
     End Sub
 
