@@ -99,7 +99,7 @@ Public Class SqlLockVVV
         Loop
         Dr.Close()
         Dr.Dispose()
-        WhereLock = Mid(WhereLock, 5, 9999)
+        WhereLock = Mid(WhereLock, 5)
 
 
         'Controlla se guesti documenti erano già utilizzati da un altro utente
@@ -108,7 +108,7 @@ Public Class SqlLockVVV
         Dim Ris As Integer = 1
         Do While (Ris > 0)
             Sql = "SELECT top 99999 count(*) FROM Lock where Tabella=@Tabella AND SessioneLock<>" & SessioneLock.ToString
-            If WhereLock <> "" Then Sql = Sql & " and " & WhereLock
+            If WhereLock <> "" Then Sql = Sql & " and (" & WhereLock & ")"
             Cm.CommandText = Sql
             Ris = Cm.ExecuteScalar
             If Ris > 0 Then Thread.Sleep(400)
@@ -162,7 +162,7 @@ Public Class SqlLockVVV
         Try
             Dim Sql As String
             If NomeTabella <> "" Then
-                Sql = "delete from Lock where Tabella=@Tabella"
+                Sql = "delete from Lock where SessioneLock=" & SessioneLock & " AND Tabella=@Tabella"
                 Dim Cmd As New SqlClient.SqlCommand(Sql, CnLock, Trans)
                 Cmd.Parameters.AddWithValue("@Tabella", NomeTabella)
                 Cmd.ExecuteNonQuery()
@@ -183,7 +183,7 @@ Public Class SqlLockVVV
     Public Sub New()
         'Mette a valore il numero di sessione del lock non dovrà mai collidere,
         'ma metto un numero alto per risicare
-        Dim Ra As New Random(Date.Now.Millisecond)
+        Dim Ra As New Random(Guid.NewGuid().GetHashCode())
         SessioneLock = Ra.Next(1, 9999999)
     End Sub
 
