@@ -12,6 +12,7 @@ Public Class FrmDesigner
     Public Ds As New DataSet
     Dim Fr As FastReport.Report
     Dim ReportXML As String = ""
+    Dim Salvato As Boolean
 
     Public Sub New()
 
@@ -59,6 +60,7 @@ Public Class FrmDesigner
     End Sub
 
     Public Sub Salva1(ByVal Sender As Object, ByVal e As FastReport.Design.OpenSaveReportEventArgs)
+        Salvato = False
         ' With a database, the model name is asked on every save, and empty input stops before
         ' anything is written. Without one, the layout is written to a text file instead.
         If DbDitta IsNot Nothing Then 'in NO SQL solo salva negativo
@@ -95,7 +97,12 @@ Public Class FrmDesigner
                 R.Dispose()
                 db.TransactionCommit()
                 db.mClose()
+                Salvato = True
             Catch ex As Exception
+                db.TransactionRollback()
+                ' mClose refuses a recordset left open by the failed insert.
+                If R.mMdb IsNot Nothing Then R.Dispose()
+                db.mClose()
                 MsgBox(ex.Message)
             End Try
         Else
@@ -104,6 +111,7 @@ Public Class FrmDesigner
             SFD.RestoreDirectory = True
             If SFD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 System.IO.File.WriteAllText(SFD.FileName, ReportXML)
+                Salvato = True
             End If
 
         End If
@@ -115,14 +123,18 @@ Public Class FrmDesigner
         If Fr.Designer.cmdSave.Enabled Then
             If MsgBox("Il report è stato modificato si vulo salvare?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Salva1(Nothing, Nothing)
-                ' An empty Modello here means the name prompt was left empty and nothing was
-                ' stored, so closing is cancelled to keep the edits.
-                If Modello = "" Then
+                ' Salvato is False when nothing was stored (empty name, failed insert or cancelled
+                ' file dialog), so closing is cancelled to keep the edits.
+                If Not Salvato Then
                     e.Cancel = True
                 End If
             End If
         End If
         Dc1.SaveConfig()
+    End Sub
+
+    Private Sub FrmDesigner_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, AddressOf Salva1
     End Sub
 
     Private Sub CaricaReport()
@@ -297,7 +309,7 @@ Public Class FrmDesigner
         ' Keeps the designer just below the 25-pixel header panel.
         Dc1.Top = 25
         Dc1.Width = Me.Width - 20
-        Dc1.Height = Me.Height - 35
+        Dc1.Height = Me.ClientSize.Height - 35
     End Sub
 
 End Class
