@@ -62,8 +62,8 @@ Public Class Mpu
 
 
     ''' <summary>
-    ''' Each call adds one row at the next level down. A level's table, and its relation to the
-    ''' level above, are created the first time that level is reached.
+    ''' Each call adds one row at the next level down. A level's table is created the first time
+    ''' that level is reached, and its relation to the level above whenever it is missing.
     ''' </summary>
     Public Sub NuovaRiga()
         Liv += 1
@@ -79,9 +79,10 @@ Public Class Mpu
             Dati(Liv).PrimaryKey = New DataColumn() { ID }
             Dim IDPadre As DataColumn = Dati(Liv).Columns.Add("IDPadre", Type.GetType("System.Int32"))
             Ds.Tables.Add(Dati(Liv))
+        End If
             ' The relation joins the parent level's ID to this level's IDPadre. Ds.Tables(Liv - 1)
             ' matches Dati(Liv - 1) only because levels are always created in ascending order.
-            If Liv > 0 Then
+            If Liv > 0 AndAlso Not Ds.Relations.Contains("Relazione" & Liv.ToString) Then
                 Dim PrimaryKeyColumn2(0) As DataColumn
                 Dim ForeignKeyColumn2(0) As DataColumn
 
@@ -90,7 +91,6 @@ Public Class Mpu
                 Dim relation2 As DataRelation = New DataRelation("Relazione" & Liv.ToString, PrimaryKeyColumn2, ForeignKeyColumn2)
                 Ds.Relations.Add(relation2)
             End If
-        End If
 
 
         Row = Dati(Liv).NewRow()
@@ -133,7 +133,7 @@ Public Class Mpu
         End If
         If Maschera <> "" Then
             ' With a mask, a zero value is printed as an empty string.
-            If Valore <> 0 Then
+            If TypeOf Valore Is Date OrElse Valore <> 0 Then
                 Valore = FormattaCampo(Valore, Maschera)
             Else
                 Valore = ""
@@ -200,8 +200,8 @@ Public Class Mpu
         With Ds.Tables(0)
             ' Adds the Immagine and RTF columns to the top-level table. RTF defaults to "X", so
             ' rows that carry no attached page still hold a non-empty value.
-            .Columns.Add("Immagine", Type.GetType("System.Byte[]"))
-            .Columns.Add("RTF", Type.GetType("System.String"))
+            If Not .Columns.Contains("Immagine") Then .Columns.Add("Immagine", Type.GetType("System.Byte[]"))
+            If Not .Columns.Contains("RTF") Then .Columns.Add("RTF", Type.GetType("System.String"))
             .Columns("RTF").DefaultValue = "X"
 
         End With
@@ -545,7 +545,7 @@ Public Class Mpu
 
                     For Each R As DataRow In Ta.Rows
                         ' A date of 1 January 1980 is treated as empty and printed blank.
-                        If Year(R(C.Caption)) = 1980 And Month(R(C.Caption)) = 1 And DateAndTime.Day(R(C.Caption)) = 1 Then
+                        If Not IsDBNull(R(C.Caption)) AndAlso (Year(R(C.Caption)) = 1980 And Month(R(C.Caption)) = 1 And DateAndTime.Day(R(C.Caption)) = 1) Then
                             R(C.Caption) = DBNull.Value
                         End If
                     Next
@@ -730,7 +730,7 @@ SaltaCicloFor2:
                 If Len(mmm) = 1 Then mmm = "0" & mmm
                 Dim ggg As String = DateAndTime.Day(Valore).ToString
                 If Len(ggg) = 1 Then ggg = "0" & ggg
-                RET = ggg & "/" & mmm & "/" & aaa.ToString
+                RET = ggg & "/" & mmm & "/" & aaa.ToString("00")
             Case Else
                 RET = Valore.ToString
         End Select
