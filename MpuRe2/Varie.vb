@@ -11,11 +11,7 @@ Module Varie
 
   Public Sub AggiungeTabelleInReport(ByVal Fr As FastReport.Report, ByVal ds As DataSet)
     Dim dss As FastReport.Data.DataSourceCollection = Fr.Dictionary.DataSources
-    For j = 0 To ds.Tables.Count - 1
-      For i As Integer = 0 To dss.Count - 1
-        ds.Tables.Add(dss(j).Name)
-      Next
-    Next
+    Fr.RegisterData(ds, "Dati")
   End Sub
 
   Public Sub AggiungeCampiInDs(ByVal R As String, ByVal Ds As DataSet)
@@ -34,7 +30,7 @@ Module Varie
     Dim rit As String = ""
     Dim l As Integer = Len(St)
     For i = 0 To R.Length - 1
-      If R.IndexOf(St, i) <= 0 Then Exit For
+      If R.IndexOf(St, i) < 0 Then Exit For
       Dim q As String = ""
       ' Mid is 1-based: for "x[T.A]" with "[T.", the match is at 1, so reading starts at 5, giving
       ' "A]".
