@@ -367,7 +367,7 @@ Module Varie
         Dim Ris() As String
         Dim Ln As Integer = Len(St)
         For Iz As Integer = 0 To R.Length - 1
-            If R.IndexOf(St, Iz) > 0 Then
+            If R.IndexOf(St, Iz) >= 0 Then
                 Dim StBuffer As String = ""
                 StBuffer = Mid(R, R.IndexOf(St, Iz) + Ln + 1, 99)
                 StBuffer = Mid(StBuffer, 1, StBuffer.IndexOf("]"))
