@@ -183,9 +183,9 @@ Public Class FrmDesigner
             rsx.Delete()
         End If
         rsx.Dispose()
-
+        Dim Rs1 As MdbSQL.Recordset = Nothing
         Try
-            Dim Rs1 As New MdbSQL.Recordset(db, "select * from report where 1=0")
+            Rs1 = New MdbSQL.Recordset(db, "select * from report where 1=0")
             Rs1.AddNew()
             Rs1.Field("Tipo").Value = Tipo
             Rs1.Field("Modello").Value = Modello
@@ -197,6 +197,10 @@ Public Class FrmDesigner
             db.mClose()
 
         Catch ex As Exception
+            db.TransactionRollback()
+            ' mClose refuses a recordset left open by the failed insert.
+            If Rs1 IsNot Nothing AndAlso Rs1.mMdb IsNot Nothing Then Rs1.Dispose()
+            db.mClose()
             MsgBox(ex.Message)
         End Try
         RiempieComboModelli()
