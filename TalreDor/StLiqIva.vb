@@ -434,7 +434,7 @@ Public Class StLiqIva
                 Mp.StCampo("CausaleDescrizione", St)
                 Mp.FineRiga()
 
-                VentilazioneEstraeDatiInTmpRivaDettaglio(RsReg.Field("tipo").Value)
+                VentilazioneEstraeDatiInTmpRivaDettaglio(RsReg.Field("cod").Value)
             End If
             RsReg.MoveNext()
         Loop
@@ -551,7 +551,7 @@ Public Class StLiqIva
         Dim RsArt As New Recordset
 
         St = "SELECT * FROM articoli"
-        St = St & " WHERE " & Ge.Cw("riva", "7") & " AND " & Ge.Cw("anno", AnnoX.Value)
+        St = St & " WHERE " & Ge.Cw("riva", Riva) & " AND " & Ge.Cw("anno", AnnoX.Value)
         St = St & " ORDER BY nprot,est"
 
         RsArt.Open(db, St, , , , , True)
