@@ -193,7 +193,7 @@ Public Class StEstrattoConto
             ' OptTutto is checked by default, so instalments are read unless another option is
             ' set.
             If OptTutto.Checked Or OptSoloScadenze.Checked Then LeggeScadPerConto(RsAnagrafiche, StX)
-            If OptTutto.Checked Then LeggeFatturePerConto(RsAnagrafiche, StX)
+            If OptTutto.Checked Or OptSoloFattNoScad.Checked Then LeggeFatturePerConto(RsAnagrafiche, StX)
             If OptTutto.Checked Then LeggeAnticipiPerConto(RsAnagrafiche, StX)
             RsAnagrafiche.MoveNext()
         End While
