@@ -29,7 +29,7 @@ Public Class StElencoFatturexcConto
         ' The default year is the zanni row whose predef flag is -1.
         Me.AnnoX.Value = db.RicTabN("anni", "anno", "predef", -1)
         ' Preloads the full account range of the current CFP.
-        pTutti.PerformClick()
+        pTutti_Click(pTutti, EventArgs.Empty)
     End Sub
 
     Private Sub StElencoFatturexcConto_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
