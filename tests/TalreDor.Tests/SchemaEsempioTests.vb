@@ -109,6 +109,22 @@ Public Class SchemaEsempioTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' Spesometro in ordine di cliente/fornitore, solo il cliente C311: dopo la sua ultima fattura la
+    ' griglia ha la riga del suo totale (AspRiga 2), come a ogni cambio di cliente.
+    <Fact>
+    Public Sub Spesometro_PerCliFor_UltimoClienteHaIlTotale()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C311','Cliente','Cliente Sas')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, NDoc, DtDoc, Cfp, Conto, NotaVar, TotDaPagare) values (900311, 2026, '2026-08-02', 11, '', 'V1', 'FS11', '2026-08-02', 'C', 'C311', '', 122)", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900311, 2026, 1, '22', 100, 22, 0, 122)", True)
+        Dim F As Form = Apre("ToolStripMenuItem10_Click", "Spesometro")
+        CType(M(F, "OptPerCliFor"), RadioButton).Checked = True
+        D.Usa(F, "Conto", "C311", "PVisualizzaSuGriglia_Click", Nothing)
+        F.Close()
+        Application.OpenForms.Cast(Of Form).SingleOrDefault(Function(x) x.GetType().Name = "VisGriglia")?.Close()
+        Assert.Equal({"C311 100,00 22,00"}, D.Righe("select conto, imponibile, iva from TmpGrSpesometro where AspRiga=2"))
+        Assert.Empty(D.Errori)
+    End Sub
+
     ' Tracciabilità lotti: il lotto L309 del prodotto P309, caricato e poi scaricato da un documento
     ' che lo lega con ArtLottoScar/NlLottoScar (la riga di scarico non ha il lotto), si cerca per codice
     ' e trova lo scarico.

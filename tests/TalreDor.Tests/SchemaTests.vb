@@ -58,6 +58,16 @@ Public Class SchemaTests
         Assert.Contains("FT77", Stampa(New TalreDor.StEstrattoConto, "pStampaScadPerConto_Click", "DaConto", "C77", "AaConto", "C77"))
     End Sub
 
+    ' Estratto conto con "Tutto": la fattura del cliente C81 senza scadenze, pagata 50 con 2 di
+    ' arrotondamento, è nella stampa con 100 da pagare, 52 pagati e 48 ancora da pagare.
+    <Fact>
+    Public Sub EstrattoConto_Tutto_HaLaFatturaSenzaScadenze()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C81','Cliente','Cliente Sas')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900181, 2026, '2026-02-20', 81, '', 'V1', '', 'Vendita', 'FT81', '2026-02-20', 'C', 'C81', 100, '')", True)
+        D.Db.Execute("insert into Pagamenti (Anno, Articolo, ArticoloFattPagata, ImportoPagato, Arrot, Posi) values (2026, 900182, 900181, 50, 2, 1)", True)
+        Assert.Contains("100,00|52,00|48,00", Stampa(New TalreDor.StEstrattoConto, "pStampaScadPerConto_Click", "DaConto", "C81", "AaConto", "C81", "DaData", #1/1/2026#, "AaData", #12/31/2026#))
+    End Sub
+
     ' Un Ddt al cliente C78 col prodotto PX: dettaglio movimentazione per prodotto e giornale
     ' di magazzino (estremi del documento dalla vista), elenco prodotti (TmpGrElencoProdottiNew) e
     ' movimenti per tipo documento (il magazzino in TmpGrMovimentiPerTipoDoc).
@@ -147,6 +157,16 @@ Public Class SchemaTests
             F.Close()
         End Using
         Assert.Contains("CE1 Tornio", Stampa(New TalreDor.StCespiti, "ConfermaStampa_Click"))
+    End Sub
+
+    ' Il cespite CE2 (costo 1000, quota 2025 di 200) ha due dismissioni parziali nel 2026, ognuna di
+    ' costo storico 100 e fondo 20: nella griglia il totale 2026 ha fondo 160 e residuo 640 (costo 800).
+    <Fact>
+    Public Sub Cespiti_DueDismissioniParziali_TolgonoEntrambiIlCosto()
+        D.Db.Execute("insert into CategorieCespiti (Cod, Descrizione, Perc, Fisso) values ('CAT2','Attrezzi',20,0)", True)
+        D.Db.Execute("insert into Cespiti (Cod, Descrizione, Categoria, DataEntrInFunz, Costo, UltAnno, AmmCompl, Dismesso, NoAmm, Fisso) values ('CE2','Trapano','CAT2','2025-01-01',1000,2026,0,0,0,0)", True)
+        D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc, StornoCostoStorico, StornoFondoDismParz) values ('CE2',2025,'100',1,1000,0,0,0,0), ('CE2',2025,'400',2,200,0,20,0,0), ('CE2',2026,'300',3,90,0,0,100,20), ('CE2',2026,'300',4,90,0,0,100,20)", True)
+        Assert.Contains("totali anno 2026|160,00|0,00|0,00|False|0|0,00|640,00", Stampa(New TalreDor.StCespiti, "pVisualizza_Click", "SoloCespite", "CE2"))
     End Sub
 
     ' Fatturazione automatica dei Ddt dei clienti da Dal al 30/04/2026 (Opzione: OptSimulata o
