@@ -262,6 +262,7 @@ ProssimaRegistrazione:
         ' The ini file must start with "[ARCHIVI]", and the next line must start with
         ' "CONTABILITA=". File 1 is closed on every exit path.
         FileOpen(1, CartellaTIContabilita + "\" + ComboDitte.SelectedItem, OpenMode.Binary)
+        Try
         S = LineInput(1)
         If UCase(S) <> "[ARCHIVI]" Then MsgBox("file incompatibile", MsgBoxStyle.Information) : FileClose(1) : Exit Sub
         S = LineInput(1)
@@ -276,6 +277,11 @@ ProssimaRegistrazione:
             NomeFileCont32 = Mid(S, 13, 1000)
         End If
         FileClose(1)
+        Catch ex As IO.EndOfStreamException
+            FileClose(1)
+            MsgBox("file incompatibile", MsgBoxStyle.Information)
+            Exit Sub
+        End Try
         If Not Ge.EsisteFile(NomeFileCont32) Then MsgBox("Il file " + NomeFileCont32 + " non esiste", MsgBoxStyle.Information) : Exit Sub
         If PreparaMdbOrigineAccess2000(False) = False Then Exit Sub
         Try
@@ -297,6 +303,7 @@ ProssimaRegistrazione:
             db.Execute("delete from MovCesp_r where 1=1", True)
             ' Fi is opened before the first MemLog call, because MemLog writes to it.
             Fi = New IO.StreamWriter(NomeFile, False)
+            Try
             Fi.WriteLine("Importazione CESPITI da WinCoge a TALREDOR")
             Fi.WriteLine("File origine " + NomeFileCont32)
             Fi.WriteLine("Destinazione " + FunzioniComuni.DbDitta.DirDittaCorrente)
@@ -304,8 +311,10 @@ ProssimaRegistrazione:
             Categoriecespiti()
             Cespiti()
             Fi.WriteLine("Importazione CESPITI completata")
+            Finally
             Fi.Close()
             Cursor = Cursors.Default
+            End Try
             MsgBox("Importazione CESPITI completata" + Chr(10) + "Verificare il file " + NomeFile + Chr(10) + "contenente il report dell'importazione", MsgBoxStyle.Information)
             Label1.Text = "Importazione CESPITI completata"
             ' Opens the finished report.
