@@ -252,7 +252,7 @@ Partial Public Class ImportazioniDaCsv
         Try
         ' New rows take consecutive positions after this starting value; starting from 7, two new
         ' rows get 8 and 9. Existing rows keep their own Posi.
-        Dim Posi As Integer = db.RicTabN("Listini_r", "Posi", "COD", CodList.Value)
+        Dim Posi As Integer = db.UltimoValore("Listini_r", "Posi", "COD", CodList.Value)
         Dim Nr As Integer = 0
         Dim CampoNr As Integer
 
