@@ -88,7 +88,7 @@ Partial Public Class zListini
             ' For an existing row, the code counts as a duplicate only when it is found in this
             ' list at a different Posi. The row's stored code is then put back in the field.
             If Not db.RicTabN("Listini_r", "Posi", "Cod", TaInte.Field("Cod").Value, "CodiceRiga", CodiceRiga.Value) = False Then
-                If Not db.RicTabN("Listini_r", "Posi", "Cod", TaInte.Field("Cod").Value, "CodiceRiga", CodiceRiga.Value) = Posi.Value Then
+                If Not db.RicTabN("Listini_r", "Posi", "Cod", TaInte.Field("Cod").Value, "CodiceRiga", CodiceRiga.Value) = TaRigheX.Field("Posi").Value Then
                     FunzioniComuni.MsgBlu(CodiceRiga, "Codice già inserito", Me, 0, 0)
                     CodiceRiga.Value = TaRigheX.Field("Codiceriga").Value
                     Exit Sub
