@@ -92,6 +92,33 @@ Public Class AnagraficheTests
         Assert.Equal({"VE20 1 01 22", "VE20 2 03 22", "VE21 1 01 10"}, D.Righe("select cod, posi, tiporiva, codiva from Righi_R order by cod, posi"))
     End Sub
 
+    ' Duplica righi: i righi del 2030 passano al 2031 con le spunte d'imponibile e d'imposta.
+    <Fact>
+    Public Sub CollegamentiDichiarazioneIva_DuplicaLAnno_CopiaLeSpunte()
+        D.Db.Execute("insert into Anni (Anno, predef) values (2030, 0), (2031, 0)", True)
+        D.Db.Execute("insert into Righi (Anno, Cod, Descrizione, Tipo, Fisso, CkImponibile, CkIva, CkImponibileInd, CkIvaInd) values (2030, 'DU1', 'Da duplicare', '', 0, -1, 0, 0, -1)", True)
+        Dim F As Form = Apre("CollegamentiIvaAnnualeToolStripMenuItem_Click", "zRighi")
+        M(F, "AnnoX").Value = 2031
+        RispondeSi(F)
+        D.Usa(F, "pDuplica_Click", 0)
+        F.Close()
+        Dim Copiati = D.Righe("select anno from Righi where cod='DU1' and CkImponibile<>0 and CkIva=0 and CkImponibileInd=0 and CkIvaInd<>0 order by anno")
+        D.Db.Execute("delete from Righi where cod='DU1'", True) ' l'altro test di zRighi legge tutti i righi
+        Assert.Equal({"2030", "2031"}, Copiati)
+    End Sub
+
+    ' Il codice iva predefinito per l'importazione delle fatture xml emesse è uno per aliquota e
+    ' natura: il 22 che lo è si risalva, un altro codice al 22% si rifiuta.
+    <Fact>
+    Public Sub CodiciIva_PredefinitoPerImportXml_UnoPerAliquota()
+        D.Db.Execute("update CodiciIva set PredefPerImportXml=-1 where cod='22'", True)
+        Dim F As Form = Apre("ToolStripMenuItem26_Click", "zCodiciIva")
+        Assert.Equal("Salvato CODICE IVA 22", D.Usa(F, "Rt1", "22", "PApri_Click", 0, "PConferma_Click", 0))
+        Assert.StartsWith("Esiste già il codice 22 ", Salva(F, "Cod", "X22", "Descrizione", "Iva 22% xml", "Perc", 22D, "PredefPerImportXml", True))
+        F.Close()
+        Assert.Equal({"22"}, D.Righe("select cod from CodiciIva where PredefPerImportXml<>0"))
+    End Sub
+
     ' Il registro iva va solo sulle fatture; un ddt che lo indica si rifiuta.
     <Fact>
     Public Sub TipiDocumento_SalvaFatturaEDdt_RifiutaIlRegistroSulDdt()

@@ -74,6 +74,35 @@ Public Class FormeTests
         Assert.Equal(New Object() {#12/31/2026#, #12/31/2026#, #1/1/2027#, "APE"}, Ricevuti)
     End Sub
 
+    ' Il passo cespiti dell'importazione da WinCoge: un cespite senza codice, numero di serie,
+    ' ubicazione e cespite correlato (Null nel vecchio archivio) si importa con la sua descrizione.
+    <Fact>
+    Public Sub Importazione_Cespiti_ICampiNullNonFermanoLImportazione()
+        Dim Mdb As String = Path.Combine(D.Archivi, "cespiti.mdb")
+        Directory.CreateDirectory(Mdb & ".d")
+        File.WriteAllText(Mdb, "")
+        Dim Colonne = {"[NCESP] Long Integer", "[DESCRIZIONE] Text (50)", "[CODICE] Text (20)", "[SN] Text (20)", "[USATO] Boolean", "[UBICAZ] Text (20)", "[CESPCORR] Long Integer", "[CAT] Text (10)", "[DAL] DateTime"}
+        File.WriteAllText(Mdb & ".d/Cespiti.schema", "CREATE TABLE [Cespiti]" & vbLf & " (" & vbLf & String.Join("," & vbLf, Colonne) & vbLf & ");" & vbLf)
+        File.WriteAllText(Mdb & ".d/Cespiti.csv", "NCESP,DESCRIZIONE,CODICE,SN,USATO,UBICAZ,CESPCORR,CAT,DAL" & vbLf & "7,""Tornio"",,,0,,,""CAT1"",2025-01-01 00:00:00" & vbLf)
+        Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools")
+        Directory.CreateDirectory(Strumenti)
+        For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
+            File.WriteAllText(Path.Combine(Strumenti, Strumento), "#!/bin/sh" & vbLf & "eval f=\${$(($# - 1))}; eval t=\${$#}" & vbLf &
+                              "case $(basename $0) in mdb-tables) cd ""$2.d"" && ls *.csv | sed 's/.csv$//';; mdb-schema) cat ""$f.d/$2.schema"";; mdb-export) cat ""$f.d/$t.csv"";; esac" & vbLf)
+        Next
+        Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Environment.GetEnvironmentVariable("PATH"))
+
+        Using F As New TalreDor.zImportazioni, Log As New StreamWriter(Path.Combine(D.Archivi, "cespiti.txt"))
+            F.Show()
+            Imposta(F, "NomeFileCont32", Mdb)
+            Imposta(F, "Fi", Log)
+            Chiama(F, "Cespiti")
+            F.Close()
+        End Using
+        Assert.Equal({"0007 Tornio CAT1"}, D.Righe("select cod, descrizione, categoria from Cespiti"))
+    End Sub
+
     ' Il passo clienti dell'importazione da WinCoge, dal vecchio archivio Access (letto con
     ' mdbtools: qui finti, con le righe del test): solo i clienti, col conto riepilogativo scelto.
     <Fact>
