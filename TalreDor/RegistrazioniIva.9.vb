@@ -379,7 +379,7 @@ Partial Public Class RegistrazioniIva
         ' imported yet.
         PrimaRegImportazMassiva = 0
         UltimaRegImportazMassiva = 0
-        Dim ImportazMassivaCorrisp As New ImportazMassivaCorrisp
+        Using ImportazMassivaCorrisp As New ImportazMassivaCorrisp
         ImportazMassivaCorrisp.ShowDialog()
         ' Assigning Text raises the change event. An empty folder value leaves the whole import
         ' skipped.
@@ -416,6 +416,7 @@ Partial Public Class RegistrazioniIva
             ' One transaction covers every file. A simulation rolls back all registrations
             ' together, and a definitive run commits them together.
             db.TransactionBegin()
+            Try
             For I As Integer = 0 To aryFi.Length - 1
                 Label1ImprotMassivaInCorso.Text = "Elaborazione in corso. Attendere " & vbCrLf & " file " & aryFi(I).ToString()
                 NomeFileXmlOriginale.Text = CartellaImportazMassiva.Text + "\" + aryFi(I).ToString()
@@ -464,13 +465,14 @@ Partial Public Class RegistrazioniIva
                             If Not FunzConferma(MsgBoxOutput) Then
                                 UltimoFile = UltimoFile + vbCrLf + "NON IMPORTATA" + vbCrLf + "IMPORTATA N.prot. " + NProt.Value.ToString + Est.Value.ToString + " N.doc." + NDoc.Value + vbCrLf + "-----------------------------------------------------------------"
                                 FunzElimina()
-                            End If
+                            Else
                             UltimoFile = UltimoFile + vbCrLf + "IMPORTATA N.prot. " + NProt.Value.ToString + Est.Value.ToString + " N.doc." + NDoc.Value + " n.reg." + Articolo.Value.ToString + vbCrLf + "-----------------------------------------------------------------"
                             ' The first registration number is kept once and the last is
                             ' overwritten each time. For example, imports numbered 120, 121 and
                             ' 123 report "da n.120 a n.123".
                             If PrimaRegImportazMassiva = 0 Then PrimaRegImportazMassiva = Articolo.Value
                             UltimaRegImportazMassiva = Articolo.Value
+                            End If
                         End If
                     End If
                 ElseIf Not IsNothing(daConservare) Then
@@ -487,6 +489,12 @@ Partial Public Class RegistrazioniIva
                 CC(StringaReportCorrSempl, UltimoFile)
                 Me.Visible = True 'se no diventa verde il pannello e inguardabile per capricci dei programmatori
             Next I
+            Catch
+                db.TransactionRollback()
+                OperazAutomInCorso = False
+                Label1ImprotMassivaInCorso.Visible = False
+                Throw
+            End Try
             If Simulata Then
                 ' Form fields are outside the transaction, so the values that could have advanced
                 ' during the run are reset by hand.
@@ -511,5 +519,6 @@ Partial Public Class RegistrazioniIva
             SalvaReport(StringaReportCorrSempl, "ImportazFatture", True)
             '----------------------------------------------------------------------------
         End If
+        End Using
     End Sub
 End Class
