@@ -454,6 +454,7 @@ Partial Public Class RegFatture
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
                 NDoc.Value = AggiungeTipoDocAlNdoc(NDoc.Value, TipoDocX.Value, db)
+                db.unLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return False
             End If
@@ -471,6 +472,7 @@ Partial Public Class RegFatture
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
                 NDoc.Value = AggiungeTipoDocAlNdoc(NDoc.Value, TipoDocX.Value, db)
+                db.unLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return False
             End If
