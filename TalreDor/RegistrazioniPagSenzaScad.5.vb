@@ -76,11 +76,11 @@ Partial Public Class RegistrazioniPagSenzaScad
 
         ' 20/03/2013: inserire arrotondamento
         If Arrot.Value <> 0 Then    ' se sono stati inseriti arrotondamenti
-            ' Without a rounding account the open row is discarded by the delete handler rather
-            ' than kept.
+            ' Without a rounding account an open new row is discarded by the delete handler, and
+            ' an open edit of a saved row is dropped, rather than kept.
             If EsisteConto("P", ContoArrot, db, Me) = False Then
                 MsgBox("Prima di selezionare scadenze con arrotondamento inserire il conto arrotondamenti nella schermata 'dati intestazione'")
-                pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing)
+                If NuovaRigaPagamento Then pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing) Else FrameRigaPagamento.Visible = False
                 Exit Sub
             End If
         End If

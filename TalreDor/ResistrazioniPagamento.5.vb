@@ -155,9 +155,9 @@ Partial Public Class ResistrazioniPagamento
         If Arrot.Value <> 0 Then 'conto arrotondamenti
             If Not EsisteConto("P", ContoArrot, db, Me, 0, 0, False) Then
                 MsgBox("Prima di selezionare scadenze con arrotondamento inserire il conto arrotondamenti nella schermata 'dati intestazione'")
-                ' Without a rounding account the row cannot be kept, so it is removed and the
-                ' totals are recomputed.
-                pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing)
+                ' Without a rounding account the row cannot be kept: a new row is removed and the
+                ' totals are recomputed, an edit of a saved row is dropped.
+                If NuovaRigaPagamento Then pEliminaRigaPagamento_Click(pEliminaRigaPagamento, Nothing) Else FrameRigaPagamento.Visible = False
                 Exit Sub
             End If
         End If
