@@ -108,7 +108,7 @@ Partial Class FrmRisconti_RegistrazioniIva
         '
         'Pconferma
         '
-        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.Caret
+        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Pconferma.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Pconferma.Location = New System.Drawing.Point(214, 162)
         Me.Pconferma.Name = "Pconferma"

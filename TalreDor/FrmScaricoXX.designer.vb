@@ -331,7 +331,7 @@ Partial Class FrmScaricoXX
         '
         'Pconferma
         '
-        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.Caret
+        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Pconferma.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Pconferma.ForeColor = System.Drawing.Color.Blue
         Me.Pconferma.Location = New System.Drawing.Point(234, 428)

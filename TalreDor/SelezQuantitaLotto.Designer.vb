@@ -29,7 +29,7 @@ Partial Class SelezQuantitaLotto
         '
         'Pconferma
         '
-        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.Caret
+        Me.Pconferma.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.Pconferma.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Pconferma.Location = New System.Drawing.Point(12, 75)
         Me.Pconferma.Name = "Pconferma"
