@@ -166,6 +166,41 @@ Public Class RegistrazioniTests
         Assert.Equal({"F F1 122,00 0,00", "P 1000 0,00 122,00"}, D.Righe("select Cfp, Conto, ImpoDare, ImpoAvere from Movimenti where Articolo=(select Articolo from Pagamenti where NlScadenza=900301) order by Posi"))
     End Sub
 
+    ' Registrazione pagamenti (nuova), scadenze passive: il pagamento in acconto gia' confermato,
+    ' riaperto e saldato con un arrotondamento senza il conto arrotondamenti, resta com'era: si
+    ' scarta la modifica, non la riga.
+    <Fact>
+    Public Sub PagamentiNew_ArrotondamentoSenzaConto_IlPagamentoConfermatoResta()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1, Fisso) values ('F','F2','Fornitore Due','Fornitore Due',0)", True)
+        D.Db.Execute("insert into Scadenze (Articolo, Anno, Posi, AP, Cfp, Conto, DataScad, Importo, NL, Tipo, Saldo) values (900331, 2026, 10, 'P', 'F', 'F2', '2026-12-31', 122, 900331, '01', 0)", True)
+        Using F As New TalreDor.RegistrazioniPagamNew
+            F.Show()
+            D.Usa(F, "APX", "P", "PNuovo_Click", 0, "ContoInte", "F2")
+            Chiama(F, "ContoInte_Trovato", 0L, "", "")
+            Chiama(F, "GrigliaRigheScad_Trovato", CLng(D.Db.RicTabN("Scadenze", "ID", "NL", 900331)))
+            D.Usa(F, "ImportoPagato", 50D, "PConfermaRigaPagamento_Click", 0)
+            Dim Pag As MdbSQL.Recordset = M(F, "TaRighePag")
+            Pag.Refresh()
+            Chiama(F, "GrigliaRighePag_Trovato", CLng(Pag.Field("ID").Value))
+            D.Usa(F, "Saldo", True, "ImportoPagato", 120D, "Arrot", 2D, "PConfermaRigaPagamento_Click", 0)
+            Pag.Refresh()
+            Assert.Equal(50D, CDec(Pag.Field("ImportoPagato").Value))
+            F.Close()
+        End Using
+    End Sub
+
+    ' Pagamenti di una riga di prima nota: la scadenza di 100 saldata da un'altra registrazione con
+    ' 59,98 piu' 0,02 di arrotondamento ha residuo 40 per questa, il cui acconto di 40 non si riscrive
+    ' (riaprirebbe la scadenza saldata).
+    <Fact>
+    Public Sub PagamentiDiPosi_ScadenzaSaldataConArrotondamento_ResiduoSenzaLArrotondamento()
+        D.Db.Execute("insert into Scadenze (Articolo, Anno, Posi, AP, Cfp, Conto, DataScad, Importo, NL, Tipo, Saldo) values (900341, 2026, 10, 'A', 'C', '1', '2026-12-31', 100, 900341, '01', -1)", True)
+        D.Db.Execute("insert into Pagamenti (Articolo, Anno, Posi, nlScadenza, ArticoloFattPagata, ImportoPagato, Arrot, Saldo) values (900342, 2026, 10, 900341, 900341, 59.98, 0.02, -1), (900343, 2026, 10, 900341, 900341, 40, 0, 0)", True)
+        Dim Righe As List(Of TalreDor.RigaPagamentoScad) = TalreDor.ScadenzePagamentiHelper.CaricaPagamentiDiPosi(D.Db, 900343, 10)
+        Assert.Equal(40D, Righe.Single.Residuo)
+        Assert.False(TalreDor.ScadenzePagamentiHelper.ScriviPagamentiDiPosi(D.Db, 900343, 2026, 10, Righe, ""))
+    End Sub
+
     ' Una fattura nuova, salvata: le righe (descrizione, quantita', prezzo, al 22 %) e una scadenza del totale.
     Private Shared Sub Fattura(F As Form, NDoc As String, Totale As Decimal, ParamArray Righe() As Object)
         Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
