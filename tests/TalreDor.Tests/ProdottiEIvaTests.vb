@@ -31,6 +31,19 @@ Public Class ProdottiEIvaTests
         Assert.Empty(D.Errori)
     End Sub
 
+    ' La situazione costi di tutti i prodotti (codice vuoto, come per l'elenco): SC1 comprato a maggio
+    ' e SC2 a giugno hanno ciascuno il costo ultimo del proprio ultimo acquisto.
+    <Fact>
+    Public Sub SituazioneCosti_TuttiIProdotti_CostoUltimoDiCiascuno()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900321, 2025, '2025-05-02', 21, '', '', 'F31', 'B21', '2025-05-02', 'F', 'F3'), (900322, 2025, '2025-06-03', 22, '', '', 'F31', 'B22', '2025-06-03', 'F', 'F3')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900321, 2025, 'F31', 21, ''), (900322, 2025, 'F31', 22, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900321, 2025, 1, 900321, 'F31', 'SC1', 'Dado', 'NR', 4, 2, 8, 'C'), (900322, 2025, 1, 900322, 'F31', 'SC2', 'Bullone', 'NR', 2, 3, 6, 'C')", True)
+        Dim Costi As New TalreDor.SituazCostiCls(D.Db, "", #1/1/2025#, #12/31/2025#)
+        Dim Ultimi As String = Costi.LeggeSituazCosti("SC1").CostoUltimo.ToString("0.##") & " " & Costi.LeggeSituazCosti("SC2").CostoUltimo.ToString("0.##")
+        Costi.Dispose()
+        Assert.Equal("2 3", Ultimi)
+    End Sub
+
     ' Magazzino > prodotti movimentati per mese: VT_1 e VTA, nell'ordine della ditta (VT_1 prima),
     ' scaricati dallo stesso Ddt: ciascuno ha la sua riga con la sua quantita'.
     <Fact>
