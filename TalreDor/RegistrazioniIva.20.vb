@@ -44,6 +44,8 @@ Partial Public Class RegistrazioniIva
             db.Delete("articoli", "articolo", ArticoloRevChargeAutofattura.Value)
 
             db.Delete("fatture", "articolo", ArticoloRevChargeAutofattura.Value)
+            db.Delete("movimenti", "articolo", ArticoloRevChargeCosto.Value)
+            db.Delete("articoli", "articolo", ArticoloRevChargeCosto.Value)
         End If
         If CKRevChargeAutofattura.Checked Then
             ' A new article number is the highest existing number plus one. An existing
