@@ -137,6 +137,21 @@ Public Class RegistrazioniTests
         End Using
     End Sub
 
+    ' Registrazioni IVA, registro acquisti A1: su una contropartita senza percentuale di costo non
+    ' deducibile vale quella del codice iva (40 %): dei 1000 di imponibile 400 vanno al conto dei
+    ' costi non deducibili e 600 restano alla contropartita.
+    <Fact>
+    Public Sub RegistrazioniIva_CostoNonDeducibile_PercentualeDelCodiceIva()
+        D.Db.Execute("update RegistriIva set ContoIva='2000' where Cod='A1'", True)
+        D.Db.Execute("insert into CodiciIva (Cod, Descrizione, Perc, PercCostoNonDed, ContoCostiNonDed, Fisso) values ('ND40','Iva 22% costo non deducibile 40%',22,40,'1900',0)", True)
+        Using F As New TalreDor.RegistrazioniIva
+            F.Show()
+            D.Usa(F, "RIvaX", "A1", "PNuovo_Click", 0, "CodIva", "ND40", "Imponibile", 1000, "ContoR1", "4000", "PCostoDed_Click", 0)
+            Assert.Equal("600 400 1900", CDec(M(F, "ImportoR1").Value).ToString("0.##") & " " & CDec(M(F, "ImportoR2").Value).ToString("0.##") & " " & M(F, "ContoR2").Value)
+            F.Close()
+        End Using
+    End Sub
+
     ' Registrazione pagamenti tramite selezione scadenze, passive: senza importo spese la pagina delle
     ' scadenze si apre senza chiedere il conto spese ed elenca la scadenza del fornitore, che pagata a
     ' saldo scrive il pagamento, i movimenti e la scadenza saldata.
@@ -326,6 +341,28 @@ Public Class RegistrazioniTests
             F.Close()
         End Using
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Impossibile trovare"))
+    End Sub
+
+    ' Emissione fatture: la fattura C21 aperta col tipo C31 scelto dice di scegliere il suo tipo
+    ' con la sua descrizione, C21 Fattura, non con quella del tipo scelto.
+    <Fact>
+    Public Sub RegFatture_ApertaConAltroTipo_DiceIlTipoSalvato()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto) values (900311, 2019, '2019-06-01', 1, '', 'V1', '', '1', '2019-06-01', 'C', '1')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900311, 2019, 'C21', 1, '')", True)
+        Dim Testo As String
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            M(F, "AnnoX").Value = 2019
+            M(F, "TipoDocX").Value = "C31"
+            Chiama(F, "TipoDocX_Trovato", 0L, "", "")
+            M(F, "NprotX").Value = 1
+            M(F, "ArticoloX").Value = 900311
+            Testo = D.Usa(F, "PApri_Click", 0)
+            F.Close()
+        End Using
+        D.Db.Execute("delete from Fatture where Articolo=900311", True)
+        D.Db.Execute("delete from Articoli where Articolo=900311", True)
+        Assert.Contains(vbLf & "C21 Fattura", Testo)
     End Sub
 
     ' Emissione fatture, tipo C21: "Ultimo n.prot." legge il protocollo delle fatture del tipo in
