@@ -209,14 +209,14 @@ Public Class UtilitaDataBase
             If ListBox1.SelectedItems.Count = 0 Then Exit Sub
             ' Needs a table selected in ListBox1, and IdSelezionato set by a grid click, before
             ' the option is checked.
-            SqlDeleteUpdate.Text = "Delete from " + ListBox1.SelectedItems(0) + " Where ID=" + IdSelezionato.Text
+            SqlDeleteUpdate.Text = "Delete from [" + ListBox1.SelectedItems(0) + "] Where ID=" + IdSelezionato.Text
         End If
     End Sub
 
     Private Sub OptUpdate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptUpdate.CheckedChanged
         If OptUpdate.Checked Then
             If ListBox1.SelectedItems.Count = 0 Then Exit Sub
-            SqlDeleteUpdate.Text = "Update " + ListBox1.SelectedItems(0) + " set XXX=111 " + " Where ID=" + IdSelezionato.Text
+            SqlDeleteUpdate.Text = "Update [" + ListBox1.SelectedItems(0) + "] set XXX=111 " + " Where ID=" + IdSelezionato.Text
         End If
     End Sub
 
