@@ -84,6 +84,27 @@ Public Class SchemaTests
         Assert.Contains("DDT9", Stampa(New TalreDor.StMovimentiPerTipoDocTest, "pVisualizzaSuGrigliaNuovo_Click", "TipoDocX", "C31"))
     End Sub
 
+    ' Una nota di credito (NotaVar 1) al cliente C841: nei movimenti per tipo documento l'importo
+    ' rimanente della riga ha il segno negativo dell'importo (-6,00), non il segno applicato due volte.
+    <Fact>
+    Public Sub MovimentiPerTipoDoc_NotaDiCredito_RimanenzaNegativa()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, NotaVar) values (900841, 2026, '2026-03-02', 841, '', '', 'C21', 'NC841', '2026-03-02', 'C', 'C841', '1')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est, NotaVar) values (900841, 2026, 'C21', 841, '', '1')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900841, 2026, 1, 900841, 'C21', 'PX', 'Vite', 'NR', 3, 2, 6, 'S')", True)
+        Assert.Contains("|-6,00|0,00|-6,00|", Stampa(New TalreDor.StMovimentiPerTipoDocTest, "pVisualizzaSuGrigliaNuovo_Click", "TipoDocX", "C21", "SiaCliCheFor", False, "CFP", "C", "DaConto", "C841", "AaConto", ""))
+    End Sub
+
+    ' Situazione ordini senza tipo documento: l'ordine cliente OC842 (10 pezzi) con il Ddt che ne
+    ' consegna 4 mostra consegnati 4 e da consegnare 6 (da OrdiniScaricati, per la tipologia della riga).
+    <Fact>
+    Public Sub SituazioneOrdini_SenzaTipoDocumento_LeggeIlConsegnato()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, NotaVar) values (900842, 2026, '2026-06-10', 842, '', '', 'C40', 'OC842', '2026-06-10', 'C', 'C842', ''), (900843, 2026, '2026-06-20', 843, '', '', 'C31', 'DDT843', '2026-06-20', 'C', 'C842', '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900842, 2026, 'C40', 842, ''), (900843, 2026, 'C31', 843, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS, Escludo, DtConsPrev, NlOrdFat, SaldoOrd) values (900842, 2026, 1, 900842, 'C40', 'PO', 'Bulloni', 'NR', 10, 1, 10, '', 0, '2026-07-01', 0, 0), (900843, 2026, 1, 900843, 'C31', 'PO', 'Bulloni', 'NR', 4, 1, 4, 'S', 0, '2026-07-01', 900842, 0)", True)
+        Assert.Contains("10,00000|4,00000|6,00000", Stampa(New TalreDor.StuazioneOrdini, "pVisualizzaSuGriglia_Click", "TipoDocX", "", "CFP", "C", "DaConto", "C842", "AaConto", "", "DaProdotto", "PO", "AaProdotto", "PO",
+                                                            "DaData", #1/1/2026#, "AaData", #12/31/2026#, "DaDtConsPrev", #1/1/2026#, "AaDtConsPrev", #12/31/2026#))
+    End Sub
+
     ' Una fattura di vendita da 100050,00 sul registro VT e il suo incasso sui conti 01.001 e 02.001:
     ' registri IVA (protocolli interi in TmpStUnico), elenco fatture per cliente e per mese (dt e Riva
     ' non ambigui), bilancio a sezioni contrapposte (saldi decimali in TmpBil) e confronto costi e
@@ -312,6 +333,49 @@ Public Class SchemaTests
         Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
         Assert.Contains("AF1", Stampa(Registri, "Conferma_Click"))
         Assert.Contains("AF 22,00", D.Righe("select Riva, Importo from TmpLiqIva where Riva='AF'"))
+    End Sub
+
+    ' Stampa dei soli totali con i totali per contropartita: la fattura di marzo sul registro VC ha la
+    ' contropartita 04.844, che esce tra i totali per contropartita anche senza le righe.
+    <Fact>
+    Public Sub StampaRegistriIva_SoloTotali_TotaliPerContropartita()
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('VC','Vendite contropartite','01','C',0,0)", True)
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('P','04.844','Ricavi marzo','Ricavi marzo')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900844, 2026, '2026-03-12', 1, '', 'VC', '', 'Vendita', 'FC844', '2026-03-12', 'C', 'C844', 122, '')", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900844, 2026, 1, '22', 100, 22, 0, 122)", True)
+        D.Db.Execute("insert into Movimenti (Articolo, Anno, Posi, Cfp, Conto, ImpoDare, ImpoAvere, TipoRiga, PosiRigaIva) values (900844, 2026, 1, 'P', '04.844', 0, 100, 0, 1)", True)
+        Dim Registri As New TalreDor.StRegistriIvaN
+        Registri.Show()
+        M(Registri, "MeseTrim").Value = "03"
+        Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
+        Assert.Contains("04.844 ricavi marzo", Stampa(Registri, "Conferma_Click", "SoloTotali", True, "TotPerControp", True))
+    End Sub
+
+    ' Corrispettivi ventilati di agosto (100,00 sul registro RV di tipo 07) e acquisti di luglio uguali
+    ' su tre codici con ventilazione: le tre righe ripartite sommano i 100,00 registrati.
+    <Fact>
+    Public Sub StampaRegistriIva_Ventilazione_RigheSommanoICorrispettivi()
+        D.Db.Execute("insert into CodiciIva (Cod, Descrizione, Perc, Ventilazione, Fisso, Predef) values ('ZCOR','Corrispettivi ventilati',0,0,0,0), ('V8A','Vent A',10,-1,0,0), ('V8B','Vent B',10,-1,0,0), ('V8C','Vent C',10,-1,0,0)", True)
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('RV','Corrispettivi ventilati','07','C',0,0)", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, Ep, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900847, 2026, '2026-08-20', 1, '', 'RV', 0, '', 'Incassi', '', '2026-08-20', 'C', 'C847', 100, ''), (900848, 2026, '2026-07-10', 848, '', 'A1', 0, '', 'Merce', 'A848', '2026-07-10', 'F', 'F848', 330, '')", True)
+        D.Db.Execute("insert into MovIva (Articolo, Anno, Posi, CodIva, Imponibile, Iva, Ivaind, TotLordo) values (900847, 2026, 1, 'ZCOR', 100, 0, 0, 100), (900848, 2026, 1, 'V8A', 100, 10, 0, 110), (900848, 2026, 2, 'V8B', 100, 10, 0, 110), (900848, 2026, 3, 'V8C', 100, 10, 0, 110)", True)
+        Dim Registri As New TalreDor.StRegistriIvaN
+        Registri.Show()
+        M(Registri, "MeseTrim").Value = "08"
+        Chiama(Registri, "MeseTrim_Trovato", 0L, "", "")
+        Stampa(Registri, "Conferma_Click")
+        Assert.Equal({"RV 3 100,00"}, D.Righe("select Riva, count(*), sum(TotLordo) from TmpRivaDettaglio where Riva='RV' group by Riva"))
+    End Sub
+
+    ' Scadenze per conto: la fattura FN845 senza scadenze (100,00) pagata 50,00 con arrotondamento 5,00
+    ' ha pagato 55,00 e da pagare 45,00, sulla sua riga come nel totale.
+    <Fact>
+    Public Sub ScadenzePerConto_FatturaConArrotondamento_DaPagareComeIlTotale()
+        D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, RagSoc1) values ('C','C845','Cliente','Cliente Srl')", True)
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, CausaleArt, Descrizione, NDoc, DtDoc, Cfp, Conto, TotDaPagare, NotaVar) values (900845, 2026, '2026-02-22', 845, '', 'V1', '', 'Vendita', 'FN845', '2026-02-22', 'C', 'C845', 100, ''), (900846, 2026, '2026-03-10', 0, '', '', '', 'Incasso', '', '2026-03-10', '', '', 0, '')", True)
+        D.Db.Execute("insert into Pagamenti (Anno, Articolo, Posi, ArticoloFattPagata, ImportoPagato, Arrot, Nl, nlScadenza, Saldo) values (2026, 900846, 1, 900845, 50, 5, 0, 0, 0)", True)
+        Dim Testo = Stampa(New TalreDor.StScadxConto, "pVisualizzaScadPerConto_Click", "DaConto", "C845", "AaConto", "C845", "DaData", #1/1/2026#, "AaData", #12/31/2026#)
+        Assert.Equal(2, Testo.Split("|"c).Count(Function(C) C = "45,00"))
     End Sub
 
     ' Situazione scadenze: la fattura FS93 (registro V1) con la sua scadenza esce una volta sola, tra
