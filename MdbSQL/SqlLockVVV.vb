@@ -52,12 +52,12 @@ Public Class SqlLockVVV
             Dim Sql As String
             If NomeTabella IsNot Nothing Then
                 If UnLockRecord = False Then
-                    Sql = "delete from Lock where ID=-1 and Tabella=@Tabella"
+                    Sql = "delete from Lock where SessioneLock=" & SessioneLock & " AND ID=-1 and Tabella=@Tabella"
                     Dim Cmd As New SqlClient.SqlCommand(Sql, CnLock, Trans)
                     Cmd.Parameters.AddWithValue("@Tabella", NomeTabella)
                     Cmd.ExecuteNonQuery()
                 Else
-                    Sql = "delete from Lock where Tabella=@Tabella"
+                    Sql = "delete from Lock where SessioneLock=" & SessioneLock & " AND Tabella=@Tabella"
                     Dim Cmd As New SqlClient.SqlCommand(Sql, CnLock, Trans)
                     Cmd.Parameters.AddWithValue("@Tabella", NomeTabella)
                     Cmd.ExecuteNonQuery()
