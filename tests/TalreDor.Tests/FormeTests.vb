@@ -74,16 +74,14 @@ Public Class FormeTests
         Assert.Equal(New Object() {#12/31/2026#, #12/31/2026#, #1/1/2027#, "APE"}, Ricevuti)
     End Sub
 
-    ' Il passo cespiti dell'importazione da WinCoge: un cespite senza codice, numero di serie,
-    ' ubicazione e cespite correlato (Null nel vecchio archivio) si importa con la sua descrizione.
-    <Fact>
-    Public Sub Importazione_Cespiti_ICampiNullNonFermanoLImportazione()
-        Dim Mdb As String = Path.Combine(D.Archivi, "cespiti.mdb")
+    ' Un vecchio archivio Access con una tabella (le colonne e le righe del test), letto dai mdbtools
+    ' finti che leggono i file accanto all'archivio.
+    Private Function VecchioArchivio(Nome As String, Tabella As String, Colonne As String, Righe As String) As String
+        Dim Mdb As String = Path.Combine(D.Archivi, Nome & ".mdb")
         Directory.CreateDirectory(Mdb & ".d")
         File.WriteAllText(Mdb, "")
-        Dim Colonne = {"[NCESP] Long Integer", "[DESCRIZIONE] Text (50)", "[CODICE] Text (20)", "[SN] Text (20)", "[USATO] Boolean", "[UBICAZ] Text (20)", "[CESPCORR] Long Integer", "[CAT] Text (10)", "[DAL] DateTime"}
-        File.WriteAllText(Mdb & ".d/Cespiti.schema", "CREATE TABLE [Cespiti]" & vbLf & " (" & vbLf & String.Join("," & vbLf, Colonne) & vbLf & ");" & vbLf)
-        File.WriteAllText(Mdb & ".d/Cespiti.csv", "NCESP,DESCRIZIONE,CODICE,SN,USATO,UBICAZ,CESPCORR,CAT,DAL" & vbLf & "7,""Tornio"",,,0,,,""CAT1"",2025-01-01 00:00:00" & vbLf)
+        File.WriteAllText(Mdb & ".d/" & Tabella & ".schema", "CREATE TABLE [" & Tabella & "]" & vbLf & " (" & vbLf & Colonne & vbLf & ");" & vbLf)
+        File.WriteAllText(Mdb & ".d/" & Tabella & ".csv", Righe)
         Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools")
         Directory.CreateDirectory(Strumenti)
         For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
@@ -92,6 +90,16 @@ Public Class FormeTests
         Next
         Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
         Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Mdb
+    End Function
+
+    ' Il passo cespiti dell'importazione da WinCoge: un cespite senza codice, numero di serie,
+    ' ubicazione e cespite correlato (Null nel vecchio archivio) si importa con la sua descrizione.
+    <Fact>
+    Public Sub Importazione_Cespiti_ICampiNullNonFermanoLImportazione()
+        Dim Colonne = {"[NCESP] Long Integer", "[DESCRIZIONE] Text (50)", "[CODICE] Text (20)", "[SN] Text (20)", "[USATO] Boolean", "[UBICAZ] Text (20)", "[CESPCORR] Long Integer", "[CAT] Text (10)", "[DAL] DateTime"}
+        Dim Mdb As String = VecchioArchivio("cespiti", "Cespiti", String.Join("," & vbLf, Colonne),
+                                            "NCESP,DESCRIZIONE,CODICE,SN,USATO,UBICAZ,CESPCORR,CAT,DAL" & vbLf & "7,""Tornio"",,,0,,,""CAT1"",2025-01-01 00:00:00" & vbLf)
 
         Using F As New TalreDor.zImportazioni, Log As New StreamWriter(Path.Combine(D.Archivi, "cespiti.txt"))
             F.Show()
@@ -103,23 +111,29 @@ Public Class FormeTests
         Assert.Equal({"0007 Tornio CAT1"}, D.Righe("select cod, descrizione, categoria from Cespiti"))
     End Sub
 
+    ' Il passo clienti dell'importazione da WinCoge (mdbtools finti) con uno sconto Double
+    ' nel vecchio archivio: il cliente arriva con lo sconto.
+    <Fact>
+    Public Sub Importazione_Clienti_CampoDouble_ArrivaLoSconto()
+        Dim Mdb As String = VecchioArchivio("vecchiodouble", "ANAGRAFICHE", vbTab & "[COD]" & vbTab & "Text (20)," & vbLf & vbTab & "[CFP]" & vbTab & "Text (2)," & vbLf & vbTab & "[SC1]" & vbTab & "Double",
+                                            "COD,CFP,SC1" & vbLf & """C7"",""C"",2.5" & vbLf)
+
+        Using F As New TalreDor.zImportazioni, Log As New StreamWriter(Path.Combine(D.Archivi, "importazionedouble.txt"))
+            F.Show()
+            Imposta(F, "NomeFileCont32", Mdb)
+            Imposta(F, "Fi", Log)
+            Chiama(F, "Clienti_e_Fornitori", "C")
+            F.Close()
+        End Using
+        Assert.Equal(2.5D, CDec(D.Db.RicTabN("Anagrafiche", "Sc1", "Cfp", "C", "Cod", "C7")))
+    End Sub
+
     ' Il passo clienti dell'importazione da WinCoge, dal vecchio archivio Access (letto con
     ' mdbtools: qui finti, con le righe del test): solo i clienti, col conto riepilogativo scelto.
     <Fact>
     Public Sub Importazione_Clienti_ImportaSoloIClientiColContoRiepilogativo()
-        Dim Mdb As String = Path.Combine(D.Archivi, "vecchio.mdb")
-        Directory.CreateDirectory(Mdb & ".d")
-        File.WriteAllText(Mdb, "")
-        File.WriteAllText(Mdb & ".d/ANAGRAFICHE.schema", "CREATE TABLE [ANAGRAFICHE]" & vbLf & " (" & vbLf & vbTab & "[COD]" & vbTab & "Text (20)," & vbLf & vbTab & "[CFP]" & vbTab & "Text (2)," & vbLf & vbTab & "[RAGSOC1]" & vbTab & "Text (100)," & vbLf & vbTab & "[CONTO]" & vbTab & "Text (20)" & vbLf & ");" & vbLf)
-        File.WriteAllText(Mdb & ".d/ANAGRAFICHE.csv", "COD,CFP,RAGSOC1,CONTO" & vbLf & """C1"",""C"",""Rossi Mario"",""04""" & vbLf & """F1"",""F"",""Bianchi Srl"",""05""" & vbLf)
-        Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools")
-        Directory.CreateDirectory(Strumenti)
-        For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
-            File.WriteAllText(Path.Combine(Strumenti, Strumento), "#!/bin/sh" & vbLf & "eval f=\${$(($# - 1))}; eval t=\${$#}" & vbLf &
-                              "case $(basename $0) in mdb-tables) cd ""$2.d"" && ls *.csv | sed 's/.csv$//';; mdb-schema) cat ""$f.d/$2.schema"";; mdb-export) cat ""$f.d/$t.csv"";; esac" & vbLf)
-        Next
-        Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim Mdb As String = VecchioArchivio("vecchio", "ANAGRAFICHE", vbTab & "[COD]" & vbTab & "Text (20)," & vbLf & vbTab & "[CFP]" & vbTab & "Text (2)," & vbLf & vbTab & "[RAGSOC1]" & vbTab & "Text (100)," & vbLf & vbTab & "[CONTO]" & vbTab & "Text (20)",
+                                            "COD,CFP,RAGSOC1,CONTO" & vbLf & """C1"",""C"",""Rossi Mario"",""04""" & vbLf & """F1"",""F"",""Bianchi Srl"",""05""" & vbLf)
         D.Db.Execute("insert into Anagrafiche (Cfp, Cod, Descrizione1, ContoRiepCF, Fisso) values ('P','1510','Clienti Italia','C',0)", True)
 
         Using F As New TalreDor.zImportazioni, Log As New StreamWriter(Path.Combine(D.Archivi, "importazione.txt"))
