@@ -586,9 +586,8 @@ Public Class WinRiba
         testa_f = testa_f & creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""), 26)
 
         testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
-        ' imptot * 100 goes into an Integer parameter, so the batch total in cents must stay
-        ' within Integer range.
-        testa_f = testa_f & inseriscizeriprimadelnumero(imptot * 100, 15)
+        ' The batch total is written in cents, padded with zeros to 15 digits.
+        testa_f = testa_f & Format(Math.Round(imptot * 100), "000000000000000")
         testa_f = testa_f & inseriscizeriprimadelnumero(0, 15)
         ' Record count for the whole file: seven records per due date (14, 20, 30, 40, 50, 51, 70)
         ' plus the IB header and this EF trailer. With 3 selected due dates this is 7*3+2 = 23,
