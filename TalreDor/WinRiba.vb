@@ -766,7 +766,7 @@ Public Class WinRiba
 
         If s.Length > Lun Then
             MsgBox("dato numerico " & Descr & " " & Str(Numero) & " più lungo di" & Str(Lun) & " verrà troncato")
-            s = Mid(s, Lun)
+            s = Mid(s, 1, Lun)
         End If
         If s.Length < Lun Then
             s = Ge.RiempieDiZeriSx(s, Lun)
