@@ -269,8 +269,8 @@ Avanti:
         ' characters. This happens before the layout-specific fields are built, so every layout
         ' receives the padded value.
         If AllDXPuntoConsZenvoBex.Value = True Then
-            Conad = Space(15 - Len(Conad)) + Conad
-            Dest = Space(15 - Len(Dest)) + Dest
+            If Len(Conad) < 15 Then Conad = Space(15 - Len(Conad)) + Conad
+            If Len(Dest) < 15 Then Dest = Space(15 - Len(Dest)) + Dest
         End If
 
         Dim Nfat As String = ""
