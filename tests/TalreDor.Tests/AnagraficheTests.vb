@@ -133,6 +133,17 @@ Public Class AnagraficheTests
         Assert.Equal({"C22 c-FA V1 C ", "C32 c-DDT  C "}, D.Righe("select cod, tipologiadoc, riva, cfp, cs from TipiFatture where cod in ('C22','C32','C33') order by cod"))
     End Sub
 
+    ' Un registro iva delle ricevute (tipo 09) si può collegare: il tipo documento ha i prezzi ivati.
+    <Fact>
+    Public Sub TipiDocumento_RegistroTipo09_SalvaCoiPrezziIvati()
+        D.Db.Execute("insert into RegistriIva (Cod, Descrizione, Tipo, Cfp, Fisso, Predef) values ('R9','Ricevute','09','P',0,0)", True)
+        Dim F As Form = Apre("ToolStripMenuItem32_Click", "zTipiFatture")
+        Dim Messaggi As String = Salva(F, "Cod", "C24", "Descrizione", "Ricevuta fiscale", "TipoLogiaDoc", "c-FA", "Riva", "R9", "Cfp", "C", "DecP", 2, "DecQ", 2)
+        F.Close()
+        Assert.Equal("Salvato Tipo documento per Fatture, ddt, ordini e movimentazione magazzino C24", Messaggi)
+        Assert.Equal({"C24 R9 True"}, D.Righe("select cod, riva, prezziivati from TipiFatture where cod='C24'"))
+    End Sub
+
     ' Una rata a 30 giorni fine mese: la prova del codice salvato scade il 31/01/2027 per una
     ' fattura di 1000 del 15/12/2026. Le rate devono fare il 100%.
     <Fact>
