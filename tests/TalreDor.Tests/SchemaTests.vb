@@ -190,6 +190,23 @@ Public Class SchemaTests
         Assert.Contains("totali anno 2026|160,00|0,00|0,00|False|0|0,00|640,00", Stampa(New TalreDor.StCespiti, "pVisualizza_Click", "SoloCespite", "CE2"))
     End Sub
 
+    ' Il cespite CE3 di costo 1000 con due dismissioni parziali nel 2026 (storno del costo 200 e
+    ' 300): il costo perde entrambi gli storni.
+    <Fact>
+    Public Sub Cespiti_DueDismissioniParzialiNelloStessoAnno_StornanoEntrambeIlCosto()
+        D.Db.Execute("insert into Cespiti (Cod, Descrizione, Categoria, DataEntrInFunz, Costo, UltAnno, AmmCompl, Dismesso, NoAmm, Fisso) values ('CE3','Pressa','','2025-01-01',1000,2025,0,0,0,0)", True)
+        D.Db.Execute("insert into MovCesp_R (Cod, AnnoRiga, Causale, Posi, Importo, ImportoAgFisc, Perc, StornoCostoStorico, StornoFondoDismParz) values ('CE3',2025,'100',1,1000,0,0,0,0), ('CE3',2026,'300',2,0,0,0,200,0), ('CE3',2026,'300',3,0,0,0,300,0)", True)
+        Dim Costo As Decimal
+        Using F As New TalreDor.zCespiti
+            F.Show()
+            M(F, "Rt1").Value = "CE3"
+            Chiama(F, "PApri_Click", F, EventArgs.Empty)
+            Costo = M(F, "Costo").Value
+            F.Close()
+        End Using
+        Assert.Equal(500D, Costo)
+    End Sub
+
     ' Fatturazione automatica dei Ddt dei clienti da Dal al 30/04/2026 (Opzione: OptSimulata o
     ' OptDefinitiva), chiudendo le anteprime che apre.
     Private Sub FatturaIDdt(Dal As Date, Opzione As String)
