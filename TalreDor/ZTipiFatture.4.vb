@@ -228,9 +228,14 @@ Partial Public Class zTipiFatture
                 Exit Sub
             End If
         End If
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato Tipo documento per Fatture, ddt, ordini e movimentazione magazzino " + cod.Value, MsgBoxStyle.Information)

@@ -199,9 +199,14 @@ Public Class zBanche
                     Exit Sub
                 End If
             End If
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
+            Try
+                TaInte.AggiornaDati(Me)
+                TaInte.Update()
+                db.TransactionCommit()
+            Catch
+                db.UnLockTabella(Tabe)
+                Throw
+            End Try
             db.UnLockTabella(Tabe)
             TaInte.Dispose()
             MsgBox("Salvato CODICE BANCA " + Cod.Value, MsgBoxStyle.Information)

@@ -172,9 +172,14 @@ Public Class zCategorieCespiti
                 End If
             End If
         End If
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato CATEGORIA CESPITI " + Cod.Value, MsgBoxStyle.Information)

@@ -186,9 +186,14 @@ Public Class zCauTrasp
             End If
         End If
 
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
 
         TaInte.Dispose()

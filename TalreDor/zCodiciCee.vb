@@ -255,10 +255,15 @@ Public Class zCodiciCee
             End If
         End If
 
-        TaInte.AggiornaDati(Me)
+        Try
+            TaInte.AggiornaDati(Me)
 
-        TaInte.Update()
-        db.TransactionCommit()
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
 
         db.UnLockTabella(Tabe)
 

@@ -278,11 +278,16 @@ Partial Public Class zCodiciIva
                 End If
             End If
             '*** aggiorniamo
-            TaInte.AggiornaDati(Me)
-            ' The row is written inside the transaction, committed, and only then is the lock
-            ' released.
-            TaInte.Update()
-            db.TransactionCommit()
+            Try
+                TaInte.AggiornaDati(Me)
+                ' The row is written inside the transaction, committed, and only then is the lock
+                ' released.
+                TaInte.Update()
+                db.TransactionCommit()
+            Catch
+                db.UnLockTabella(Tabe)
+                Throw
+            End Try
 
             db.UnLockTabella(Tabe)
             TaInte.Dispose()

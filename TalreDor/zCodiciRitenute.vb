@@ -174,9 +174,14 @@ Public Class zCodiciRitenute
             If IntegritaReferenziale() Then db.UnLockTabella(Tabe) : Cod.Focus() : Exit Sub
         End If
 
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " + Scritta + " " + Cod.Value, MsgBoxStyle.Information)

@@ -165,9 +165,14 @@ Public Class zMag
             End If
         End If
 
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato MAGAZZINO " + Cod.Value, MsgBoxStyle.Information)

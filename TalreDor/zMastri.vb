@@ -190,9 +190,14 @@ Public Class zMastri
         TaAnag.Dispose()
 
 
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " + Scritta + " " + Cod.Value, MsgBoxStyle.Information)

@@ -366,10 +366,15 @@ Public Class zRegistriIva
         End If
 
         ' Copies the form into the record before Update. The commit comes before the unlock.
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
 
-        db.TransactionCommit()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " & Scritta & " " & Cod.Value, MsgBoxStyle.Information)

@@ -156,10 +156,15 @@ Public Class zVettori
             End If
         End If
 
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
 
-        db.TransactionCommit()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
 
         TaInte.Dispose()

@@ -306,9 +306,14 @@ Public Class zzConti
             End If
         End If
         ' The record is written and committed before the lock is released.
-        TaInte.AggiornaDati(Me)
-        TaInte.Update()
-        db.TransactionCommit()
+        Try
+            TaInte.AggiornaDati(Me)
+            TaInte.Update()
+            db.TransactionCommit()
+        Catch
+            db.UnLockTabella(Tabe)
+            Throw
+        End Try
         db.UnLockTabella(Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " & Scritta & " " & Cod.Value, MsgBoxStyle.Information)
