@@ -269,23 +269,20 @@ Public Class Spesometro
 
         If OptPerCliFor.Checked Then
             If rip <> "" Then
-                If RsFatt.NoMatch Then
-                    ''''inserisco riga cli-for
-                    TaArtFat2.AddNew()
-                    TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
-                    TaArtFat2.Field("imponibile").Value = TotImpCliFor
-                    TaArtFat2.Field("iva").Value = TotIvaCliFor
-                    TaArtFat2.Field("cfp").Value = Mid(rip, 1, 1)
-                    TaArtFat2.Field("conto").Value = Mid(rip, 2, 12)
-                    TaArtFat2.Field("AspRiga").Value = 2
-                    TaArtFat2.Update()
-                    TaArtFat2.AddNew()
-                    TaArtFat2.Update()
-                    TotImpCliFor = 0
-                    TotIvaCliFor = 0
-                End If
+                ''''inserisco riga cli-for
+                TaArtFat2.AddNew()
+                TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
+                TaArtFat2.Field("imponibile").Value = TotImpCliFor
+                TaArtFat2.Field("iva").Value = TotIvaCliFor
+                TaArtFat2.Field("cfp").Value = Mid(rip, 1, 1)
+                TaArtFat2.Field("conto").Value = Mid(rip, 2, 12)
+                TaArtFat2.Field("AspRiga").Value = 2
+                TaArtFat2.Update()
+                TaArtFat2.AddNew()
+                TaArtFat2.Update()
+                TotImpCliFor = 0
+                TotIvaCliFor = 0
             End If
-            rip = ""
         End If
 
         RsFatt.Dispose()
@@ -748,23 +745,20 @@ Public Class Spesometro
 
         If OptPerCliFor.Checked Then
             If rip <> "" Then
-                If RsFatt.NoMatch Then
-                    ''''inserisco riga cli-for
-                    TaArtFat2.AddNew()
-                    TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
-                    TaArtFat2.Field("imponibile").Value = TotImpCliFor
-                    TaArtFat2.Field("iva").Value = TotIvaCliFor
-                    TaArtFat2.Field("cfp").Value = Mid(rip, 1, 1)
-                    TaArtFat2.Field("conto").Value = Mid(rip, 2, 12)
-                    TaArtFat2.Field("AspRiga").Value = 2
-                    TaArtFat2.Update()
-                    TaArtFat2.AddNew()
-                    TaArtFat2.Update()
-                    TotImpCliFor = 0
-                    TotIvaCliFor = 0
-                End If
+                ''''inserisco riga cli-for
+                TaArtFat2.AddNew()
+                TaArtFat2.Field("cliente-fornitore").Value = db.RicTabN("anagrafiche", "descrizione1", {"cfp", Mid(rip, 1, 1), "cod", Mid(rip, 2, 12)})
+                TaArtFat2.Field("imponibile").Value = TotImpCliFor
+                TaArtFat2.Field("iva").Value = TotIvaCliFor
+                TaArtFat2.Field("cfp").Value = Mid(rip, 1, 1)
+                TaArtFat2.Field("conto").Value = Mid(rip, 2, 12)
+                TaArtFat2.Field("AspRiga").Value = 2
+                TaArtFat2.Update()
+                TaArtFat2.AddNew()
+                TaArtFat2.Update()
+                TotImpCliFor = 0
+                TotIvaCliFor = 0
             End If
-            rip = ""
         End If
 
         RsFatt.Dispose()
