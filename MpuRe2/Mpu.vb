@@ -80,17 +80,17 @@ Public Class Mpu
             Dim IDPadre As DataColumn = Dati(Liv).Columns.Add("IDPadre", Type.GetType("System.Int32"))
             Ds.Tables.Add(Dati(Liv))
         End If
-            ' The relation joins the parent level's ID to this level's IDPadre. Ds.Tables(Liv - 1)
-            ' matches Dati(Liv - 1) only because levels are always created in ascending order.
-            If Liv > 0 AndAlso Not Ds.Relations.Contains("Relazione" & Liv.ToString) Then
-                Dim PrimaryKeyColumn2(0) As DataColumn
-                Dim ForeignKeyColumn2(0) As DataColumn
+        ' The relation joins the parent level's ID to this level's IDPadre. Ds.Tables(Liv - 1)
+        ' matches Dati(Liv - 1) only because levels are always created in ascending order.
+        If Liv > 0 AndAlso Not Ds.Relations.Contains("Relazione" & Liv.ToString) Then
+            Dim PrimaryKeyColumn2(0) As DataColumn
+            Dim ForeignKeyColumn2(0) As DataColumn
 
-                PrimaryKeyColumn2(0) = Ds.Tables(Liv - 1).Columns("ID")
-                ForeignKeyColumn2(0) = Ds.Tables(Liv).Columns("IDPadre")
-                Dim relation2 As DataRelation = New DataRelation("Relazione" & Liv.ToString, PrimaryKeyColumn2, ForeignKeyColumn2)
-                Ds.Relations.Add(relation2)
-            End If
+            PrimaryKeyColumn2(0) = Ds.Tables(Liv - 1).Columns("ID")
+            ForeignKeyColumn2(0) = Ds.Tables(Liv).Columns("IDPadre")
+            Dim relation2 As DataRelation = New DataRelation("Relazione" & Liv.ToString, PrimaryKeyColumn2, ForeignKeyColumn2)
+            Ds.Relations.Add(relation2)
+        End If
 
 
         Row = Dati(Liv).NewRow()

@@ -10,7 +10,6 @@ Module Varie
   End Sub
 
   Public Sub AggiungeTabelleInReport(ByVal Fr As FastReport.Report, ByVal ds As DataSet)
-    Dim dss As FastReport.Data.DataSourceCollection = Fr.Dictionary.DataSources
     Fr.RegisterData(ds, "Dati")
   End Sub
 
