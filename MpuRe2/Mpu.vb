@@ -373,7 +373,7 @@ Public Class Mpu
             Tb.MoveFirst()
             While Not Tb.Eof
                 ReDim Preserve Modelli(UltimoModello)
-                Modelli(UltimoModello) = (CStr(Tb.Field("Modello").Value)).ToString
+                Modelli(UltimoModello) = CStr(Tb.Field("Modello").Value)
                 Tb.MoveNext()
                 UltimoModello += 1
             End While
@@ -407,7 +407,7 @@ Public Class Mpu
         Dim Report As New Report 'Nuova istanza del report
         Report.LoadFromString(ReportPerTabella())
         Report.RegisterData(Ds)
-        CType(Report.GetDataSource("Tabella"), FastReport.Data.DataComponentBase).Enabled = True
+        Report.GetDataSource("Tabella").Enabled = True
 
 
         Dim PaginaReport As ReportPage = Report.Pages(0)
