@@ -77,7 +77,7 @@ Public Class Mpu
             ID.AutoIncrementStep = 1
             ID.AllowDBNull = False
             Dati(Liv).PrimaryKey = New DataColumn() { ID }
-            Dim IDPadre As DataColumn = Dati(Liv).Columns.Add("IDPadre", Type.GetType("System.Int32"))
+            Dati(Liv).Columns.Add("IDPadre", Type.GetType("System.Int32"))
             Ds.Tables.Add(Dati(Liv))
         End If
         ' The relation joins the parent level's ID to this level's IDPadre. Ds.Tables(Liv - 1)
@@ -88,8 +88,7 @@ Public Class Mpu
 
             PrimaryKeyColumn2(0) = Ds.Tables(Liv - 1).Columns("ID")
             ForeignKeyColumn2(0) = Ds.Tables(Liv).Columns("IDPadre")
-            Dim relation2 As DataRelation = New DataRelation("Relazione" & Liv.ToString, PrimaryKeyColumn2, ForeignKeyColumn2)
-            Ds.Relations.Add(relation2)
+            Ds.Relations.Add(New DataRelation("Relazione" & Liv.ToString, PrimaryKeyColumn2, ForeignKeyColumn2))
         End If
 
 
@@ -669,7 +668,6 @@ SaltaCicloFor2:
             ' "1.234,50" or "1,234.50", which is 8 characters.
             If R(C).GetType Is GetType(Decimal) Then
                 If Mx < Strings.Format(R(C), "###,###,###.00").Length Then
-                    Dim x = Strings.Format(R(C), "###,###,###.00")
                     Mx = Strings.Format(R(C), "###,###,###.00").Length
                 End If
             Else
