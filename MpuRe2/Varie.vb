@@ -15,11 +15,11 @@ Module Varie
 
   Public Sub AggiungeCampiInDs(ByVal R As String, ByVal Ds As DataSet)
     For Each tb As DataTable In Ds.Tables
-      Dim as1() As String = EstraeCampi(R, "[" & tb.TableName & ".")
-      For i = 0 To as1.Length - 1
+      Dim Campi() As String = EstraeCampi(R, "[" & tb.TableName & ".")
+      For i = 0 To Campi.Length - 1
         ' Columns.Add throws on a duplicate name.
-        If tb.Columns.Contains(as1(i)) = False Then
-          tb.Columns.Add(as1(i))
+        If tb.Columns.Contains(Campi(i)) = False Then
+          tb.Columns.Add(Campi(i))
         End If
       Next
     Next
@@ -39,11 +39,11 @@ Module Varie
       rit = rit & q & "|"
     Next
     If Len(rit) > 0 Then rit = Mid(rit, 1, Len(rit) - 1)
-    Dim as1() As String = rit.Split("|"c)
+    Dim Campi() As String = rit.Split("|"c)
     ' Splitting an empty string gives one empty item, so return an empty array instead.
-    If as1(0) = "" Then
-      as1 = {}
+    If Campi(0) = "" Then
+      Campi = {}
     End If
-    Return as1
+    Return Campi
   End Function
 End Module
