@@ -272,16 +272,16 @@ Public Class Mpu
         Ds.Tables.Add(TaInte.DefaultView.ToTable)
         Ds.Tables.Add(TaRighe.DefaultView.ToTable())
         Ds.Tables.Add(TaReport)
-        Dim daub(0) As DataColumn
+        Dim ColonnaInte(0) As DataColumn
 
-        Dim drb(0) As DataColumn
+        Dim ColonnaRighe(0) As DataColumn
 
-        daub(0) = Ds.Tables("TaInte").Columns.Item("RelReport")
-        drb(0) = Ds.Tables("TaRighe").Columns.Item("RelReport")
+        ColonnaInte(0) = Ds.Tables("TaInte").Columns.Item("RelReport")
+        ColonnaRighe(0) = Ds.Tables("TaRighe").Columns.Item("RelReport")
         Dim rel As DataRelation
         ' Parent TaInte, child TaRighe. RelReport must be unique in TaInte and every row's value
         ' must exist there, or Add throws.
-        rel = New DataRelation("Relazione", daub, drb)
+        rel = New DataRelation("Relazione", ColonnaInte, ColonnaRighe)
         Ds.Relations.Add(rel)
 
 
