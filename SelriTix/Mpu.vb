@@ -327,31 +327,31 @@ Module Varie
     ''' lacks.
     ''' </summary>
     Sub AggiungeCampiInDs(ByVal R As String, ByVal Ds As DataSet)
-        Dim A() As String
-        A = EstraeCampi(R, "[TaInte.")
+        Dim Campi() As String
+        Campi = EstraeCampi(R, "[TaInte.")
         Dim Ta As DataTable
         Ta = Ds.Tables("TaInte")
-        For tc As Integer = 0 To A.Length - 1
-            If Ta.Columns.Contains(A(tc)) = False Then
-                Ta.Columns.Add(A(tc))
+        For tc As Integer = 0 To Campi.Length - 1
+            If Ta.Columns.Contains(Campi(tc)) = False Then
+                Ta.Columns.Add(Campi(tc))
             End If
         Next
 
-        A = EstraeCampi(R, "[TaRighe.")
+        Campi = EstraeCampi(R, "[TaRighe.")
         Ta = Ds.Tables("TaRighe")
 
-        For tc As Integer = 0 To A.Length - 1
-            If Ta.Columns.Contains(A(tc)) = False Then
-                Ta.Columns.Add(A(tc))
+        For tc As Integer = 0 To Campi.Length - 1
+            If Ta.Columns.Contains(Campi(tc)) = False Then
+                Ta.Columns.Add(Campi(tc))
             End If
         Next
 
-        A = EstraeCampi(R, "[TaReport.")
+        Campi = EstraeCampi(R, "[TaReport.")
         Ta = Ds.Tables("TaReport")
 
-        For tc As Integer = 0 To A.Length - 1
-            If Ta.Columns.Contains(A(tc)) = False Then
-                Ta.Columns.Add(A(tc))
+        For tc As Integer = 0 To Campi.Length - 1
+            If Ta.Columns.Contains(Campi(tc)) = False Then
+                Ta.Columns.Add(Campi(tc))
             End If
         Next
 
