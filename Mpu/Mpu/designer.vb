@@ -580,24 +580,24 @@ Partial Public Class Designer
 
     End Sub
     Public Sub ApriModello()
-        Dim x As New MdbSQL.Recordset
+        Dim Rs As New MdbSQL.Recordset
         ' The "order by riga" is what puts the 4000-character pieces back in the order they were
         ' written. Without it the joined text need not be valid XML.
-        x.Open(Db, "Select * from McrModelli where Tipo='" & Replace(Tipo, "'", "''") & "' and Nome='" & Replace(NomeModello, "'", "''") & "' order by riga")
-        x.MoveFirst()
-        If x.NoMatch = False Then
-            Dim mys As String = ""
-            Do While x.NoMatch = False
-                mys = mys + x.Field("Modello1").value
-                x.MoveNext()
+        Rs.Open(Db, "Select * from McrModelli where Tipo='" & Replace(Tipo, "'", "''") & "' and Nome='" & Replace(NomeModello, "'", "''") & "' order by riga")
+        Rs.MoveFirst()
+        If Rs.NoMatch = False Then
+            Dim ModelloXml As String = ""
+            Do While Rs.NoMatch = False
+                ModelloXml = ModelloXml + Rs.Field("Modello1").value
+                Rs.MoveNext()
             Loop
-            x.Dispose()
+            Rs.Dispose()
 
             Dim MyDs As New DataSet
-            Dim sw As New System.IO.StringReader(mys)
-            MyDs.ReadXml(sw, XmlReadMode.ReadSchema)
+            Dim sr As New System.IO.StringReader(ModelloXml)
+            MyDs.ReadXml(sr, XmlReadMode.ReadSchema)
 
-            sw.Close()
+            sr.Close()
 
             CaricaTabella(MyDs, "Foglio")
             ' The Righe section must exist before Controlli is loaded, because rows whose
@@ -607,7 +607,7 @@ Partial Public Class Designer
             Foglio1.Refresh()
 
         Else
-            x.Dispose()
+            Rs.Dispose()
         End If
         RiempieListCampi()
 
