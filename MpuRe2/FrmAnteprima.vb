@@ -312,8 +312,7 @@ Partial Public Class FrmAnteprima
         Pc1.RefreshReport()
     End Sub
     Function FileToBase64(ByVal filePath As String) As String
-        Dim fileBytes As Byte() = System.IO.File.ReadAllBytes(filePath)
-        Return Convert.ToBase64String(fileBytes)
+        Return Convert.ToBase64String(System.IO.File.ReadAllBytes(filePath))
     End Function
 
     Private Sub EmailDesktop_Click(sender As Object, e As EventArgs)
@@ -356,8 +355,7 @@ Partial Public Class FrmAnteprima
                 EmailDestinatario = "emaildestinatario@xxx.it"
                 mm.To.Add(EmailDestinatario)
             Else
-                Dim sArray() As String = Split(EmailDestinatario, ";")
-                For Each indirizzo In sArray
+                For Each indirizzo In Split(EmailDestinatario, ";")
                     If Trim(indirizzo) <> "" Then
                         mm.To.Add(Trim(indirizzo)) ' Destinatario
                     End If
