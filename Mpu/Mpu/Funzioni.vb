@@ -10,18 +10,18 @@ Module Funzioni
     Public Function DecodificaFont(ByVal fontX As String) As System.Drawing.Font
         Dim FontName1 As String
         Dim FontSize1 As String
-        Dim FontStyle1, FontStyle2 As String
+        Dim Grassetto, Corsivo As String
 
         Dim Split As String() = fontX.ToString.Split(New [Char]() {"/"c})
         FontName1 = Split(0)
         FontSize1 = Split(1)
-        FontStyle1 = Split(2)
-        FontStyle2 = Split(3)
+        Grassetto = Split(2)
+        Corsivo = Split(3)
 
         ' Each flag is ORed onto the style, so bold and italic combine; the font is made once.
         Dim Stile As FontStyle = FontStyle.Regular
-        If FontStyle1 Then Stile = Stile Or FontStyle.Bold
-        If FontStyle2 Then Stile = Stile Or FontStyle.Italic
+        If Grassetto Then Stile = Stile Or FontStyle.Bold
+        If Corsivo Then Stile = Stile Or FontStyle.Italic
         Dim Sottolineato As String = Split(4)
         If Sottolineato Then Stile = Stile Or FontStyle.Underline
         Dim Font1 As New Font(FontName1, CSng(FontSize1), Stile)
@@ -39,15 +39,15 @@ Module Funzioni
     Public Function xDecodificaFont(ByVal fontX As String) As System.Drawing.Font
         Dim FontName1 As String
         Dim FontSize1 As String
-        Dim FontStyle1 As String
+        Dim Grassetto As String
 
         Dim Split As String() = fontX.ToString.Split(New [Char]() {"/"c})
         FontName1 = Split(0)
         FontSize1 = Split(1)
-        FontStyle1 = Split(2)
+        Grassetto = Split(2)
 
         Dim Font1 As New Font(FontName1, FontSize1)
-        If FontStyle1 Then
+        If Grassetto Then
             Font1 = New Font(FontName1, CSng(FontSize1), FontStyle.Bold)
         End If
 
