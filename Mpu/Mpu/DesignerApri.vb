@@ -113,11 +113,11 @@ Public Class DesignerApri
         Dim NuovoTipo As String = InputBox("Nome tipo")
         If NuovoTipo <> "" Then
             Tipo = NuovoTipo
-            Dim z As New CreaNuovoTipoStampa
-            z.NomeModello = "Default"
-            z.Tipo = Me.Tipo
-            z.db = Db
-            z.ShowDialog()
+            Dim Crt As New CreaNuovoTipoStampa
+            Crt.NomeModello = "Default"
+            Crt.Tipo = Me.Tipo
+            Crt.db = Db
+            Crt.ShowDialog()
             NomeModello = ""
             Me.Close()
         End If
