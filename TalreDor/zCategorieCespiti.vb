@@ -21,9 +21,9 @@ Public Class zCategorieCespiti
     Public Sub init()
         ' The Static flag makes init run once, so an earlier call from another host and the later
         ' Load call do not open the database twice.
-        Static First As Boolean
-        If First Then Exit Sub
-        First = True
+        Static Inizializzato As Boolean
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
         Ge.SettaDbSuTuttiGliRt(Me, db)
         VideataIniziale(1)

@@ -18,9 +18,9 @@ Public Class zCauTrasp
     Public Sub init()
         ' Static is kept per form instance, so repeated calls to init do nothing after the first:
         ' the database is opened and the search control set up only once.
-        Static al As Boolean
-        If Not al Then
-            al = True
+        Static Inizializzato As Boolean
+        If Not Inizializzato Then
+            Inizializzato = True
             db.Open(EN, DbDitta.StrConn, Start, Me)
             Ge.SettaDbSuTuttiGliRt(Me, db)
             VideataIniziale(1)

@@ -12,9 +12,9 @@ Partial Public Class zCausaliArticoli
     'MEMO:PER LE DATE USARE Clng(New Date(AnnoModificaDati, mese , 1).fine, mese , 1).tounivtime()) 
     Public Sub init()
         ' Static keeps this per form instance, so later calls to init after the first do nothing.
-        Static yet As Boolean
-        If yet Then Exit Sub
-        yet = True
+        Static Inizializzato As Boolean
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
 
         db.Open(EN, DbDitta.StrConn, Start, Me, Nothing, False, False)
         Ge.SettaDbSuTuttiGliRt(Me, db)

@@ -27,14 +27,14 @@ Public Class zCodiciCee
         ' Aggiungere le eventuale istruzioni di inizializzazione dopo la chiamata a InitializeComponent().
 
     End Sub
-    Private ah As Boolean
+    Private Inizializzato As Boolean
 
     ''' <summary>
-    ''' ah makes this run once, because it opens the connection and binds the lookup controls.
+    ''' Inizializzato makes this run once, because it opens the connection and binds the lookup controls.
     ''' </summary>
     Public Sub init()
-        If (Not ah) Then
-            ah = True
+        If (Not Inizializzato) Then
+            Inizializzato = True
             db.Open(EN, DbDitta.StrConn, Start, Me)
             Ge.SettaDbSuTuttiGliRt(Me, db)
             VideataIniziale(1)

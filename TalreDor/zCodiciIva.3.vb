@@ -3,7 +3,7 @@ Partial Public Class zCodiciIva
 
 #Region "variabili"
 
-    Private aw As Boolean
+    Private Inizializzato As Boolean
 
 
 #End Region
@@ -16,8 +16,8 @@ Partial Public Class zCodiciIva
     Public Sub init()
         ' init also runs from Load, so this flag turns any second call into a no-op and the
         ' database is opened only once.
-        If aw Then Exit Sub
-        aw = True
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
         '--------------------------------
         db.Open(EN, FunzioniComuni.DbDitta.StrConn, Start, Me)
 

@@ -4,14 +4,14 @@ Imports MpuRe2
 Partial Public Class zCodiciPagamento
     Inherits System.Windows.Forms.Form
 
-    Private au As Boolean
+    Private Inizializzato As Boolean
 
 
     Public Sub init()
 
         ' Runs once per form instance even if called again after Load.
-        If au Then Return
-        au = True
+        If Inizializzato Then Return
+        Inizializzato = True
 
         db.Open(EN, FunzioniComuni.DbDitta.StrConn, Start, Me)
         ComboMesi.Items.Add("nel mese")

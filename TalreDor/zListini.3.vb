@@ -2,13 +2,13 @@ Partial Public Class zListini
     Inherits System.Windows.Forms.Form
 
     Private Const Tabe As String = "Listini"
-    Private ap As Boolean
+    Private Inizializzato As Boolean
 
     Public Sub Init()
         ' Init is public and also runs from Load, so this flag makes any second call a no-op and
         ' the connection is opened only once.
-        If ap Then Exit Sub
-        ap = True
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
 
         db.Open(EN, FunzioniComuni.DbDitta.StrConn, Start, Me, Nothing, False, False)
         Ge.SettaDbSuTuttiGliRt(Me, db)

@@ -13,11 +13,11 @@ Public Class zPorto
         ' Chiamata necessaria per la finestra di progettazione.
         InitializeComponent()
     End Sub
-    Dim ad As Boolean
+    Dim Inizializzato As Boolean
     Sub init()
-        ' The ad flag keeps the connection and search setup to one run per form.
-        If Not ad Then
-            ad = True
+        ' The Inizializzato flag keeps the connection and search setup to one run per form.
+        If Not Inizializzato Then
+            Inizializzato = True
             db.Open(EN, FunzioniComuni.DbDitta.StrConn, Start, Me, Nothing, False, False)
             Ge.SettaDbSuTuttiGliRt(Me, db)
             VideataIniziale(1)

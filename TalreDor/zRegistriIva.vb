@@ -34,9 +34,9 @@ Public Class zRegistriIva
     Sub init()
         ' A Static local in an instance method is kept per form, so the connection and lookups are
         ' set up once even if Load runs again.
-        Static ax As Boolean
-        If ax Then Exit Sub
-        ax = True
+        Static Inizializzato As Boolean
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
 
         db.Open(EN, DbDitta.StrConn, TalreDor.Start, Me) 'start funziona anche!
         Ge.SettaDbSuTuttiGliRt(Me, db)

@@ -10,11 +10,11 @@ Partial Public Class zTipiFatture
         init()
     End Sub
 
-    Dim an As Boolean
+    Dim Inizializzato As Boolean
     Public Sub init() '---------------------------------------------------------------------------------------
         ' Runs only once per form, even if init is called again after Load.
-        If an Then Exit Sub
-        an = True
+        If Inizializzato Then Exit Sub
+        Inizializzato = True
 
 
         ' The database must be open before the Rt controls get it and before the INI settings are

@@ -11,13 +11,13 @@ Public Class zVettori
 
     Private Shared mylogger As Extensions.Logger = Utility.LOGGERINIT.myLogger
 
-    Dim init_ As Boolean
+    Dim Inizializzato As Boolean
     Public Sub init()
         ' Load and outside callers may both call this, so the guard keeps the database from being
         ' opened twice.
-        If init_ Then Exit Sub
+        If Inizializzato Then Exit Sub
 
-        init_ = True
+        Inizializzato = True
         db.Open(EN, FunzioniComuni.DbDitta.StrConn, My.Forms.Start, Me)
         Ge.SettaDbSuTuttiGliRt(Me, db)
 

@@ -11,15 +11,15 @@ Partial Public Class zzAnagrafiche
     '--- FINE Variabili generali
     ''''''''''''''''''''''''''''''''''''''
 
-    Dim at As Boolean
+    Dim Inizializzato As Boolean
 
     ''' <summary>
-    ''' Load calls Init, and the at flag makes any later call do nothing, so the database is opened
+    ''' Load calls Init, and the Inizializzato flag makes any later call do nothing, so the database is opened
     ''' only once per form.
     ''' </summary>
     Public Sub Init()
-        If Not at Then
-            at = True
+        If Not Inizializzato Then
+            Inizializzato = True
             ' The database must be open before the Rt controls, the grid and the ReadINIfile calls
             ' below use db.
             db.Open(EN, FunzioniComuni.DbDitta.StrConn, My.Forms.Start, Me, Nothing, False, False)
