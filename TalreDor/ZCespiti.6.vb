@@ -295,12 +295,12 @@ Partial Public Class zCespiti
     ''' deleted. An empty code is never reported as used.
     ''' </summary>
     Private Function IntegritaReferenziale() As Boolean
-        Dim tesi As String = String.Empty
+        Dim msg As String = String.Empty
 
         If TaInte.Field("cod").Value = "" Then Return False
 
-        If tesi <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & tesi, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             IntegritaReferenziale = True
         Else
             IntegritaReferenziale = False

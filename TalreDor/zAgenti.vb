@@ -191,12 +191,12 @@ Public Class zAgenti
         VideataIniziale(1)
     End Sub
     Private Function IntegritaReferenziale() As Boolean
-        Dim LT As String = String.Empty
+        Dim msg As String = String.Empty
         ' A record without a stored code returns False without querying invoices.
         If TaInte.Field("cod").Value = "" Then Return False
-        If db.Esiste("fatture", "Agente", TaInte.Field("cod").Value) Then LT &= vbLf & "- fatture"
-        If LT <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & LT, MsgBoxStyle.Exclamation)
+        If db.Esiste("fatture", "Agente", TaInte.Field("cod").Value) Then msg &= vbLf & "- fatture"
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             Return True
         End If
         Return False

@@ -230,16 +230,16 @@ Public Class zCauTrasp
 
 
     Private Function IntegritaReferenziale() As Boolean
-        Dim Cc As String = String.Empty
+        Dim msg As String = String.Empty
         ' A new record has an empty code, so it cannot be used in invoices yet.
         If TaInte.Field("cod").Value = "" Then Return False
 
         If db.Esiste("fatture", "CauTrasp", TaInte.Field("cod").Value) Then
-            Cc &= vbLf & "- fatture"
+            msg &= vbLf & "- fatture"
         End If
 
-        If Cc <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & Cc, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             Return True
         End If
         Return False

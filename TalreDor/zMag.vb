@@ -200,17 +200,17 @@ Public Class zMag
     End Sub
 
     Private Function IntegritaReferenziale() As Boolean
-        Dim tStr As String = String.Empty
+        Dim msg As String = String.Empty
         ' An empty stored code, as in a new record, cannot be referenced anywhere.
         If TaInte.Field("cod").Value = "" Then Return False
         If db.Esiste("fatture", "Mag", TaInte.Field("cod").Value) Then
-            tStr += vbLf & "- movimentazione mag. "
+            msg += vbLf & "- movimentazione mag. "
         End If
         If db.Esiste("fatture_r", "Mag", TaInte.Field("cod").Value) Then
-            tStr += vbLf & "- movimentazione mag_r"
+            msg += vbLf & "- movimentazione mag_r"
         End If
-        If tStr <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & tStr, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             Return True
         Else
             Return False

@@ -236,7 +236,7 @@ Public Class zMastri
     ''' </summary>
     Private Function IntegritaReferenziale() As Boolean
         IntegritaReferenziale = False
-        Dim R As String = String.Empty
+        Dim msg As String = String.Empty
         If TaInte.Field("cod").Value = "" Then
             IntegritaReferenziale = False
             Exit Function
@@ -248,12 +248,12 @@ Public Class zMastri
         SqlAnag &= " and " & Ge.Cw("cod", "<=", TaInte.Field("cod").Value + ".zzzzzzzzzzzzz")
         RsAnag.Open(db, SqlAnag, False, "", Nothing, False, False, Nothing, 30)
         If Not RsAnag.NoMatch Then
-            R &= vbLf & "- piano dei conti"
+            msg &= vbLf & "- piano dei conti"
         End If
         RsAnag.Dispose()
 
-        If R <> "" Then
-            MsgBox("il codice " + TaInte.Field("cod").Value + " non si può modificare o eliminare perchè è stato utilizzato in:" + R, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            MsgBox("il codice " + TaInte.Field("cod").Value + " non si può modificare o eliminare perchè è stato utilizzato in:" + msg, MsgBoxStyle.Exclamation)
             Return True
         End If
     End Function

@@ -281,18 +281,18 @@ Partial Public Class zOrdiniSettimanali
     ''' False. An empty code always returns False.
     ''' </summary>
     Private Function IntegritaReferenziale(ByVal Cfp As String, ByVal TaInte_cod As String, ByVal db As Mdb, Optional ByVal VisualizzoMessaggio As Boolean = True) As Boolean
-        Dim menu As String = String.Empty
+        Dim msg As String = String.Empty
         If TaInte_cod = "" Then
             IntegritaReferenziale = False
             Exit Function
         End If
 
         If db.Esiste("anagrafiche", "cfp", Cfp, "??????o", TaInte_cod) Then
-            menu &= vbLf & "- anagrafica clienti o fornitiìori "
+            msg &= vbLf & "- anagrafica clienti o fornitiìori "
         End If
 
-        If menu <> "" Then
-            If VisualizzoMessaggio Then MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & menu, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            If VisualizzoMessaggio Then MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             Return True
         Else
             Return False

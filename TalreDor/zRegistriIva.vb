@@ -417,17 +417,17 @@ Public Class zRegistriIva
     ''' returns False.
     ''' </summary>
     Private Function IntegritaReferenziale() As Boolean
-        Dim s As String = String.Empty
+        Dim msg As String = String.Empty
 
         If TaInte.Field("cod").Value = "" Then
             Return False
         End If
-        If db.Esiste("articoli", "riva", TaInte.Field("cod").Value) Then s = s & "" & vbLf & "- articoli contabili"
-        If db.Esiste("registriiva", "RivaAutofattureRevCharge", TaInte.Field("cod").Value) Then s = s & "" & vbLf & "- tabella registri iva: campo 'RivaAutofattureRevCharg'"
-        If db.Esiste("tipifatture", "riva", TaInte.Field("cod").Value) Then s = s & "" & vbLf & "- tipi fatture"
+        If db.Esiste("articoli", "riva", TaInte.Field("cod").Value) Then msg = msg & "" & vbLf & "- articoli contabili"
+        If db.Esiste("registriiva", "RivaAutofattureRevCharge", TaInte.Field("cod").Value) Then msg = msg & "" & vbLf & "- tabella registri iva: campo 'RivaAutofattureRevCharg'"
+        If db.Esiste("tipifatture", "riva", TaInte.Field("cod").Value) Then msg = msg & "" & vbLf & "- tipi fatture"
 
-        If s <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & s, MsgBoxStyle.Exclamation)
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             Return True
         Else
             Return False

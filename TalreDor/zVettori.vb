@@ -192,12 +192,12 @@ Public Class zVettori
         VideataIniziale(1)
     End Sub
     Private Function IntegritaReferenziale() As Boolean
-        Dim Te As String = String.Empty
+        Dim msg As String = String.Empty
         ' An empty code cannot be referenced, so the invoice lookup is skipped.
         If TaInte.Field("cod").Value = "" Then Return False
-        If db.Esiste("fatture", Scritta, TaInte.Field("cod").Value) Then Te += vbLf & "- fatture"
-        If Te <> "" Then
-            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & Te, MsgBoxStyle.Exclamation)
+        If db.Esiste("fatture", Scritta, TaInte.Field("cod").Value) Then msg += vbLf & "- fatture"
+        If msg <> "" Then
+            MsgBox("il codice non si può modificare o eliminare perchè è stato utilizzato in:" & msg, MsgBoxStyle.Exclamation)
             IntegritaReferenziale = True
         Else
             IntegritaReferenziale = False
