@@ -782,13 +782,13 @@ Public Class zzConti
 
         Try
             Dim Di As New IO.DirectoryInfo(Utility.Util.DirTxtLegge())
-            Dim exts As IO.DirectoryInfo() = Di.GetDirectories("*.DIT")
+            Dim dirs As IO.DirectoryInfo() = Di.GetDirectories("*.DIT")
             Dim Dir As String = GetSetting("TalreDor", "Cartelle", "ArchivioPredefinito")
-            For I = 0 To exts.Length - 1
+            For I = 0 To dirs.Length - 1
                 ' The wildcard also matches longer extensions beginning with DIT, so the last four
                 ' characters are checked again.
-                If Mid(exts(I).Name.ToUpper, Len(exts(I).Name) - 3, 4) = ".DIT" Then
-                    ListDitte.Items.Add(Mid(exts(I).Name, 1, InStr(exts(I).Name.ToUpper, ".DIT") - 1))
+                If Mid(dirs(I).Name.ToUpper, Len(dirs(I).Name) - 3, 4) = ".DIT" Then
+                    ListDitte.Items.Add(Mid(dirs(I).Name, 1, InStr(dirs(I).Name.ToUpper, ".DIT") - 1))
                 End If
 
             Next I
@@ -804,14 +804,14 @@ Public Class zzConti
     Private Function IntegritaReferenzialeMastri(ByVal Cod As String) As String
         Dim Err As String = ""
         If Cod = "" Then Return ""
-        Dim T20 As New Recordset
+        Dim RsAnag As New Recordset
         Dim Sql As String = "select cod from anagrafiche "
         Sql = Sql & " where " & Ge.Cw("cfp", "=", "P")
         Sql = Sql & " and " & Ge.Cw("cod", ">=", Cod)
         Sql = Sql & " and " & Ge.Cw("cod", "<=", Cod & ".zzzzzzzzzzzzz")
-        T20.Open(db, Sql, False)
-        If T20.NoMatch = False Then Err = Err & vbLf & "- piano dei conti"
-        T20.Dispose()
+        RsAnag.Open(db, Sql, False)
+        If RsAnag.NoMatch = False Then Err = Err & vbLf & "- piano dei conti"
+        RsAnag.Dispose()
         If Err <> "" Then
             Err = "Mastro " & Cod & " non si può modificare o eliminare perchè è stato utilizzato in:" & Err
             Return Err
