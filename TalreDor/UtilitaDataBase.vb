@@ -88,9 +88,8 @@ Public Class UtilitaDataBase
         G1.AlternatingRowsDefaultCellStyle.BackColor = System.Drawing.Color.LightYellow
         Dim Rs As New MdbSQL.Recordset
         Dim Bi As New BindingSource
-        Dim Px As String = SqlGriglia.Text
 
-        Rs.Open(db, Px, False, "", Nothing, False, False, Nothing, 30)
+        Rs.Open(db, SqlGriglia.Text, False, "", Nothing, False, False, Nothing, 30)
         Rs._RsGriglia = True
         Dim DataTable As Data.DataTable = Rs.GetDataTable ' MdbSql Classe RecordSet - per estrarlo dalla classe recordset
         Bi.DataSource = DataTable

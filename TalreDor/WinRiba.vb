@@ -724,9 +724,7 @@ Public Class WinRiba
 
                 Dim pathtemp As String
                 pathtemp = Cartella.Text + "\" + "RibaNonDefinitivo" + ".txt"
-                Dim textf As String
-                textf = testa_f
-                File.WriteAllText(pathtemp, textf)
+                File.WriteAllText(pathtemp, testa_f)
                 Me.Cursor = Cursors.Default
 
             End If
@@ -748,9 +746,7 @@ Public Class WinRiba
 
     End Sub
     Private Function X(ByVal StringaPrec As String, ByVal stringa As String) As String
-        Dim sTot As String
-        sTot = StringaPrec + stringa
-        Return sTot
+        Return StringaPrec + stringa
     End Function
     ''' <summary>
     ''' Formats Numero as digits only, left-padded with zeros to Lun. Str puts a blank or "-" in

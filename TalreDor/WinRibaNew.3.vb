@@ -137,10 +137,7 @@ Partial Public Class WinRibaNew
             ' would otherwise be counted by CalcolaTotale1 and picked up by pAvanti2.
             db.Execute("Update Scadenze Set selezionato='' where selezionato='X'")
 
-            Dim qsld As String
-            qsld = "select * from R_zScadenzePerDistintaRiba" & Wherex()
-
-            GrigliaRiba.ZRecordSource = qsld
+            GrigliaRiba.ZRecordSource = "select * from R_zScadenzePerDistintaRiba" & Wherex()
 
             GrigliaRiba.ZOrderBy = "CONTO"
             GrigliaRiba.McRefresh1()

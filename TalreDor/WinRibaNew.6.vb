@@ -65,18 +65,13 @@ Partial Public Class WinRibaNew
     End Function
 
     Private Function DataLong(mydate As Date) As String
-        Dim MyString As String
-        MyString = Format(mydate, "yyyy-MM-dd")
-
-        Return MyString
+        Return Format(mydate, "yyyy-MM-dd")
     End Function
 
     Private Function DataIso(mydate As Date) As String
-        Dim MyString As String
         ' The +01:00 offset is appended as fixed text and is not derived from the date or the
         ' local time zone.
-        MyString = Format(mydate, "yyyy-MM-dd\THH:mm:ss") & "+01:00"
-        Return MyString
+        Return Format(mydate, "yyyy-MM-dd\THH:mm:ss") & "+01:00"
     End Function
 
     Private Function X(StringaPrec As String, stringa As String) As String

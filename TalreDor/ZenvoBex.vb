@@ -246,8 +246,7 @@ nessera431:
                 Next
 
             Else
-                Dim c As String = "     *** La fattura n." + RsFatture.Field("Ndoc").Value + " del " + Ge.DtToString(RsFatture.Field("Dtdoc").Value) + " non risulta riferita ad alcun DDT"
-                CC(StringaReport, c)
+                CC(StringaReport, "     *** La fattura n." + RsFatture.Field("Ndoc").Value + " del " + Ge.DtToString(RsFatture.Field("Dtdoc").Value) + " non risulta riferita ad alcun DDT")
             End If
 
             CC(StringaReport, "-----------------------------------------------------------------------------------------")
@@ -358,13 +357,11 @@ nessera431:
                 ' record is still written; the report carries the warning.
                 Dim NdocFat As Long = Val(RsFatture.Field("NDoc").Value)
                 If Not IsNumeric(RsFatture.Field("NDoc").Value) Then
-                    Dim C As String = "    ***Il numero fattura non può essere alfanumerico"
-                    CC(StringaReport, C)
+                    CC(StringaReport, "    ***Il numero fattura non può essere alfanumerico")
                 End If
                 Dim NdocDdt As Long = Val(RsDdt.Field("NDoc").Value)
                 If Not IsNumeric(RsDdt.Field("NDoc").Value) Then
-                    Dim C As String = "    ***Il numero ddt non può essere alfanumerico"
-                    CC(StringaReport, C)
+                    CC(StringaReport, "    ***Il numero ddt non può essere alfanumerico")
                 End If
 
                 ' If every padded field comes back at its requested width, this record is 128
@@ -489,13 +486,11 @@ nessera431:
 
                 Dim NdocFat As Long = Val(RsFatture.Field("NDoc").Value)
                 If Not IsNumeric(RsFatture.Field("NDoc").Value) Then
-                    Dim C As String = "    ***Il numero fattura non può essere alfanumerico"
-                    CC(StringaReport, C)
+                    CC(StringaReport, "    ***Il numero fattura non può essere alfanumerico")
                 End If
                 Dim NdocDdt As Long = Val(RsDdt.Field("NDoc").Value)
                 If Not IsNumeric(RsDdt.Field("NDoc").Value) Then
-                    Dim C As String = "    ***Il numero ddt non può essere alfanumerico"
-                    CC(StringaReport, C)
+                    CC(StringaReport, "    ***Il numero ddt non può essere alfanumerico")
                 End If
 
                 ' If every padded field comes back at its requested width, this record is 128
@@ -552,8 +547,7 @@ nessera431:
             End If
 
 
-            Dim C As String = "        Codice:" + RsRigheDDT.Field("CodiceRiga").Value + " Descrizione:" + Descr + " Quantità:" + RsRigheDDT.Field("Quantita").Value.ToString + " Importo:" + RsRigheDDT.Field("Importo").Value.ToString
-            CC(StringaReport, C)
+            CC(StringaReport, "        Codice:" + RsRigheDDT.Field("CodiceRiga").Value + " Descrizione:" + Descr + " Quantità:" + RsRigheDDT.Field("Quantita").Value.ToString + " Importo:" + RsRigheDDT.Field("Importo").Value.ToString)
 
             Dim um As String = RsRigheDDT.Field("um").Value
             ' Units longer than 2 characters are reported here. Only FLC3 and FLC5 cut them to 2.

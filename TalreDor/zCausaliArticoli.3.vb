@@ -148,9 +148,7 @@ Partial Public Class zCausaliArticoli
             ' source's rows are not copied.
             WhereRighe = " 1=2"
         End If
-        Dim Myq As String = "SELECT * from zCausaliArt_r where " & WhereRighe
-
-        GrigliaRigheMov.ZRecordSource = Myq
+        GrigliaRigheMov.ZRecordSource = "SELECT * from zCausaliArt_r where " & WhereRighe
         GrigliaRigheMov.ZOrderBy = "POSI"
         GrigliaRigheMov.McRefresh1(False)
 

@@ -411,8 +411,7 @@ Rich:
         RsCodIva.AddNew()
         SettaCampiCodiceIva(RsCodIvDaImp, RsCodIva)
         RsCodIva.Update()
-        Dim St As String = "    Il codice iva " + RsCodIvDaImp("Cod").Value + " " + DbOrig.RicTabN(Tabe, "Descrizione", "Cod", RsCodIvDaImp("Cod").Value) + " non esiste e viene importato"
-        CC(StringaReport, St)
+        CC(StringaReport, "    Il codice iva " + RsCodIvDaImp("Cod").Value + " " + DbOrig.RicTabN(Tabe, "Descrizione", "Cod", RsCodIvDaImp("Cod").Value) + " non esiste e viene importato")
         RsCodIva.Dispose()
         RsCodIvDaImp.Dispose()
     End Sub

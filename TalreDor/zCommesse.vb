@@ -264,8 +264,7 @@ Public Class zCommesse
     End Sub
 
     Private Sub btnVisualizza_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizza.Click
-        Dim strSql As String = "SELECT * FROM  zCdC"
-        TabellaAllaGriglia(Me, "Centri di costo ", "zCdC", strSql, db)
+        TabellaAllaGriglia(Me, "Centri di costo ", "zCdC", "SELECT * FROM  zCdC", db)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

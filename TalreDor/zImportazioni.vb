@@ -216,8 +216,7 @@ Partial Public Class zImportazioni
     ' After the delete only Fisso rows remain. A code that matches one of them is skipped
     ' silently, and any other match is logged with *** and not imported.
     Dim tabDestin As String = "CausaliArt"
-    Dim conString As String = StrCon & NomeFileCont32
-    Dim dtOrigin As DataTable = EN.ConverteInDataTable(conString, "CAUSALI")
+    Dim dtOrigin As DataTable = EN.ConverteInDataTable(StrCon & NomeFileCont32, "CAUSALI")
     Dim dv As DataView = New DataView(dtOrigin)
     dv.RowFilter = ""
     dv.Sort = "COD"
@@ -290,8 +289,7 @@ Partial Public Class zImportazioni
     ' skipped without a log line.
     db.Execute("delete from CODICIIVA  where fisso=false", True)
     Dim tabDestin As String = "CodiciIva"
-    Dim conString As String = StrCon & NomeFileCont32
-    Dim dtOrigin As DataTable = EN.ConverteInDataTable(conString, "codiciiva")
+    Dim dtOrigin As DataTable = EN.ConverteInDataTable(StrCon & NomeFileCont32, "codiciiva")
     Dim dv As DataView = New DataView(dtOrigin)
     dv.RowFilter = ""
     dv.Sort = "COD"

@@ -149,10 +149,8 @@ Public Class zRighi
         TabInserimentoDati.zEnabled = True
         TabControl1.SelectedPage = TabInserimentoDati
         TabControlInserimentoDati.SelectedPage = TabDati1
-        Dim str1 As String
-        str1 = "SELECT * from zRighi_r where " & Ge.Cw("Cod", "=", TaInte.Field("Cod").Value) & _
+        GrigliaRigheX.ZRecordSource = "SELECT * from zRighi_r where " & Ge.Cw("Cod", "=", TaInte.Field("Cod").Value) & _
         " And " & Ge.Cw("ANNO", "=", AnnoX.Value)
-        GrigliaRigheX.ZRecordSource = str1
         ' POSI order matches the order of TaRigheX, which SettaDatiRiga relies on.
         GrigliaRigheX.ZOrderBy = "POSI"
         GrigliaRigheX.McRefresh1()
@@ -242,8 +240,7 @@ Public Class zRighi
         Dim Rs3 As New MdbSQL.Recordset
         Rs3.Open(db, "Select * from Righi_r")
         Dim Rs4 As New MdbSQL.Recordset
-        Dim Str1 As String = "Select * from Righi_R where " & Ge.Cw("Anno", AnnoPrec)
-        Rs4.Open(db, Str1)
+        Rs4.Open(db, "Select * from Righi_R where " & Ge.Cw("Anno", AnnoPrec))
         Do While Not Rs4.NoMatch
             Rs3.AddNew()
             Rs3.Field("Anno").Value = AnnoX.Value

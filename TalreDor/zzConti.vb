@@ -634,8 +634,7 @@ Public Class zzConti
         MastroSettaCampi(RicMastroOrig, RicMastro)
 
         RicMastro.Update()
-        Dim Err As String = "    Mastro " & RicMastroOrig.Field("Cod").Value & " " & DbOrig.RicTabN("mastri", "Descrizione", "Cod", RicMastroOrig.Field("Cod").Value) & " non esiste e viene importato"
-        FunzioniComuni.CC(StringaReport, Err)
+        FunzioniComuni.CC(StringaReport, "    Mastro " & RicMastroOrig.Field("Cod").Value & " " & DbOrig.RicTabN("mastri", "Descrizione", "Cod", RicMastroOrig.Field("Cod").Value) & " non esiste e viene importato")
         RicMastro.Dispose()
         RicMastroOrig.Dispose()
 
