@@ -36,10 +36,10 @@ Partial Public Class zImportazioni
                 Tb.AddNew()
                 Tb("Cod").Value = Ge.RiempieDiZeriSx(CLng(Dv(i)("Ncesp")), 4)
                 Des = Dv(i)("Descrizione").ToString
-                If Dv(i)("codice").ToString <> "" Then Des = CStr(Des & " cod. " & Dv(i)("codice").ToString)
-                If Dv(i)("SN").ToString <> "" Then Des = CStr(Des & " S/N " & Dv(i)("SN").ToString)
+                If Dv(i)("codice").ToString <> "" Then Des = Des & " cod. " & Dv(i)("codice").ToString
+                If Dv(i)("SN").ToString <> "" Then Des = Des & " S/N " & Dv(i)("SN").ToString
                 If Dv(i)("usato") = True Then Des &= " BENE USATO "
-                If Dv(i)("ubicaz").ToString <> "" Then Des = CStr(Des & " Ubicaz. " & Dv(i)("Ubicaz").ToString)
+                If Dv(i)("ubicaz").ToString <> "" Then Des = Des & " Ubicaz. " & Dv(i)("Ubicaz").ToString
                 If Not IsDBNull(Dv(i)("CespCorr")) AndAlso Dv(i)("CespCorr") <> 0 Then Des &= " Cesp.correlato " & Ge.RiempieDiZeriSx(CLng(Dv(i)("cespcorr")), 4)
                 Dim xDes As String = Des
                 If xDes.Length > 80 Then xDes = xDes.Substring(0, 80)
