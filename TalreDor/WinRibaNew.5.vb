@@ -687,16 +687,16 @@ Partial Public Class WinRibaNew
                         rsMov.Field("DiversiControp").Value = True
                     End If
 
-                    Dim EEE As String
-                    EEE = rs.Field("estremi").Value
+                    Dim DescrMov As String
+                    DescrMov = rs.Field("estremi").Value
                     ' The description is capped at 255 characters. The Riba suffix is added only
                     ' under 230 characters. With a 10-character date, the longest result is 229 +
                     ' 11 + 10 = 250.
-                    If Len(EEE) > 255 Then EEE = Mid(EEE, 1, 255)
-                    If OptRiba.Checked AndAlso Len(EEE) < 230 Then
-                        EEE += " Riba scad." & Ge.DtToString(rs.Field("DataScad").Value)
+                    If Len(DescrMov) > 255 Then DescrMov = Mid(DescrMov, 1, 255)
+                    If OptRiba.Checked AndAlso Len(DescrMov) < 230 Then
+                        DescrMov += " Riba scad." & Ge.DtToString(rs.Field("DataScad").Value)
                     End If
-                    rsMov.Field("Descrizione").Value = EEE
+                    rsMov.Field("Descrizione").Value = DescrMov
 
                     rsMov.Field("posi").Value = posi
                     rsMov.Update()
