@@ -532,13 +532,13 @@ Public Class WinRiba
             TaPagM("posi").Value = posi
             TaPagM.Update()
 
-            Dim xx As New Recordset
+            Dim RsScad As New Recordset
             ' Setting SALDO removes the due date from the grid, whose query keeps only SALDO =
             ' False. This update is inside the transaction and is undone on rollback.
-            xx.Open(db, "select * from SCADENZE where " & Ge.Cw("NL", "=", Rs("nl").Value))
-            xx("SALDO").Value = True
-            xx.Update()
-            xx.Dispose()
+            RsScad.Open(db, "select * from SCADENZE where " & Ge.Cw("NL", "=", Rs("nl").Value))
+            RsScad("SALDO").Value = True
+            RsScad.Update()
+            RsScad.Dispose()
 
             imptot = imptot + Rs("importo").Value
 
