@@ -358,10 +358,10 @@ Public Class WinRiba
         testa_f = testa_f & "E"
         testa_f = testa_f & creaspazisetroppocorta("", 6)
 
-        Dim rir As Integer = 0
+        Dim NumRiba As Integer = 0
         Do Until Rs.NoMatch
 
-            rir = rir + 1
+            NumRiba = NumRiba + 1
 
             ' posi numbers the journal lines and payments 10, 20, 30 and so on; the same value
             ' links each payment to its movement.
@@ -372,7 +372,7 @@ Public Class WinRiba
             testa_f = testa_f & vbCrLf
             testa_f = testa_f & ""
             testa_f = testa_f & " 14"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             testa_f = testa_f & creaspazisetroppocorta("", 12)
 
             Dim dataoggi As Date
@@ -399,7 +399,7 @@ Public Class WinRiba
             ibanCli = db.RicTabN("fatture", "iban", "articolo", Rs("articolo").Value)
 
             reportRiba = reportRiba & vbCrLf & "--------------------------------------------------------------------------------------------------"
-            reportRiba = reportRiba & vbCrLf & "Data Scadenza: " & dataoggi.ToString("dd/MM/yy") & "   N:" + rir.ToString
+            reportRiba = reportRiba & vbCrLf & "Data Scadenza: " & dataoggi.ToString("dd/MM/yy") & "   N:" + NumRiba.ToString
             reportRiba = reportRiba & vbCrLf & "Importo      : " & Rs("importo").Value.ToString
             reportRiba = reportRiba + vbCrLf + "Fattura      : fat. " + db.RicTabN("Articoli", "Ndoc", "articolo", Rs("articolo").Value) + " del " + Ge.DtToString(db.RicTabN("Articoli", "Dtdoc", "articolo", Rs("articolo").Value))
             Dim CupDaFattura As String = db.RicTabN("Fatture", "PaCUP", "articolo", Rs("articolo").Value)
@@ -444,7 +444,7 @@ Public Class WinRiba
 
             testa_f = testa_f & " "
             testa_f = testa_f & "20"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             testa_f = testa_f & creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""), 24)
             testa_f = testa_f & creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaIndirizzo", ""), 24)
             testa_f = testa_f & creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaCap", "") + " " + Ge.ReadINIfile(db, "DatiDitta", "PaLocalita", ""), 24)
@@ -453,7 +453,7 @@ Public Class WinRiba
             testa_f = testa_f & vbCrLf
             testa_f = testa_f & " "
             testa_f = testa_f & "30"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             testa_f = testa_f & creaspazisetroppocorta(db.RicTabN("anagrafiche", "ragsoc1", "CFP", Rs("CFP").Value, "cod", Rs("conto").Value), 30)
             testa_f = testa_f & creaspazisetroppocorta(db.RicTabN("anagrafiche", "ragsoc2", "CFP", Rs("CFP").Value, "cod", Rs("conto").Value), 30)
             testa_f = testa_f & creaspazisetroppocorta(db.RicTabN("anagrafiche", "piva", "CFP", Rs("CFP").Value, "cod", Rs("conto").Value), 11)
@@ -462,7 +462,7 @@ Public Class WinRiba
 
             testa_f = testa_f & " "
             testa_f = testa_f & "40"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             testa_f = testa_f & creaspazisetroppocorta(db.RicTabN("anagrafiche", "indirizzo", "CFP", Rs("CFP").Value, "cod", Rs("conto").Value), 30)
             testa_f = testa_f & creaspazisetroppocorta(db.RicTabN("anagrafiche", "cap", "CFP", Rs("CFP").Value, "cod", Rs("conto").Value), 5)
             Dim provx = db.RicTabN("anagrafiche", "prov", "CFP", Rs("CFP").Value, "conto", Rs("conto").Value)
@@ -474,7 +474,7 @@ Public Class WinRiba
 
             testa_f = testa_f & " "
             testa_f = testa_f & "50"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
 
             Dim causaleRiga As String
             causaleRiga = "fat. " + db.RicTabN("Articoli", "Ndoc", "articolo", Rs("articolo").Value) + " del " + Ge.DtToString(db.RicTabN("Articoli", "Dtdoc", "articolo", Rs("articolo").Value))
@@ -498,7 +498,7 @@ Public Class WinRiba
             testa_f = testa_f & vbCrLf
             testa_f = testa_f & " "
             testa_f = testa_f & "51"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             ' The Scadenze id is written as a 10-digit zero-padded field and is passed as Integer.
             testa_f = testa_f & inseriscizeriprimadelnumero(Rs("id").Value, 10)
             Dim ditta As String
@@ -512,7 +512,7 @@ Public Class WinRiba
 
             testa_f = testa_f & " "
             testa_f = testa_f & "70"
-            testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+            testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
             testa_f = testa_f & creaspazisetroppocorta("", 110)
 
             TaPagM.AddNew()
@@ -585,18 +585,18 @@ Public Class WinRiba
         testa_f = testa_f & data_creaz_file.ToString("dd''MM''yy")
         testa_f = testa_f & creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""), 26)
 
-        testa_f = testa_f & inseriscizeriprimadelnumero(rir, 7)
+        testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
         ' The batch total is written in cents, padded with zeros to 15 digits.
         testa_f = testa_f & Format(Math.Round(imptot * 100), "000000000000000")
         testa_f = testa_f & inseriscizeriprimadelnumero(0, 15)
         ' Record count for the whole file: seven records per due date (14, 20, 30, 40, 50, 51, 70)
         ' plus the IB header and this EF trailer. With 3 selected due dates this is 7*3+2 = 23,
         ' written as "0000023".
-        testa_f = testa_f & inseriscizeriprimadelnumero(7 * rir + 2, 7)
+        testa_f = testa_f & inseriscizeriprimadelnumero(7 * NumRiba + 2, 7)
 
         testa_f = testa_f & creaspazisetroppocorta("", 24)
         Dim Numrecord As String
-        Numrecord = inseriscizeriprimadelnumero(7 * rir + 2, 7)
+        Numrecord = inseriscizeriprimadelnumero(7 * NumRiba + 2, 7)
         testa_f = testa_f & "E"
         testa_f = testa_f & creaspazisetroppocorta("", 6)
         testa_f = testa_f & vbCrLf
