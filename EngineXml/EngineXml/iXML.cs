@@ -66,12 +66,10 @@ namespace EngineXml
                             break;
                     }
 
-                    string x1 = pathTemporaneo + "\\" + XmlUtils.XmlXmlTemp;
-                    string x2 = pathTemporaneo + "\\" + Guid.NewGuid().ToString() + ".html";
+                    string pathxml = pathTemporaneo + "\\" + XmlUtils.XmlXmlTemp;
+                    string pathhtml = pathTemporaneo + "\\" + Guid.NewGuid().ToString() + ".html";
                     pathxsl = pathTemporaneo + "\\" + pathxsl;
-                    string nomexsl = nomexslr.ToString();
-
-                    File.WriteAllText(pathxsl, nomexsl);
+                    File.WriteAllText(pathxsl, nomexslr.ToString());
 
                     string xmlstring = xmlsource.ToString2();
                     // The document is reparsed, and its original declaration is replaced by one
@@ -79,17 +77,17 @@ namespace EngineXml
                     // the parser's default encoding.
                     var encoding = new System.Text.UTF8Encoding(false);
                     XDocument xml = XDocument.Parse(xmlstring);
-                    File.WriteAllText(x1, "<?xml version=\"1.0\" ?>" + xml.ToString(), encoding);
+                    File.WriteAllText(pathxml, "<?xml version=\"1.0\" ?>" + xml.ToString(), encoding);
 
-                    XPathDocument myXPathDoc = new XPathDocument(x1);
+                    XPathDocument myXPathDoc = new XPathDocument(pathxml);
                     XslCompiledTransform myXslTrans = new XslCompiledTransform();
                     myXslTrans.Load(pathxsl);
 
-                    XmlTextWriter myWriter = new XmlTextWriter(x2, null);
+                    XmlTextWriter myWriter = new XmlTextWriter(pathhtml, null);
                     myXslTrans.Transform(myXPathDoc, null, myWriter);
                     myWriter.Close();
 
-                    string html = File.ReadAllText(x2);
+                    string html = File.ReadAllText(pathhtml);
                     // The extra line goes in only if the stylesheet output contains that exact
                     // opening div with double quotes.
                     if (seeCli)
@@ -97,12 +95,12 @@ namespace EngineXml
                         string cercaq1 = "<div id='trasmissione'>".Replace('\'', '"');
                         string cercaq2 = "<div id='trasmissione'><p style='text-align:center;'> File: " + Path.GetFileName(filenameoriginale) + "&nbsp;&nbsp;&nbsp;&nbsp; " + scritta + " </p>".Replace('\'', '"');
                         html = html.Replace(cercaq1, cercaq2);
-                        File.WriteAllText(x2, html);
+                        File.WriteAllText(pathhtml, html);
                     }
                     htmlsource = html.ToBytes();
 
                     // The temporary folder is removed only when the HTML file was produced.
-                    if (File.Exists(x2)) { Directory.Delete(pathTemporaneo, true); }
+                    if (File.Exists(pathhtml)) { Directory.Delete(pathTemporaneo, true); }
                 }
                 catch (Exception ex)
                 {
@@ -113,8 +111,7 @@ namespace EngineXml
         }
         public byte[] oPdf(byte[] html)
         {
-            string x1 = html.ToString2();
-            return new HtmlToPdfConverter().GeneratePdf(x1);
+            return new HtmlToPdfConverter().GeneratePdf(html.ToString2());
         }
         /// <summary>
         /// The XML is converted to HTML and then to PDF, so an empty or failed HTML step also feeds
