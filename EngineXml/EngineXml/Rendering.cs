@@ -68,7 +68,7 @@ namespace EngineXml
             string result = string.Empty;
             msg = string.Empty;
             xmlcontent = new byte[0];
-            bool flag = true;
+            bool isEInvoice = true;
             if (FileNameOriginale != string.Empty)
             {
                 // A .p7m that fails the usability test is reported and skipped before any
@@ -87,10 +87,10 @@ namespace EngineXml
                         case ".p7m":
                             try
                             {
-                                byte[] array = CommonExtend.CleanBOM(File.ReadAllBytes(FileNameOriginale));
-                                if (iP7M.SembraXml(array))
+                                byte[] bytes = CommonExtend.CleanBOM(File.ReadAllBytes(FileNameOriginale));
+                                if (iP7M.SembraXml(bytes))
                                 {
-                                    xmlcontent = array;
+                                    xmlcontent = bytes;
                                 }
                                 else
                                 {
@@ -132,12 +132,12 @@ namespace EngineXml
                     }
 
                     // The check also runs on empty content, for instance after an unsupported
-                    // extension or a failed extraction. That clears flag, so the later message is
+                    // extension or a failed extraction. That clears isEInvoice, so the later message is
                     // the (2) variant.
                     using (iXML iXML = new iXML(xmlcontent))
                     {
-                        flag = iXML.isEInvoice();
-                        if (!flag)
+                        isEInvoice = iXML.isEInvoice();
+                        if (!isEInvoice)
                         {
                             xmlcontent = new byte[0];
                             severity = XmlEnums.Severity.FileNonFattura;
@@ -154,18 +154,18 @@ namespace EngineXml
                     {
                         iXML2.scritta = scritta;
                         iXML2.filenameoriginale = FileNameOriginale;
-                        byte[] array2 = iXML2.oHtml(tipostampa, seeCli: true);
-                        if (array2.Length != 0)
+                        byte[] html = iXML2.oHtml(tipostampa, seeCli: true);
+                        if (html.Length != 0)
                         {
-                            result = array2.ToString2();
+                            result = html.ToString2();
                         }
                     }
                 }
-                else if (msg == string.Empty || !flag)
+                else if (msg == string.Empty || !isEInvoice)
                 {
                     severity = XmlEnums.Severity.FileNonSupportato;
                     msg = "Questo file potrebbe non avere i requisiti della fattura elettronica (1)";
-                    if (!flag)
+                    if (!isEInvoice)
                     {
                         msg = "Questo file potrebbe non avere i requisiti della fattura elettronica (2)";
                         severity = XmlEnums.Severity.FileNonFattura;
