@@ -81,8 +81,7 @@ namespace EngineXml
 
                 if (msg == string.Empty)
                 {
-                    string text = Path.GetExtension(FileNameOriginale).ToLower();
-                    switch (text)
+                    switch (Path.GetExtension(FileNameOriginale).ToLower())
                     {
                         case ".p7m":
                             try
@@ -115,8 +114,7 @@ namespace EngineXml
                         {
                             try
                             {
-                                string filename2 = AnalizeFileXml(FileNameOriginale);
-                                xmlcontent = File.ReadAllBytes(filename2);
+                                xmlcontent = File.ReadAllBytes(AnalizeFileXml(FileNameOriginale));
                             }
                             catch (Exception ex3)
                             {
