@@ -125,32 +125,32 @@ namespace EngineXml
             bool result = false;
             try
             {
-                RegistryKey registryKey = Registry.LocalMachine.OpenSubKey("Software");
-                if (registryKey != null)
+                RegistryKey softwareKey = Registry.LocalMachine.OpenSubKey("Software");
+                if (softwareKey != null)
                 {
-                    RegistryKey registryKey2 = null;
+                    RegistryKey adobeKey = null;
                     // On 64-bit Windows a 32-bit Reader registers under Wow6432Node. That view is
                     // tried first, and the native view is the fallback when it is absent.
                     if (Environment.Is64BitOperatingSystem)
                     {
-                        RegistryKey registryKey3 = registryKey.OpenSubKey("Wow6432Node");
-                        if (registryKey3 != null)
+                        RegistryKey wow6432Key = softwareKey.OpenSubKey("Wow6432Node");
+                        if (wow6432Key != null)
                         {
-                            registryKey2 = registryKey3.OpenSubKey("Adobe");
+                            adobeKey = wow6432Key.OpenSubKey("Adobe");
                         }
                     }
 
-                    if (registryKey2 == null)
+                    if (adobeKey == null)
                     {
-                        registryKey2 = registryKey.OpenSubKey("Adobe");
+                        adobeKey = softwareKey.OpenSubKey("Adobe");
                     }
 
-                    if (registryKey2 != null)
+                    if (adobeKey != null)
                     {
-                        RegistryKey registryKey4 = registryKey2.OpenSubKey("Acrobat Reader");
-                        if (registryKey4 != null)
+                        RegistryKey readerKey = adobeKey.OpenSubKey("Acrobat Reader");
+                        if (readerKey != null)
                         {
-                            foreach (string subkeyName in registryKey4.GetSubKeyNames())
+                            foreach (string subkeyName in readerKey.GetSubKeyNames())
                             {
                             }
 
@@ -247,18 +247,18 @@ namespace EngineXml
                 if (list != null && list.Count > 0 && list[0].ChildNodes != null)
                 {
                     List<XmlNode> l = list[0].ChildNodes.ToListNode();
-                    foreach (string text in st)
+                    foreach (string name in st)
                     {
-                        dictionary.Add(text, l.vList(text));
+                        dictionary.Add(name, l.vList(name));
                     }
                 }
             }
 
             if (dictionary.Count == 0)
             {
-                foreach (string text2 in st)
+                foreach (string name in st)
                 {
-                    dictionary.Add(text2, string.Empty);
+                    dictionary.Add(name, string.Empty);
                 }
             }
 
@@ -314,9 +314,9 @@ namespace EngineXml
             System.Security.Cryptography.Xml.XmlDsigEnvelopedSignatureTransform transform =
                 new System.Security.Cryptography.Xml.XmlDsigEnvelopedSignatureTransform(includeComments: true);
             reference.AddTransform(transform);
-            System.Security.Cryptography.Xml.XmlDsigC14NTransform transform2 =
+            System.Security.Cryptography.Xml.XmlDsigC14NTransform c14nTransform =
                 new System.Security.Cryptography.Xml.XmlDsigC14NTransform();
-            reference.AddTransform(transform2);
+            reference.AddTransform(c14nTransform);
             System.Security.Cryptography.Xml.KeyInfo keyInfo = new System.Security.Cryptography.Xml.KeyInfo();
             System.Security.Cryptography.Xml.KeyInfoX509Data clause = new System.Security.Cryptography.Xml.KeyInfoX509Data(cert);
             System.Security.Cryptography.Xml.KeyInfoName keyInfoName = new System.Security.Cryptography.Xml.KeyInfoName();
