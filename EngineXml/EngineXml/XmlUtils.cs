@@ -193,7 +193,7 @@ namespace EngineXml
             {
                 foreach (XmlNode xmlNode in list)
                 {
-                    if (xmlNode.Name.ToString().Contains("DatiBeniServizi"))
+                    if (xmlNode.Name.Contains("DatiBeniServizi"))
                     {
                         if (text == "")
                         {
