@@ -64,7 +64,7 @@ namespace Selnora
         LeggiFattureRicevuteSelnora(int NumeroPagina, int RighePerPagina, string idpaeseforn, string idcodiceivaforn, string dataftda, string datafta, bool withXml = false)
         {
             Exception err = null;
-            var docs0 = new List<FatturaRicevuta>();
+            var fatture = new List<FatturaRicevuta>();
             // Without a username and password no request is made, and an empty list with no error
             // is returned.
             if (Authorized())
@@ -123,7 +123,7 @@ namespace Selnora
                     {
                         foreach (var i in d.invoices)
                         {
-                            docs0.Add(
+                            fatture.Add(
                                         new FatturaRicevuta
                                         {
                                             zFR_id = d.id,
@@ -162,7 +162,7 @@ namespace Selnora
             return new EnhFatturaRicevuta
             {
                 Errore = err,
-                ListaFatture = docs0
+                ListaFatture = fatture
             };
         }
 
@@ -268,7 +268,7 @@ namespace Selnora
         /// </summary>
         public dynamic GetInvoiceById(string id)
         {
-            dynamic ret0 = new ExpandoObject();
+            dynamic risultato = new ExpandoObject();
             if (Authorized())
             {
                 SelnoraRateLimiter.WaitSearch();
@@ -279,15 +279,15 @@ namespace Selnora
                 WebRequest.Headers.Add("Authorization", "Bearer " + Token);
                 var res = WebRequest.ReadResponse();
                 dynamic dataObject = JsonConvert.DeserializeObject(res);
-                ret0.file = dataObject.file;
-                ret0.filename = dataObject.filename;
+                risultato.file = dataObject.file;
+                risultato.filename = dataObject.filename;
             }
             else
             {
-                ret0.file = "";
-                ret0.filename = "";
+                risultato.file = "";
+                risultato.filename = "";
             }
-            return ret0;
+            return risultato;
         }
 
         /// <summary>
@@ -296,7 +296,7 @@ namespace Selnora
         /// </summary>
         public EnhNotificaFatturaRicevuta getNotification(string id)
         {
-            var ret0 = new EnhNotificaFatturaRicevuta();
+            var risultato = new EnhNotificaFatturaRicevuta();
 
             if (myConfig != null)
             {
@@ -314,13 +314,13 @@ namespace Selnora
 
                         if (dataObject != null)
                         {
-                            ret0.a_errorCode = dataObject.errorCode != null ? dataObject.errorCode : "";
-                            ret0.a_errorDescription = dataObject.errorDescription != null ? dataObject.errorDescription : "";
+                            risultato.a_errorCode = dataObject.errorCode != null ? dataObject.errorCode : "";
+                            risultato.a_errorDescription = dataObject.errorDescription != null ? dataObject.errorDescription : "";
                             if (dataObject.notifications != null && dataObject.notifications.Count > 0)
                             {
                                 var notification = dataObject.notifications[0];
                                 // As with the errors below, nfr is disposed when this block ends
-                                // but is still handed back through ret0.Notification.
+                                // but is still handed back through risultato.Notification.
                                 using (var nfr = new NotificaFatturaRicevuta())
                                 {
                                     // When docType is missing, an empty notification is still
@@ -408,7 +408,7 @@ namespace Selnora
                                             }
                                         }
                                     }
-                                    ret0.Notification = nfr;
+                                    risultato.Notification = nfr;
                                 }
                             }
                         }
@@ -416,14 +416,14 @@ namespace Selnora
                 }
                 catch (Exception ex)
                 {
-                    if (ret0 != null)
+                    if (risultato != null)
                     {
-                        ret0.a_Exception = ex;
+                        risultato.a_Exception = ex;
                     }
                     mylogger.Error(ex);
                 }
             }
-            return ret0;
+            return risultato;
         }
 
         /// <summary>
