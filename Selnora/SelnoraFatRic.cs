@@ -116,8 +116,7 @@ namespace Selnora
                     WebRequest.Timeout = myConfig.WebServiceTimeout;
                     WebRequest.Method = "GET";
                     WebRequest.Headers.Add("Authorization", "Bearer " + CacheTokenRic.getToken(myConfig.username, myConfig.password, myConfig.BaseUrlAuth));
-                    var res = WebRequest.ReadResponse();
-                    RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
+                    RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(WebRequest.ReadResponse());
 
                     foreach (var d in dataObject.content)
                     {
@@ -211,8 +210,7 @@ namespace Selnora
                     if (sToken.Length > 0)
                     {
                         WebRequest.Headers.Add("Authorization", "Bearer " + sToken);
-                        var res = WebRequest.ReadResponse();
-                        RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(res);
+                        RootObject dataObject = JsonConvert.DeserializeObject<RootObject>(WebRequest.ReadResponse());
                         return dataObject.totalElements.ToInt32();
                     }
                     else
@@ -247,10 +245,8 @@ namespace Selnora
                     // WebRequest default applies.
                     WebRequest WebRequestFile = WebRequest.Create(string.Format(myConfig.UrlGetByIdRic, id));
                     WebRequestFile.Method = "GET";
-                    string Token = GetToken();
-                    WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                    var res = WebRequestFile.ReadResponse();
-                    dynamic dataObject = JsonConvert.DeserializeObject(res);
+                    WebRequestFile.Headers.Add("Authorization", "Bearer " + GetToken());
+                    dynamic dataObject = JsonConvert.DeserializeObject(WebRequestFile.ReadResponse());
                     // A response with no "file" field, or a null one, gives an empty string too.
                     sXml = (string)dataObject.file ?? string.Empty;
                 }
@@ -275,10 +271,8 @@ namespace Selnora
                 WebRequest WebRequest = WebRequest.Create(string.Format(myConfig.UrlGetById, id));
                 WebRequest.Timeout = SelnoraTimeout;
                 WebRequest.Method = "GET";
-                string Token = GetToken();
-                WebRequest.Headers.Add("Authorization", "Bearer " + Token);
-                var res = WebRequest.ReadResponse();
-                dynamic dataObject = JsonConvert.DeserializeObject(res);
+                WebRequest.Headers.Add("Authorization", "Bearer " + GetToken());
+                dynamic dataObject = JsonConvert.DeserializeObject(WebRequest.ReadResponse());
                 risultato.file = dataObject.file;
                 risultato.filename = dataObject.filename;
             }
@@ -307,10 +301,8 @@ namespace Selnora
                         SelnoraRateLimiter.WaitSearch();
                         WebRequest WebRequestFile = WebRequest.Create(string.Format(myConfig.UrlReadNotificationsByID, id));
                         WebRequestFile.Method = "GET";
-                        string Token = GetToken();
-                        WebRequestFile.Headers.Add("Authorization", "Bearer " + Token);
-                        var res = WebRequestFile.ReadResponse();
-                        dynamic dataObject = JsonConvert.DeserializeObject(res);
+                        WebRequestFile.Headers.Add("Authorization", "Bearer " + GetToken());
+                        dynamic dataObject = JsonConvert.DeserializeObject(WebRequestFile.ReadResponse());
 
                         if (dataObject != null)
                         {
