@@ -86,8 +86,7 @@ namespace Selnora
                     SelnoraRateLimiter.WaitSearch();
                     var request = WebRequest.Create(string.Format(myConfig.UrlGetByIdInv,id));
                     request.Method = "GET";
-                    string Token = GetToken();
-                    request.Headers.Add("Authorization", "Bearer " + Token);
+                    request.Headers.Add("Authorization", "Bearer " + GetToken());
 
                     dynamic json = JsonConvert.DeserializeObject(request.ReadResponse());
                     // A response with no "file" field, or a null one, gives an empty string too.
@@ -113,9 +112,7 @@ namespace Selnora
                 request.Timeout = SelnoraTimeout;
                 request.Method = "GET";
 
-                string Token = GetToken();
-
-                request.Headers.Add("Authorization", "Bearer " + Token);
+                request.Headers.Add("Authorization", "Bearer " + GetToken());
 
                 // Get the response.
                 dynamic json = JsonConvert.DeserializeObject(request.ReadResponse());
@@ -186,9 +183,7 @@ namespace Selnora
                     request.Timeout = myConfig.WebServiceTimeout;
                     request.Method = "GET";
 
-                    string Token = CacheTokenInv.getToken(myConfig.username, myConfig.password, myConfig.BaseUrlAuth);
-
-                    request.Headers.Add("Authorization", "Bearer " + Token);
+                    request.Headers.Add("Authorization", "Bearer " + CacheTokenInv.getToken(myConfig.username, myConfig.password, myConfig.BaseUrlAuth));
 
                     var invoices = JsonConvert.DeserializeObject<RootObject>(request.ReadResponse());
                     // Each content entry is one uploaded file, and it can carry several invoices;
@@ -462,8 +457,7 @@ namespace Selnora
                                 var request = WebRequest.Create(string.Format(myConfig.UrlReadNotificationsBySDIFileName, InvoiceToSend.z_SdiFilename));
 
                                 request.Method = "GET";
-                                string Token = GetToken();
-                                request.Headers.Add("Authorization", "Bearer " + Token);
+                                request.Headers.Add("Authorization", "Bearer " + GetToken());
 
                                 dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
                                 if (dict!=null)
@@ -791,8 +785,7 @@ namespace Selnora
 
                         var req = WebRequest.Create(myConfig.UrlSendInvoices);
                         req.Method = "POST";
-                        string Token = GetToken();
-                        req.Headers.Add("Authorization", "Bearer " + Token);
+                        req.Headers.Add("Authorization", "Bearer " + GetToken());
                         req.ContentType = "application/json";
                         using (var reqStream = req.GetRequestStream())
                             reqStream.Write(System.Text.Encoding.UTF8.GetBytes(jsonString), 0, jsonString.Length);
@@ -857,8 +850,7 @@ namespace Selnora
                         var request = WebRequest.Create(string.Format(myConfig.UrlGetByFilename, InvoiceToSend.z_SdiFilename));
 
                         request.Method = "GET";
-                        string Token = GetToken();
-                        request.Headers.Add("Authorization", "Bearer " + Token);
+                        request.Headers.Add("Authorization", "Bearer " + GetToken());
 
                         dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
 
@@ -911,8 +903,7 @@ namespace Selnora
                         var request = WebRequest.Create(string.Format(myConfig.UrlGetById, InvoiceToSend.z_Key));
 
                         request.Method = "GET";
-                        string Token = GetToken();
-                        request.Headers.Add("Authorization", "Bearer " + Token);
+                        request.Headers.Add("Authorization", "Bearer " + GetToken());
 
                         dynamic dict = JsonConvert.DeserializeObject(request.ReadResponse());
 
