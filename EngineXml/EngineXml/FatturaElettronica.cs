@@ -53,8 +53,8 @@ namespace EngineXml
             // A null resolver keeps external DTDs and entities from being fetched while the
             // document loads.
             Document.XmlResolver = null;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
+            XmlDocument xmlHeader = null;
+            XmlDocument xmlBody = null;
             // Empty input leaves both parts null, so header and body still get built with all
             // their fields empty.
             if (xmlsource.Length != 0)
@@ -62,21 +62,21 @@ namespace EngineXml
                 Document.Load(new MemoryStream(xmlsource));
                 // The // search finds the header at any depth, whatever wraps the root or
                 // envelope.
-                XmlNodeList xmlNodeList = Document.SelectNodes("//" + FatturaElettronicaConst.FatturaElettronicaHeader);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesHeader = Document.SelectNodes("//" + FatturaElettronicaConst.FatturaElettronicaHeader);
+                if (nodesHeader != null && nodesHeader.Count > 0)
                 {
-                    xmlDocument = xmlNodeList.ToXmlDocument();
+                    xmlHeader = nodesHeader.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList2 = Document.SelectNodes("//" + FatturaElettronicaConst.FatturaElettronicaBody);
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                XmlNodeList nodesBody = Document.SelectNodes("//" + FatturaElettronicaConst.FatturaElettronicaBody);
+                if (nodesBody != null && nodesBody.Count > 0)
                 {
-                    xmlDocument2 = xmlNodeList2.ToXmlDocument();
+                    xmlBody = nodesBody.ToXmlDocument();
                 }
             }
 
-            fatturaElettronicaHeader = new FatturaElettronicaHeader(xmlDocument);
-            fatturaElettronicaBody = new FatturaElettronicaBody(xmlDocument2);
+            fatturaElettronicaHeader = new FatturaElettronicaHeader(xmlHeader);
+            fatturaElettronicaBody = new FatturaElettronicaBody(xmlBody);
         }
 
         /// <summary>
@@ -106,54 +106,54 @@ namespace EngineXml
         public FatturaElettronicaHeader(XmlDocument doc)
         {
             Document = doc;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
-            XmlDocument xmlDocument3 = null;
-            XmlDocument xmlDocument4 = null;
-            XmlDocument xmlDocument5 = null;
+            XmlDocument xmlDatiTrasmissione = null;
+            XmlDocument xmlCedentePrestatore = null;
+            XmlDocument xmlRappresentanteFiscale = null;
+            XmlDocument xmlTerzoIntermediario = null;
+            XmlDocument xmlCessionarioCommittente = null;
             if (doc != null)
             {
                 // The path is relative to the document element, which is the header itself after
                 // ToXmlDocument.
-                XmlNodeList xmlNodeList = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.DatiTrasmissione);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesDatiTrasmissione = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.DatiTrasmissione);
+                if (nodesDatiTrasmissione != null && nodesDatiTrasmissione.Count > 0)
                 {
-                    xmlDocument = xmlNodeList.ToXmlDocument();
+                    xmlDatiTrasmissione = nodesDatiTrasmissione.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList2 = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.CedentePrestatore);
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                XmlNodeList nodesCedentePrestatore = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.CedentePrestatore);
+                if (nodesCedentePrestatore != null && nodesCedentePrestatore.Count > 0)
                 {
-                    xmlDocument2 = xmlNodeList2.ToXmlDocument();
+                    xmlCedentePrestatore = nodesCedentePrestatore.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList3 = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.RappresentanteFiscale);
-                if (xmlNodeList3 != null && xmlNodeList3.Count > 0)
+                XmlNodeList nodesRappresentanteFiscale = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.RappresentanteFiscale);
+                if (nodesRappresentanteFiscale != null && nodesRappresentanteFiscale.Count > 0)
                 {
-                    xmlDocument3 = xmlNodeList3.ToXmlDocument();
+                    xmlRappresentanteFiscale = nodesRappresentanteFiscale.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList4 = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" +
+                XmlNodeList nodesTerzoIntermediario = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" +
                                                            FatturaElettronicaConst.TerzoIntermediarioOSoggettoEmittente);
-                if (xmlNodeList4 != null && xmlNodeList4.Count > 0)
+                if (nodesTerzoIntermediario != null && nodesTerzoIntermediario.Count > 0)
                 {
-                    xmlDocument4 = xmlNodeList4.ToXmlDocument();
+                    xmlTerzoIntermediario = nodesTerzoIntermediario.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList5 = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.CessionarioCommittente);
-                if (xmlNodeList5 != null && xmlNodeList5.Count > 0)
+                XmlNodeList nodesCessionarioCommittente = doc.SelectNodes(FatturaElettronicaConst.FatturaElettronicaHeader + "/" + FatturaElettronicaConst.CessionarioCommittente);
+                if (nodesCessionarioCommittente != null && nodesCessionarioCommittente.Count > 0)
                 {
-                    xmlDocument5 = xmlNodeList5.ToXmlDocument();
+                    xmlCessionarioCommittente = nodesCessionarioCommittente.ToXmlDocument();
                 }
             }
 
-            datiTrasmissione = new Header_DatiTrasmissione(xmlDocument);
-            cedentePrestatore = new CedentePrestatore(xmlDocument2);
-            rappresentanteFiscale = new RappresentanteFiscale(xmlDocument3);
-            terzoIntermediarioOSoggettoEmittente = new TerzoIntermediarioOSoggettoEmittente(xmlDocument4);
+            datiTrasmissione = new Header_DatiTrasmissione(xmlDatiTrasmissione);
+            cedentePrestatore = new CedentePrestatore(xmlCedentePrestatore);
+            rappresentanteFiscale = new RappresentanteFiscale(xmlRappresentanteFiscale);
+            terzoIntermediarioOSoggettoEmittente = new TerzoIntermediarioOSoggettoEmittente(xmlTerzoIntermediario);
             Dictionary<string, string> dictionary = XmlUtils.dValues(doc, FatturaElettronicaConst.SoggettoEmittente, new string[1] { "SoggettoEmittente" });
             SoggettoEmittente = dictionary["SoggettoEmittente"];
-            cessionarioCommittente = new CessionarioCommittente(xmlDocument5);
+            cessionarioCommittente = new CessionarioCommittente(xmlCessionarioCommittente);
         }
 
         public Header_DatiTrasmissione datiTrasmissione { get; private set; }
@@ -183,14 +183,14 @@ namespace EngineXml
         public Header_DatiTrasmissione(XmlDocument doc)
         {
             Document = doc;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
+            XmlDocument xmlIdTrasmittente = null;
+            XmlDocument xmlContatti = null;
             if (doc != null)
             {
-                XmlNodeList xmlNodeList = doc.SelectNodes("//" + FatturaElettronicaConst.DatiTrasmissione + "/" + FatturaElettronicaConst.IdTrasmittente);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesIdTrasmittente = doc.SelectNodes("//" + FatturaElettronicaConst.DatiTrasmissione + "/" + FatturaElettronicaConst.IdTrasmittente);
+                if (nodesIdTrasmittente != null && nodesIdTrasmittente.Count > 0)
                 {
-                    xmlDocument = xmlNodeList.ToXmlDocument();
+                    xmlIdTrasmittente = nodesIdTrasmittente.ToXmlDocument();
                 }
 
                 Dictionary<string, string> dictionary = XmlUtils.dValues(doc, FatturaElettronicaConst.DatiTrasmissione, new string[4] { "FormatoTrasmissione", "ProgressivoInvio", "CodiceDestinatario", "PECDestinatario" });
@@ -198,19 +198,19 @@ namespace EngineXml
                 ProgressivoInvio = dictionary["ProgressivoInvio"];
                 CodiceDestinatario = dictionary["CodiceDestinatario"];
                 PECDestinatario = dictionary["PECDestinatario"];
-                XmlNodeList xmlNodeList2 = doc.SelectNodes("//" + FatturaElettronicaConst.DatiTrasmissione + "/" + FatturaElettronicaConst.ContattiTasmittente);
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                XmlNodeList nodesContatti = doc.SelectNodes("//" + FatturaElettronicaConst.DatiTrasmissione + "/" + FatturaElettronicaConst.ContattiTasmittente);
+                if (nodesContatti != null && nodesContatti.Count > 0)
                 {
-                    XmlDocument xmlDocument3 = new XmlDocument();
+                    XmlDocument xmlPrimoContatto = new XmlDocument();
                     // Only the first contact block is used. Loading it on its own avoids the
                     // single-root requirement of ToXmlDocument.
-                    xmlDocument3.LoadXml(xmlNodeList2[0].OuterXml);
-                    xmlDocument2 = xmlDocument3;
+                    xmlPrimoContatto.LoadXml(nodesContatti[0].OuterXml);
+                    xmlContatti = xmlPrimoContatto;
                 }
             }
 
-            IdTrasmittente = new IdFiscaleType(xmlDocument, FatturaElettronicaConst.IdTrasmittente);
-            ContattiTrasmittente = new Contatti(xmlDocument2, FatturaElettronicaConst.ContattiTasmittente);
+            IdTrasmittente = new IdFiscaleType(xmlIdTrasmittente, FatturaElettronicaConst.IdTrasmittente);
+            ContattiTrasmittente = new Contatti(xmlContatti, FatturaElettronicaConst.ContattiTasmittente);
         }
 
         public IdFiscaleType IdTrasmittente { get; private set; }
@@ -265,62 +265,62 @@ namespace EngineXml
         public CedentePrestatore(XmlDocument doc)
         {
             Document = doc;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
-            XmlDocument xmlDocument3 = null;
-            XmlDocument xmlDocument4 = null;
-            XmlDocument xmlDocument5 = null;
+            XmlDocument xmlDatiAnagrafici = null;
+            XmlDocument xmlSede = null;
+            XmlDocument xmlStabileOrganizzazione = null;
+            XmlDocument xmlContatti = null;
+            XmlDocument xmlIscrizioneREA = null;
             if (doc != null)
             {
-                XmlNodeList xmlNodeList = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.DatiAnagrafici);
-                XmlNodeList xmlNodeList2 = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.Sede);
-                XmlNodeList xmlNodeList3 = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.StabileOrganizzazione);
-                XmlNodeList xmlNodeList4 = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.Contatti);
-                XmlNodeList xmlNodeList5 = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.IscrizioneREA);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesDatiAnagrafici = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.DatiAnagrafici);
+                XmlNodeList nodesSede = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.Sede);
+                XmlNodeList nodesStabileOrganizzazione = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.StabileOrganizzazione);
+                XmlNodeList nodesContatti = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.Contatti);
+                XmlNodeList nodesIscrizioneREA = doc.SelectNodes("//" + FatturaElettronicaConst.CedentePrestatore + "/" + FatturaElettronicaConst.IscrizioneREA);
+                if (nodesDatiAnagrafici != null && nodesDatiAnagrafici.Count > 0)
                 {
-                    XmlDocument xmlDocument6 = new XmlDocument();
-                    xmlDocument6.LoadXml(xmlNodeList[0].OuterXml);
-                    xmlDocument = xmlDocument6;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(nodesDatiAnagrafici[0].OuterXml);
+                    xmlDatiAnagrafici = xml;
                 }
 
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                if (nodesSede != null && nodesSede.Count > 0)
                 {
-                    XmlDocument xmlDocument7 = new XmlDocument();
-                    xmlDocument7.LoadXml(xmlNodeList2[0].OuterXml);
-                    xmlDocument2 = xmlDocument7;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(nodesSede[0].OuterXml);
+                    xmlSede = xml;
                 }
 
-                if (xmlNodeList3 != null && xmlNodeList3.Count > 0)
+                if (nodesStabileOrganizzazione != null && nodesStabileOrganizzazione.Count > 0)
                 {
-                    XmlDocument xmlDocument8 = new XmlDocument();
-                    xmlDocument8.LoadXml(xmlNodeList3[0].OuterXml);
-                    xmlDocument3 = xmlDocument8;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(nodesStabileOrganizzazione[0].OuterXml);
+                    xmlStabileOrganizzazione = xml;
                 }
 
-                if (xmlNodeList4 != null && xmlNodeList4.Count > 0)
+                if (nodesContatti != null && nodesContatti.Count > 0)
                 {
-                    XmlDocument xmlDocument9 = new XmlDocument();
-                    xmlDocument9.LoadXml(xmlNodeList4[0].OuterXml);
-                    xmlDocument4 = xmlDocument9;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(nodesContatti[0].OuterXml);
+                    xmlContatti = xml;
                 }
 
-                if (xmlNodeList5 != null && xmlNodeList5.Count > 0)
+                if (nodesIscrizioneREA != null && nodesIscrizioneREA.Count > 0)
                 {
-                    XmlDocument xmlDocument10 = new XmlDocument();
-                    xmlDocument10.LoadXml(xmlNodeList5[0].OuterXml);
-                    xmlDocument5 = xmlDocument10;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(nodesIscrizioneREA[0].OuterXml);
+                    xmlIscrizioneREA = xml;
                 }
 
                 Dictionary<string, string> dictionary = XmlUtils.dValues(doc, FatturaElettronicaConst.CedentePrestatore, new string[1] { "RiferimentoAmministrazione" });
                 RiferimentoAmministrazione = dictionary["RiferimentoAmministrazione"];
             }
 
-            datiAnagrafici = new DatiAnagrafici(xmlDocument);
-            sede = new Sede(xmlDocument2, FatturaElettronicaConst.Sede);
-            StabileOrganizzazione = new Sede(xmlDocument3, FatturaElettronicaConst.StabileOrganizzazione);
-            contatti = new Contatti(xmlDocument4, FatturaElettronicaConst.Contatti);
-            iscrizioneREA = new IscrizioneREA(xmlDocument5);
+            datiAnagrafici = new DatiAnagrafici(xmlDatiAnagrafici);
+            sede = new Sede(xmlSede, FatturaElettronicaConst.Sede);
+            StabileOrganizzazione = new Sede(xmlStabileOrganizzazione, FatturaElettronicaConst.StabileOrganizzazione);
+            contatti = new Contatti(xmlContatti, FatturaElettronicaConst.Contatti);
+            iscrizioneREA = new IscrizioneREA(xmlIscrizioneREA);
         }
 
         public DatiAnagrafici datiAnagrafici { get; private set; }
@@ -356,22 +356,22 @@ namespace EngineXml
         public DatiAnagrafici(XmlDocument doc)
         {
             Document = doc;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
+            XmlDocument xmlIdFiscaleIva = null;
+            XmlDocument xmlAnagrafica = null;
             if (doc != null)
             {
                 // This path has no leading //, so it resolves only when DatiAnagrafici is the
                 // document root. That holds here because the caller loads it that way.
-                XmlNodeList xmlNodeList = doc.SelectNodes(FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.IdFiscaleIva);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesIdFiscaleIva = doc.SelectNodes(FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.IdFiscaleIva);
+                if (nodesIdFiscaleIva != null && nodesIdFiscaleIva.Count > 0)
                 {
-                    xmlDocument = xmlNodeList.ToXmlDocument();
+                    xmlIdFiscaleIva = nodesIdFiscaleIva.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList2 = doc.SelectNodes("//" + FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.Anagrafica);
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                XmlNodeList nodesAnagrafica = doc.SelectNodes("//" + FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.Anagrafica);
+                if (nodesAnagrafica != null && nodesAnagrafica.Count > 0)
                 {
-                    xmlDocument2 = xmlNodeList2.ToXmlDocument();
+                    xmlAnagrafica = nodesAnagrafica.ToXmlDocument();
                 }
 
                 Dictionary<string, string> dictionary = XmlUtils.dValues(doc, FatturaElettronicaConst.DatiAnagrafici, new string[6] { "CodiceFiscale", "AlboProfessionale", "ProvinciaAlbo", "NumeroIscrizioneAlbo", "DataIscrizioneAlbo", "RegimeFiscale" });
@@ -383,8 +383,8 @@ namespace EngineXml
                 RegimeFiscale = dictionary["RegimeFiscale"];
             }
 
-            IdFiscaleIva = new IdFiscaleType(xmlDocument, FatturaElettronicaConst.IdFiscaleIva);
-            Anagrafica = new AnagraficaType(xmlDocument2, FatturaElettronicaConst.Anagrafica);
+            IdFiscaleIva = new IdFiscaleType(xmlIdFiscaleIva, FatturaElettronicaConst.IdFiscaleIva);
+            Anagrafica = new AnagraficaType(xmlAnagrafica, FatturaElettronicaConst.Anagrafica);
         }
 
         public IdFiscaleType IdFiscaleIva { get; private set; }
@@ -404,30 +404,30 @@ namespace EngineXml
         public DatiAnagraficiCC(XmlDocument doc)
         {
             Document = doc;
-            XmlDocument xmlDocument = null;
-            XmlDocument xmlDocument2 = null;
+            XmlDocument xmlIdFiscaleIva = null;
+            XmlDocument xmlAnagrafica = null;
             if (doc != null)
             {
                 // Same lookup as DatiAnagrafici, but only CodiceFiscale is read among the direct
                 // fields.
-                XmlNodeList xmlNodeList = doc.SelectNodes(FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.IdFiscaleIva);
-                if (xmlNodeList != null && xmlNodeList.Count > 0)
+                XmlNodeList nodesIdFiscaleIva = doc.SelectNodes(FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.IdFiscaleIva);
+                if (nodesIdFiscaleIva != null && nodesIdFiscaleIva.Count > 0)
                 {
-                    xmlDocument = xmlNodeList.ToXmlDocument();
+                    xmlIdFiscaleIva = nodesIdFiscaleIva.ToXmlDocument();
                 }
 
-                XmlNodeList xmlNodeList2 = doc.SelectNodes("//" + FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.Anagrafica);
-                if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
+                XmlNodeList nodesAnagrafica = doc.SelectNodes("//" + FatturaElettronicaConst.DatiAnagrafici + "/" + FatturaElettronicaConst.Anagrafica);
+                if (nodesAnagrafica != null && nodesAnagrafica.Count > 0)
                 {
-                    xmlDocument2 = xmlNodeList2.ToXmlDocument();
+                    xmlAnagrafica = nodesAnagrafica.ToXmlDocument();
                 }
 
                 Dictionary<string, string> dictionary = XmlUtils.dValues(doc, FatturaElettronicaConst.DatiAnagrafici, new string[1] { "CodiceFiscale" });
                 CodiceFiscale = dictionary["CodiceFiscale"];
             }
 
-            IdFiscaleIva = new IdFiscaleType(xmlDocument, FatturaElettronicaConst.IdFiscaleIva);
-            Anagrafica = new AnagraficaType(xmlDocument2, FatturaElettronicaConst.Anagrafica);
+            IdFiscaleIva = new IdFiscaleType(xmlIdFiscaleIva, FatturaElettronicaConst.IdFiscaleIva);
+            Anagrafica = new AnagraficaType(xmlAnagrafica, FatturaElettronicaConst.Anagrafica);
         }
 
         public IdFiscaleType IdFiscaleIva { get; private set; }
