@@ -34,23 +34,23 @@ namespace EngineXml
 
                 // This path is relative, so it matches only when FatturaElettronicaBody is a child
                 // of the context node, unlike the // search used for the line details.
-                XmlNodeList _Nodes = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.DatiGenerali);
-                if (_Nodes != null && _Nodes.Count > 0)
+                XmlNodeList nodesDatiGenerali = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.DatiGenerali);
+                if (nodesDatiGenerali != null && nodesDatiGenerali.Count > 0)
                 {
-                    Xml_DatiGenerali = XmlUtils.ToXmlDocument(_Nodes);
+                    Xml_DatiGenerali = XmlUtils.ToXmlDocument(nodesDatiGenerali);
                 }
                 XmlNodeList NodeList_DatiPagamento = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.DatiPagamento);
                 if (NodeList_DatiPagamento != null && NodeList_DatiPagamento.Count > 0)
                 {
-                    foreach (XmlNode _Node1 in XmlUtils.ToListNode(NodeList_DatiPagamento))
+                    foreach (XmlNode nodePagamento in XmlUtils.ToListNode(NodeList_DatiPagamento))
                     {
                         // Empty elements are skipped, so the list holds only payment blocks that
                         // have content.
-                        if (_Node1.ChildNodes != null && _Node1.ChildNodes.Count > 0)
+                        if (nodePagamento.ChildNodes != null && nodePagamento.ChildNodes.Count > 0)
                         {
-                            XmlDocument xml1 = new XmlDocument();
-                            xml1.LoadXml(_Node1.OuterXml);
-                            EngineXml.DatiPagamento item = new EngineXml.DatiPagamento(xml1);
+                            XmlDocument xmlPagamento = new XmlDocument();
+                            xmlPagamento.LoadXml(nodePagamento.OuterXml);
+                            EngineXml.DatiPagamento item = new EngineXml.DatiPagamento(xmlPagamento);
                             DatiPagamento.Add(item);
                         }
                     }
@@ -59,24 +59,24 @@ namespace EngineXml
                 XmlNodeList NodeList_Allegati = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.Allegati);
                 if (NodeList_Allegati != null && NodeList_Allegati.Count > 0)
                 {
-                    foreach (XmlNode _Node2 in XmlUtils.ToListNode(NodeList_Allegati))
+                    foreach (XmlNode nodeAllegato in XmlUtils.ToListNode(NodeList_Allegati))
                     {
                         // Empty Allegati elements are skipped, which matches the length checks in
                         // SalvaAllegati.
-                        if (_Node2.ChildNodes != null && _Node2.ChildNodes.Count > 0)
+                        if (nodeAllegato.ChildNodes != null && nodeAllegato.ChildNodes.Count > 0)
                         {
-                            XmlDocument xml2 = new XmlDocument();
-                            xml2.LoadXml(_Node2.OuterXml);
-                            EngineXml.Allegato item = new EngineXml.Allegato(xml2);
+                            XmlDocument xmlAllegato = new XmlDocument();
+                            xmlAllegato.LoadXml(nodeAllegato.OuterXml);
+                            EngineXml.Allegato item = new EngineXml.Allegato(xmlAllegato);
                             Allegati.Add(item);
                         }
                     }
                 }
 
-                XmlNodeList _Nodes2 = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.DatiBeniServizi);
-                if (_Nodes2 != null && _Nodes2.Count > 0)
+                XmlNodeList nodesBeniServizi = doc.SelectNodes(EngineXml.FatturaElettronicaConst.FatturaElettronicaBody + "/" + EngineXml.FatturaElettronicaConst.DatiBeniServizi);
+                if (nodesBeniServizi != null && nodesBeniServizi.Count > 0)
                 {
-                    Xml_BeniServizi = XmlUtils.ToXmlDocument(_Nodes2);
+                    Xml_BeniServizi = XmlUtils.ToXmlDocument(nodesBeniServizi);
                 }
             }
             // These are always built, with null input when the element is missing.
@@ -85,14 +85,14 @@ namespace EngineXml
 
             // This search uses //, so it finds DettaglioLinee anywhere in the document. With more
             // than one body, the lines of every body end up in this list.
-            XmlNodeList xmlNodeList1 = doc?.SelectNodes("//DatiBeniServizi/DettaglioLinee");
-            if (xmlNodeList1 != null && xmlNodeList1.Count > 0)
+            XmlNodeList nodesDettaglioLinee = doc?.SelectNodes("//DatiBeniServizi/DettaglioLinee");
+            if (nodesDettaglioLinee != null && nodesDettaglioLinee.Count > 0)
             {
-                foreach (XmlNode xmlNode2 in xmlNodeList1)
+                foreach (XmlNode nodeLinea in nodesDettaglioLinee)
                 {
-                    XmlDocument myXmlDocument4 = new XmlDocument();
-                    myXmlDocument4.LoadXml(xmlNode2.OuterXml);
-                    EngineXml.DettaglioLinee item = new EngineXml.DettaglioLinee(myXmlDocument4);
+                    XmlDocument xmlLinea = new XmlDocument();
+                    xmlLinea.LoadXml(nodeLinea.OuterXml);
+                    EngineXml.DettaglioLinee item = new EngineXml.DettaglioLinee(xmlLinea);
                     this.DatiDettaglioLinee.Add(item);
                 }
             }
