@@ -44,16 +44,16 @@ namespace EngineXml
                 XmlNodeList _StabileOrganizzazioneNode = doc.SelectNodes("//" + EngineXml.FatturaElettronicaConst.CessionarioCommittente + "/" + EngineXml.FatturaElettronicaConst.StabileOrganizzazione);
                 if (_SedeNode != null && _SedeNode.Count > 0)
                 {
-                    XmlDocument xml2 = new XmlDocument();
+                    XmlDocument xml = new XmlDocument();
                     // Only the first Sede found anywhere under CessionarioCommittente is used.
-                    xml2.LoadXml(_SedeNode[0].OuterXml);
-                    Xml_Sede = xml2;
+                    xml.LoadXml(_SedeNode[0].OuterXml);
+                    Xml_Sede = xml;
                 }
                 if (_StabileOrganizzazioneNode != null && _StabileOrganizzazioneNode.Count > 0)
                 {
-                    XmlDocument xml3 = new XmlDocument();
-                    xml3.LoadXml(_StabileOrganizzazioneNode[0].OuterXml);
-                    Xml_StabileOrg = xml3;
+                    XmlDocument xml = new XmlDocument();
+                    xml.LoadXml(_StabileOrganizzazioneNode[0].OuterXml);
+                    Xml_StabileOrg = xml;
                 }
             }
             this.DatiAnagrafici = new DatiAnagraficiCC(Xml_DatiAnagrafici);
