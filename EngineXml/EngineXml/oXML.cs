@@ -385,16 +385,16 @@ namespace EngineXml
                     // like a parse failure.
                     schemaSet.Add(NameSpaceAde, XSDPath);
 
-                    using (StringReader reader2 = new StringReader(www3orgS()))
+                    using (StringReader dsigText = new StringReader(www3orgS()))
                     {
-                        XmlReaderSettings tempSetting2 = new XmlReaderSettings();
-                        tempSetting2.DtdProcessing = DtdProcessing.Ignore;
+                        XmlReaderSettings dsigSettings = new XmlReaderSettings();
+                        dsigSettings.DtdProcessing = DtdProcessing.Ignore;
 
-                        using (XmlReader reader3 = XmlReader.Create(reader2, tempSetting2))
+                        using (XmlReader dsigReader = XmlReader.Create(dsigText, dsigSettings))
                         {
                             // Registering the signature schema in the same set means elements in
                             // that namespace are checked against it during the same Validate call.
-                            schemaSet.Add(SchemaAde, reader3);
+                            schemaSet.Add(SchemaAde, dsigReader);
                         }
                     }
 
