@@ -6,7 +6,7 @@ using System.Xml;
 namespace FrontendXml
 {
     /// <summary>
-    /// Fills treeView from xmlcontent; parse errors land in xx and other errors in ex instead of
+    /// Fills treeView from xmlcontent; parse errors land in xmlEx and other errors in ex instead of
     /// being thrown, so callers must check both.
     /// </summary>
     public class TreeViewDesigner
@@ -14,7 +14,7 @@ namespace FrontendXml
         public System.Windows.Forms.TreeView treeView { get; set; }
         public byte[] xmlcontent { get; set; }
         
-        public XmlException xx { get; private set; }
+        public XmlException xmlEx { get; private set; }
         public Exception ex { get; private set; }
 
         private Extensions.Logger myLogger = new Extensions.Logger();
@@ -30,7 +30,7 @@ namespace FrontendXml
             treeView.Visible = false;
             try
             {
-                this.xx = null;
+                this.xmlEx = null;
                 this.ex = null;
                 treeView.Nodes.Clear();
                 XmlDocument xDoc = new System.Xml.XmlDocument();
@@ -47,13 +47,13 @@ namespace FrontendXml
                 System.Xml.XmlNode inXNode = xDoc.DocumentElement;
                 //richiamo la funzione di aggiunta nodi e di scandaglio nodi 
 
-                FunzRicorsivaAggiungiNodo2(ref inXNode, ref tNode);
+                FunzRicorsivaAggiungiNodo(ref inXNode, ref tNode);
                 #endregion
                 this.treeView.ExpandAll();
             }
             catch( XmlException x)
             {
-                this.xx = x;
+                this.xmlEx = x;
             }
             catch (Exception x)
             {
@@ -69,7 +69,7 @@ namespace FrontendXml
         /// Adds one tree node per XML child, labelled with its name and full inner text; a leaf
         /// node's label is replaced by its trimmed outer XML.
         /// </summary>
-        private void FunzRicorsivaAggiungiNodo2(ref XmlNode inXNode, ref TreeNode inTNode)
+        private void FunzRicorsivaAggiungiNodo(ref XmlNode inXNode, ref TreeNode inTNode)
         {
             if (inXNode.HasChildNodes)
             {
@@ -88,7 +88,7 @@ namespace FrontendXml
                     // Children are added in order, so index i refers to the node just added for
                     // child i.
                     tNode = inTNode.Nodes[i];
-                    FunzRicorsivaAggiungiNodo2(ref xNode, ref tNode);
+                    FunzRicorsivaAggiungiNodo(ref xNode, ref tNode);
                 }
             }
             else
