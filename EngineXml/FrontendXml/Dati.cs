@@ -15,7 +15,7 @@ namespace FrontendXml
         /// </summary>
         public static bool isXmlValid()
         {
-            bool bb = false;
+            bool valido = false;
             if (FileName.Length > 0 && File.Exists(FileName))
             {
                 XmlDocument doc = new XmlDocument();
@@ -23,16 +23,16 @@ namespace FrontendXml
                 try
                 {
                     doc.Load(FileName);
-                    bb = true;
+                    valido = true;
                 }
                 catch { }
             }
-            return bb;
+            return valido;
         }
 
         public static bool isXmlValid(string filename)
         {
-            bool bb = false;
+            bool valido = false;
             if (filename.Length > 0 && File.Exists(filename))
             {
                 XmlDocument doc = new XmlDocument();
@@ -40,11 +40,11 @@ namespace FrontendXml
                 try
                 {
                     doc.Load(filename);
-                    bb = true;
+                    valido = true;
                 }
                 catch { }
             }
-            return bb;
+            return valido;
         }
     }
 }
