@@ -1478,9 +1478,9 @@ namespace FrontendXml
                 // second test is needed.
                 if (string.Equals(ch.Text, nomeCartella, StringComparison.OrdinalIgnoreCase))
                     return ch;
-                Folder f2 = ch.Tag as Folder;
-                if (f2 != null && !string.IsNullOrEmpty(f2.Path) &&
-                    string.Equals(System.IO.Path.GetFileName(f2.Path.TrimEnd('\\', '/')), nomeCartella,
+                Folder folder = ch.Tag as Folder;
+                if (folder != null && !string.IsNullOrEmpty(folder.Path) &&
+                    string.Equals(System.IO.Path.GetFileName(folder.Path.TrimEnd('\\', '/')), nomeCartella,
                         StringComparison.OrdinalIgnoreCase))
                     return ch;
             }
