@@ -79,8 +79,7 @@ namespace FrontendXml
                 for (int i = 0; i <= nodeList.Count - 1; i++)
                 {
                     xNode = inXNode.ChildNodes[i];
-                    string se = (xNode.InnerText);
-                    inTNode.Nodes.Add(new TreeNode(xNode.Name + " " + se));
+                    inTNode.Nodes.Add(new TreeNode(xNode.Name + " " + xNode.InnerText));
                     if (!xNode.HasChildNodes)
                     {
                         tNode = inTNode.FirstNode;

@@ -1874,8 +1874,7 @@ namespace FrontendXml
             CommonExtend.AppendRText(tData, text, small, Color.FromArgb(255, 128, 0));
 
 
-            String text1 = "Cessionario Committente" + Environment.NewLine;
-            CommonExtend.AppendRText(tData, text1, bold, Color.Black);
+            CommonExtend.AppendRText(tData, "Cessionario Committente" + Environment.NewLine, bold, Color.Black);
             string cic = (f.fatturaElettronicaHeader.cessionarioCommittente.DatiAnagrafici.IdFiscaleIva.IdPaese +
                           f.fatturaElettronicaHeader.cessionarioCommittente.DatiAnagrafici.IdFiscaleIva.IdCodice).Trim();
             text = cic + Environment.NewLine;
