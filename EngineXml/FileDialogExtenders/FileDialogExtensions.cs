@@ -111,14 +111,14 @@ namespace FileDialogExtenders
 
             try
             {
-                using (frmExplorer openFileDialog1 = new frmExplorer())
+                using (frmExplorer explorer = new frmExplorer())
                 {
-                    openFileDialog1.Intestazione = "Selezione fattura elettronica";
-                    openFileDialog1.ShowPreview = preview;
-                    openFileDialog1.CartellaSeRete = cartellaSeRete ?? string.Empty;
+                    explorer.Intestazione = "Selezione fattura elettronica";
+                    explorer.ShowPreview = preview;
+                    explorer.CartellaSeRete = cartellaSeRete ?? string.Empty;
 
 
-                    openFileDialog1.Start(iniFolder, String.IsNullOrEmpty(filter) ? XmlUtils.XmlFilter : filter);
+                    explorer.Start(iniFolder, String.IsNullOrEmpty(filter) ? XmlUtils.XmlFilter : filter);
                     // Restore the cursor before the modal dialog opens so the user does not see a
                     // wait cursor while choosing.
                     if (f != null)
@@ -129,17 +129,17 @@ namespace FileDialogExtenders
                     System.Windows.Forms.Cursor.Current = Cursors.Default;
                     DialogResult result;
                     if (owner != null)
-                        result = openFileDialog1.ShowDialog(owner);
+                        result = explorer.ShowDialog(owner);
                     else
-                        result = openFileDialog1.ShowDialog();
+                        result = explorer.ShowDialog();
 
                     // Both Accepted and an OK result are required; anything else returns empty.
-                    if (!openFileDialog1.Accepted || result != DialogResult.OK)
+                    if (!explorer.Accepted || result != DialogResult.OK)
                         return string.Empty;
 
                     string tempPath = string.Empty;
-                    if (openFileDialog1.CurrentFolderItem != null)
-                        tempPath = openFileDialog1.CurrentFolderItem.fi_fullpath;
+                    if (explorer.CurrentFolderItem != null)
+                        tempPath = explorer.CurrentFolderItem.fi_fullpath;
 
                     if (string.IsNullOrEmpty(tempPath))
                         return string.Empty;
@@ -151,8 +151,8 @@ namespace FileDialogExtenders
                     // Invalid selections still return text, prefixed "ERRORE ", with the error and
                     // path, so callers must check this prefix. The folder has already been
                     // remembered by this point.
-                    if (openFileDialog1.InvalidSelection)
-                        return "ERRORE " + openFileDialog1.ErrorText + " " + tempPath;
+                    if (explorer.InvalidSelection)
+                        return "ERRORE " + explorer.ErrorText + " " + tempPath;
 
                     return tempPath;
                 }
