@@ -231,7 +231,7 @@ namespace FileDialogExtenders
             this.pnlPreview.Visible = false;
         }
 
-        private void Invalid2()
+        private void InvalidP7m()
         {
             this.FileDlgEnableOkBtn = false;
             this.tError.Text = "Formato P7m";
