@@ -253,8 +253,8 @@ namespace FrontendXml
                         {
                             iXML.scritta = scritta;
                             iXML.filenameoriginale = FileNameOriginale;
-                            byte[] c = iXML.oHtml(XmlEnums.FormatoStampa.WinCoge, true);
-                            if (c.Length != 0)
+                            byte[] html = iXML.oHtml(XmlEnums.FormatoStampa.WinCoge, true);
+                            if (html.Length != 0)
                             {
                                 // An unsaved setting (ID 0) defaults to HTML ("1"); PDF ("2")
                                 // falls back to HTML when Acrobat Reader is not available.
@@ -271,12 +271,12 @@ namespace FrontendXml
                                 }
                                 if (valori.Valore == "2")
                                 {
-                                    byte[] pdf = iXML.oPdf(c);
+                                    byte[] pdf = iXML.oPdf(html);
                                     FrontEnd.ShowPdf(Owner, pdf, FileNameOriginale, scritta, ref mdiparent, ismdichild, _content, false, true, intestazione);
                                 }
                                 else
                                 {
-                                    FrontEnd.ShowHtml(Owner, c, FileNameOriginale, scritta, ref mdiparent, ismdichild, _content, false, true, intestazione, mapi);
+                                    FrontEnd.ShowHtml(Owner, html, FileNameOriginale, scritta, ref mdiparent, ismdichild, _content, false, true, intestazione, mapi);
                                 }
                             }
                             else
