@@ -624,7 +624,7 @@ namespace Utility
         }
         public static List<string> GetUsers()
         {
-            List<string> userGroups = new List<string>();
+            List<string> userNames = new List<string>();
 
             ManagementObjectSearcher searcher = new ManagementObjectSearcher(
             new SelectQuery("Win32_UserAccount", "Domain='" + Environment.MachineName + "'"));
@@ -632,13 +632,13 @@ namespace Utility
             {
                 foreach (ManagementObject gp in searcher.Get())
                 {
-                    userGroups.Add(gp["Name"].ToString());
+                    userNames.Add(gp["Name"].ToString());
                 }
             }
             catch (Exception)
             {
             }
-            return userGroups;
+            return userNames;
         }
         public static List<string> GetGroups()
         {
