@@ -10,7 +10,7 @@ Public Class Label
     ''' <summary>
     ''' Initial zDimensione, stored as Integer and returned as Varie.Dimensioni.
     ''' </summary>
-    Private _Dimensioni As Integer = 2
+    Private _Dimensioni As Integer = Varie.Dimensioni.Normale
 
     Private Sub McLabel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try

@@ -18,7 +18,7 @@ Public Class LabelMultiLine
     ''' Stored as Integer but exposed through zDimensione as Varie.Dimensioni; the font itself is
     ''' only applied in Paint.
     ''' </summary>
-    Private _Dimensioni As Integer = 2
+    Private _Dimensioni As Integer = Dimensioni.Normale
 
     ''' <summary>
     ''' Reflects the label's wrapped size as of the last paint.

@@ -1,6 +1,6 @@
 Public Class McHelp
 
-    Private _Dimensioni As Integer = 2
+    Private _Dimensioni As Integer = Varie.Dimensioni.Normale
     <System.ComponentModel.Category(".Mc")> _
         Public Property zDimensione() As Varie.Dimensioni
         Get

@@ -39,7 +39,7 @@ Public Class McTotali
             Me.Refresh()
         End Set
     End Property
-    Private _Dimensioni As Integer = 2
+    Private _Dimensioni As Integer = Dimensioni.Normale
     Private _DimensioneApplicata As Integer = -1
     <System.ComponentModel.Category(".Mc")> _
     Public Property zDimensione() As Varie.Dimensioni
