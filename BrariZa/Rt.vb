@@ -608,32 +608,32 @@ Public Class Rt
             Static LaDim As Integer
             If LaDim <> _Dimensione Then
                 Select Case _Dimensione
-                    Case 5
+                    Case Varie.Dimensioni.MoltoPiccolo
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 7))                        ''A capo
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 7))
                         ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 7))
-                    Case 1
+                    Case Varie.Dimensioni.Piccolo
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 8))                        ''PICCOLA
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 8))
                         ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 8))
-                    Case 6
+                    Case Varie.Dimensioni.Intermedio
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 9))                        ''PICCOLA
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 9))
                         ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 9))
-                    Case 2
+                    Case Varie.Dimensioni.Normale
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 10))                        ''NORMALE
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 10))
                         ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 10))
-                    Case 3
+                    Case Varie.Dimensioni.Grande
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11))                        ''GRANDE
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 11))
                         ImpostaFont(T1, New System.Drawing.Font("Microsoft Sans Serif", 11))
-                    Case 4
+                    Case Varie.Dimensioni.Grande_Bold
                         T1.Height = 2
                         ImpostaFont(Label1, New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold))        'acB
                         ImpostaFont(Label2, New System.Drawing.Font("Microsoft Sans Serif", 11, FontStyle.Bold))
