@@ -525,11 +525,11 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Rs.Dispose()
         If cx Is Nothing = False Then
             ' SortOrder 1 is ascending and 2 is descending. Only the matching Sort call runs.
-            If ordinex = 2 Then
+            If ordinex = SortOrder.Descending Then
             Else
                 G1.Sort(G1.Columns(cx.Name), System.ComponentModel.ListSortDirection.Ascending)
             End If
-            If ordinex = 1 Then
+            If ordinex = SortOrder.Ascending Then
             Else
                 G1.Sort(G1.Columns(cx.Name), System.ComponentModel.ListSortDirection.Descending)
             End If
