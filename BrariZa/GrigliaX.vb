@@ -380,11 +380,9 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Dim ordinex As Integer = G1.SortOrder
         Dim Rs = New MdbSQL.Recordset
         If Not Rs.Name = "" Then Rs.Dispose()
-        Dim St As String = ZRecordSource
-        Rs.Open(Db, St, False, ZTabTemp)
+        Rs.Open(Db, ZRecordSource, False, ZTabTemp)
         Rs._RsGriglia = True
-        Dim Dt1 As DataTable = Rs.GetDataTable
-        Bs.DataSource = Dt1
+        Bs.DataSource = Rs.GetDataTable
         Me.G1.DataSource = Bs
         Me.G1.Font = _Font
         ' Every column is read-only, so no cell is ever edited. Under Mono EditOnEnter still opens
