@@ -231,8 +231,7 @@ Public Class McTab
         Try
             ' Out-of-range indexes are ignored rather than reported.
             If (index < 0) OrElse (index >= m_pages.Count) Then Return
-            Dim page As McTabPage = m_pages(index)
-            ActivatePage(page)
+            ActivatePage(m_pages(index))
         Catch ex As Exception
             MsgBox("McTab 'ActivatePage'" & vbCrLf & Err.Description)
         End Try

@@ -415,8 +415,7 @@ Public Property BTNNextText() As String
 
     Public Sub ActivatePage(ByVal index As Integer)
         If (index >= 0 AndAlso index < m_pages.Count) Then
-            Dim wp As WizardPage = m_pages(index)
-            ActivatePage(wp)
+            ActivatePage(m_pages(index))
         End If
     End Sub
 
