@@ -22,7 +22,7 @@ Public Class WizardPagesCollection
         Set(ByVal Value As WizardPage)
             ' Replacing an item does not go through OnInsertComplete, so the selection is left
             ' unchanged.
-            Me.List(index) = CType(Value, Object)
+            Me.List(index) = Value
         End Set
     End Property
 
@@ -30,7 +30,7 @@ Public Class WizardPagesCollection
     ' typesafe access. Note that this method is not 
     ' inherited from the CollectionBase class.
     Public Function Add(ByVal value As WizardPage) As Integer
-        Return Me.List.Add(CType(value, Object))
+        Return Me.List.Add(value)
     End Function
 
     ''' <summary>
@@ -47,28 +47,28 @@ Public Class WizardPagesCollection
     ' typesafe access. Note that this method is not 
     ' inherited from the CollectionBase class.
     Public Function IndexOf(ByVal value As WizardPage) As Integer
-        Return Me.List.IndexOf(CType(value, Object))
+        Return Me.List.IndexOf(value)
     End Function
 
     ' implements an Insert method once again providing
     ' typesafe access. Note that this method is not 
     ' inherited from the CollectionBase class.
     Public Sub Insert(ByVal index As Integer, ByVal value As WizardPage)
-        Me.List.Insert(index, CType(value, Object))
+        Me.List.Insert(index, value)
     End Sub
 
     ' implements a Remove method once again providing
     ' typesafe access. Note that this method is not 
     ' inherited from the CollectionBase class.
     Public Sub Remove(ByVal value As WizardPage)
-        Me.List.Remove(CType(value, Object))
+        Me.List.Remove(value)
     End Sub
 
     ' implements a Contains method once again providing
     ' typesafe access. Note that this method is not 
     ' inherited from the CollectionBase class.
     Public Function Contains(ByVal value As WizardPage) As Boolean
-        Return Me.List.Contains(CType(value, Object))
+        Return Me.List.Contains(value)
     End Function
 
     ' override OnInsertComplete which is called when an element 
