@@ -38,7 +38,7 @@ Public Class iDatiText
     Private _MaxDecimali As Integer = -1
     Private T1v As Object
     Private _Visible As Boolean = False
-    Private q As Integer
+    Private _DimensioneApplicata As Integer
 #End Region
 
 #Region "GESTIONE VERSIONI"
@@ -495,8 +495,9 @@ Public Class iDatiText
             End If
 
 
-            ' q holds the last size applied, so fonts are rebuilt only when zDimensione changes.
-            If _Dimensioni <> q Then
+            ' _DimensioneApplicata holds the last size applied, so fonts are rebuilt only when
+            ' zDimensione changes.
+            If _Dimensioni <> _DimensioneApplicata Then
                 Select Case _Dimensioni
                     Case Varie.Dimensioni.Piccolo
                         Me.Label1.Font = New Font("Microsoft Sans Serif", 7)
@@ -529,7 +530,7 @@ Public Class iDatiText
                         Me.M1.Font = New Font("Microsoft Sans Serif", 11, FontStyle.Bold)
                         Me.Ck1.Font = New Font("Microsoft Sans Serif", 11, FontStyle.Bold)
                 End Select
-                q = _Dimensioni
+                _DimensioneApplicata = _Dimensioni
             End If
             If Me._Tipo <> GetType(Boolean) Then
                 If _AllineaDx = True Then
