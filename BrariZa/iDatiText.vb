@@ -809,13 +809,13 @@ Public Class iDatiText
     ''' becomes 1 January 1980 and the result is False.
     ''' </summary>
     Public Function LeggeData(ByVal S As String, ByRef d As Date) As Boolean
-        Dim S1, S2, S3 As Integer
+        Dim Giorno, Mese, Anno As Integer
         Try
-            S1 = Mid(S, 1, 2)
-            S2 = Mid(S, 4, 2)
-            S3 = Mid(S, 7, 2)
-            If S3 > 40 Then S3 = S3 + 1900 Else S3 = S3 + 2000
-            d = New Date(S3, S2, S1)
+            Giorno = Mid(S, 1, 2)
+            Mese = Mid(S, 4, 2)
+            Anno = Mid(S, 7, 2)
+            If Anno > 40 Then Anno = Anno + 1900 Else Anno = Anno + 2000
+            d = New Date(Anno, Mese, Giorno)
             Return True
         Catch ex As Exception
             d = New Date(1980, 1, 1) 'con 1900 mi da errore
