@@ -468,11 +468,11 @@ Public Class McTab
 
                     ' Tab width is the caption width plus 10. Tabs sit side by side from x = 0, so
                     ' captions 40 and 60 wide give tabs 0–50 and 50–120.
-                    Dim LLL As Integer = SizeCaption.Width + 10
-                    If LLL = 0 And Me.DesignMode Then
-                        LLL = 20
+                    Dim LarghezzaTab As Integer = SizeCaption.Width + 10
+                    If LarghezzaTab = 0 And Me.DesignMode Then
+                        LarghezzaTab = 20
                     End If
-                    X1 = X2 + LLL
+                    X1 = X2 + LarghezzaTab
 
                     'Lunghezza della Tab
                     TabCaption = ""
@@ -501,18 +501,18 @@ Public Class McTab
 
                         Case System.Windows.Forms.TabAlignment.Bottom
 
-                            ' nn is the top of the bottom tab strip. With Height 205, border 1 and
-                            ' AltezzaTab 20 it is 184.
-                            Dim nn As Integer = Me.Height - _SpessoreBordo - AltezzaTab
-                            Tab2.AddLine(X2, nn, X2, nn + AltezzaTab - 5) '_______________________________________________playment 1
-                            Tab2.AddLine(X2, nn + AltezzaTab - 5, X2 + 6, nn + AltezzaTab) 'RAGGIO
-                            Tab2.AddLine(X2 + 6, nn + AltezzaTab, X1 - 6, nn + AltezzaTab) 'Sopra
-                            Tab2.AddLine(X1 - 6, nn + AltezzaTab, X1, nn + AltezzaTab - 5) 'RAGGIO
-                            Tab2.AddLine(X1, nn + AltezzaTab - 5, X1, nn)
+                            ' TopTab is the top of the bottom tab strip. With Height 205, border 1
+                            ' and AltezzaTab 20 it is 184.
+                            Dim TopTab As Integer = Me.Height - _SpessoreBordo - AltezzaTab
+                            Tab2.AddLine(X2, TopTab, X2, TopTab + AltezzaTab - 5) '_______________________________________________playment 1
+                            Tab2.AddLine(X2, TopTab + AltezzaTab - 5, X2 + 6, TopTab + AltezzaTab) 'RAGGIO
+                            Tab2.AddLine(X2 + 6, TopTab + AltezzaTab, X1 - 6, TopTab + AltezzaTab) 'Sopra
+                            Tab2.AddLine(X1 - 6, TopTab + AltezzaTab, X1, TopTab + AltezzaTab - 5) 'RAGGIO
+                            Tab2.AddLine(X1, TopTab + AltezzaTab - 5, X1, TopTab)
                             G.DrawPath(Tabpen, Tab2)
                             'elimina tutto
                             If m_selectedPage Is m_pages(idx) Then
-                                G.DrawLine(New Pen(Control.DefaultBackColor, 5), X2, nn, X1, nn)
+                                G.DrawLine(New Pen(Control.DefaultBackColor, 5), X2, TopTab, X1, TopTab)
                             Else
                                 G.FillPath(Brushes.LightGray, Tab2)
                             End If
@@ -521,12 +521,12 @@ Public Class McTab
                     '--------------------verifica se disaabilitato
                     Dim SpazioCaption As Integer = 5 'spazio x capire se vé sù 2 linee per non fare il cliping
                     '--------------------verifica se disaabilitato
-                    Dim VV As Brush
+                    Dim BrushCaption As Brush
                     ' Disabled tabs are drawn grey, and the click handler also refuses them.
                     If m_pages(idx).zEnabled Then
-                        VV = New SolidBrush(Tabpen.Color)
+                        BrushCaption = New SolidBrush(Tabpen.Color)
                     Else
-                        VV = New SolidBrush(Color.Gray)
+                        BrushCaption = New SolidBrush(Color.Gray)
                     End If
                     Dim Sf As New StringFormat
                     Sf.Alignment = StringAlignment.Center
@@ -535,10 +535,10 @@ Public Class McTab
                         Case System.Windows.Forms.TabAlignment.Top
                             ' The text box starts 5 px in from the left edge of the tab and is as
                             ' tall as the strip, centred both ways.
-                            G.DrawString(m_pages(idx).zText, zFontCaption, VV, New Rectangle(X2 + SpazioCaption, 2, X1 - X2 - SpazioCaption, X3), Sf)
+                            G.DrawString(m_pages(idx).zText, zFontCaption, BrushCaption, New Rectangle(X2 + SpazioCaption, 2, X1 - X2 - SpazioCaption, X3), Sf)
                         Case System.Windows.Forms.TabAlignment.Bottom
-                            Dim nn As Integer = Me.Height - _SpessoreBordo - AltezzaTab
-                            G.DrawString(m_pages(idx).zText, zFontCaption, VV, New Rectangle(X2 + SpazioCaption, nn, X1 - X2 - SpazioCaption, X3), Sf)
+                            Dim TopTab As Integer = Me.Height - _SpessoreBordo - AltezzaTab
+                            G.DrawString(m_pages(idx).zText, zFontCaption, BrushCaption, New Rectangle(X2 + SpazioCaption, TopTab, X1 - X2 - SpazioCaption, X3), Sf)
                     End Select
                     X2 = X1
                 End If
