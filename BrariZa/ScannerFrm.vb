@@ -196,34 +196,34 @@ Public Class ScannerFrm
 
         Dim McPdfTmp As New McPdfCls(Ge)
 
-        Dim NomePdfTmpAx66 As String
-        NomePdfTmpAx66 = Environ("Temp") & "\ArcDoc2TmpScanner.pdf"
+        Dim NomePdfScansione As String
+        NomePdfScansione = Environ("Temp") & "\ArcDoc2TmpScanner.pdf"
 
         If Images.Count > 0 Then
 
-            McPdfTmp.ApreScrittura(NomePdfTmpAx66)
+            McPdfTmp.ApreScrittura(NomePdfScansione)
 
-            Dim ImmagineTmp66 As Image
+            Dim ImmagineTmp As Image
             ' The page is built from the temp JPEG, so it carries the quality last chosen for the
             ' preview.
-            ImmagineTmp66 = Image.FromFile(Environ("Temp") & "\immJalroRen.jpg")
+            ImmagineTmp = Image.FromFile(Environ("Temp") & "\immJalroRen.jpg")
 
             ' Scales the image to the page width and keeps its aspect. An image 1200 x 1600 on a
             ' page 600 wide gives perc 2 and a 600 x 800 rectangle.
-            Dim perc As Double = ImmagineTmp66.Width / McPdfTmp.Document.PageSize.Width
+            Dim perc As Double = ImmagineTmp.Width / McPdfTmp.Document.PageSize.Width
 
-            Dim Nx As Integer = ImmagineTmp66.Width / perc
-            Dim Ny As Integer = ImmagineTmp66.Height / perc
+            Dim Nx As Integer = ImmagineTmp.Width / perc
+            Dim Ny As Integer = ImmagineTmp.Height / perc
 
 
             ' Released before DrawImage is given the same path, for the same file-lock reason.
-            ImmagineTmp66.Dispose()
+            ImmagineTmp.Dispose()
 
 
             McPdfTmp.DrawImage(Environ("Temp") & "\immJalroRen.jpg", New Rectangle(0, 0, Nx, Ny))
             McPdfTmp.Chiudi()
 
-            McPdfTmp.MergePDF(NomePdfTmpAx66, NomePdfTmp)
+            McPdfTmp.MergePDF(NomePdfScansione, NomePdfTmp)
             MsgBox("Pagina aggiunta")
 
             Using g As Graphics = P1.CreateGraphics()
