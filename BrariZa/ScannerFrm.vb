@@ -27,7 +27,7 @@ Public Class ScannerFrm
 
     Private Sub ScannerFrm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim idx As Integer
-        Dim Devices$
+        Dim NomeScanner$
         Dim Risoluzione As Vintasoft.Twain.TwainEnumValueContainer
 
         Dim tsg = New Vintasoft.Twain.TwainGlobalSettings()
@@ -52,10 +52,10 @@ Public Class ScannerFrm
         Else
             Scandisci.Enabled = False
         End If
-        Devices = Sorgenti.SelectedItem
+        NomeScanner = Sorgenti.SelectedItem
 
         ' Open the Device.
-        Device = DevMan.Devices.Find(Devices)
+        Device = DevMan.Devices.Find(NomeScanner)
         Try
             Device.Open()
         Catch ex As Exception
@@ -92,11 +92,11 @@ Public Class ScannerFrm
     End Sub
 
     Private Sub Scandisci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Scandisci.Click
-        Dim Devices$
-        Devices = Sorgenti.SelectedItem
+        Dim NomeScanner$
+        NomeScanner = Sorgenti.SelectedItem
 
         ' Looked up again by name on every scan so the current selection is used.
-        Device = DevMan.Devices.Find(Devices)
+        Device = DevMan.Devices.Find(NomeScanner)
 
         If Device Is Nothing Then
             MsgBox("Non esiste scanner")
