@@ -73,7 +73,7 @@ Public Class McPdfCls
             Dim RectE As New iTextSharp.text.Rectangle(RectA.X, Top - RectA.Y, RectA.X + RectA.Width, Top - RectA.Y - RectA.Height)
             RectE.BorderColor = New BaseColor(ColoreBordo)
             RectE.BorderWidth = Bordo
-            RectE.Border = 15
+            RectE.Border = iTextSharp.text.Rectangle.BOX
             Cb.Rectangle(RectE)
             Cb.Stroke()
         End If
