@@ -577,7 +577,7 @@ Public Class GeneralCls
         End Try
     End Sub
 
-    Dim f2 As FrmAttendere
+    Dim FinestraAttendere As FrmAttendere
     ''' <summary>
     ''' Opens the "Attendere..." window, and closes it at the next call. It opens on the caller's
     ''' thread, painted once: libgdiplus (Mono) takes fonts and text from one thread at a time, and a
@@ -585,21 +585,21 @@ Public Class GeneralCls
     ''' </summary>
     Public Sub Attendere()
         If GetSetting("TalreDor", "Avanzamento", "Avanzamento", "SI") = "NO" Then Exit Sub
-        If f2 Is Nothing OrElse f2.IsDisposed Then
+        If FinestraAttendere Is Nothing OrElse FinestraAttendere.IsDisposed Then
             OpenForm()
         Else
-            f2.Close()
+            FinestraAttendere.Close()
         End If
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub OpenForm()
-        f2 = New FrmAttendere
-        f2.StartPosition = FormStartPosition.Manual
-        f2.Top = My.Computer.Screen.Bounds.Height - (My.Computer.Screen.Bounds.Height / 2) - (f2.Height / 2) + (My.Computer.Screen.Bounds.Height * 30 / 100)
-        f2.Left = My.Computer.Screen.Bounds.Width - (My.Computer.Screen.Bounds.Width / 2) - (f2.Width / 2)
-        f2.Show()
-        f2.Refresh()
+        FinestraAttendere = New FrmAttendere
+        FinestraAttendere.StartPosition = FormStartPosition.Manual
+        FinestraAttendere.Top = My.Computer.Screen.Bounds.Height - (My.Computer.Screen.Bounds.Height / 2) - (FinestraAttendere.Height / 2) + (My.Computer.Screen.Bounds.Height * 30 / 100)
+        FinestraAttendere.Left = My.Computer.Screen.Bounds.Width - (My.Computer.Screen.Bounds.Width / 2) - (FinestraAttendere.Width / 2)
+        FinestraAttendere.Show()
+        FinestraAttendere.Refresh()
     End Sub
 
     Public Function GeneraSnHd() As String
