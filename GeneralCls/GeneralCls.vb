@@ -1643,10 +1643,8 @@ DataErrata:
 
     Public Function TroncaStringa(Stringa As String, MaxLeng As Integer, Puntini As String) As String
         If Len(Stringa) <= MaxLeng Then Return Stringa
-        Dim str As String
         Try
-            str = Mid(Stringa, 1, MaxLeng - Len(Puntini)) & Puntini
-            Return str
+            Return Mid(Stringa, 1, MaxLeng - Len(Puntini)) & Puntini
         Catch ex As Exception
             Return Stringa
         End Try
