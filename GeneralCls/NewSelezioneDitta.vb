@@ -182,14 +182,14 @@ Public Class SelezioneDitta
         Dim Db As Mdb = New Mdb
         Db.Open(En, DbDitta.DB) ' apro la ditta sDir
 
-        Dim bb As String = DbDitta.NomeDitta & ".DIT"
+        Dim NomeDatabase As String = DbDitta.NomeDitta & ".DIT"
 
         Dim StrSql As String
 
         ' Reads the latest finish time that SQL Server recorded in msdb for this database's
         ' backups.
         StrSql = "select database_name,max(backup_finish_date) as dt from msdb..backupset
-                             where database_name='" & SqlTesto(bb) & "'
+                             where database_name='" & SqlTesto(NomeDatabase) & "'
                              group by database_name"
         Dim rdb As New Recordset(Db, StrSql)
         DbDitta.DtUltimoBackup = rdb.Field("dt").Value
@@ -205,12 +205,12 @@ Public Class SelezioneDitta
                 Label1.Refresh()
                 ' The file name carries only the day, for example "backup 05-03-24.bak". With
                 ' FORMAT and INIT, a second backup on the same day overwrites it.
-                StrCmd = "BACKUP DATABASE [" & SqlNome(bb) & "] TO  DISK = N'" & SqlTesto(DirArchivi) & "\" & SqlTesto(bb) & "\backup " & Format(Now, "dd-MM-yy") & ".bak' WITH FORMAT, INIT,  NAME = N'" & SqlTesto(bb) & "-Completo Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10"
+                StrCmd = "BACKUP DATABASE [" & SqlNome(NomeDatabase) & "] TO  DISK = N'" & SqlTesto(DirArchivi) & "\" & SqlTesto(NomeDatabase) & "\backup " & Format(Now, "dd-MM-yy") & ".bak' WITH FORMAT, INIT,  NAME = N'" & SqlTesto(NomeDatabase) & "-Completo Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10"
                 Db.Execute(StrCmd)
 
                 '*************************
                 ' Cancella i file piu di 1 mese  
-                Dim directory As DirectoryInfo = New DirectoryInfo(DirArchivi & "\" & bb)
+                Dim directory As DirectoryInfo = New DirectoryInfo(DirArchivi & "\" & NomeDatabase)
                 Dim ff() As FileInfo = directory.GetFiles()
 
                 For Each f As FileInfo In ff.OrderBy(Function(p) p.CreationTime).ToArray
@@ -230,7 +230,7 @@ Public Class SelezioneDitta
 
                 If GnCls.DaNoi Then
                     ' The MPU backup goes to a fixed path and only when DaNoi holds.
-                    StrCmd = "BACKUP DATABASE [MPU] TO  DISK = N'c:\ti2\TalreDor\backup " & Format(Now, "dd-MM-yy") & ".bak' WITH FORMAT, INIT,  NAME = N'" & SqlTesto(bb) & "-Completo Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10"
+                    StrCmd = "BACKUP DATABASE [MPU] TO  DISK = N'c:\ti2\TalreDor\backup " & Format(Now, "dd-MM-yy") & ".bak' WITH FORMAT, INIT,  NAME = N'" & SqlTesto(NomeDatabase) & "-Completo Database Backup', SKIP, NOREWIND, NOUNLOAD,  STATS = 10"
                     Db.Execute(StrCmd)
                 End If
             End If
