@@ -409,9 +409,8 @@ Public Class SelezioneDitta
         ' Database names are appended to it everywhere else.
         DbDitta.DB = di.ReadLine
         di.Close()
-        Dim b As String = DbDitta.DB & ";Database=DittaEsempio.DIT"
         Db.Open(En,
-                b)
+                DbDitta.DB & ";Database=DittaEsempio.DIT")
 
         LblSnHd.Text = GnCls.GeneraSnHd()
 
