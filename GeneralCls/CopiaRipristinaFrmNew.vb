@@ -139,7 +139,7 @@ Public Class CopiaRipristinaFrmNew
                                         Dim nomeFile As String = restParts(1)
 
                                         ' Parse date - prova diversi formati comuni di data
-                                        Dim formatoData As DateTime
+                                        Dim dataCreazione As DateTime
                                         Dim dataValida As Boolean = False
 
                                         ' Prova diversi formati
@@ -152,14 +152,14 @@ Public Class CopiaRipristinaFrmNew
                                                                          formati,
                                                                          System.Globalization.CultureInfo.InvariantCulture,
                                                                          System.Globalization.DateTimeStyles.None,
-                                                                         formatoData)
+                                                                         dataCreazione)
 
                                         ' Parse size
                                         Dim fileSize As Long
                                         If dataValida AndAlso Long.TryParse(sizeStr, fileSize) AndAlso IsNomeFileValido(nomeFile) Then
                                             Dim nuovoBackup As New BackupInfo With {
                                                 .FileName = nomeFile,
-                                                .CreationDate = formatoData,
+                                                .CreationDate = dataCreazione,
                                                 .Size = fileSize
                                             }
                                             BackupFilesList.Add(nuovoBackup)
