@@ -365,9 +365,7 @@ Public Class CopiaRipristinaFrm
 
             For Each subdir As DirectoryInfo In dirs
 
-                Dim temppath2 As String = Path.Combine(destDirName, subdir.Name)
-
-                DirectoryCopy(subdir.FullName, temppath2, copySubDirs)
+                DirectoryCopy(subdir.FullName, Path.Combine(destDirName, subdir.Name), copySubDirs)
 
             Next subdir
 
