@@ -162,16 +162,16 @@ FineRoutine:
         Select Case PartnerScelto
             Case FunzioniComuni.PartnerSdi.SelnoraFE
                 Dim SelnoraFatInv As New Selnora.SelnoraFatInv   'server Partner
-                Dim dsPrimoSdiXmlFatStYourCompany2 = New Selnora.FatturaInviata
-                dsPrimoSdiXmlFatStYourCompany2.z_Originalfilename = RsArticoli("NomeFileXml").Value
-                dsPrimoSdiXmlFatStYourCompany2.z_SdiFilename = RsFatturaXmlInviata("SdiFileName").Value
+                Dim FatturaDaAggiornare = New Selnora.FatturaInviata
+                FatturaDaAggiornare.z_Originalfilename = RsArticoli("NomeFileXml").Value
+                FatturaDaAggiornare.z_SdiFilename = RsFatturaXmlInviata("SdiFileName").Value
                 ' Selnora gets the stored status only when the invoice has no key yet.
                 If RsFatturaXmlInviata("InvoiceKey").Value = "" Then
-                    dsPrimoSdiXmlFatStYourCompany2.z_NostroStatus = Ge.RiempieDiZeriSx(Val(RsFatturaXmlInviata("StatoXml").Value), 4)
+                    FatturaDaAggiornare.z_NostroStatus = Ge.RiempieDiZeriSx(Val(RsFatturaXmlInviata("StatoXml").Value), 4)
                 End If
-                dsPrimoSdiXmlFatStYourCompany2.z_Key = RsFatturaXmlInviata("InvoiceKey").Value
-                dsPrimoSdiXmlFatStYourCompany2.z_FatturaNumero = RsArticoli("NProt").Value.ToString + RsArticoli("Est").Value
-                SelnoraFatInv.InvoiceToSend = dsPrimoSdiXmlFatStYourCompany2
+                FatturaDaAggiornare.z_Key = RsFatturaXmlInviata("InvoiceKey").Value
+                FatturaDaAggiornare.z_FatturaNumero = RsArticoli("NProt").Value.ToString + RsArticoli("Est").Value
+                SelnoraFatInv.InvoiceToSend = FatturaDaAggiornare
                 FatturaSendAck = SelnoraFatInv.refreshInvoice()
             Case FunzioniComuni.PartnerSdi.Unipol
                 ' The local variable shadows the checkbox field, so the field is read through Me.
