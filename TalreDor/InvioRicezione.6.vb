@@ -41,7 +41,7 @@ Partial Public Class InvioRicezione
         Select Case PartnerScelto
             Case FunzioniComuni.PartnerSdi.SelnoraFE  ' selnoraContab
                 'Carica notifica in XML dentro out di Selnora
-                Dim Aru As New SelnoraFatInv
+                Dim ServerPartner As New SelnoraFatInv
                 Dim F1 As New FatturaInviata
                 F1.z_Originalfilename = Ra("NomeFileXml").value
                 F1.z_SdiFilename = Rf("SdiFileName").value
@@ -51,8 +51,8 @@ Partial Public Class InvioRicezione
                 F1.z_Key = Rf("InvoiceKey").value
                 ' NProt is joined with Est, so 125 and "/A" give "125/A".
                 F1.z_FatturaNumero = (Ra("NProt").Value).ToString + Ra("Est").Value
-                Aru.InvoiceToSend = F1
-                Det1 = Aru.getNotification
+                ServerPartner.InvoiceToSend = F1
+                Det1 = ServerPartner.getNotification
                 If Det1.Notification.a_Xml <> "" Then
                     ' All three branches write to the same temp file, NotificaAdE.xml, so each
                     ' display overwrites the previous one.
