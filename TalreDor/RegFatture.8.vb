@@ -717,8 +717,8 @@ Partial Public Class RegFatture
 
         ' Elapsed milliseconds become seconds for the status label. For example, 2350 ms shows as
         ' "sec.2.35".
-        Dim imputed As Decimal = (TempoInizio.ElapsedMilliseconds) / 1000
-        Start.LabelTempo.Text = "sec." & imputed.ToString
+        Dim SecondiTrascorsi As Decimal = (TempoInizio.ElapsedMilliseconds) / 1000
+        Start.LabelTempo.Text = "sec." & SecondiTrascorsi.ToString
         Start.LabelTempo.Visible = True
         ' All warnings gathered above appear in one message, after the cursor has been restored.
         If Avviso <> "" Then
