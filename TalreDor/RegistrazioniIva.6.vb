@@ -368,8 +368,8 @@ L_Ret:
             msgOK &= ControlChars.NewLine & " imponibile " & Format(TotImponibile.Value, "###,###,##0.00") & " iva " & Format(TotIva.Value + TotIvaInd.Value, "###,###,##0.00") & " totale " & Format(TotFat.Value, "###,###,##0.00")
 
             '        conferma scrittura
-            Dim rriorgan As String = ""
-            If Not FunzConferma(rriorgan) Then
+            Dim MsgRest As String = ""
+            If Not FunzConferma(MsgRest) Then
                 msgOK = msgOK + ControlChars.NewLine + "NON IMPORTATA" + ControlChars.NewLine + "IMPORTATA N.prot. " + NProt.Value.ToString + Est.Value.ToString + " N.doc." + NDoc.Value + ControlChars.NewLine + "-----------------------------------------------------------------"
                 FunzElimina()
                 GoTo L_FineFor
