@@ -321,16 +321,16 @@ Partial Public Class RegFatture
                                 ModoPagamentoScad.Value = ModPag
 
 
-                                Dim psgns = ""
+                                Dim MsgRest = ""
                                 ' Failing to insert the due date is logged but does not stop the
                                 ' invoice from being confirmed.
-                                If FunzConfermaRigaScad(Infodoc, psgns) = 0 Then
-                                    img = img & vbCrLf & "*****" & Infodoc & psgns & " impossibile inserire la scadenza "
+                                If FunzConfermaRigaScad(Infodoc, MsgRest) = 0 Then
+                                    img = img & vbCrLf & "*****" & Infodoc & MsgRest & " impossibile inserire la scadenza "
                                     FunzEliminaRigaScad()
                                 Else
                                     img = img & vbCrLf & "scadenza: " & Ge.DtToString(dascad)
-                                    If psgns <> "" Then
-                                        img = img & vbCrLf & Infodoc & psgns
+                                    If MsgRest <> "" Then
+                                        img = img & vbCrLf & Infodoc & MsgRest
                                     End If
                                 End If
                             Else
