@@ -99,9 +99,9 @@ Partial Public Class RegFatture
         ' There is room for 50 payment instalments. Index 0 is left unused, in keeping with the
         ' other 1-based arrays.
         Dim ScadenzaPaga(50) As Date
-        Dim IpmortoPaga(50) As Decimal
+        Dim ImportoPaga(50) As Decimal
         Dim TipoPaga(50), DescrPaga(50) As String
-        ScadenzePagamento(RsArticoli("Articolo").Value, ScadenzaPaga, IpmortoPaga, TipoPaga, DescrPaga, ModPag, Banca, Abicab, db)
+        ScadenzePagamento(RsArticoli("Articolo").Value, ScadenzaPaga, ImportoPaga, TipoPaga, DescrPaga, ModPag, Banca, Abicab, db)
 
         '------------------------------------------------------------------------------------
         Record10DatiTrasmissione(RsFatture, RsArticoli, StringaXml)
@@ -190,7 +190,7 @@ Partial Public Class RegFatture
                 Record70DatiRiepilogo(Cod(i), Iva(i), Imp(i), StringaXml)
             End If
         Next
-        Record80DatiPagamento(TotImponibileSenzaRitenuta, ScadenzaPaga, IpmortoPaga, TipoPaga, DescrPaga, RsArticoli, RsFatture, StringaXml)
+        Record80DatiPagamento(TotImponibileSenzaRitenuta, ScadenzaPaga, ImportoPaga, TipoPaga, DescrPaga, RsArticoli, RsFatture, StringaXml)
         Record90CigCupOrdine(RsFatture, StringaXml)
     End Sub
 
