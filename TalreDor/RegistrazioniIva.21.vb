@@ -124,8 +124,8 @@ Partial Public Class RegistrazioniIva
         OutputType = XmlEnums.FormatoStampa.Stampa
         Dim outlook As New MAPIobjects
         ' Any non-zero numeric value of OpenSSL under Varie turns this flag on.
-        Dim firmatapereamente As Boolean = Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
-        FrontendXml.FrontEnd.ShowInvoice(Me, TipoDitta, NomeFileConPercorso, OutputType, MdiParent, firmatapereamente, True, NomeDitta, "", outlook)
+        Dim OpenSSL As Boolean = Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
+        FrontendXml.FrontEnd.ShowInvoice(Me, TipoDitta, NomeFileConPercorso, OutputType, MdiParent, OpenSSL, True, NomeDitta, "", outlook)
         Rec.Dispose()
         CreaFileXmlFatturaElettronica = NomeFileConPercorso
     End Function
