@@ -56,11 +56,11 @@ Partial Public Class RegFatture
             If Ge.EsisteFile(NomeFile) Then
                 Dim ObjMAPI As New MAPIobjects
                 ObjMAPI = Nothing
-                ' Val of a missing or non-numeric setting is 0, so onlyCrypto is True only when
+                ' Val of a missing or non-numeric setting is 0, so OpenSSL is True only when
                 ' the OpenSSL entry holds a non-zero number.
-                Dim onlyCrypto As Boolean = (Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0)
+                Dim OpenSSL As Boolean = (Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0)
                 ' The "DB" prefix in the caption shows the file came from the database.
-                FunzioniComuni.ShowFileXml(Me, NomeFile, LeggiDb & " " & CFPInte.Value & " " & ContoInte.Value, "", onlyCrypto, "", ObjMAPI, False)
+                FunzioniComuni.ShowFileXml(Me, NomeFile, LeggiDb & " " & CFPInte.Value & " " & ContoInte.Value, "", OpenSSL, "", ObjMAPI, False)
             Else
                 MsgBox("Non trovo il file " & NomeFile, MsgBoxStyle.Exclamation)
             End If
