@@ -85,8 +85,8 @@ Partial Public Class RegFatture
                             Dim Outlook As New MAPIobjects
                             SettaDatiEmailDestinatarioNew(Outlook, Fatture.Field("TipoDoc").value, rec.Field("Ndoc").value, rec.Field("DtDoc").value, rec.Field("CFP").value, rec.Field("Conto").value, db)
 
-                            Dim EnableOpebSSL As Boolean = Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
-                            ShowFileXml(Me, NomeFileXml, "", TmpImgBytes, EnableOpebSSL, rec.Field("cfp").value + rec.Field("Conto").value, Outlook, False)
+                            Dim EnableOpenSSL As Boolean = Val(Ge.ReadINIfile(db, "Varie", "OpenSSL", "")) <> 0
+                            ShowFileXml(Me, NomeFileXml, "", TmpImgBytes, EnableOpenSSL, rec.Field("cfp").value + rec.Field("Conto").value, Outlook, False)
                         End If
                     Else
                         MsgBox(("Il protocollo " & rec.Field("Nprot").Value.ToString & "/") + rec.Field("Est").value + " deve essere selezionato singolarmente")
