@@ -110,8 +110,8 @@ Partial Public Class RegistrazioniIva
             ' With no surviving VAT lines, Pr stays False and neither the VAT row nor the supplier
             ' row is written.
             If Pr Then
-                Dim X1 As Decimal
-                Dim X2 As Decimal
+                Dim Dare As Decimal
+                Dim Avere As Decimal
 
                 ' The VAT row is written only when the VAT total is nonzero. It and the supplier
                 ' row use the fixed positions 400000000 and 500000000.
@@ -127,9 +127,9 @@ Partial Public Class RegistrazioniIva
                     Else
                         MsgBox("le fatt. rev charge non possono essere In sospensione iva")
                     End If
-                    DareAvereFattureN("IVA", NotaVar.Value, RitIva, CodRevCharge, X1, X2)
-                    RiGm.Field("impodare").Value = X1
-                    RiGm.Field("impoavere").Value = X2
+                    DareAvereFattureN("IVA", NotaVar.Value, RitIva, CodRevCharge, Dare, Avere)
+                    RiGm.Field("impodare").Value = Dare
+                    RiGm.Field("impoavere").Value = Avere
                     RiGm.Field("tiporiga").Value = 4
                     RiGm.Field("descrizione").Value = ""
                     RiGm.Field("CFPControp").Value = CFPInte.Value
@@ -147,12 +147,12 @@ Partial Public Class RegistrazioniIva
                 ' For register types "02" and "07" the supplier row carries the gross total; for
                 ' every other type it carries RitImp.
                 If CodRevCharge = "02" Or CodRevCharge = "07" Then
-                    DareAvereFattureN("CLIFOR", NotaVar.Value, RitTotLordo, CodRevCharge, X1, X2)
+                    DareAvereFattureN("CLIFOR", NotaVar.Value, RitTotLordo, CodRevCharge, Dare, Avere)
                 Else
-                    DareAvereFattureN("CLIFOR", NotaVar.Value, RitImp, CodRevCharge, X1, X2)
+                    DareAvereFattureN("CLIFOR", NotaVar.Value, RitImp, CodRevCharge, Dare, Avere)
                 End If
-                RiGm.Field("impodare").Value = X1
-                RiGm.Field("impoavere").Value = X2
+                RiGm.Field("impodare").Value = Dare
+                RiGm.Field("impoavere").Value = Avere
                 RiGm.Field("tiporiga").Value = 5
                 RiGm.Field("descrizione").Value = ""
                 RiGm.Field("CFPControp").Value = cfpR1.Value
