@@ -154,7 +154,7 @@ Public Class MovimentiContenitori
         Dim TotCarichiPrec As Decimal = 0
         Dim TotScarichiPrec As Decimal = 0
         Dim Intestato As Boolean
-        Dim Pren As Boolean
+        Dim CiSonoMovimenti As Boolean
 
         'apre la tabella movimenti ordinata per data
         Dim RsMovMag As New MdbSQL.Recordset
@@ -182,12 +182,12 @@ Public Class MovimentiContenitori
         RsMovMag.Open(db, In1, False, "", Nothing, False, True, Nothing, 30)
 
         Intestato = False
-        Pren = False
+        CiSonoMovimenti = False
         While Not RsMovMag.NoMatch
 
             ' Set by any movement in the range, including one that only counts toward the opening
             ' totals.
-            Pren = True
+            CiSonoMovimenti = True
             'i movimenti anteriori alla data iniziale vanno nei totali del periodo precedente
             If RsMovMag("dt").value < DaData.Value Then
                 'fa il totale
@@ -257,7 +257,7 @@ Public Class MovimentiContenitori
             RsMovMag.MoveNext()
 
         End While
-        If Pren Then
+        If CiSonoMovimenti Then
             ' The product had movements only before DaData. The heading and total are still
             ' written so that its opening balance appears.
             If Not Intestato Then
