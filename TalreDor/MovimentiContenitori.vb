@@ -117,22 +117,22 @@ Public Class MovimentiContenitori
     ''' the temporary table.
     ''' </summary>
     Private Sub LeggeAnagraficaProdotti(ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal StX As Mpu)
-        Dim In1 As String
+        Dim Sql As String
 
-        In1 = "select * from CodiciRiga Where 1=1 and contenitore=true"
+        Sql = "select * from CodiciRiga Where 1=1 and contenitore=true"
         ' With no end code, only the single code in DaProdotto is read.
         If AaProdotto.Value = "" Then
-            In1 = In1 & " And " & Ge.Cw("COD", "=", DaProdotto.Value)
+            Sql = Sql & " And " & Ge.Cw("COD", "=", DaProdotto.Value)
         Else
-            In1 = In1 & " And " & Ge.Cw("COD", ">=", DaProdotto.Value) & " And " & Ge.Cw("COD", "<=", AaProdotto.Value)
+            Sql = Sql & " And " & Ge.Cw("COD", ">=", DaProdotto.Value) & " And " & Ge.Cw("COD", "<=", AaProdotto.Value)
         End If
 
         ' Products flagged NoMovMag are left out.
-        In1 = In1 & " And NoMovMag=false "
-        In1 = In1 & " order by cod"
+        Sql = Sql & " And NoMovMag=false "
+        Sql = Sql & " order by cod"
 
         Dim RsCodiciRiga As New MdbSQL.Recordset
-        RsCodiciRiga.Open(db, In1, False, "", Nothing, False, True, Nothing, 30)
+        RsCodiciRiga.Open(db, Sql, False, "", Nothing, False, True, Nothing, 30)
 
         ' Each product adds its own heading, detail, total and blank row in code order.
         While Not RsCodiciRiga.NoMatch
@@ -147,7 +147,7 @@ Public Class MovimentiContenitori
     ''' temporary table.
     ''' </summary>
     Private Sub LeggeMovPerProdotto(ByVal RsCodiciRiga As Recordset, ByVal RsTmpGrMovimentiPerProdotto As Recordset, ByVal St As Mpu)
-        Dim In1 As String
+        Dim Sql As String
         Dim Lotto As String
         Dim TotCarichi As Decimal = 0
         Dim TotScarichi As Decimal = 0
@@ -161,25 +161,25 @@ Public Class MovimentiContenitori
 
         ' Reads from the stock start date, not from DaData, so that movements before DaData can be
         ' added into the opening totals.
-        In1 = "select * from Q_MovimentiPerProdotto "
-        In1 = In1 & " where " & Ge.Cw("CodiceRiga", RsCodiciRiga("cod").value)
-        In1 = In1 & " and CS<>'' "
-        In1 = In1 & " and " & Ge.Cw("dt", ">=", DataInizioMovMag.Value)
-        In1 = In1 & " and " & Ge.Cw("dt", "<=", AaData.Value)
+        Sql = "select * from Q_MovimentiPerProdotto "
+        Sql = Sql & " where " & Ge.Cw("CodiceRiga", RsCodiciRiga("cod").value)
+        Sql = Sql & " and CS<>'' "
+        Sql = Sql & " and " & Ge.Cw("dt", ">=", DataInizioMovMag.Value)
+        Sql = Sql & " and " & Ge.Cw("dt", "<=", AaData.Value)
         If SoloConto.Value <> "" Then
-            In1 = In1 & " and " & Ge.Cw("cfp", "=", SoloCFP.Value)
-            In1 = In1 & " and " & Ge.Cw("conto", "=", SoloConto.Value)
+            Sql = Sql & " and " & Ge.Cw("cfp", "=", SoloCFP.Value)
+            Sql = Sql & " and " & Ge.Cw("conto", "=", SoloConto.Value)
         End If
 
         If SoloVettore.Value <> "" Then
-            In1 = In1 & " and " & Ge.Cw("vettore", "=", SoloVettore.Value)
+            Sql = Sql & " and " & Ge.Cw("vettore", "=", SoloVettore.Value)
         End If
 
         ' The running stock is built row by row, so it depends on this order: date first, then
         ' Articolo and POSI within a day.
-        In1 = In1 & " ORDER BY DT,Articolo,POSI"
+        Sql = Sql & " ORDER BY DT,Articolo,POSI"
 
-        RsMovMag.Open(db, In1, False, "", Nothing, False, True, Nothing, 30)
+        RsMovMag.Open(db, Sql, False, "", Nothing, False, True, Nothing, 30)
 
         Intestato = False
         CiSonoMovimenti = False
