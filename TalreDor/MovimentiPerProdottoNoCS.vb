@@ -267,13 +267,13 @@ ve:
 
             Dim SpartoProvvisoriLotti As String = ""
             If AncheEstremiScarichi.Value = True Then SpartoProvvisoriLotti = LeggeEstremiLotti(RsTmpGrMovimentiPerProdotto2)
-            Dim Primo5 As String
+            Dim Lotto As String
             ' When ArtLottoScar is 0 the row's own lot is used. Otherwise the lot comes from the
             ' Fatture_r row identified by ArtLottoScar and NLLottoScar.
             If RsTmpGrMovimentiPerProdotto2.Field("ArtLottoScar").Value = 0 Then
-                Primo5 = RsTmpGrMovimentiPerProdotto2.Field("Lotto").Value
+                Lotto = RsTmpGrMovimentiPerProdotto2.Field("Lotto").Value
             Else
-                Primo5 = db.RicTabN("Fatture_r", "Lotto", "Articolo", RsTmpGrMovimentiPerProdotto2.Field("ArtLottoScar").Value, "NL", RsTmpGrMovimentiPerProdotto2.Field("NLLottoScar").Value)
+                Lotto = db.RicTabN("Fatture_r", "Lotto", "Articolo", RsTmpGrMovimentiPerProdotto2.Field("ArtLottoScar").Value, "NL", RsTmpGrMovimentiPerProdotto2.Field("NLLottoScar").Value)
             End If
             If Me.SoloTotali.Value = False Then
                 RsTmpGrMovimentiPerProdotto.AddNew()
@@ -286,7 +286,7 @@ ve:
                     RsTmpGrMovimentiPerProdotto.Field("EstremiOrdini").Value = SpartoProvvisori
                     RsTmpGrMovimentiPerProdotto.Field("EstremiLotti").Value = SpartoProvvisoriLotti
                 End If
-                RsTmpGrMovimentiPerProdotto.Field("Lotto").Value = Primo5
+                RsTmpGrMovimentiPerProdotto.Field("Lotto").Value = Lotto
                 RsTmpGrMovimentiPerProdotto.Field("cs").Value = RsTmpGrMovimentiPerProdotto2.Field("CS").Value
                 RsTmpGrMovimentiPerProdotto.Field("Quantita").Value = RsTmpGrMovimentiPerProdottoQua
                 RsTmpGrMovimentiPerProdotto.Field("Prezzo").Value = RsTmpGrMovimentiPerProdotto2.Field("Prezzo").Value
