@@ -253,7 +253,7 @@ Public Class MovimentiPerCommessa
                     RsTmpGrMovimentiPerProdottoNoCS.AddNew()
                     ' The protocol is shown as the number followed by est, e.g. 15 and "/A" give
                     ' "15/A".
-                    RsTmpGrMovimentiPerProdottoNoCS.Field("NProt").Value = CType(Rs.Field("NProt").Value, Object).ToString + Rs.Field("est").Value
+                    RsTmpGrMovimentiPerProdottoNoCS.Field("NProt").Value = Rs.Field("NProt").Value.ToString + Rs.Field("est").Value
                     RsTmpGrMovimentiPerProdottoNoCS.Field("dt").Value = Rs.Field("Dt").Value.date()
                     RsTmpGrMovimentiPerProdottoNoCS.Field("CodiceRiga").Value = Rs.Field("CodiceRiga").Value
                     RsTmpGrMovimentiPerProdottoNoCS.Field("Descrizione").Value = Rs.Field("Descrizione").Value
@@ -445,7 +445,7 @@ Public Class MovimentiPerCommessa
 
                     TmpGrMovimentiContCdC.AddNew()
                     TmpGrMovimentiContCdC.Field("dt").Value = Rs.Field("Dt").Value.date
-                    TmpGrMovimentiContCdC.Field("NProt").Value = CType(Rs.Field("NProt").Value, Object).ToString + Rs.Field("est").Value
+                    TmpGrMovimentiContCdC.Field("NProt").Value = Rs.Field("NProt").Value.ToString + Rs.Field("est").Value
                     ' CauDescr stacks the causale code and description, then the document
                     ' reference, then the line description. Each part goes on its own line and
                     ' empty parts are left out.
