@@ -98,7 +98,7 @@ Partial Public Class RegFatture
         Else
             If Not RagSocA.Value = Tes Then
                 If MsgBox(("       - campo " & RagSocA.zCaption & vbLf) + RagSocA.Value &
-                          vbLf & "        - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                          vbLf & "        - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     RagSocA.Value = Tes
                 End If
             End If
@@ -110,7 +110,7 @@ Partial Public Class RegFatture
         Else
             If Not Varie1.Value = Tes Then
                 If MsgBox(("       - campo " & Varie1.zCaption & " : " & vbLf) + Varie1.Value &
-                          vbLf & "        - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                          vbLf & "        - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Varie1.Value = Tes
                 End If
             End If
@@ -121,7 +121,7 @@ Partial Public Class RegFatture
         Else
             If Not Varie2.Value = Tes Then
                 If MsgBox(("       - campo " & Varie2.zCaption & " : " & vbLf) + Varie2.Value &
-                          vbLf & "        - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                          vbLf & "        - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Varie2.Value = Tes
                 End If
             End If
@@ -134,7 +134,7 @@ Partial Public Class RegFatture
         Else
             If Not Attenz.Value = Tes Then
                 If MsgBox(("       - campo " & Attenz.zCaption & " : " & vbLf) + Attenz.Value &
-                        vbLf & "        - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                        vbLf & "        - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Attenz.Value = Tes
                 End If
             End If
@@ -147,7 +147,7 @@ Partial Public Class RegFatture
         Else
             If Not RifCli.Value = Tes Then
                 If MsgBox(("       - campo " & RifCli.zCaption & " : " & vbLf) + RifCli.Value &
-                        vbLf & "        - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                        vbLf & "        - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     RifCli.Value = Tes
                 End If
             End If
@@ -157,7 +157,7 @@ Partial Public Class RegFatture
         ' skips reloading the advances.
         If Not NuovoDoc Then
             If MsgBox("Hai modificato il codice cliente:" & vbLf & "vuoi modificare pagamento, descr.pagamento, iban e banca in base a quanto impostato in anagrafica clienti e pagamenti?",
-                      CType(MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2, MsgBoxStyle)) = MsgBoxResult.No Then
+                      MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
@@ -187,7 +187,7 @@ Partial Public Class RegFatture
             Agente.Value = tc
         Else
             If Not Agente.Value = tc Then
-                If MsgBox("vuoi modificare l'agente " + Agente.Value + " con " + tc, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                If MsgBox("vuoi modificare l'agente " + Agente.Value + " con " + tc, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     Agente.Value = tc
                 End If
             End If
@@ -210,7 +210,7 @@ Partial Public Class RegFatture
         Else
             If Not RagSocB.Value = Tes Then
                 If MsgBox(("       - campo Destinazione Merce" & vbLf) + RagSocB.Value &
-                            vbLf & "       - lo modifico con : " & vbLf & Tes, CType(MsgBoxStyle.YesNo Or MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.Yes Then
+                            vbLf & "       - lo modifico con : " & vbLf & Tes, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     RagSocB.Value = Tes
                 End If
             End If
