@@ -140,7 +140,7 @@ Partial Public Class RegFatture
         CodificaAutoCliForLunCod = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CodificaAutoCliForLunCod", ""))
         If CodificaAutoCliFor = True Then
             'controllo che il cod non possa essersi convertito in uno interpretato come data
-            If (-1 * CBool(IsNumeric(CodClifor)) = 0) Or InStr(CodClifor, ".") Or (-1 * CBool(Len(CodClifor) > 4)) Then
+            If (-1 * IsNumeric(CodClifor) = 0) Or InStr(CodClifor, ".") Or (-1 * (Len(CodClifor) > 4)) Then
                 StringaErrori &= vbCrLf & "Riga " & (Riga + 1).ToString & " *** Impossibile importare cliente: Il codice " & CodClifor & " non è compatibile"
                 Ret = False
                 GoTo Fine
