@@ -387,8 +387,6 @@ Partial Public Class RegistrazioniIva
                     Imponibile.Value = Imponibile.Value * -1
                     Iva.Value = Iva.Value * -1
 
-                    Dim debugx = TotFat.Value
-
                 End If
             End If
 
