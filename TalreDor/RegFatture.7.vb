@@ -98,8 +98,7 @@ Handles pDuplica.Click
             Varie5.Value = "da " + TipoDocDupl.Value + " " + db.RicTabN("Tipifatture", "descrizione", "cod", TipoDocDupl.Value) + " "
             Varie5.Value = Varie5.Value + TaArticoli("Ndoc").Value + " del " + Ge.DtToString(TaArticoli("dtdoc").Value)
         End If
-        Dim descrtab As String = "Duplicazione " + Varie5.Value
-        TabInserimentoDati.zText = descrtab
+        TabInserimentoDati.zText = "Duplicazione " + Varie5.Value
 
         PaOrdine.Value = TaFatture("PaOrdine").Value
         PaDataOrdine.Value = TaFatture("PaDataOrdine").Value
