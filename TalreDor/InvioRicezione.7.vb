@@ -189,14 +189,14 @@ Partial Public Class InvioRicezione
                                 nomeelaborato = String.Join(".", as1, 0, as1.Length - 1)
                                 appo1 = "." + as1(as1.Length - 1)
                             End If
-                            Dim appo40 As Object
-                            appo40 = nomeelaborato + "_" + tmpList.ListaFatture.Item(i).zFR_id + appo1 + "" + appo2
+                            Dim NomeFileConId As Object
+                            NomeFileConId = nomeelaborato + "_" + tmpList.ListaFatture.Item(i).zFR_id + appo1 + "" + appo2
                             Dim rseAppo4 As New Recordset
                             ' The result of the first lookup is discarded here, so the status and
                             ' Articolo reflect only the searches below.
                             atmp = ""
                             Articolo = 0
-                            rseAppo4.Open(db, "select * from Articoli where " + Ge.Cw("NomeFileXml", "=", appo40), False, "", Nothing, False, False, Nothing, 30)
+                            rseAppo4.Open(db, "select * from Articoli where " + Ge.Cw("NomeFileXml", "=", NomeFileConId), False, "", Nothing, False, False, Nothing, 30)
                             If Not rseAppo4.Eof Then
                                 atmp = "Contabilizzata tramite importazione"
                                 While Not rseAppo4.Eof
@@ -206,7 +206,7 @@ Partial Public Class InvioRicezione
                                 End While
                                 rs.Field("NomeFileXml").Value = tmpList.ListaFatture.Item(i).zFR_Filename
                             Else
-                                rs.Field("NomeFileXml").Value = appo40
+                                rs.Field("NomeFileXml").Value = NomeFileConId
                             End If
                             rseAppo4.Dispose()
                             ' se non ho trovato tramite l'id uso il nomefile della fattura per cercare se era stata memorizzata con quello
@@ -234,7 +234,7 @@ Partial Public Class InvioRicezione
                                 End If
 
                             Else
-                                rs.Field("NomeFileXml").Value = appo40
+                                rs.Field("NomeFileXml").Value = NomeFileConId
                             End If
                         Else
                             rs.Field("NomeFileXml").Value = tmpList.ListaFatture.Item(i).zFR_Filename
