@@ -213,8 +213,7 @@ Partial Public Class InvioRicezione
                             If atmp = "" Then
                                 ' Quotes are doubled so that a name containing an apostrophe stays
                                 ' inside the SQL literal.
-                                Dim appo20 As String = "select * from Articoli where upper(NomeFileXml) = upper('" + Replace(tmpList.ListaFatture.Item(i).zFR_Filename, "'", "''") + "')"
-                                rseAppo4.Open(db, appo20, False, "", Nothing, False, False, Nothing, 30)
+                                rseAppo4.Open(db, "select * from Articoli where upper(NomeFileXml) = upper('" + Replace(tmpList.ListaFatture.Item(i).zFR_Filename, "'", "''") + "')", False, "", Nothing, False, False, Nothing, 30)
                                 If Not rseAppo4.Eof Then
                                     While Not rseAppo4.Eof
                                         ' The upper() query matches without regard to case, but
