@@ -10,7 +10,7 @@ Public Class Provvigioni
     Private DecP, DecQ As Int32
     Private LicenzaAgentiValida As Boolean = True
 
-    Private Sub MovimentiPerTipoDoc_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Provvigioni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         McHelp1.zCaption = "clicca qui per istruzioni su " & Me.Text
         Call db.Open(EN, FunzioniComuni.DbDitta.StrConn, Start, Me, Nothing, False, False)
         Ge.SettaDbSuTuttiGliRt(Me, db)
@@ -32,7 +32,7 @@ Public Class Provvigioni
         SoloProvvDaPagare.Value = True
     End Sub
 
-    Private Sub MovimentiPerTipoDoc_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Provvigioni_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         db.mClose()
     End Sub
     Private Sub AnnoX_Trovato(ID As Long, Descr As String, CampoIngresso As String) Handles AnnoX.Trovato
