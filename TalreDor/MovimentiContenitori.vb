@@ -44,10 +44,10 @@ Public Class MovimentiContenitori
         AaProdotto.Value = db.UltimoValore("CodiciRiga", "Cod", New Object() {"contenitore", True}, False)
     End Sub
 
-    Private Sub AaConto_zBinocolo() Handles AaProdotto.zBinocolo
+    Private Sub AaProdotto_zBinocolo() Handles AaProdotto.zBinocolo
         FunzioniComuni.ContoZbinocolo(AaProdotto, True)
     End Sub
-    Private Sub DaConto_zBinocolo() Handles DaProdotto.zBinocolo
+    Private Sub DaProdotto_zBinocolo() Handles DaProdotto.zBinocolo
         FunzioniComuni.ContoZbinocolo(DaProdotto, True)
     End Sub
 

@@ -37,11 +37,11 @@ Public Class MovimentiPerProdotto
         AaProdotto.Value = db.UltimoValore("CodiciRiga", "Cod", New Object() {}, False)
     End Sub
 
-    Private Sub AaConto_zBinocolo() Handles AaProdotto.zBinocolo
+    Private Sub AaProdotto_zBinocolo() Handles AaProdotto.zBinocolo
         ContoZbinocolo(AaProdotto, True)
     End Sub
 
-    Private Sub DaConto_zBinocolo() Handles DaProdotto.zBinocolo
+    Private Sub DaProdotto_zBinocolo() Handles DaProdotto.zBinocolo
         ContoZbinocolo(DaProdotto, True)
     End Sub
 
