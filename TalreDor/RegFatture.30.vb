@@ -564,7 +564,7 @@ NonInserireRigaCorpo:
     Private Sub PrezziIvati_zLeave(Valore As Object, ValorePrec As Object) Handles PrezziIvati.zLeave
     End Sub
 
-    Private Sub CericaPerChiaveRic_Trovato(ID As Long, Descr As String, CampoIngresso As String) Handles CercaPerChiaveRic.Trovato
+    Private Sub CercaPerChiaveRic_Trovato(ID As Long, Descr As String, CampoIngresso As String) Handles CercaPerChiaveRic.Trovato
         ' quando un conto è inserito dalla ricerca
     End Sub
 
