@@ -88,7 +88,7 @@ Partial Public Class FrmRiconNew
         If windowProcessId <> lParam.ToInt32() Then
             ' Insert-after handle 1 is HWND_BOTTOM and flags 3 are SWP_NOSIZE plus SWP_NOMOVE, so
             ' the window only drops to the bottom of the z-order and keeps its position and size.
-            SetWindowPos(hWnd, New IntPtr(1), 0, 0, 0, 0, 3)
+            SetWindowPos(hWnd, New IntPtr(HWND_BOTTOM), 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE)
         End If
 
         ' Returning True lets EnumWindows continue to the next top-level window; False would end
