@@ -53,8 +53,7 @@ Public Class FrmRicon
         ' total starts again at zero together with LbTotSel.
         GrigliaRicon.Db.Execute("Update Ricon set Selezionato='' where selezionato<>''", True)
         LbTotSel.Text = ""
-        Dim QQ, CC As String
-        QQ = ""
+        Dim CC As String
         CC = " where " & Ge.cw("ContoPdC", "=", ContoPdC.Value)
         ' The subquery joins every RegContCollegata of the movement, each preceded by CR LF and "-
         ' ". STUFF removes the first two characters, so links A and B show as "- A", a line break,
@@ -64,8 +63,7 @@ Public Class FrmRicon
         SQLstAcc = SQLstAcc.Replace(vbCrLf, " ").Replace("dbo.", "").Replace("   ", " ")
 
         Dim Rs As New MdbSQL.Recordset
-        QQ = SQLstAcc
-        GrigliaRicon.ZRecordSource = QQ
+        GrigliaRicon.ZRecordSource = SQLstAcc
         GrigliaRicon.McRefresh1(False)
         Me.Cursor = Cursors.Default
     End Sub
