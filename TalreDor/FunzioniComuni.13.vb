@@ -494,24 +494,24 @@ PRIMADIFOR:
         ' Any non-zero value of the setting turns automatic numbering on.
         Dim AbilitAutoCodifNumeric As Boolean = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CodificaAutoCespiti", ""))
         Dim LunCodCespiteEdBidoni As Integer = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CodificaAutoCespitiLunCod", ""))
-        Dim CodCazispite As String
+        Dim UltimoCodCespite As String
 
         If AbilitAutoCodifNumeric Then
             'devo generare codice auto cespite incrementandolo dell'ULTIMO 
 
-            CodCazispite = db.UltimoValore("cespiti", "cod")
+            UltimoCodCespite = db.UltimoValore("cespiti", "cod")
             ' With no assets yet the last code is empty and counts as 0, so the first code is 1
             ' padded to the set length.
-            If IsNumeric(CodCazispite) Or CodCazispite = "" Then
-                Dim intCaz As Integer = Val(CodCazispite)
+            If IsNumeric(UltimoCodCespite) Or UltimoCodCespite = "" Then
+                Dim NumUltimoCespite As Integer = Val(UltimoCodCespite)
 
                 ' If the last code already has more digits than the set length, the result is
                 ' empty with no message. A length of 0 always ends here.
-                If Len(CStr(intCaz)) <= LunCodCespiteEdBidoni Then
+                If Len(CStr(NumUltimoCespite)) <= LunCodCespiteEdBidoni Then
                     ' Example: length 4 and last code "0041" give "0042". Last code "9999" gives
                     ' "10000", whose length differs from 4, so the message appears and the result
                     ' is empty.
-                    RitornoF = RiempieDiZeriSx(intCaz + 1, LunCodCespiteEdBidoni).ToString
+                    RitornoF = RiempieDiZeriSx(NumUltimoCespite + 1, LunCodCespiteEdBidoni).ToString
 
                     If Len(RitornoF) <> LunCodCespiteEdBidoni Then
                         MsgBox("impossibile assegnare automaticamente il codice cespite")
