@@ -243,22 +243,22 @@ Partial Module FunzioniComuni
         'Cerca nell'archivio se la fattura è già stata registrata, return true/false
         'se già registrata propone di inserire il nome file xml
 
-        Dim AppJoll As Boolean = False
-        Dim longBysome As Long = 0
+        Dim GiaRegistrata As Boolean = False
+        Dim ArticoloEsistente As Long = 0
         If TipoRiva <> "02" And TipoRiva <> "07" And TipoRiva <> "09" Then
-            longBysome = db.RicTabN("ARTICOLI", "Articolo", "CFP", cfpinte, "CONTO", ContoInte, "NDOC", Ndoc, "DTDOC", DtDoc)
+            ArticoloEsistente = db.RicTabN("ARTICOLI", "Articolo", "CFP", cfpinte, "CONTO", ContoInte, "NDOC", Ndoc, "DTDOC", DtDoc)
         Else
-            longBysome = db.RicTabN("ARTICOLI", "Articolo", "CFP", cfpinte, "CONTO", ContoInte, "NDOC", Ndoc, "DTDOC", DtDoc, "Riva", Rivax)
+            ArticoloEsistente = db.RicTabN("ARTICOLI", "Articolo", "CFP", cfpinte, "CONTO", ContoInte, "NDOC", Ndoc, "DTDOC", DtDoc, "Riva", Rivax)
         End If
 
-        If longBysome <> 0 Then
+        If ArticoloEsistente <> 0 Then
             Dim AppStr As String
-            AppJoll = True
+            GiaRegistrata = True
             AppStr = "Controllo doppie registrazioni" & vbLf & vbLf
-            AppStr &= "ESISTE GIA' la registrazione del " & Ge.DtToString(db.RicTabN("ARTICOLI", "dt", "articolo", longBysome))
-            AppStr &= " N.Prot." & db.RicTabN("ARTICOLI", "nprot", "articolo", longBysome).ToString
-            AppStr &= " Anno " & db.RicTabN("ARTICOLI", "anno", "articolo", longBysome).ToString
-            AppStr &= " Reg.Iva " & db.RicTabN("ARTICOLI", "riva", "articolo", longBysome).ToString
+            AppStr &= "ESISTE GIA' la registrazione del " & Ge.DtToString(db.RicTabN("ARTICOLI", "dt", "articolo", ArticoloEsistente))
+            AppStr &= " N.Prot." & db.RicTabN("ARTICOLI", "nprot", "articolo", ArticoloEsistente).ToString
+            AppStr &= " Anno " & db.RicTabN("ARTICOLI", "anno", "articolo", ArticoloEsistente).ToString
+            AppStr &= " Reg.Iva " & db.RicTabN("ARTICOLI", "riva", "articolo", ArticoloEsistente).ToString
             AppStr &= vbLf & "riferita al conto " & cfpinte & ContoInte
             AppStr &= " n.documento " & Ndoc & " del " & Ge.DtToString(DtDoc)
 
@@ -270,14 +270,14 @@ Partial Module FunzioniComuni
 
                 dbMDitta.Open(enginer, DbDitta.StrConn, Start, Nothing, Nothing, False, False)
                 Try
-                    dbMDitta.UpDtTabN("ARTICOLI", "NomeFileXml", NomeFileXml, "Articolo", longBysome)
+                    dbMDitta.UpDtTabN("ARTICOLI", "NomeFileXml", NomeFileXml, "Articolo", ArticoloEsistente)
                 Finally
                     dbMDitta.mClose()
                 End Try
             End If
         End If
 
-        Return AppJoll
+        Return GiaRegistrata
     End Function
 
     Public Function VerificaSeCartellaFattElettDiversa(ByVal CartellaDelFileXmlOriginale As String, ByVal NomeFileXmlOriginale As String _
