@@ -388,11 +388,11 @@ Partial Module FunzioniComuni
             MsgBox("RiempieDiZeriSx " & vbCrLf & "valore " & Vv & " lung." & Lung & " errato")
             Return "err"
         Else
-            Dim DliAsterischi As String
-            ' When no padding is needed DliAsterischi stays Nothing, which & treats as an empty
+            Dim Zeri As String
+            ' When no padding is needed Zeri stays Nothing, which & treats as an empty
             ' string.
-            If Lunga > 0 Then DliAsterischi = New String("0", Lunga)
-            Return DliAsterischi & Vv
+            If Lunga > 0 Then Zeri = New String("0", Lunga)
+            Return Zeri & Vv
         End If
 
     End Function
