@@ -399,14 +399,14 @@ Partial Module FunzioniComuni
                 Rs.Dispose()
 
                 Dim NumeroDDT As String 'FT08:NumeroDocuemnto
-                Dim ddtDdtDDT As Date 'FT08:Data
+                Dim DataDDT As Date 'FT08:Data
                 Dim i As Integer
 
                 NumeroDDT = ""
                 For i = 1 To DatiDdT.Length - 1
                     NumeroDDT = DatiDdT(i)
-                    ddtDdtDDT = DatiDataDDT(i)
-                    StringaXml &= FunzioniComuni.DatiDdt(NumeroDDT, ddtDdtDDT)
+                    DataDDT = DatiDataDDT(i)
+                    StringaXml &= FunzioniComuni.DatiDdt(NumeroDDT, DataDDT)
                 Next
             End If
         End If
