@@ -673,11 +673,11 @@ Partial Module FunzioniComuni
         If Not RsFatture Is Nothing Then
             Dim WCod As String
             Dim WNome As String
-            Dim WAmmontoc As String
+            Dim WDescrScadenze As String
             WCod = ""
             WNome = ""
-            WAmmontoc = ""
-            ScadenzePagamento(RsArticoli.Field("Articolo").Value, PagaDtPagame, PagaImporto, PagaCodici, PagaModalita, WCod, WNome, WAmmontoc, db)
+            WDescrScadenze = ""
+            ScadenzePagamento(RsArticoli.Field("Articolo").Value, PagaDtPagame, PagaImporto, PagaCodici, PagaModalita, WCod, WNome, WDescrScadenze, db)
             If Not EscludoRigheDescrittive Then
                 ' The payment terms are sent as a zero-value descriptive line. It uses the
                 ' fallback VAT code, so its rate and Natura pass the same checks as the other
@@ -714,8 +714,8 @@ Partial Module FunzioniComuni
 
                 If RsFatture.Field("StScadPag").Value = True Then
                     If RsFatture.Field("StScadPag").Value = True Then
-                        If WAmmontoc <> "" Then
-                            DatiLinDescrizione = "Scadenze pagamento: " & WAmmontoc
+                        If WDescrScadenze <> "" Then
+                            DatiLinDescrizione = "Scadenze pagamento: " & WDescrScadenze
                             DatiLinTipo = ""
                             DatiLinValore = ""
                             DatiLinQuantita = 0
