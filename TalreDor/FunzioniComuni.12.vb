@@ -106,15 +106,15 @@ Partial Module FunzioniComuni
         Dare = 0
         Avere = 0
         Saldo = 0
-        Dim Tpct As String
-        Tpct = ""
+        Dim ContoRiepCF As String
+        ContoRiepCF = ""
         If cfp = "P" Then
-            Tpct = db.RicTabN("anagrafiche", "contoriepcf", "cfp", cfp, "cod", Conto)
+            ContoRiepCF = db.RicTabN("anagrafiche", "contoriepcf", "cfp", cfp, "cod", Conto)
         End If
         ' Only a "P" account whose contoriepcf is "C" or "F" takes the summary branch, which adds
         ' up every anagrafiche row linked to it. Any other cfp, or a blank contoriepcf, is read as
         ' a single account.
-        If Tpct <> "C" And Tpct <> "F" Then
+        If ContoRiepCF <> "C" And ContoRiepCF <> "F" Then
             'È Un Conto Di Primanota
             Sql = "SELECT Sum(Movimenti.ImpoDare) AS SommaDiImpoDare, Sum(Movimenti.ImpoAvere) AS SommaDiImpoAvere"
             Sql &= " FROM Movimenti LEFT JOIN Articoli ON (Movimenti.Articolo = Articoli.Articolo)"
@@ -226,14 +226,14 @@ Partial Module FunzioniComuni
         Dim Sql As String
         SaldoScadA = 0
         SaldoScadP = 0
-        Dim Tpct As String
-        Tpct = ""
+        Dim ContoRiepCF As String
+        ContoRiepCF = ""
         ' The choice between a single account and a summary account follows the same rule as in
         ' LeggeSaldo.
         If cfp = "P" Then
-            Tpct = db.RicTabN("anagrafiche", "contoriepcf", "cfp", cfp, "cod", Conto)
+            ContoRiepCF = db.RicTabN("anagrafiche", "contoriepcf", "cfp", cfp, "cod", Conto)
         End If
-        If Tpct <> "C" And Tpct <> "F" Then
+        If ContoRiepCF <> "C" And ContoRiepCF <> "F" Then
             'È Un Conto Di Primanota
             Sql = "SELECT Sum(Scadenze.Importo) AS SommaDiImporto, Sum(Pagamenti.ImportoPagato) AS SommaDiImportoPagato, Sum(Pagamenti.Arrot) AS SommaDiArrot, Scadenze.AP, Scadenze.CFP, Scadenze.Conto"
             Sql &= " FROM Scadenze LEFT JOIN (SELECT Pagamenti.nlScadenza, Sum(Pagamenti.ImportoPagato) AS ImportoPagato, Sum(Pagamenti.Arrot) AS Arrot FROM Pagamenti GROUP BY Pagamenti.nlScadenza) AS Pagamenti ON Scadenze.nl = Pagamenti.nlScadenza"
