@@ -169,11 +169,11 @@ Partial Module FunzioniComuni
             ' Unless NoNumDataNelNomeFile is set, the name starts with TipoDoc_Ndoc_date_. When
             ' RsFatture is Nothing, "AutoFatt" takes the place of TipoDoc.
             If Val(Ge.ReadINIfile(db, "RegFatture", "NoNumDataNelNomeFile", "")) = 0 Then
-                Dim x1 As String = RsArticoli.Field("Ndoc").Value
+                Dim NDocumento As String = RsArticoli.Field("Ndoc").Value
                 If Not IsNothing(RsFatture) Then
-                    NumDoc = RsFatture.Field("TipoDoc").Value + "_" + x1 + "_" + Ge.DtToString(RsArticoli.Field("Dtdoc").Value) + "_"
+                    NumDoc = RsFatture.Field("TipoDoc").Value + "_" + NDocumento + "_" + Ge.DtToString(RsArticoli.Field("Dtdoc").Value) + "_"
                 Else
-                    NumDoc = "AutoFatt_" + x1 + "_" + Ge.DtToString(RsArticoli.Field("Dtdoc").Value) + "_"
+                    NumDoc = "AutoFatt_" + NDocumento + "_" + Ge.DtToString(RsArticoli.Field("Dtdoc").Value) + "_"
                 End If
                 ' "/" and "\" are path separators, so a document number such as "12/A" becomes
                 ' "12-A" in the file name.
