@@ -166,13 +166,13 @@ Public Class FrmRicon
         End If
 
         Dim RifBanca As String
-        Dim K62 As Integer
-        Dim rival As Integer = 0
+        Dim Riga62 As Integer
+        Dim Riga As Integer = 0
         ' The record type is the first three characters, leading space included. A line shorter
         ' than three characters makes Substring throw.
-        Dim R41 As String = RigheFileTxt(rival).Substring(0, 3)
+        Dim CodRec As String = RigheFileTxt(Riga).Substring(0, 3)
         ' Only files whose first record is RH, EC or EF are accepted.
-        If R41 <> " RH" And R41 <> " EC" And R41 <> " EF" Then
+        If CodRec <> " RH" And CodRec <> " EC" And CodRec <> " EF" Then
             MsgBox("File incompatibile, impossibile importare", MsgBoxStyle.Information)
             RsRicon.Dispose()
             Me.Cursor = Cursors.Default
@@ -198,52 +198,52 @@ Public Class FrmRicon
 ' record 61 sets AbiCabConto and record 62 opens a movement; any other type arriving here ends the
 ' import.
 Rec41:
-        Select Case R41
+        Select Case CodRec
             Case " RH", " EC", " EF"
-                R41 = LeggeRigaSucc(rival, RigheFileTxt)
+                CodRec = LeggeRigaSucc(Riga, RigheFileTxt)
                 GoTo Rec41
             Case " 61"
-                AbiCabConto = RigheFileTxt(rival).Substring(52, 22)
-                R41 = LeggeRigaSucc(rival, RigheFileTxt)
+                AbiCabConto = RigheFileTxt(Riga).Substring(52, 22)
+                CodRec = LeggeRigaSucc(Riga, RigheFileTxt)
                 GoTo Rec41
             Case " 64"
-                R41 = LeggeRigaSucc(rival, RigheFileTxt)
+                CodRec = LeggeRigaSucc(Riga, RigheFileTxt)
                 GoTo Rec41
             Case " 62"
-                K62 = rival
+                Riga62 = Riga
                 ' Offsets are zero-based: dates as ggmmaa at 13 and 19, sign at 25 followed by 15
                 ' amount characters, cause at 41, cheque number at 45, bank reference at 61,
                 ' TipoRifCli at 77 and 34 description characters at 86. A 62 line must therefore
                 ' be at least 120 characters long.
-                DtVal = LeggeData(RigheFileTxt(rival), 13)
-                DtReg = LeggeData(RigheFileTxt(rival), 19)
-                Importo = LeggeImporto(RigheFileTxt(rival), 25)
-                CauCbi = RigheFileTxt(rival).Substring(41, 2)
-                NAssegno = RigheFileTxt(rival).Substring(45, 16)
-                RifBanca = RigheFileTxt(rival).Substring(61, 16)
-                TipoRifCli = RigheFileTxt(rival).Substring(77, 9)
-                DescrMov = RigheFileTxt(rival).Substring(86, 34)
+                DtVal = LeggeData(RigheFileTxt(Riga), 13)
+                DtReg = LeggeData(RigheFileTxt(Riga), 19)
+                Importo = LeggeImporto(RigheFileTxt(Riga), 25)
+                CauCbi = RigheFileTxt(Riga).Substring(41, 2)
+                NAssegno = RigheFileTxt(Riga).Substring(45, 16)
+                RifBanca = RigheFileTxt(Riga).Substring(61, 16)
+                TipoRifCli = RigheFileTxt(Riga).Substring(77, 9)
+                DescrMov = RigheFileTxt(Riga).Substring(86, 34)
 
                 Stringa63_1 = "" : Stringa63_2 = "" : Stringa63_3 = ""
                 Dim Rec63_Num As Integer = 0
 Rec42:
-                R41 = LeggeRigaSucc(rival, RigheFileTxt)
-                Select Case R41
+                CodRec = LeggeRigaSucc(Riga, RigheFileTxt)
+                Select Case CodRec
                     Case "EOF"
                         ' At end of file the last movement is written and the import ends whatever
                         ' the return value, since no GoTo follows.
-                        If ScriveMovimentoSutabellaRicon(RsRicon, K62, AbiCabConto, 0, 0, DtVal, DtReg, Importo, CauCbi, NAssegno, RifBanca, TipoRifCli, DescrMov, Stringa63_1, Stringa63_2, Stringa63_3) = True Then
+                        If ScriveMovimentoSutabellaRicon(RsRicon, Riga62, AbiCabConto, 0, 0, DtVal, DtReg, Importo, CauCbi, NAssegno, RifBanca, TipoRifCli, DescrMov, Stringa63_1, Stringa63_2, Stringa63_3) = True Then
                             Exit Select
                         End If
                     Case " 63"
                         Rec63_Num += 1
                         Select Case Rec63_Num
                             Case 1
-                                Stringa63_1 = RigheFileTxt(rival).Substring(13, RigheFileTxt(rival).Length - 13)
+                                Stringa63_1 = RigheFileTxt(Riga).Substring(13, RigheFileTxt(Riga).Length - 13)
                             Case 2
-                                Stringa63_2 = RigheFileTxt(rival).Substring(13, RigheFileTxt(rival).Length - 13)
+                                Stringa63_2 = RigheFileTxt(Riga).Substring(13, RigheFileTxt(Riga).Length - 13)
                             Case 3
-                                Stringa63_3 = RigheFileTxt(rival).Substring(13, RigheFileTxt(rival).Length - 13)
+                                Stringa63_3 = RigheFileTxt(Riga).Substring(13, RigheFileTxt(Riga).Length - 13)
                             Case Else
                                 ' A fourth or later 63 record is only reported; its text is
                                 ' dropped and parsing goes on.
@@ -251,10 +251,10 @@ Rec42:
                         End Select
                         GoTo Rec42
                     Case Else
-                        ' Any record other than 63 closes the pending movement. R41 and rival
+                        ' Any record other than 63 closes the pending movement. CodRec and Riga
                         ' already hold that record, so GoTo Rec41 handles it without rereading it.
                         ' Exit Select after Cancel on a duplicate stops the whole import.
-                        If ScriveMovimentoSutabellaRicon(RsRicon, K62, AbiCabConto, 0, 0, DtVal, DtReg, Importo, CauCbi, NAssegno, RifBanca, TipoRifCli, DescrMov, Stringa63_1, Stringa63_2, Stringa63_3) = True Then
+                        If ScriveMovimentoSutabellaRicon(RsRicon, Riga62, AbiCabConto, 0, 0, DtVal, DtReg, Importo, CauCbi, NAssegno, RifBanca, TipoRifCli, DescrMov, Stringa63_1, Stringa63_2, Stringa63_3) = True Then
                             Exit Select
                         End If
                         GoTo Rec41
