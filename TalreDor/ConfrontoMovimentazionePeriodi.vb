@@ -290,11 +290,11 @@ Public Class ConfrontoMovimentazionePeriodi
 
         Rs1.Open(db, Sql, False, "", Nothing, False, True, Nothing, 30)
 
-        Dim Tpass As Boolean
-        Tpass = False
+        Dim TrovatoMovimento As Boolean
+        TrovatoMovimento = False
         Do Until Rs1.NoMatch
-            If Tpass = False Then
-                Tpass = True
+            If TrovatoMovimento = False Then
+                TrovatoMovimento = True
             End If
 
             Dim KSegno As Integer
@@ -328,7 +328,7 @@ Public Class ConfrontoMovimentazionePeriodi
         Loop
 
         'AGGIORNARE TABELLA dovuta
-        If Tpass = True Then
+        If TrovatoMovimento = True Then
             ChiudeProdotto(CodiceRiga, RsTmpGrMovimentiPerProdotto, TotQuantita_A, TotImporto_A, TotQuantita_B, TotImporto_B)
         End If
         Rs1.Dispose()
