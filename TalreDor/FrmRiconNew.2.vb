@@ -208,9 +208,9 @@ Partial Public Class FrmRiconNew
             Call MsgBox("Per importare nuovi movimenti non ci devono essere movimenti o operazioni contabili selezionati/te", MsgBoxStyle.Information)
             Return
         End If
-        Dim ObsoTxt As String = "Selezionare un file scaricato da Remote banking"
+        Dim TitoloSfoglia As String = "Selezionare un file scaricato da Remote banking"
         ' Only the dialog title differs between CBI and the other non-Excel formats.
-        If TipoImportRicon.Value = "R000CBI" Then ObsoTxt = "Selezionare un file in formato CBI scaricato da Remote banking"
+        If TipoImportRicon.Value = "R000CBI" Then TitoloSfoglia = "Selezionare un file in formato CBI scaricato da Remote banking"
 
         If TipoImportRicon.Value = "R000XLS" Then
 
@@ -243,7 +243,7 @@ Partial Public Class FrmRiconNew
             End If
 
         Else
-            NomeFileDaBanca.Text = Ge.SfogliaFile("", NomeFileDaBanca.Text, "*", True, ObsoTxt)
+            NomeFileDaBanca.Text = Ge.SfogliaFile("", NomeFileDaBanca.Text, "*", True, TitoloSfoglia)
         End If
 
         If NomeFileDaBanca.Text <> "" Then
