@@ -19,7 +19,7 @@ Partial Public Class FrmRiconNew
         Dim SaldoContoCr As Decimal
         Dim Datasaldo As Date
         Dim ProvvisorioType As String
-        Dim SaldoContoType As String
+        Dim DescrSaldo As String
         Dim Log As String
         Dim txt As StreamWriter
 
@@ -310,7 +310,7 @@ esceloop:
                     Log = Log & vbCrLf & "Saldo non inserito: impostato 0 (modificabile dopo)"
                 End If
             End If
-            SaldoContoType = "Saldo c/c al " & Ge.DtToString(Datasaldo)
+            DescrSaldo = "Saldo c/c al " & Ge.DtToString(Datasaldo)
 
             ' The closing row uses Ge.Dt010180 as value date, and the balance date as registration
             ' date. It reuses the Riga_DtReg and RigaId of the last written movement, or Now and 0
@@ -318,7 +318,7 @@ esceloop:
             ScriveMovimentoSutabellaRicon(Riga_DtReg, tb2, TipoImportRicon.Value,
                                        NomeFileDaBanca.Text, RigaId, ProvvisorioType, 0, 0,
                                         Ge.Dt010180, Datasaldo, SaldoContoCr, "", "", "",
-                                       "", SaldoContoType, "", "", "", Log)
+                                       "", DescrSaldo, "", "", "", Log)
             tb2.Dispose()
         Else
             tb2.Dispose()
