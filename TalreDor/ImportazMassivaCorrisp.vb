@@ -125,8 +125,8 @@ Public Class ImportazMassivaCorrisp
             Try
                 Dim di As New System.IO.DirectoryInfo(Cartella.Value)
                 ' The pattern also counts files whose extension continues after ".xml".
-                Dim diar1 As System.IO.FileInfo() = di.GetFiles("*.xml*")
-                Label1.Text = "Nella cartella sono presenti n. " + diar1.Length.ToString + " files xml"
+                Dim FileXml As System.IO.FileInfo() = di.GetFiles("*.xml*")
+                Label1.Text = "Nella cartella sono presenti n. " + FileXml.Length.ToString + " files xml"
             Catch ex As Exception 'la cartella non esiste
                 Label1.Text = "La cartella non esiste"
             End Try
