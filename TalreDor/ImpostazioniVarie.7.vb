@@ -278,10 +278,10 @@ ToExit:
             ' Val returns 0 for text with no leading digits.
             Dim Anno As Integer = Val(SoloAnno.Value)
 
-            Dim zz As String = "select anno,*  from zarticoli where " & Ge.Cw("anno", Anno)
+            Dim SqlArticoli As String = "select anno,*  from zarticoli where " & Ge.Cw("anno", Anno)
 
-            DaArticolo.zRecordSource = zz
-            AaArticolo.zRecordSource = zz
+            DaArticolo.zRecordSource = SqlArticoli
+            AaArticolo.zRecordSource = SqlArticoli
             DaArticolo.Value = db.PrimoValore("Articoli", "Articolo", New Object() {"ANNO", Anno})
             AaArticolo.Value = db.UltimoValore("Articoli", "Articolo", New Object() {"ANNO", Anno}, False)
         End If
