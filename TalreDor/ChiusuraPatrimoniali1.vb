@@ -286,15 +286,15 @@ Public Class ChiusuraPatrimoniali1
 
                 Else
 
-                    Dim rrr As New MdbSQL.Recordset
+                    Dim RsAnagrafiche As New MdbSQL.Recordset
 
                     Str = "select Cod,CFP, ContoRiepCF from anagrafiche "
                     Str += " Where " + Ge.Cw("conto", "=", Rpass.Field("cod").Value)
                     Str += " order by cod"
-                    rrr.Open(db, Str, False, "", Nothing, False, True, Nothing, 30)
+                    RsAnagrafiche.Open(db, Str, False, "", Nothing, False, True, Nothing, 30)
 
-                    While Not rrr.NoMatch
-                        FunzioniComuni.LeggeSommatorie(tm, tp, im, ip, rSald1, rSald2, rrr, Prima)
+                    While Not RsAnagrafiche.NoMatch
+                        FunzioniComuni.LeggeSommatorie(tm, tp, im, ip, rSald1, rSald2, RsAnagrafiche, Prima)
                         If ip <> 0 Then
 
                             '007
@@ -307,7 +307,7 @@ Public Class ChiusuraPatrimoniali1
                             If TipoApertChius = "ApertPatrimoniali" Then
 
                                 'creo articolo di apertura
-                                CreaArticolo("Aperture", rrr.Field("CFP").Value, rrr.Field("COD").Value,
+                                CreaArticolo("Aperture", RsAnagrafiche.Field("CFP").Value, RsAnagrafiche.Field("COD").Value,
                                          "P", ContropApertPatrimoniali.Value, ip, CausaleApertura.Value, "", DtRegApertPatrimoniali.Value, AnnoNuovoEsercizio.Value, RsMov, Rsart, Nprot)
 
                             End If
@@ -316,7 +316,7 @@ Public Class ChiusuraPatrimoniali1
 
                                 'creo movimento di chiusura
                                 CreaArticolo("ChiusPatr", "P", ContropChiusPatrimoniali.Value,
-                                             rrr.Field("CFP").Value, rrr.Field("COD").Value, ip, CausaleChiusPatrimoniali.Value, "", DtRegChiusPatrimoniali.Value, AnnoX.Value, RsMov, Rsart, Nprot)
+                                             RsAnagrafiche.Field("CFP").Value, RsAnagrafiche.Field("COD").Value, ip, CausaleChiusPatrimoniali.Value, "", DtRegChiusPatrimoniali.Value, AnnoX.Value, RsMov, Rsart, Nprot)
 
                             End If
 
@@ -326,9 +326,9 @@ Public Class ChiusuraPatrimoniali1
                             SommaControlloApertura = SommaControlloApertura + ip
 
                         End If
-                        rrr.MoveNext()
+                        RsAnagrafiche.MoveNext()
                     End While
-                    rrr.Dispose()
+                    RsAnagrafiche.Dispose()
                 End If
                 Rpass.MoveNext()
             End While
