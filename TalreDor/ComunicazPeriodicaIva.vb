@@ -226,7 +226,7 @@ Public Class ComunicazPeriodicaIva
 
     Private Sub CaricaImportiDaStamparegistriIvaDefinitiva(ByVal Lx As String)
 
-        Dim slqq As String = String.Empty
+        Dim SqlLiq As String = String.Empty
         Dim rs As New Recordset
         Select Case xCombo(Lx, "MeseTrim").Value
             Case "01"
@@ -267,18 +267,18 @@ Public Class ComunicazPeriodicaIva
         End Select
 
         Dim RsLiqVuoto As New Recordset
-        slqq = "Select * from LiqIva "
-        slqq += " where " & Ge.Cw("mesetrim", "=", xCombo(Lx, "MeseTrim").Value)
-        slqq += " And " & Ge.Cw("anno", "=", AnnoX.Value)
-        slqq += " And Ep=False"
+        SqlLiq = "Select * from LiqIva "
+        SqlLiq += " where " & Ge.Cw("mesetrim", "=", xCombo(Lx, "MeseTrim").Value)
+        SqlLiq += " And " & Ge.Cw("anno", "=", AnnoX.Value)
+        SqlLiq += " And Ep=False"
         ' Ordering by RIVA puts register rows before the X/Z summary rows. Fields below are
         ' assigned rather than summed, so if a code appears more than once, the last row in this
         ' order wins.
-        slqq += " order by RIVA, EP, revch desc, ProRata desc"
+        SqlLiq += " order by RIVA, EP, revch desc, ProRata desc"
 
         Dim rsLIq As New Recordset
 
-        rsLIq.Open(db, slqq, False, "", Nothing, False, False, Nothing, 30)
+        rsLIq.Open(db, SqlLiq, False, "", Nothing, False, False, Nothing, 30)
 
         ' Prorata is worked out once for the whole period and then applied to every row's amount.
         Dim SiaProrata As Boolean = RestituisceSeCeProrata(rsLIq, db)
