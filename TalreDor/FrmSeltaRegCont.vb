@@ -193,11 +193,11 @@ Public Class FrmSeltaRegCont
 		Dim ContRegDaColleg As Integer = 0
 		Dim MemoIDRicon As Integer = RsRicon("Id").Value
 		Dim RsM As New MdbSQL.Recordset
-		Dim Sss As String = ""
+		Dim SqlSelezionati As String = ""
 		' Takes every flagged row without filtering by account or date, which relies on the flag
 		' reset at load and on mode change.
-		Sss = "Select * from Q_MovPerRicon where Selezionato='X' ORDER BY Articolo"
-		RsM.Open(GrigliaRegCont.Db, Sss, False, "", Nothing, False, False, Nothing, 30)
+		SqlSelezionati = "Select * from Q_MovPerRicon where Selezionato='X' ORDER BY Articolo"
+		RsM.Open(GrigliaRegCont.Db, SqlSelezionati, False, "", Nothing, False, False, Nothing, 30)
 		While Not RsM.NoMatch
 			ContRegDaColleg = ContRegDaColleg + 1
 			Dim S As String = ContRegDaColleg.ToString & ") Importo " & Format(RsM("Impodare").Value - RsM("Impoavere").Value, "########0.00") & "    " & Ge.DtToString(RsM("dt").Value)
