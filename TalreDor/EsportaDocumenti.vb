@@ -541,29 +541,29 @@ Avanti:
                     StringaFile = StringaFile + Chr(13) + Chr(10)         '  Crlf
                 Case "FLC2"
                     If RiE.Length > 50 Then RiE = RiE.Substring(0, 50)
-                    Dim uuu$ = ""
-                    Dim uu2$ = ""
-                    Dim uu3$ = ""
+                    Dim StrQuantita$ = ""
+                    Dim StrPrezzo$ = ""
+                    Dim StrImporto$ = ""
                     ' FLC2 writes readable decimals: quantity with 3 decimals, price with 4,
                     ' amount with 2. Example: amount 1234.5 gives "1234.50".
-                    uuu = Format(Arrotonda(QtaDoc, 3, 3), "0.000")
+                    StrQuantita = Format(Arrotonda(QtaDoc, 3, 3), "0.000")
                     ' Format uses the current culture's decimal separator, which can be a comma;
                     ' the layout wants a period. Example: 12.5 gives "12,500", which becomes
                     ' "12.500".
-                    uuu = uuu.Replace(",", ".")
-                    uu2 = Format(Arrotonda(PrezzoNetto, 4, 3), "0.0000")
-                    uu2 = uu2.Replace(",", ".")
-                    uu3 = Format(Arrotonda(Importo, 2, 3), "0.00")
-                    uu3 = uu3.Replace(",", ".")
+                    StrQuantita = StrQuantita.Replace(",", ".")
+                    StrPrezzo = Format(Arrotonda(PrezzoNetto, 4, 3), "0.0000")
+                    StrPrezzo = StrPrezzo.Replace(",", ".")
+                    StrImporto = Format(Arrotonda(Importo, 2, 3), "0.00")
+                    StrImporto = StrImporto.Replace(",", ".")
 
                     StringaFile = StringaFile + "02"                                                        '1)sottoportale
                     StringaFile = StringaFile + Ge.RiempieDiZeriSx(NRecord, 5)                             '2)progressivo record
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(ArtCliF, 30)                          '3)Codice articolo sede Dx
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(RiE, 50)                          '4)Descrizione articolo
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(UnMis, 2)                            '5)Unità di misura
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uuu, 10)            '6)Quantità
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uu2, 11)        '7)Prezzo unitario
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uu3, 9)            '8)Importo riga documento
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrQuantita, 10)            '6)Quantità
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrPrezzo, 11)        '7)Prezzo unitario
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrImporto, 9)            '8)Importo riga documento
                     StringaFile = StringaFile + Space(7)                                                '9)Reserved
                     StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(TipoFl, 7)        '10)Cod.tipo fornitura
                     ' FLC2 writes the VAT rate in 3 digits: 22 gives "022".
@@ -616,23 +616,23 @@ Avanti:
                 Case "FLC4"
                     If RiE.Length > 30 Then RiE = RiE.Substring(0, 30)
 
-                    Dim uuu$ = ""
-                    Dim uu2$ = ""
-                    Dim uu3$ = ""
+                    Dim StrQuantita$ = ""
+                    Dim StrPrezzo$ = ""
+                    Dim StrImporto$ = ""
                     ' FLC4 scales quantity by 100 (7 digits), price by 10000 (9 digits) and amount
                     ' by 100 (9 digits). Example: price 3.4567 gives "000034567".
-                    uuu = Ge.RiempieDiZeriSx(QtaDoc * 100, 7)
-                    uu2 = Ge.RiempieDiZeriSx(PrezzoNetto * 10000, 9)
-                    uu3 = Ge.RiempieDiZeriSx(Importo * 100, 9)
+                    StrQuantita = Ge.RiempieDiZeriSx(QtaDoc * 100, 7)
+                    StrPrezzo = Ge.RiempieDiZeriSx(PrezzoNetto * 10000, 9)
+                    StrImporto = Ge.RiempieDiZeriSx(Importo * 100, 9)
 
                     StringaFile = StringaFile + "02"                                            '1)sottoportale
                     StringaFile = StringaFile + Ge.RiempieDiZeriSx(NRecord, 5)                 '2)progressivo record
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(ArtCliF, 15)             '3)Codice articolo sede Dx
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(RiE, 30)             '4)Descrizione articolo
                     StringaFile = StringaFile + Ge.RiempieDiSpaziDxNew(UnMis, 2)           '5)Unità di misura
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uuu, 7)  '6)Quantità
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uu2, 9)  '7)Prezzo unitario
-                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(uu3, 9)  '8)Importo riga documento
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrQuantita, 7)  '6)Quantità
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrPrezzo, 9)  '7)Prezzo unitario
+                    StringaFile = StringaFile + Ge.RiempieDiSpaziSxNew(StrImporto, 9)  '8)Importo riga documento
                     StringaFile = StringaFile + Space(4)                                 '9)Reserved
                     StringaFile = StringaFile + Aliquota                      '10)Aliquota
                     StringaFile = StringaFile + Ge.RiempieDiZeriSx(la, 2)                  '11)Aliquota iva
