@@ -477,7 +477,7 @@ Avanti:
 
             Dim la As Decimal
             la = db.RicTabN("codiciiva", "perc", "cod", Rr.Field("CodIva").Value)
-            Dim la2 As String = db.RicTabN("codiciiva", "natura", "cod", Rr.Field("CodIva").Value)
+            Dim NaturaIva As String = db.RicTabN("codiciiva", "natura", "cod", Rr.Field("CodIva").Value)
 
             ' Default VAT flag: blank for a nonzero rate; "1" for nature N1 and "2" for any other
             ' zero-rate nature. Only FLC4 writes this value as it stands.
@@ -485,7 +485,7 @@ Avanti:
             If la <> 0 Then
                 Aliquota = " "
             Else
-                If la2 = "N1" Then
+                If NaturaIva = "N1" Then
                     Aliquota = "1"
                 Else
                     Aliquota = "2"
@@ -655,11 +655,11 @@ Avanti:
                         Aliquota = " "
                         codaliva2 = Ge.RiempieDiZeriSx(la, 2)
                     Else
-                        If la2 = "N4" Then
+                        If NaturaIva = "N4" Then
                             Aliquota = "1"
                             codaliva2 = "  "
                         Else
-                            If la2 = "N2" Then
+                            If NaturaIva = "N2" Then
                                 Aliquota = "2"
                                 codaliva2 = "  "
                             Else
@@ -667,9 +667,9 @@ Avanti:
                                 codaliva2 = "  "
                             End If
                         End If
-                        If la2 = "N4" Then
+                        If NaturaIva = "N4" Then
                             Aliquota = "1"
-                        ElseIf la2 = "N2" Then
+                        ElseIf NaturaIva = "N2" Then
                             Aliquota = "2"
                         End If
                     End If
