@@ -277,9 +277,9 @@ Partial Public Class CertifCU
         Dim Rm As New Recordset
         'apre movimenti con append 
         Rm.Open(db, "select * from movimenti where 1=0", False, "")
-        Dim Raco As New Recordset
+        Dim RsArticoli As New Recordset
         Dim ArtPagam As Long = 0
-        Raco.Open(db, "Select * from Articoli where 1=0", True, "")
+        RsArticoli.Open(db, "Select * from Articoli where 1=0", True, "")
         ArtPagam = db.UltimoValore("Articoli", "Articolo")
         ArtPagam += 1
         Dim NprotGenerato As Long = AssegnaNProt(AnnoX.Value, "", "", db)
@@ -383,32 +383,32 @@ Partial Public Class CertifCU
         ' The four debit/credit values set by DiversiX_Sql for the new article are stored in its
         ' header below.
         DiversiX_Sql(ArtPagam, Cfpd, Contod, Cfpa, Contoa, db)
-        RaCo.AddNew()
-        raco.Field("anno").Value = AnnoX.Value
-        raco.Field("articolo").Value = ArtPagam
-        raco.Field("riva").Value = ""
+        RsArticoli.AddNew()
+        RsArticoli.Field("anno").Value = AnnoX.Value
+        RsArticoli.Field("articolo").Value = ArtPagam
+        RsArticoli.Field("riva").Value = ""
 
-        raco.Field("nprot").Value = NprotGenerato
+        RsArticoli.Field("nprot").Value = NprotGenerato
 
-        raco.Field("est").Value = ""
-        raco.Field("Dt").Value = Dt.Value
-        raco.Field("DtDoc").Value = Dt.Value
-        raco.Field("causaleart").Value = CausaleCertifCU.Value
-        raco.Field("descrizione").Value = Descrizione.Value
-        raco.Field("ArtCorrelato").Value = 0
+        RsArticoli.Field("est").Value = ""
+        RsArticoli.Field("Dt").Value = Dt.Value
+        RsArticoli.Field("DtDoc").Value = Dt.Value
+        RsArticoli.Field("causaleart").Value = CausaleCertifCU.Value
+        RsArticoli.Field("descrizione").Value = Descrizione.Value
+        RsArticoli.Field("ArtCorrelato").Value = 0
         ' ArtCorrelato 0 and TipoArtCorrelato "PagRiten" mark this header as a withholding
         ' payment.
-        raco.Field("TipoArtCorrelato").Value = "PagRiten"
-        raco.Field("CfpD").Value = cfpd
-        raco.Field("ContoD").Value = contod
-        raco.Field("CfpA").Value = cfpa
-        raco.Field("ContoA").Value = contoa
+        RsArticoli.Field("TipoArtCorrelato").Value = "PagRiten"
+        RsArticoli.Field("CfpD").Value = cfpd
+        RsArticoli.Field("ContoD").Value = contod
+        RsArticoli.Field("CfpA").Value = cfpa
+        RsArticoli.Field("ContoA").Value = contoa
 
-        Raco.Update()
+        RsArticoli.Update()
 
 
         Rm.Dispose()
-        Raco.Dispose()
+        RsArticoli.Dispose()
         db.TransactionCommit()
         db.UnLockTabella("articoli")
         Me.Cursor = Cursors.Default
