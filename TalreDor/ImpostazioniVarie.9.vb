@@ -284,9 +284,9 @@ Partial Public Class ImpostazioniVarie
             ' The log goes in My Documents, is named after the company, and is overwritten on each
             ' run because append is False.
             StringaFileLog = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogAggiornaByteFattXml " + DbDitta.NomeDitta + ".txt"
-            Dim scriib As New System.IO.StreamWriter(StringaFileLog, False)
-            scriib.Write(StringaReport)
-            scriib.Close()
+            Dim sw As New System.IO.StreamWriter(StringaFileLog, False)
+            sw.Write(StringaReport)
+            sw.Close()
             ' Opens the log just written so the user can read it.
             GeneralCls.GeneralCls.Execute(StringaFileLog)
         End If
