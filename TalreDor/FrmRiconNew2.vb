@@ -82,7 +82,7 @@ Partial Public Class FrmRiconNew
             Dim Tipo As String = Campi(7)
             Dim Descr3 As String = Campi(8)
             For j As Integer = 0 To Campi.Length - 1
-                Campi(j) = CType(Campi(j), String).Replace("""", "")
+                Campi(j) = Campi(j).Replace("""", "")
             Next
             ' Td is refreshed for each row, so every movement carries its own timestamp.
             Td = Now
