@@ -622,15 +622,15 @@ next1:
 
         Dim St2 As String = ""
         For Each n As TreeNode In TV.Nodes
-            St2 += n.Level.ToString & " " & n.Text.ToString & vbCrLf
+            St2 += n.Level.ToString & " " & n.Text & vbCrLf
             ST.NuovaRiga()
             ST.StCampo("Liv", n.Level.ToString)
             Dim Descr As String = "", EstremiDoc As String = ""
             ' Roots go in the bold field; other levels use a field named after their level.
             If n.Level = 0 Then
-                ST.StCampo("DescrLivNeretto" & n.Level.ToString, n.Text.ToString)
+                ST.StCampo("DescrLivNeretto" & n.Level.ToString, n.Text)
             Else
-                ST.StCampo("descrLiv" & n.Level.ToString, n.Text.ToString)
+                ST.StCampo("descrLiv" & n.Level.ToString, n.Text)
             End If
             ST.StCampo("descrFont8", Descr)
             ST.FineRiga()
@@ -663,12 +663,12 @@ next1:
             Dim Sp As String
             Sp = Space(nn.Level * 4)
             xx = ""
-            xx += Sp & nn.Level.ToString & " " & nn.Text.ToString & vbCrLf
+            xx += Sp & nn.Level.ToString & " " & nn.Text & vbCrLf
             ST.NuovaRiga()
             ST.StCampo("lineaX", New String("_", 170))
             ST.FineRiga()
             Dim Descr As String = "", EstremiDoc As String = ""
-            EstraeDescrEdEstremiDoc(nn.Text.ToString, Descr, EstremiDoc)
+            EstraeDescrEdEstremiDoc(nn.Text, Descr, EstremiDoc)
             ST.NuovaRiga()
             ST.StCampo("Liv", nn.Level.ToString)
             ST.StCampo("descrLiv" & nn.Level.ToString, Descr)
