@@ -74,7 +74,7 @@ Partial Module FunzioniComuni
 
         Rs.Open(db, str)
 
-        CollegAuladifa += If(pippo(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+        CollegAuladifa += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
                                      Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
         Rs.Dispose()
         If CollegAuladifa = 0 Then
@@ -95,7 +95,7 @@ Partial Module FunzioniComuni
 
             Rs.Open(db, str)
 
-            CollegAuladifa += If(pippo(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+            CollegAuladifa += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
                                          Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
             Rs.Dispose()
         End If
@@ -103,7 +103,7 @@ Partial Module FunzioniComuni
         ' In simulation nothing is written, but the same description text is still returned.
         If Simulazione = False Then
 
-            ' pippo sets "importo non trovato" only when the query returns no rows. If rows exist
+            ' CercaRegistrazioneCollegabile sets "importo non trovato" only when the query returns no rows. If rows exist
             ' but no word matches, CollegAuto stays empty and this message is used.
             If CollegAuto = "" Then
                 CollegAuto = "Importo trovato ma nessuna corrispondenza con cliente o fornitore"
@@ -136,7 +136,7 @@ Partial Module FunzioniComuni
     ''' with the bank description. That row's data is copied into the ByRef outputs. Returns True
     ''' only when such a row was found.
     ''' </summary>
-    Private Function pippo(RsMov As MdbSQL.Recordset, _
+    Private Function CercaRegistrazioneCollegabile(RsMov As MdbSQL.Recordset, _
                           ByRef Trovato As Boolean, _
                           ByRef CollegAuto As String, _
                           ByRef SplitDescrMov As String(), _
