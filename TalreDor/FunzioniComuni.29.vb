@@ -22,7 +22,7 @@ Partial Module FunzioniComuni
         '    RsRicon:  movimento da ricondurre
         '    RsRiconColleg:  Registrazioni collegate
 
-        Dim CollegAuladifa As Integer = 0
+        Dim EsitoRicerche As Integer = 0
         Dim RegContCollegata As String = ""
         Dim Trovato As Boolean = False
         Dim CollegAuto As String = ""
@@ -74,10 +74,10 @@ Partial Module FunzioniComuni
 
         Rs.Open(db, str)
 
-        CollegAuladifa += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+        EsitoRicerche += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
                                      Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
         Rs.Dispose()
-        If CollegAuladifa = 0 Then
+        If EsitoRicerche = 0 Then
             '----provo all'indietro, cerco data precedente
             str = "Select * from Q_MovPerRicon "
 
@@ -95,7 +95,7 @@ Partial Module FunzioniComuni
 
             Rs.Open(db, str)
 
-            CollegAuladifa += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+            EsitoRicerche += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
                                          Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
             Rs.Dispose()
         End If
