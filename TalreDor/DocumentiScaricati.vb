@@ -102,7 +102,7 @@ Public Class DocumentiScaricati
         ArticoloX.zTitolo = Nprot.zTitolo
         ArticoloX.zRecordSource = Nprot.zRecordSource
 
-        xxx()
+        AbilitaPanelSecondoOpt()
     End Sub
 
     Private Sub TipoDocX_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TipoDocX.Leave
@@ -127,7 +127,7 @@ Public Class DocumentiScaricati
     End Sub
 
     Private Sub OptSingolo_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptSingolo.CheckedChanged
-        xxx()
+        AbilitaPanelSecondoOpt()
     End Sub
 
     Private Sub OptFiltri_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptFiltri.CheckedChanged
@@ -138,7 +138,7 @@ Public Class DocumentiScaricati
     ''' Exactly one panel is enabled, following the radio buttons. Unchecking OptSingolo also raises
     ''' its CheckedChanged, so one handler covers both directions.
     ''' </summary>
-    Private Sub xxx()
+    Private Sub AbilitaPanelSecondoOpt()
         If OptSingolo.Checked Then
             PanelSingolo.Enabled = True : PanelFiltri.Enabled = False
         Else
