@@ -368,7 +368,7 @@ Partial Module FunzioniComuni
             Exit Sub
         End If
         Dim NomeFileXmlCompleto As String = ""
-        Dim Temporaneo As String
+        Dim ScrittaTitolo As String
         Select Case TipoRiva
             Case "03"
                 'Fatture arrivate da SDI
@@ -389,12 +389,12 @@ Partial Module FunzioniComuni
                 MsgBox("Funz VisualizzaXml: Registro iva di tipo " & TipoRiva & " per il quale non è previsto collegamento con fatture elettroniche")
         End Select
         'Affinchè nel titolo appaia il conto metto anche cfp e conto
-        Temporaneo = ""
+        ScrittaTitolo = ""
         If ByteFattXmlNelDB = True Then
             NomeFileXmlCompleto = CaricaFileXmlDalDB(Articolo, db)
-            Temporaneo = "DB"
+            ScrittaTitolo = "DB"
         End If
-        Temporaneo &= CfpConto
+        ScrittaTitolo &= CfpConto
         ''----( Verifica esistenza file )
         If Ge.EsisteFile(NomeFileXmlCompleto) = True Then
             Dim objXml As EngineXml.MAPIobjects = New EngineXml.MAPIobjects
@@ -409,9 +409,9 @@ Partial Module FunzioniComuni
 
             Select Case NomeFormDiProvenienza
                 Case "RegistrazioniIva"
-                    ShowFileXml(RegistrazioniIva, NomeFileXmlCompleto, Temporaneo, "", AcceSsl, "", MAPIobj, False)
+                    ShowFileXml(RegistrazioniIva, NomeFileXmlCompleto, ScrittaTitolo, "", AcceSsl, "", MAPIobj, False)
                 Case "RegFatture"
-                    ShowFileXml(RegFatture, NomeFileXmlCompleto, Temporaneo, "", AcceSsl, "", MAPIobj, False)
+                    ShowFileXml(RegFatture, NomeFileXmlCompleto, ScrittaTitolo, "", AcceSsl, "", MAPIobj, False)
                 Case Else
                     MsgBox("Funz.VisualizzaXml: " & NomeFormDiProvenienza & " non previsto")
             End Select
