@@ -96,8 +96,8 @@ Public Class Recordset
             TabellaSenzaOrder = TabellaSenzaOrder & " WHERE 1=1"
         End If
         ' Estraggo la parte WHERE
-        Dim PPPoSizioneWhere As Integer = InStr(TabellaSenzaOrder.ToUpper(), "WHERE") + 6
-        Dim WHEREPART As String = Mid(TabellaSenzaOrder, PPPoSizioneWhere, 9999)
+        Dim PosizioneWhere As Integer = InStr(TabellaSenzaOrder.ToUpper(), "WHERE") + 6
+        Dim WHEREPART As String = Mid(TabellaSenzaOrder, PosizioneWhere, 9999)
         ' Prendo il valore della tabella 
         Dim NomeTab As String
         ' The table name is the word after the first FROM, up to the next space, uppercased. The +
