@@ -918,9 +918,9 @@ Public Class Recordset
         ' while the clone has no rows. ImportRow then converts each value, so 0 becomes False and
         ' any other number becomes True.
         dt = Me.Ta.Clone
-        For Each riga As DataColumn In Me.Ta.Columns
-            If riga.DataType Is GetType(Short) Then
-                dt.Columns(riga.ColumnName).DataType = GetType(Boolean)
+        For Each colonna As DataColumn In Me.Ta.Columns
+            If colonna.DataType Is GetType(Short) Then
+                dt.Columns(colonna.ColumnName).DataType = GetType(Boolean)
             End If
         Next
 
