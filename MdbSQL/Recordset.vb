@@ -1648,14 +1648,14 @@ Crea:
     Public Sub TmpVisualizza(NomeTabella As String)
         ' The window gets its own thread and message loop, so it stays open independently of the
         ' caller's forms. This method returns immediately.
-        Dim Ta As New Thread(AddressOf TmpVisualizzaX)
+        Dim ThreadFinestra As New Thread(AddressOf TmpVisualizzaX)
 
-        Ta.SetApartmentState(ApartmentState.STA)  ' Add this line to set thread state
+        ThreadFinestra.SetApartmentState(ApartmentState.STA)  ' Add this line to set thread state
 
         Dim P As New Parameters
         P.NomeTabella = NomeTabella
         P.Db = Me.mMdb
-        Ta.Start(P)
+        ThreadFinestra.Start(P)
 
     End Sub
     Private Sub TmpVisualizzaX(P As Parameters)
