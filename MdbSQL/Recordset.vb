@@ -1495,7 +1495,7 @@ Crea:
             Dim Tipo As String = c.GetType.Name.ToUpperInvariant
             Select Case Tipo
                 Case "IDATITEXT", "RT"
-                    Dim obj = TryCast(c, Object)   ' iDati
+                    Dim obj As Object = c   ' iDati
                     If obj IsNot Nothing AndAlso rsDataUpper = UCase(obj.zrsdata.ToString) Then   ' RsData diverso o non il tipo corretto
 
                         If String.IsNullOrEmpty(obj.zNomeCampoField) Then obj.zNomeCampoField = obj.Name
@@ -1505,7 +1505,7 @@ Crea:
                 ' Unlike the branch above, this one does not default zNomeCampoField. An RtCombo
                 ' with an empty field name only works after CaricaDati has filled it in.
                 Case "RTCOMBO"
-                    Dim obj = TryCast(c, Object)   ' IdatiCombo
+                    Dim obj As Object = c   ' IdatiCombo
                     If Not obj Is Nothing AndAlso rsDataUpper = UCase(obj.zrsdata.ToString) Then  ' RsData diverso o non il tipo corretto
                         Me.Field(obj.zNomeCampoField).Value = obj.value
                     End If
