@@ -487,7 +487,7 @@ Public Class Mdb
             "            INTO {2}" & vbCrLf &
             "            FROM {3}; ", S, S, S, ExistingTableName)
 
-        Dim Xc = New System.Data.SqlClient.SqlCommand(Df, Me.Cn, Me.Trans).ExecuteNonQuery()
+        Call New System.Data.SqlClient.SqlCommand(Df, Me.Cn, Me.Trans).ExecuteNonQuery()
 
         Return Nothing
     End Function
