@@ -224,8 +224,7 @@ Public Class ConfrDb
             Using Sql = New SQLServer(CnString)
                 Dim SelTabelleNonInUso = Sql.executeQuery(sqlTabelleNonInUso).ConvertToList
                 For Each TabVecchia As String In SelTabelleNonInUso
-                    Dim Sql2057 As String = "DROP TABLE " & NomeSql(TabVecchia)
-                    Sql.executeNonQueryWT(Sql2057)
+                    Sql.executeNonQueryWT("DROP TABLE " & NomeSql(TabVecchia))
                     '-----------------------------------new RaiseEvent--------------------------------------
                     RaiseEvent Avanzamento("Elimina tabella " & TabVecchia)
                     '-----------------------------------end RaiseEvent--------------------------------------
@@ -243,8 +242,7 @@ Public Class ConfrDb
             Using Sql = New SQLServer(CnString)
                 Dim SelTabelleNonInUso = Sql.executeQuery(sqlTabelleNonInUso).ConvertToList
                 For Each TabVecchia As String In SelTabelleNonInUso
-                    Dim Sql2057 As String = "DROP TABLE " & NomeSql(TabVecchia)
-                    Sql.executeNonQueryWT(Sql2057)
+                    Sql.executeNonQueryWT("DROP TABLE " & NomeSql(TabVecchia))
                     '-----------------------------------new RaiseEvent--------------------------------------
                     RaiseEvent Avanzamento("Elimina tabella " & TabVecchia)
                     '-----------------------------------end RaiseEvent--------------------------------------
