@@ -288,18 +288,18 @@ Public Class ConfrDb
         Dim VistaOrdinata As DataView = SelectTabelleNewDit.DefaultView
         VistaOrdinata.Sort = "TABLE_NAME"
 
-        For Each rOld As DataRow In VistaOrdinata.ToTable.Rows
+        For Each rNew As DataRow In VistaOrdinata.ToTable.Rows
             ' Names starting with "SYS", in any case, such as sysdiagrams, are never created,
             ' compared or cleaned.
-            If Mid(rOld("TABLE_NAME").toupper, 1, 3) <> "SYS" Then
+            If Mid(rNew("TABLE_NAME").toupper, 1, 3) <> "SYS" Then
                 Dim TabExist As Boolean = False
 
                 For Each r As DataRow In SelectTabelle_OldDit.Rows
                     ' This match ignores case, unlike the Except in EliminaTabelle2.
-                    If r.Item("TABLE_NAME").toupper = rOld.Item("TABLE_NAME").toupper Then TabExist = True
+                    If r.Item("TABLE_NAME").toupper = rNew.Item("TABLE_NAME").toupper Then TabExist = True
                 Next
                 If TabExist = False Then
-                    CreaTabella(rOld.Item("TABLE_NAME"))
+                    CreaTabella(rNew.Item("TABLE_NAME"))
                 End If
                 '-----------------------------------new RaiseEvent--------------------------------------
                 RaiseEvent Avanzamento("Verifica tabelle")
