@@ -661,8 +661,8 @@ Public Class ConfrDb
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub CopiaRigheFisse()
-        Dim SelectTabelleOLD As DataTable = DbOrig.GetSchema("Tables", {Nothing, Nothing, Nothing, "BASE TABLE"})
-        For Each r As DataRow In SelectTabelleOLD.Rows
+        Dim SelectTabelleOrig As DataTable = DbOrig.GetSchema("Tables", {Nothing, Nothing, Nothing, "BASE TABLE"})
+        For Each r As DataRow In SelectTabelleOrig.Rows
             If Mid(r("TABLE_NAME").toupper, 1, 3) <> "SYS" Then
                 'cancella quella Fissa
                 Dim dtCampi As DataTable = DbOrig.GetSchema("Columns", {Nothing, Nothing, r("TABLE_NAME")})
