@@ -1600,8 +1600,8 @@ Public Class ConfrDb
                 If funzionaIlmaster Then
                     ' user_access 1 is SINGLE_USER in sys.databases. Every such database on the
                     ' server is put back to MULTI_USER so the programs can connect again.
-                    Dim EsisteMpu = mySqlServer.executeQuery("SELECT name  FROM sys.databases WHERE user_access='1'").ConvertToList
-                    For Each db In EsisteMpu
+                    Dim DbSingleUser = mySqlServer.executeQuery("SELECT name  FROM sys.databases WHERE user_access='1'").ConvertToList
+                    For Each db In DbSingleUser
                         mySqlServer.executeNonQueryWT("alter database " & NomeSql(db) & " SET MULTI_USER;")
                     Next
                 End If
