@@ -131,7 +131,7 @@ Partial Public Class FrmNewInstaller
 
         Try
             ' The operating system's bitness is only included in the tracking message.
-            Dim versionestrore As String = If(Environment.Is64BitOperatingSystem, "64 bit", "32 bit")
+            Dim bit As String = If(Environment.Is64BitOperatingSystem, "64 bit", "32 bit")
             Dim sPiva = Utility.Util.FirstMLicense()
             Dim spOld As String = GetSetting("TalreDor", "Licenze", "PartitaIva", "")
             Dim sComputer = Environment.MachineName
@@ -142,7 +142,7 @@ Partial Public Class FrmNewInstaller
             Dim ind = ""
             Dim sVer As String = "PIVA=" & "," & "*PC=" & sComputer & ",UTENTE=" & sUser & "(" & If(Utility.Util.isAdmin(), "Amministratore", "Non Amministratore") & ")" & ",IPLOCALI=" & sIpLocali & "SERIALE=" & sSerialeOid
             ' Tracking is best effort. Any failure is swallowed so the setup always goes on.
-            Call WincogeXml.WincogeWs.Track2("", "Aperta installazione W2 " & versionestrore, sPiva, ind, spOld, sVersWr, sVer, Convert.ToInt32(E_Prog.Installer).ToString)
+            Call WincogeXml.WincogeWs.Track2("", "Aperta installazione W2 " & bit, sPiva, ind, spOld, sVersWr, sVer, Convert.ToInt32(E_Prog.Installer).ToString)
         Catch
         End Try
 
