@@ -729,10 +729,10 @@ Partial Public Class FrmNewInstaller
                                 Dim lines() As String = File.ReadAllText(logFile).Split({Environment.NewLine}, StringSplitOptions.None)
                                 Dim keyLines As New List(Of String)
                                 For Each line In lines
-                                    Dim lol = line.ToLowerInvariant()
+                                    Dim lowerLine = line.ToLowerInvariant()
                                     ' Lines are lowercased before matching, so every keyword here
                                     ' must be written in lower case.
-                                    If lol.Contains("0x84b40003") OrElse lol.Contains("the setting '") OrElse lol.Contains("error") OrElse lol.Contains("failed") OrElse lol.Contains("exception") Then
+                                    If lowerLine.Contains("0x84b40003") OrElse lowerLine.Contains("the setting '") OrElse lowerLine.Contains("error") OrElse lowerLine.Contains("failed") OrElse lowerLine.Contains("exception") Then
                                         keyLines.Add(line.Trim())
                                     End If
                                 Next
