@@ -172,9 +172,9 @@ Public Class ImportaDaAccessFrm
         Do While Not Rs.EOF
             dr = dt.Rows.Add()
             For Each FI As Field2 In Rs.Fields
-                ' Type 1 is dbBoolean. Access stores True as -1, and the column is smallint, so -1
+                ' Access stores True as -1, and the column is smallint, so -1
                 ' and 0 keep the Access convention.
-                If Rs.Fields(FI.Name).Type = 1 Then
+                If Rs.Fields(FI.Name).Type = DAO.DataTypeEnum.dbBoolean Then
                     If FI.Value = True Then
                         dr(FI.Name) = -1
                     Else
