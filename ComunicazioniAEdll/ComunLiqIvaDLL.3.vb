@@ -159,27 +159,27 @@ recordX:
 
     Private Sub AzzeraImporti(ByVal Lx As String)
         ' The module number comes from the second character of Lx, so "L2" gives 2.
-        x(Lx, "Modulo").Value = Val(Mid(Lx, 2, 1))
-        x(Lx, "Mese").Value = ""
-        x(Lx, "Trimestre").Value = ""
-        x(Lx, "Subfornitura").Value = False
-        x(Lx, "EventiEccezionali").Value = ""
-        x(Lx, "TotaleOperazioniAttive").Value = 0
-        x(Lx, "TotaleOperazioniPassive").Value = 0
-        x(Lx, "IvaEsigibile").Value = 0
-        x(Lx, "IvaDetratta").Value = 0
-        x(Lx, "IvaDovuta").Value = 0
-        x(Lx, "IvaCredito").Value = 0
-        x(Lx, "DebitoPrecedente").Value = 0
-        x(Lx, "CreditoPeriodoPrecedente").Value = 0
-        x(Lx, "CreditoAnnoPrecedente").Value = 0
-        x(Lx, "VersamentiAutoUE").Value = 0
-        x(Lx, "CreditiImposta").Value = 0
-        x(Lx, "InteressiDovuti").Value = 0
-        x(Lx, "Metodo").Value = ""
-        x(Lx, "Acconto").Value = 0
-        x(Lx, "ImportoDaVersare").Value = 0
-        x(Lx, "ImportoACredito").Value = 0
+        CampoModulo(Lx, "Modulo").Value = Val(Mid(Lx, 2, 1))
+        CampoModulo(Lx, "Mese").Value = ""
+        CampoModulo(Lx, "Trimestre").Value = ""
+        CampoModulo(Lx, "Subfornitura").Value = False
+        CampoModulo(Lx, "EventiEccezionali").Value = ""
+        CampoModulo(Lx, "TotaleOperazioniAttive").Value = 0
+        CampoModulo(Lx, "TotaleOperazioniPassive").Value = 0
+        CampoModulo(Lx, "IvaEsigibile").Value = 0
+        CampoModulo(Lx, "IvaDetratta").Value = 0
+        CampoModulo(Lx, "IvaDovuta").Value = 0
+        CampoModulo(Lx, "IvaCredito").Value = 0
+        CampoModulo(Lx, "DebitoPrecedente").Value = 0
+        CampoModulo(Lx, "CreditoPeriodoPrecedente").Value = 0
+        CampoModulo(Lx, "CreditoAnnoPrecedente").Value = 0
+        CampoModulo(Lx, "VersamentiAutoUE").Value = 0
+        CampoModulo(Lx, "CreditiImposta").Value = 0
+        CampoModulo(Lx, "InteressiDovuti").Value = 0
+        CampoModulo(Lx, "Metodo").Value = ""
+        CampoModulo(Lx, "Acconto").Value = 0
+        CampoModulo(Lx, "ImportoDaVersare").Value = 0
+        CampoModulo(Lx, "ImportoACredito").Value = 0
 
     End Sub
 
@@ -188,24 +188,24 @@ recordX:
         ' outside the cases leaves both empty, and XmlModulo writes neither.
         AzzeraImporti(Lx)
 
-        Select Case xCombo(Lx, "MeseTrim").Value
+        Select Case ComboModulo(Lx, "MeseTrim").Value
             ' The leading zero is dropped, so "01" is written as "1".
-            Case "01" : x(Lx, "Mese").Value = "1"
-            Case "02" : x(Lx, "Mese").Value = "2"
-            Case "03" : x(Lx, "Mese").Value = "3"
-            Case "04" : x(Lx, "Mese").Value = "4"
-            Case "05" : x(Lx, "Mese").Value = "5"
-            Case "06" : x(Lx, "Mese").Value = "6"
-            Case "07" : x(Lx, "Mese").Value = "7"
-            Case "08" : x(Lx, "Mese").Value = "8"
-            Case "09" : x(Lx, "Mese").Value = "9"
-            Case "10" : x(Lx, "Mese").Value = "10"
-            Case "11" : x(Lx, "Mese").Value = "11"
-            Case "12" : x(Lx, "Mese").Value = "12"
-            Case "T1" : x(Lx, "Trimestre").Value = "1"
-            Case "T2" : x(Lx, "Trimestre").Value = "2"
-            Case "T3" : x(Lx, "Trimestre").Value = "3"
-            Case "T4" : x(Lx, "Trimestre").Value = "5"
+            Case "01" : CampoModulo(Lx, "Mese").Value = "1"
+            Case "02" : CampoModulo(Lx, "Mese").Value = "2"
+            Case "03" : CampoModulo(Lx, "Mese").Value = "3"
+            Case "04" : CampoModulo(Lx, "Mese").Value = "4"
+            Case "05" : CampoModulo(Lx, "Mese").Value = "5"
+            Case "06" : CampoModulo(Lx, "Mese").Value = "6"
+            Case "07" : CampoModulo(Lx, "Mese").Value = "7"
+            Case "08" : CampoModulo(Lx, "Mese").Value = "8"
+            Case "09" : CampoModulo(Lx, "Mese").Value = "9"
+            Case "10" : CampoModulo(Lx, "Mese").Value = "10"
+            Case "11" : CampoModulo(Lx, "Mese").Value = "11"
+            Case "12" : CampoModulo(Lx, "Mese").Value = "12"
+            Case "T1" : CampoModulo(Lx, "Trimestre").Value = "1"
+            Case "T2" : CampoModulo(Lx, "Trimestre").Value = "2"
+            Case "T3" : CampoModulo(Lx, "Trimestre").Value = "3"
+            Case "T4" : CampoModulo(Lx, "Trimestre").Value = "5"
         End Select
 
     End Sub
@@ -339,39 +339,39 @@ recordX:
 
         Xml.Elemento("iv:Modulo", "", Nothing)
         ' Stored in the control so it can be written like any other field.
-        x(Lx, "NumeroModulo").Value = NumeroModulo.ToString
-        XmlElementoSenzaLivelli("LiqIva", x(Lx, "NumeroModulo"), False, Xml)
+        CampoModulo(Lx, "NumeroModulo").Value = NumeroModulo.ToString
+        XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "NumeroModulo"), False, Xml)
 
         ' Optional fields are written only when set, so empty strings, False and zero amounts
         ' produce no element.
-        If x(Lx, "Mese").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "Mese"), False, Xml)
-        If x(Lx, "Trimestre").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "Trimestre"), False, Xml)
-        If x(Lx, "Subfornitura").Value = True Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "Subfornitura"), False, Xml)
-        If x(Lx, "EventiEccezionali").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "EventiEccezionali"), False, Xml)
+        If CampoModulo(Lx, "Mese").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "Mese"), False, Xml)
+        If CampoModulo(Lx, "Trimestre").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "Trimestre"), False, Xml)
+        If CampoModulo(Lx, "Subfornitura").Value = True Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "Subfornitura"), False, Xml)
+        If CampoModulo(Lx, "EventiEccezionali").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "EventiEccezionali"), False, Xml)
 
-        If x(Lx, "TotaleOperazioniAttive").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "TotaleOperazioniAttive"), False, Xml)
-        If x(Lx, "TotaleOperazioniPassive").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "TotaleOperazioniPassive"), False, Xml)
+        If CampoModulo(Lx, "TotaleOperazioniAttive").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "TotaleOperazioniAttive"), False, Xml)
+        If CampoModulo(Lx, "TotaleOperazioniPassive").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "TotaleOperazioniPassive"), False, Xml)
 
-        If x(Lx, "IvaEsigibile").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "IvaEsigibile"), False, Xml)
-        If x(Lx, "IvaDetratta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "IvaDetratta"), False, Xml)
-        If x(Lx, "IvaDovuta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "IvaDovuta"), False, Xml)
-        If x(Lx, "IvaCredito").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "IvaCredito"), False, Xml)
+        If CampoModulo(Lx, "IvaEsigibile").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "IvaEsigibile"), False, Xml)
+        If CampoModulo(Lx, "IvaDetratta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "IvaDetratta"), False, Xml)
+        If CampoModulo(Lx, "IvaDovuta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "IvaDovuta"), False, Xml)
+        If CampoModulo(Lx, "IvaCredito").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "IvaCredito"), False, Xml)
 
-        If x(Lx, "DebitoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "DebitoPrecedente"), False, Xml)
-        If x(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "CreditoPeriodoPrecedente"), False, Xml)
-        If x(Lx, "CreditoAnnoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "CreditoAnnoPrecedente"), False, Xml)
-        If x(Lx, "VersamentiAutoUE").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "VersamentiAutoUE"), False, Xml)
+        If CampoModulo(Lx, "DebitoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "DebitoPrecedente"), False, Xml)
+        If CampoModulo(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "CreditoPeriodoPrecedente"), False, Xml)
+        If CampoModulo(Lx, "CreditoAnnoPrecedente").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "CreditoAnnoPrecedente"), False, Xml)
+        If CampoModulo(Lx, "VersamentiAutoUE").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "VersamentiAutoUE"), False, Xml)
 
-        If x(Lx, "CreditiImposta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "CreditiImposta"), False, Xml)
+        If CampoModulo(Lx, "CreditiImposta").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "CreditiImposta"), False, Xml)
 
-        If x(Lx, "InteressiDovuti").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "InteressiDovuti"), False, Xml)
+        If CampoModulo(Lx, "InteressiDovuti").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "InteressiDovuti"), False, Xml)
 
-        If x(Lx, "Metodo").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "Metodo"), False, Xml)
+        If CampoModulo(Lx, "Metodo").Value <> "" Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "Metodo"), False, Xml)
 
-        If x(Lx, "Acconto").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "Acconto"), False, Xml)
+        If CampoModulo(Lx, "Acconto").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "Acconto"), False, Xml)
 
-        If x(Lx, "ImportoDaVersare").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "ImportoDaVersare"), False, Xml)
-        If x(Lx, "ImportoACredito").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", x(Lx, "ImportoACredito"), False, Xml)
+        If CampoModulo(Lx, "ImportoDaVersare").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "ImportoDaVersare"), False, Xml)
+        If CampoModulo(Lx, "ImportoACredito").Value <> 0 Then XmlElementoSenzaLivelli("LiqIva", CampoModulo(Lx, "ImportoACredito"), False, Xml)
 
 
         Xml.Chiudi("iv:Modulo")

@@ -6,7 +6,7 @@ Partial Public Class ComunLiqIvaDLL
     ''' amount; VB's And does not short-circuit, so AlmenoUnImporto always runs.
     ''' </summary>
     Private Function ModuloCompilato(Lx As String) As Boolean
-        If x(Lx, "Mese").Value = "" And x(Lx, "Trimestre").Value = "" And Not AlmenoUnImporto(Lx) Then
+        If CampoModulo(Lx, "Mese").Value = "" And CampoModulo(Lx, "Trimestre").Value = "" And Not AlmenoUnImporto(Lx) Then
             'si presume voluto che in questi casi non ci sia il modulo
             Return False
         End If

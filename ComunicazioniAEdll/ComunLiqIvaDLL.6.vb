@@ -34,7 +34,7 @@ Partial Public Class ComunLiqIvaDLL
     End Sub
 
     Private Sub StCampoDelModulo(ByVal Lx As String, ByVal Campo As String, ByVal St As MpuRe2.Mpu)
-        St.StCampo(Campo, x(Lx, Campo).Value, "", False)
+        St.StCampo(Campo, CampoModulo(Lx, Campo).Value, "", False)
     End Sub
 
     Private Sub L1IvaDetratta_zLeave(ByVal Valore As Object, ByVal ValorePrec As Object) Handles L1IvaDetratta.zLeave
@@ -183,41 +183,41 @@ Partial Public Class ComunLiqIvaDLL
             Colonna += 1
             ' Month and quarter are kept as text; every later field goes through the decimal
             ' parser.
-            x(Lx, "Mese").Value = Valore(Colonna)
+            CampoModulo(Lx, "Mese").Value = Valore(Colonna)
             Colonna += 1
-            x(Lx, "Trimestre").Value = Valore(Colonna)
+            CampoModulo(Lx, "Trimestre").Value = Valore(Colonna)
             Colonna += 1
-            x(Lx, "TotaleOperazioniAttive").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "TotaleOperazioniAttive").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "TotaleOperazioniPassive").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "TotaleOperazioniPassive").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "IvaEsigibile").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "IvaEsigibile").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "IvaDetratta").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "IvaDetratta").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "IvaDovuta").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "IvaDovuta").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "IvaCredito").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "IvaCredito").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "DebitoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "DebitoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "CreditoPeriodoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "CreditoPeriodoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "CreditoAnnoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "CreditoAnnoPrecedente").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "CreditiImposta").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "CreditiImposta").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "VersamentiAutoUE").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "VersamentiAutoUE").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "InteressiDovuti").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "InteressiDovuti").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "Metodo").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "Metodo").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "Acconto").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "Acconto").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "ImportoDaVersare").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "ImportoDaVersare").Value = RestDecimalDaStringa(Valore(Colonna))
             Colonna += 1
-            x(Lx, "ImportoACredito").Value = RestDecimalDaStringa(Valore(Colonna))
+            CampoModulo(Lx, "ImportoACredito").Value = RestDecimalDaStringa(Valore(Colonna))
 
         Catch Ex As Exception
             MsgBox("record " & Lx & ": errore colonna n." & Colonna.ToString & " i dati potrebbero essere importati in modo parziale", MsgBoxStyle.Information)

@@ -16,20 +16,20 @@ Partial Public Class ComunLiqIvaDLL
         'Controlli dati liquidazione generici (senza leggere frames, senza leggere altri fields)
 
         'Controllo la presenza di un importo
-        If x(Lx, "Mese").Value = "" And x(Lx, "Trimestre").Value = "" And AlmenoUnImporto(Lx) Then
-            Ge.MsgBlu(x(Lx, "Mese"), Prefisso & "deve essere compilato uno dei campi 'Mese' oppure 'Trimestre'", Me.ParentForm)
+        If CampoModulo(Lx, "Mese").Value = "" And CampoModulo(Lx, "Trimestre").Value = "" And AlmenoUnImporto(Lx) Then
+            Ge.MsgBlu(CampoModulo(Lx, "Mese"), Prefisso & "deve essere compilato uno dei campi 'Mese' oppure 'Trimestre'", Me.ParentForm)
             Return 0
         End If
 
         ' Mese and Trimestre are mutually exclusive. The check above only requires one of them
         ' when the module holds at least one amount or flag.
-        If x(Lx, "Mese").Value <> "" And x(Lx, "Trimestre").Value <> "" Then
-            Ge.MsgBlu(x(Lx, "Mese"), Prefisso & "i campi 'Mese' oppure 'Trimestre' non possono essere entrambi compilati", Me.ParentForm)
+        If CampoModulo(Lx, "Mese").Value <> "" And CampoModulo(Lx, "Trimestre").Value <> "" Then
+            Ge.MsgBlu(CampoModulo(Lx, "Mese"), Prefisso & "i campi 'Mese' oppure 'Trimestre' non possono essere entrambi compilati", Me.ParentForm)
             Return 0
         End If
 
         Dim Oggetto As iDatiText
-        Oggetto = x(Lx, "Mese")
+        Oggetto = CampoModulo(Lx, "Mese")
         Select Case Oggetto.Value
             ' Values are compared as text, so a padded value such as "01" is rejected.
             Case "", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12"
@@ -38,7 +38,7 @@ Partial Public Class ComunLiqIvaDLL
                 Ge.MsgBlu(Oggetto, Prefisso & Oggetto.zCaption & " errato", Me.ParentForm)
                 Return 0
         End Select
-        Oggetto = x(Lx, "Trimestre")
+        Oggetto = CampoModulo(Lx, "Trimestre")
         Select Case Oggetto.Value
             Case "", "1", "2", "3", "4", "5"
                 'OK
@@ -47,7 +47,7 @@ Partial Public Class ComunLiqIvaDLL
                 Return 0
         End Select
 
-        Oggetto = x(Lx, "EventiEccezionali")
+        Oggetto = CampoModulo(Lx, "EventiEccezionali")
         Select Case Oggetto.Value
             Case "", "1", "2", "3", "4", "5", "6", "7", "8", "9"
                 'OK
@@ -62,30 +62,30 @@ Partial Public Class ComunLiqIvaDLL
         ' Esigibile minus detratta decides which field must carry the balance. For example, 1000 -
         ' 300 = 700 requires IvaDovuta = 700, and 200 - 500 = -300 requires IvaCredito = 300. A
         ' result of exactly 0 falls into the credit branch, so IvaCredito must then be 0.
-        Iva = x(Lx, "IvaEsigibile").Value - x(Lx, "IvaDetratta").Value
+        Iva = CampoModulo(Lx, "IvaEsigibile").Value - CampoModulo(Lx, "IvaDetratta").Value
         If Iva > 0 Then
-            If x(Lx, "IvaDovuta").Value <> Iva Then
-                Ge.MsgBlu(x(Lx, "IvaDovuta"), Prefisso & "IvaDovuta discordante da IvaEsigibile - IvaDetratta", Me.ParentForm)
+            If CampoModulo(Lx, "IvaDovuta").Value <> Iva Then
+                Ge.MsgBlu(CampoModulo(Lx, "IvaDovuta"), Prefisso & "IvaDovuta discordante da IvaEsigibile - IvaDetratta", Me.ParentForm)
                 Return 0
             End If
         Else
-            If x(Lx, "IvaCredito").Value <> Iva * -1 Then
-                Ge.MsgBlu(x(Lx, "IvaCredito"), Prefisso & "IvaCredito discordante da IvaEsigibile - IvaDetratta", Me.ParentForm)
+            If CampoModulo(Lx, "IvaCredito").Value <> Iva * -1 Then
+                Ge.MsgBlu(CampoModulo(Lx, "IvaCredito"), Prefisso & "IvaCredito discordante da IvaEsigibile - IvaDetratta", Me.ParentForm)
                 Return 0
             End If
         End If
 
         'Controllo debito o credito
-        Debito = x(Lx, "IvaDovuta").Value - x(Lx, "IvaCredito").Value + x(Lx, "DebitoPrecedente").Value
+        Debito = CampoModulo(Lx, "IvaDovuta").Value - CampoModulo(Lx, "IvaCredito").Value + CampoModulo(Lx, "DebitoPrecedente").Value
         ' Debito = IvaDovuta - IvaCredito + DebitoPrecedente + InteressiDovuti - CreditiImposta -
         ' CreditoPeriodoPrecedente - CreditoAnnoPrecedente - VersamentiAutoUE - Acconto. For
         ' example, 700 - 0 + 50 + 10 - 0 - 200 - 0 - 0 - 100 = 460.
-        Debito = Debito + x(Lx, "InteressiDovuti").Value - x(Lx, "CreditiImposta").Value
-        Debito = Debito - x(Lx, "CreditoPeriodoPrecedente").Value - x(Lx, "CreditoAnnoPrecedente").Value
-        Debito = Debito - x(Lx, "VersamentiAutoUE").Value - x(Lx, "Acconto").Value
+        Debito = Debito + CampoModulo(Lx, "InteressiDovuti").Value - CampoModulo(Lx, "CreditiImposta").Value
+        Debito = Debito - CampoModulo(Lx, "CreditoPeriodoPrecedente").Value - CampoModulo(Lx, "CreditoAnnoPrecedente").Value
+        Debito = Debito - CampoModulo(Lx, "VersamentiAutoUE").Value - CampoModulo(Lx, "Acconto").Value
 
         'Controllo metoro con acconto o credito senza acconto
-        Oggetto = x(Lx, "Metodo")
+        Oggetto = CampoModulo(Lx, "Metodo")
         ' The Metodo code is validated before the pairing rule below, so an invalid code is
         ' reported as wrong rather than as missing.
         Select Case Oggetto.Value
@@ -96,61 +96,61 @@ Partial Public Class ComunLiqIvaDLL
                 Return 0
         End Select
         ' Acconto and Metodo must be filled together or left empty together.
-        If x(Lx, "Acconto").Value <> 0 Then
-            If x(Lx, "Metodo").Value = "" Then
-                Ge.MsgBlu(x(Lx, "Metodo"), Prefisso & "Se viene inserito l'acconto bisogna inserire anche il 'metodo'", Me.ParentForm)
+        If CampoModulo(Lx, "Acconto").Value <> 0 Then
+            If CampoModulo(Lx, "Metodo").Value = "" Then
+                Ge.MsgBlu(CampoModulo(Lx, "Metodo"), Prefisso & "Se viene inserito l'acconto bisogna inserire anche il 'metodo'", Me.ParentForm)
                 Return 0
             End If
         Else
-            If x(Lx, "Metodo").Value <> "" Then
-                Ge.MsgBlu(x(Lx, "Metodo"), Prefisso & "Se viene inserito il metodo bisogna inserire anche l'acconto", Me.ParentForm)
+            If CampoModulo(Lx, "Metodo").Value <> "" Then
+                Ge.MsgBlu(CampoModulo(Lx, "Metodo"), Prefisso & "Se viene inserito il metodo bisogna inserire anche l'acconto", Me.ParentForm)
                 Return 0
             End If
         End If
 
         'Trimestre
-        If x(Lx, "Trimestre").Value <> "5" Then
+        If CampoModulo(Lx, "Trimestre").Value <> "5" Then
             ' A positive Debito must equal ImportoDaVersare. Zero or a negative Debito must equal
             ' ImportoACredito with its sign reversed, so a zero balance needs ImportoACredito = 0.
             If Debito > 0 Then
-                If x(Lx, "ImportoDaVersare").Value <> Debito Then
-                    Ge.MsgBlu(x(Lx, "ImportoDaVersare"), Prefisso & "ImportoDaVersare discordante da debiti - crediti", Me.ParentForm)
+                If CampoModulo(Lx, "ImportoDaVersare").Value <> Debito Then
+                    Ge.MsgBlu(CampoModulo(Lx, "ImportoDaVersare"), Prefisso & "ImportoDaVersare discordante da debiti - crediti", Me.ParentForm)
                     Return 0
                 End If
             Else
-                If x(Lx, "ImportoACredito").Value <> Debito * -1 Then
-                    Ge.MsgBlu(x(Lx, "ImportoACredito"), Prefisso & "ImportoACredito discordante da debiti - crediti", Me.ParentForm)
+                If CampoModulo(Lx, "ImportoACredito").Value <> Debito * -1 Then
+                    Ge.MsgBlu(CampoModulo(Lx, "ImportoACredito"), Prefisso & "ImportoACredito discordante da debiti - crediti", Me.ParentForm)
                     Return 0
                 End If
             End If
         Else
             ' With Trimestre 5 the balance is not compared. Instead these four amounts must all be
             ' zero.
-            If x(Lx, "CreditiImposta").Value <> 0 Then
-                Ge.MsgBlu(x(Lx, "CreditiImposta"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare CreditiImposta", Me.ParentForm)
+            If CampoModulo(Lx, "CreditiImposta").Value <> 0 Then
+                Ge.MsgBlu(CampoModulo(Lx, "CreditiImposta"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare CreditiImposta", Me.ParentForm)
                 Return 0
             End If
-            If x(Lx, "InteressiDovuti").Value <> 0 Then
-                Ge.MsgBlu(x(Lx, "InteressiDovuti"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare InteressiDovuti", Me.ParentForm)
+            If CampoModulo(Lx, "InteressiDovuti").Value <> 0 Then
+                Ge.MsgBlu(CampoModulo(Lx, "InteressiDovuti"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare InteressiDovuti", Me.ParentForm)
                 Return 0
             End If
-            If x(Lx, "ImportoDaVersare").Value <> 0 Then
-                Ge.MsgBlu(x(Lx, "ImportoDaVersare"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare ImportoDaVersare", Me.ParentForm)
+            If CampoModulo(Lx, "ImportoDaVersare").Value <> 0 Then
+                Ge.MsgBlu(CampoModulo(Lx, "ImportoDaVersare"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare ImportoDaVersare", Me.ParentForm)
                 Return 0
             End If
-            If x(Lx, "ImportoACredito").Value <> 0 Then
-                Ge.MsgBlu(x(Lx, "ImportoACredito"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare ImportoACredito", Me.ParentForm)
+            If CampoModulo(Lx, "ImportoACredito").Value <> 0 Then
+                Ge.MsgBlu(CampoModulo(Lx, "ImportoACredito"), Prefisso & "Nel caso di trimestre=5 non bisogna compilare ImportoACredito", Me.ParentForm)
                 Return 0
             End If
         End If
 
         ' In the first month or first quarter, a credit carried forward must go in
         ' CreditoAnnoPrecedente, never in CreditoPeriodoPrecedente.
-        If x(Lx, "Mese").Value = "1" And x(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then
-            Ge.MsgBlu(x(Lx, "CreditoPeriodoPrecedente"), Prefisso & "E'stato compilato il 'credito periodo precedente' anzichè il 'credito anno precedente'", Me.ParentForm)
+        If CampoModulo(Lx, "Mese").Value = "1" And CampoModulo(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then
+            Ge.MsgBlu(CampoModulo(Lx, "CreditoPeriodoPrecedente"), Prefisso & "E'stato compilato il 'credito periodo precedente' anzichè il 'credito anno precedente'", Me.ParentForm)
             Return 0
-        ElseIf x(Lx, "Trimestre").Value = "1" And x(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then
-            Ge.MsgBlu(x(Lx, "CreditoPeriodoPrecedente"), Prefisso & "E'stato compilato il 'credito periodo precedente' anzichè il 'credito anno precedente'", Me.ParentForm)
+        ElseIf CampoModulo(Lx, "Trimestre").Value = "1" And CampoModulo(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then
+            Ge.MsgBlu(CampoModulo(Lx, "CreditoPeriodoPrecedente"), Prefisso & "E'stato compilato il 'credito periodo precedente' anzichè il 'credito anno precedente'", Me.ParentForm)
             Return 0
         End If
 
@@ -166,26 +166,26 @@ Partial Public Class ComunLiqIvaDLL
 
         Dim mFunzione As Boolean = False
 
-        If x(Lx, "Subfornitura").Value <> False Then mFunzione = True
-        If x(Lx, "EventiEccezionali").Value <> "" Then mFunzione = True
-        If x(Lx, "TotaleOperazioniAttive").Value <> 0 Then mFunzione = True
-        If x(Lx, "TotaleOperazioniPassive").Value <> 0 Then mFunzione = True
-        If x(Lx, "IvaEsigibile").Value <> 0 Then mFunzione = True
-        If x(Lx, "IvaDetratta").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "Subfornitura").Value <> False Then mFunzione = True
+        If CampoModulo(Lx, "EventiEccezionali").Value <> "" Then mFunzione = True
+        If CampoModulo(Lx, "TotaleOperazioniAttive").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "TotaleOperazioniPassive").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "IvaEsigibile").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "IvaDetratta").Value <> 0 Then mFunzione = True
 
-        If x(Lx, "IvaDovuta").Value <> 0 Then mFunzione = True
-        If x(Lx, "IvaCredito").Value <> 0 Then mFunzione = True
-        If x(Lx, "DebitoPrecedente").Value <> 0 Then mFunzione = True
-        If x(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then mFunzione = True
-        If x(Lx, "CreditoAnnoPrecedente").Value <> 0 Then mFunzione = True
-        If x(Lx, "VersamentiAutoUE").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "IvaDovuta").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "IvaCredito").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "DebitoPrecedente").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "CreditoPeriodoPrecedente").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "CreditoAnnoPrecedente").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "VersamentiAutoUE").Value <> 0 Then mFunzione = True
 
-        If x(Lx, "CreditiImposta").Value <> 0 Then mFunzione = True
-        If x(Lx, "InteressiDovuti").Value <> 0 Then mFunzione = True
-        If x(Lx, "Metodo").Value <> "" Then mFunzione = True
-        If x(Lx, "Acconto").Value <> 0 Then mFunzione = True
-        If x(Lx, "ImportoDaVersare").Value <> 0 Then mFunzione = True
-        If x(Lx, "ImportoACredito").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "CreditiImposta").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "InteressiDovuti").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "Metodo").Value <> "" Then mFunzione = True
+        If CampoModulo(Lx, "Acconto").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "ImportoDaVersare").Value <> 0 Then mFunzione = True
+        If CampoModulo(Lx, "ImportoACredito").Value <> 0 Then mFunzione = True
 
         Return mFunzione
 
@@ -195,18 +195,18 @@ Partial Public Class ComunLiqIvaDLL
     ''' Looks up the control named Lx &amp; NomeControllo inside that module's panel, for example
     ''' "L1" and "Mese" give "L1Mese" in Panel1. Any other Lx returns Nothing.
     ''' </summary>
-    Private Function x(ByVal Lx As String, ByVal NomeControllo As String) As iDatiText
+    Private Function CampoModulo(ByVal Lx As String, ByVal NomeControllo As String) As iDatiText
         Select Case Lx
-            Case "L1" : x = Panel1.Controls(Lx & NomeControllo)
-            Case "L2" : x = Panel2.Controls(Lx & NomeControllo)
-            Case "L3" : x = Panel3.Controls(Lx & NomeControllo)
+            Case "L1" : CampoModulo = Panel1.Controls(Lx & NomeControllo)
+            Case "L2" : CampoModulo = Panel2.Controls(Lx & NomeControllo)
+            Case "L3" : CampoModulo = Panel3.Controls(Lx & NomeControllo)
         End Select
     End Function
-    Private Function xCombo(ByVal Lx As String, ByVal NomeControllo As String) As RtCombo
+    Private Function ComboModulo(ByVal Lx As String, ByVal NomeControllo As String) As RtCombo
         Select Case Lx
-            Case "L1" : xCombo = Panel1.Controls(Lx & NomeControllo)
-            Case "L2" : xCombo = Panel2.Controls(Lx & NomeControllo)
-            Case "L3" : xCombo = Panel3.Controls(Lx & NomeControllo)
+            Case "L1" : ComboModulo = Panel1.Controls(Lx & NomeControllo)
+            Case "L2" : ComboModulo = Panel2.Controls(Lx & NomeControllo)
+            Case "L3" : ComboModulo = Panel3.Controls(Lx & NomeControllo)
         End Select
     End Function
 #End Region
