@@ -354,8 +354,7 @@ MostraEsito:
             Or OggettoIdati.Value <> Ge.Dt010180 Then
                 ' The date is written as yyyy-MM-dd, for example 2 March 2017 becomes
                 ' "2017-03-02".
-                Dim Data As String = Format(OggettoIdati.Value, "yyyy-MM-dd")
-                Xml.Elemento(NomeCampo, "", Data)
+                Xml.Elemento(NomeCampo, "", Format(OggettoIdati.Value, "yyyy-MM-dd"))
                 Xml.Chiudi(NomeCampo)
             End If
 
@@ -375,8 +374,7 @@ MostraEsito:
                 ' The number of decimals comes from zMaxDecimali. With 2, 1234.5 formats as
                 ' "1234.50". A comma produced by the current culture is turned into a dot, so
                 ' "1234,50" also becomes "1234.50".
-                Dim ZeroDecimali As String = New String("0"c, OggettoIdati.zMaxDecimali)
-                Dim Dato As String = Format(OggettoIdati.Value, "0." & ZeroDecimali)
+                Dim Dato As String = Format(OggettoIdati.Value, "0." & New String("0"c, OggettoIdati.zMaxDecimali))
                 Dato = Dato.Replace(",", ".")
                 Xml.Elemento(NomeCampo, "", Dato)
                 Xml.Chiudi(NomeCampo)

@@ -409,8 +409,7 @@ recordX:
                 ' Written as day, month and four-digit year with no separators. An optional date
                 ' equal to Ge.Dt010180 is omitted.
                 If Obbligatorio Or OggettoIdati.Value <> Ge.Dt010180 Then
-                    Dim S As String = Format(OggettoIdati.Value, "ddMMyyyy")
-                    Xml.Elemento("iv:" & Nome, "", S)
+                    Xml.Elemento("iv:" & Nome, "", Format(OggettoIdati.Value, "ddMMyyyy"))
                     Xml.Chiudi("iv:" & Nome)
                 End If
             Case GetType(Int16)
@@ -423,8 +422,7 @@ recordX:
                 If Obbligatorio Or OggettoIdati.Value <> 0 Then
                     ' Format follows the current culture, so 1234.5 becomes "1234.50" or "1234,50"
                     ' depending on the regional decimal separator.
-                    Dim S As String = Format(OggettoIdati.Value, "0.00")
-                    Xml.Elemento("iv:" & Nome, "", S)
+                    Xml.Elemento("iv:" & Nome, "", Format(OggettoIdati.Value, "0.00"))
                     Xml.Chiudi("iv:" & Nome)
                 End If
             ' An unhandled type shows an error and writes no element, but building continues.

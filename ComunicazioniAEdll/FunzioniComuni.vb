@@ -84,8 +84,7 @@ Module FunzioniComuni
                 If NumDecimali = -1 Then
                     NumDecimali = 2
                 End If
-                Dim Chr As String = New String("0"c, NumDecimali)
-                Ritorno = Format(Valore, "0." + Chr)
+                Ritorno = Format(Valore, "0." + New String("0"c, NumDecimali))
                 If Tipo = "Fatt" Then
                     ' Format follows the current culture, so with a comma separator 1234,50
                     ' becomes 1234.50.
