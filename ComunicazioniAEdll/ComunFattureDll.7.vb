@@ -318,7 +318,7 @@ MostraEsito:
     ''' </summary>
     Private Sub XmlElementoSenzaLivelliOld(ByVal OggettoIdati As iDatiText, ByVal Obbligatorio As Boolean, Xml As McXML)
         ' The element name is the control's Name unless zNomeCampoField overrides it.
-        Dim NomeCampo As String = CType(OggettoIdati, Control).Name
+        Dim NomeCampo As String = OggettoIdati.Name
         If OggettoIdati.zNomeCampoField <> "" Then
             NomeCampo = OggettoIdati.zNomeCampoField
         End If
