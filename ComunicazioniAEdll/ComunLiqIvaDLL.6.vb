@@ -245,7 +245,7 @@ Partial Public Class ComunLiqIvaDLL
     ''' </summary>
     Public Function RestDecimalDaStringa(ByVal Valore As String) As Decimal
         Valore = Valore.Replace(",", ".")
-        Dim Dx As String() = Valore.ToString.Split(".")
+        Dim Dx As String() = Valore.Split(".")
         Dim V As Decimal
         V = Val(Dx(0))
         Select Case Dx.Count

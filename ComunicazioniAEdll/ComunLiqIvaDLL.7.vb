@@ -81,7 +81,7 @@ Partial Public Class ComunLiqIvaDLL
                     ' <iv:FlagConferma>1</iv:FlagConferma> the line is 36 long and '</' is at 18,
                     ' so 36 - 18 - 17 = 1 and Substring(17, 1) gives "1". Any character other than
                     ' "1" sets False.
-                    Dim NFlag As String = TestoOld.Substring(TestoOld.IndexOf(">") + 1, TestoOld.Length - TestoOld.IndexOf("</") - 17).ToString
+                    Dim NFlag As String = TestoOld.Substring(TestoOld.IndexOf(">") + 1, TestoOld.Length - TestoOld.IndexOf("</") - 17)
                     If NFlag = "1" Then FlagConferma.Value = True Else FlagConferma.Value = False
                 End If
                 If TestoOld.IndexOf("<iv:IdentificativoProdSoftware>") = 0 Then
