@@ -1016,8 +1016,8 @@ Public Class ConfrDb
                                                             "Connessione:" & vbNewLine & mySqlServer.ConnectionString,
                                                            "supporto@assistenza.example")
                                     mylogger.Debug(msgwinzard, "")
-                                    Dim msminisep As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
-                                    Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msminisep, "Errore")
+                                    Dim msstyle As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+                                    Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msstyle, "Errore")
                                     ' No ends the program (True). Yes opens the wizard.
                                     If msbres = MsgBoxResult.No Then
                                         Return True
@@ -1033,13 +1033,13 @@ Public Class ConfrDb
                                         MsgBox(msgwinzard, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Errore")
                                         Return True
                                     Else
-                                        Dim msminisep As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+                                        Dim msstyle As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
                                         msgwinzard = String.Format("Attenzione: Il Server Sql NON è al momento raggiungibile." & vbNewLine &
                                                                "Premi Ok per reinstallare il servizio SqlServer oppure " & vbNewLine &
                                                                 "Annulla per Terminare e contattare {0}",
                                                                "supporto@assistenza.example")
                                         mylogger.Debug(msgwinzard, "")
-                                        Dim msganswer As MsgBoxResult = MsgBox(msgwinzard, msminisep, "Errore")
+                                        Dim msganswer As MsgBoxResult = MsgBox(msgwinzard, msstyle, "Errore")
                                         If msganswer = MsgBoxResult.Ok Then
                                             EsegueFrmNuovaInstallazione = True
                                         Else
@@ -1050,13 +1050,13 @@ Public Class ConfrDb
                             End If
                         End Using
                     Else
-                        Dim msminisep As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+                        Dim msstyle As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
                         msgwinzard = String.Format("Attenzione: Il Server Sql NON è al momento raggiungibile." & vbNewLine &
                                                        "Premi Ok per reinstallare il servizio SqlServer oppure " & vbNewLine &
                                                         "Annulla per Terminare e contattare {0}",
                                                        "supporto@assistenza.example")
                         mylogger.Debug(msgwinzard, "")
-                        Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msminisep, "Errore")
+                        Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msstyle, "Errore")
                         If msbres = MsgBoxResult.Ok Then
                             EsegueFrmNuovaInstallazione = True
                         Else
@@ -1344,8 +1344,8 @@ Public Class ConfrDb
                                                    "Puoi riavviare il computer e/o contattare {0} oppure Premi SI per Continuare." & vbNewLine &
                                                     "Connessione:" & vbNewLine & DbIniContent,
                                                    "supporto@assistenza.example")
-                                Dim msminisep As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
-                                Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msminisep, "Errore")
+                                Dim msstyle As MsgBoxStyle = MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+                                Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msstyle, "Errore")
                                 If msbres = MsgBoxResult.No Then
                                     Return True
                                 Else
@@ -1359,12 +1359,12 @@ Public Class ConfrDb
                                     MsgBox(msgwinzard, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Errore")
                                     Return True
                                 Else
-                                    Dim msminisep As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
+                                    Dim msstyle As MsgBoxStyle = MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2
                                     msgwinzard = String.Format("Attenzione: Il Server Sql NON è al momento raggiungibile." & vbNewLine &
                                                                "Premi Ok per reinstallare il servizio SqlServer oppure " & vbNewLine &
                                                                 "Annulla per Terminare e contattare {0}",
                                                                "supporto@assistenza.example")
-                                    Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msminisep, "Errore")
+                                    Dim msbres As MsgBoxResult = MsgBox(msgwinzard, msstyle, "Errore")
                                     If msbres = MsgBoxResult.Ok Then
                                         EsegueFrmNuovaInstallazione = True
                                     Else
