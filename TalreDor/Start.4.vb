@@ -383,9 +383,9 @@ Partial Public Class Start
                 myLogger.Error(ex)
             End Try
             If ProgrammaCespiti Then
-                Track("", FunzioniComuni.DbDitta, "SofwareCespiti Start>SelezioneDitta " + FunzioniComuni.DbDitta.DirDittaCorrente, CType(1, Utility.OperazioneTracciatura))
+                Track("", FunzioniComuni.DbDitta, "SofwareCespiti Start>SelezioneDitta " + FunzioniComuni.DbDitta.DirDittaCorrente, Utility.OperazioneTracciatura.Inizio)
             Else
-                Track("", FunzioniComuni.DbDitta, "Start>SelezioneDitta " + FunzioniComuni.DbDitta.DirDittaCorrente, CType(1, Utility.OperazioneTracciatura))
+                Track("", FunzioniComuni.DbDitta, "Start>SelezioneDitta " + FunzioniComuni.DbDitta.DirDittaCorrente, Utility.OperazioneTracciatura.Inizio)
             End If
         Else
             Errore = False
