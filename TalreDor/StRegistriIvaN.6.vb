@@ -72,12 +72,12 @@ Partial Public Class StRegistriIvaN
                                      ByVal RsTmpLiqIva As Recordset,
                                      ByVal PiuMeno As Int32,
                                      ByVal st As Mpu)
-        Dim Bras As Boolean
+        Dim IntestazioneStampata As Boolean
         Dim SqlTot, DescrIva As String
 
         Dim TotIvaInd, IvaIn, SLordo, Op, IvaIndet As Decimal
 
-        Bras = False
+        IntestazioneStampata = False
         SqlTot = "SELECT TmpRivaDettaglio.CodIva,TmpRivaDettaglio.revch, Sum(TmpRivaDettaglio.TotLordo) AS STotLordo, Sum(TmpRivaDettaglio.Imponibile) AS SImponibile, Sum(TmpRivaDettaglio.Iva) AS SIva, Sum(TmpRivaDettaglio.Ivaind) AS SIvaind "
         SqlTot += " FROM TmpRivaDettaglio "
         ' Riva and Ep are filtered in HAVING, so they must stay among the GROUP BY columns.
@@ -89,9 +89,9 @@ Partial Public Class StRegistriIvaN
         Dim RsTot As New Recordset
         RsTot.Open(db, SqlTot)
         While Not RsTot.NoMatch
-            ' Bras makes the heading print only once, and only if the query returned at least one
+            ' IntestazioneStampata makes the heading print only once, and only if the query returned at least one
             ' row. An empty register also skips the closing TOTALI block.
-            If Not Bras Then
+            If Not IntestazioneStampata Then
                 st.SaltaRighe(3)
                 st.NuovaRiga()
                 st.StCampo("lineaX", New String("_", 140))
@@ -112,7 +112,7 @@ Partial Public Class StRegistriIvaN
                 st.StCampo("CausaleDescrizione", DescrRegistro + vbCrLf + DescrCriteri)
                 st.FineRiga()
             End If
-            Bras = True
+            IntestazioneStampata = True
 
             st.NuovaRiga()
             DescrIva = db.RicTabN("codiciiva", "descrizione", "cod", RsTot("codiva").Value)
@@ -165,7 +165,7 @@ Partial Public Class StRegistriIvaN
         End While
         RsTot.Dispose()
 
-        If Bras Then
+        If IntestazioneStampata Then
             st.NuovaRiga()
             st.StCampo("CausaleDescrizione", "TOTALI")
             st.StCampo("totlordo", SLordo)
