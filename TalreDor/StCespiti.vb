@@ -43,14 +43,14 @@ Public Class StCespiti
         FinoAllAnno.Value = imax
         '16/05/2014 x riprendere sempre impostazione ultimo anno stampato definitivamente
         CespitiUltAnnoStampatoDefinitivo.Value = 0
-        Dim kl As Integer = 0
+        Dim UltAnnoStampato As Integer = 0
         ' Val of a missing or empty setting is 0, which is shown as never printed.
-        kl = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CespitiUltAnnoStampatoDefinitivo", ""))
+        UltAnnoStampato = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CespitiUltAnnoStampatoDefinitivo", ""))
 
 
-        If kl <> 0 Then
-            LabelUltAnno.Text = kl.ToString
-            CespitiUltAnnoStampatoDefinitivo.Value = kl
+        If UltAnnoStampato <> 0 Then
+            LabelUltAnno.Text = UltAnnoStampato.ToString
+            CespitiUltAnnoStampatoDefinitivo.Value = UltAnnoStampato
 
 
         Else
@@ -1039,15 +1039,15 @@ NextCesp:
 
 
         '15/05/2014 Gestione Aggiornamento ultimo anno stampato definitivamente
-        Dim kl As Integer = 0
+        Dim UltAnnoStampato As Integer = 0
         ' Reread from the settings so the label shows what is actually stored, including when the
         ' save was declined.
-        kl = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CespitiUltAnnoStampatoDefinitivo", ""))
+        UltAnnoStampato = Val(Ge.ReadINIfile(db, "ImpostazioniVarie", "CespitiUltAnnoStampatoDefinitivo", ""))
 
 
-        If kl <> 0 Then
+        If UltAnnoStampato <> 0 Then
 
-            LabelUltAnno.Text = kl.ToString
+            LabelUltAnno.Text = UltAnnoStampato.ToString
         Else
             LabelUltAnno.Text = "mai stampato"
         End If
