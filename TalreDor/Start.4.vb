@@ -117,9 +117,9 @@ Partial Public Class Start
         If apriAsAdmin AndAlso Not Utility.Util.IsRunAsAdmin() Then
             ' The "/elevated" argument marks the relaunched copy, so a copy that still lacks admin
             ' rights does not relaunch itself again in an endless loop.
-            Dim rilanciaCmd As Boolean = Environment.GetCommandLineArgs.Contains("/elevated")
+            Dim GiaRilanciato As Boolean = Environment.GetCommandLineArgs.Contains("/elevated")
 
-            If Not rilanciaCmd Then
+            If Not GiaRilanciato Then
                 Try
                     Dim exe = Process.GetCurrentProcess().MainModule.FileName
                     Dim psi As New ProcessStartInfo(exe)
