@@ -16,11 +16,11 @@ Partial Public Class RegistrazioniPagSenzaScad
         End If
 
         If TipoRiva = "03" Or TipoRiva = "05" Then
-            APxxx = "P"
-            RegPagAPriva = "RegPagFat" & APxxx & "riva=" & RivaY.Value
+            AP = "P"
+            RegPagAPriva = "RegPagFat" & AP & "riva=" & RivaY.Value
         Else
-            APxxx = "A"
-            RegPagAPriva = "RegPagFat" & APxxx & "riva=" & RivaY.Value
+            AP = "A"
+            RegPagAPriva = "RegPagFat" & AP & "riva=" & RivaY.Value
         End If
 
         ' This must run after RegPagAPriva is set, because both search filters use it.
@@ -199,7 +199,7 @@ Partial Public Class RegistrazioniPagSenzaScad
 
 
             If NuovoDoc Then
-                DaScadAP.Value = APxxx
+                DaScadAP.Value = AP
 
                 If db.RicTabN("RegistriIva", "CFP", "Cod", RivaY.Value) = "C" Then
                     CFPInte.Value = "C"
@@ -212,7 +212,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 End If
                 ' The default causal follows side A or P, so it depends on the register picked in
                 ' RivaY_Trovato.
-                CausaleArt.Value = db.RicTabN("ScadenzeAP", "causaleart", "cod", APxxx)
+                CausaleArt.Value = db.RicTabN("ScadenzeAP", "causaleart", "cod", AP)
 
 
                 Anno.Value = AnnoX.Value

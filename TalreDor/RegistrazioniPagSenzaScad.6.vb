@@ -68,7 +68,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 ' cash or bank line further down carries only the paid amount, and the rounding
                 ' line makes up the gap. With AP "P", paid 99.50 and rounding 0.50 give dare 100
                 ' here, avere 0.50 on the rounding account and avere 99.50 on cash or bank.
-                DareAverePagamentiDaScad("CLIFOR", TaRighePag.Field("IMPORTOPAGATO").Value + TaRighePag.Field("ARROT").Value, APxxx, ImpoDare, ImpoAvere)
+                DareAverePagamentiDaScad("CLIFOR", TaRighePag.Field("IMPORTOPAGATO").Value + TaRighePag.Field("ARROT").Value, AP, ImpoDare, ImpoAvere)
 
                 TaRigheMov.Field("impodare").Value = ImpoDare
                 TaRigheMov.Field("impoavere").Value = ImpoAvere
@@ -89,7 +89,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                     TaRigheMov.Field("CFP").Value = "P"
                     TaRigheMov.Field("Conto").Value = ContoArrot.Value
 
-                    DareAverePagamentiDaScad("CONTROP", TaRighePag.Field("arrot").Value, APxxx, ImpoDare, ImpoAvere)
+                    DareAverePagamentiDaScad("CONTROP", TaRighePag.Field("arrot").Value, AP, ImpoDare, ImpoAvere)
 
                     TaRigheMov.Field("impodare").Value = ImpoDare
                     TaRigheMov.Field("impoavere").Value = ImpoAvere
@@ -119,7 +119,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 TaRigheMov.Field("CFP").Value = "P"
                 TaRigheMov.Field("Conto").Value = ContoCassaBanca.Value
 
-                DareAverePagamentiDaScad("CONTROP", SommaDiImportoPagato, APxxx, ImpoDare, ImpoAvere)
+                DareAverePagamentiDaScad("CONTROP", SommaDiImportoPagato, AP, ImpoDare, ImpoAvere)
 
                 TaRigheMov.Field("impodare").Value = ImpoDare
                 TaRigheMov.Field("impoavere").Value = ImpoAvere
@@ -133,7 +133,7 @@ Partial Public Class RegistrazioniPagSenzaScad
             End If
             ' Bank charges are a self-balancing pair: dare on ContoSpese and avere on
             ' ContoCassaBanca for the same amount. They bypass DareAverePagamentiDaScad, so their
-            ' columns do not depend on APxxx, and they do not enter SommaDiImportoPagato.
+            ' columns do not depend on AP, and they do not enter SommaDiImportoPagato.
             If ImportoSpese.Value <> 0 Then
                 Posi = Posi + 10
                 TaRigheMov.AddNew()
@@ -252,7 +252,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                 ' Summed paid amount plus summed rounding for the group, the same rule the
                 ' ungrouped version applies per invoice.
                 DareAverePagamentiDaScad _
-                ("CLIFOR", Rs1.Field("SommaDiImportoPagato").Value + Rs1.Field("SommaDiArrot").Value, APxxx, ImpoDare, ImpoAvere)
+                ("CLIFOR", Rs1.Field("SommaDiImportoPagato").Value + Rs1.Field("SommaDiArrot").Value, AP, ImpoDare, ImpoAvere)
 
                 TaRigheMov.Field("impodare").Value = ImpoDare
                 TaRigheMov.Field("impoavere").Value = ImpoAvere
@@ -272,7 +272,7 @@ Partial Public Class RegistrazioniPagSenzaScad
                     TaRigheMov.Field("posirigaiva").Value = 0
                     TaRigheMov.Field("CFP").Value = "P"
                     TaRigheMov.Field("Conto").Value = ContoArrot.Value
-                    DareAverePagamentiDaScad("CONTROP", Rs1.Field("SommaDiArrot").Value, APxxx, ImpoDare, ImpoAvere)
+                    DareAverePagamentiDaScad("CONTROP", Rs1.Field("SommaDiArrot").Value, AP, ImpoDare, ImpoAvere)
 
                     TaRigheMov.Field("impodare").Value = ImpoDare
                     TaRigheMov.Field("impoavere").Value = ImpoAvere
@@ -300,7 +300,7 @@ Partial Public Class RegistrazioniPagSenzaScad
             TaRigheMov.Field("CFP").Value = "P"
             TaRigheMov.Field("Conto").Value = ContoCassaBanca.Value
 
-            DareAverePagamentiDaScad("CONTROP", SommaDiImportoPagato, APxxx, ImpoDare, ImpoAvere)
+            DareAverePagamentiDaScad("CONTROP", SommaDiImportoPagato, AP, ImpoDare, ImpoAvere)
 
             TaRigheMov.Field("impodare").Value = ImpoDare
             TaRigheMov.Field("impoavere").Value = ImpoAvere

@@ -142,7 +142,7 @@ Partial Public Class RegistrazioniPagSenzaScad
     ''' </summary>
     Private DataR As Date
     Private TipoRiva As String
-    Private APxxx As String
+    Private AP As String
     Private RegPagAPriva As String = ""
     Private ByteFattXmlNelDB As Boolean
 
