@@ -235,14 +235,14 @@ Partial Public Class StRegistriIvaN
         Rs.Dispose()
         Return CreditoPre
     End Function
-    Private Sub LeggeAltriImportiSeGiaStamp_e_UltPag(ByVal GiaStampato As Boolean, ByVal RivaXXX As String,
+    Private Sub LeggeAltriImportiSeGiaStamp_e_UltPag(ByVal GiaStampato As Boolean, ByVal Riva As String,
                                                      ByRef Descrizione As String, ByRef Importo As Decimal)
         'se registro già stampato leggo in liqiva quella x
         If GiaStampato Then
             Dim Sql As String = "SELECT Descrizione,Importo,MeseTrim,anno,Riva FROM LiqIva"
             Sql += " WHERE " & Ge.Cw("MeseTrim", "=", MeseTrim.Value)
             Sql += " AND " & Ge.Cw("anno", "=", AnnoX.Value)
-            Sql += " and " & Ge.Cw("Riva", "=", RivaXXX)
+            Sql += " and " & Ge.Cw("Riva", "=", Riva)
             Dim Rs As New MdbSQL.Recordset
             Rs.Open(db, Sql, False, "", Nothing, False, False, Nothing, 30)
             If Not Rs.NoMatch Then
