@@ -66,7 +66,7 @@ Public Class SelezioneLotti
     End Sub
 
     Private Sub RiempieRsTmpRighe(ByVal Articolo As Long, ByVal RsTmpRighe As MdbSQL.Recordset)
-        Dim RsXxxRig As New MdbSQL.Recordset
+        Dim RsRighe As New MdbSQL.Recordset
 
         Dim sq As String = "Select Fatture_r.Articolo,Fatture_r.Posi,Fatture_r.nl, " & _
                    " Fatture_r.Escludo, Fatture_r.codiceriga,Fatture_r.descrizione,Fatture_r.um,Fatture_r.quantita,Fatture_r.prezzo,Fatture_r.sc1,Fatture_r.importo, " & _
@@ -76,22 +76,22 @@ Public Class SelezioneLotti
 
         sq += " Where " & Ge.Cw("Fatture_r.Articolo", "=", Articolo) & " and " & Ge.Cw("Fatture_r.Escludo", "=", False)
 
-        RsXxxRig.Open(DB, sq, False, , , , , , 30)
-        Do Until RsXxxRig.NoMatch
+        RsRighe.Open(DB, sq, False, , , , , , 30)
+        Do Until RsRighe.NoMatch
             RsTmpRighe.AddNew()
             RsTmpRighe.Field("Selezionato").Value = ""
-            RsTmpRighe.Field("NlRigaDocumento").Value = RsXxxRig.Field("NL").Value
+            RsTmpRighe.Field("NlRigaDocumento").Value = RsRighe.Field("NL").Value
             RsTmpRighe.Field("Articolo").Value = Articolo
-            RsTmpRighe.Field("Posi").Value = RsXxxRig.Field("Posi").Value
+            RsTmpRighe.Field("Posi").Value = RsRighe.Field("Posi").Value
             RsTmpRighe.Field("Fatturato").Value = False
             RsTmpRighe.Field("Saldo").Value = False
             RsTmpRighe.Field("Q_gia_fatt").Value = 0
-            RsTmpRighe.Field("Q_da_fatt").Value = RsXxxRig.Field("Quantita").Value
-            If DB.Esiste("Fatture_r", ArtXxxFat, Articolo, NLXxxFat, RsXxxRig.Field("NL").Value) Then ' Já fatturado
+            RsTmpRighe.Field("Q_da_fatt").Value = RsRighe.Field("Quantita").Value
+            If DB.Esiste("Fatture_r", ArtXxxFat, Articolo, NLXxxFat, RsRighe.Field("NL").Value) Then ' Já fatturado
                 RsTmpRighe.Field("Fatturato").Value = True
                 Dim Rsd As New MdbSQL.Recordset
 
-                Rsd.Open(DB, "Select * from Fatture_r Where " & Ge.Cw(ArtXxxFat, "=", Articolo) & " and " & Ge.Cw(NLXxxFat, "=", RsXxxRig.Field("NL").Value), False, , , , , , 30)
+                Rsd.Open(DB, "Select * from Fatture_r Where " & Ge.Cw(ArtXxxFat, "=", Articolo) & " and " & Ge.Cw(NLXxxFat, "=", RsRighe.Field("NL").Value), False, , , , , , 30)
                 Do Until Rsd.NoMatch
                     If Rsd.Field(SaldoXxx).Value = True Then RsTmpRighe.Field("Saldo").Value = True
                     RsTmpRighe.Field("Q_gia_fatt").Value += Rsd.Field("Quantita").Value
@@ -101,9 +101,9 @@ Public Class SelezioneLotti
                 RsTmpRighe.Field("Q_da_fatt").Value -= RsTmpRighe.Field("Q_gia_fatt").Value
             End If
             RsTmpRighe.Update()
-            RsXxxRig.MoveNext()
+            RsRighe.MoveNext()
         Loop
-        RsXxxRig.Dispose()
+        RsRighe.Dispose()
     End Sub
 
     Private Sub ScriveRsTmp(ByVal ParzialmenteFatturato As Boolean, ByVal TotalmenteFatturato As Boolean, ByVal Articolo As Long, ByVal RsTmp As MdbSQL.Recordset)
