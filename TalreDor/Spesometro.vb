@@ -400,13 +400,13 @@ Public Class Spesometro
             FunzioniComuni.MsgBlu(RIvaX, "selezionare un registro iva", Me, 0, 0)
             Exit Sub
         End If
-        Dim Rir = db.RicTabN("registriiva", "tipo", {"cod", RIvaX.Value})
-        If Rir = "08" Or Rir = "08A" Then
+        Dim TipoRegistro = db.RicTabN("registriiva", "tipo", {"cod", RIvaX.Value})
+        If TipoRegistro = "08" Or TipoRegistro = "08A" Then
             FunzioniComuni.MsgBlu(RIvaX, "Registro " + RIvaX.Value + ": è un registro fittizio per le fatture in sospensione iva", Me, 0, 0)
             Exit Sub
         End If
 
-        If Rir <> "01" And Rir <> "03" And Rir <> "05" Then
+        If TipoRegistro <> "01" And TipoRegistro <> "03" And TipoRegistro <> "05" Then
             FunzioniComuni.MsgBlu(RIvaX, "Registro " + RIvaX.Value + ": è un registro di tipo non previsto per l'esportazione dati spesometro", Me, 0, 0)
             Exit Sub
         End If
@@ -558,8 +558,8 @@ Public Class Spesometro
             FunzioniComuni.MsgBlu(RIvaX, "selezionare un registro iva", Me, 0, 0)
             Exit Sub
         End If
-        Dim Rir = db.RicTabN("registriiva", "tipo", {"cod", RIvaX.Value})
-        If Rir = "08" Or Rir = "08A" Then
+        Dim TipoRegistro = db.RicTabN("registriiva", "tipo", {"cod", RIvaX.Value})
+        If TipoRegistro = "08" Or TipoRegistro = "08A" Then
             FunzioniComuni.MsgBlu(RIvaX, "Registro " + RIvaX.Value + ": è un registro fittizio per le fatture in sospensione iva", Me, 0, 0)
             Exit Sub
         End If
