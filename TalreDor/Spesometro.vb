@@ -432,9 +432,8 @@ Public Class Spesometro
 
         FunzioniComuni.ApreVisGriglia(Q)
         VisGriglia.GrigliaMov.Db = db
-        Dim zst = "select * from zTmpGrSpesometro "
         VisGriglia.TabellaPerAprireConDoppioClick.Text = "TmpGrSpesometro"
-        VisGriglia.GrigliaMov.ZRecordSource = zst
+        VisGriglia.GrigliaMov.ZRecordSource = "select * from zTmpGrSpesometro "
         VisGriglia.GrigliaMov.zValoreIniziale = Nothing
         VisGriglia.GrigliaMov.McRefresh1(False)
         VisGriglia.GrigliaMov.Visible = True
@@ -570,9 +569,8 @@ Public Class Spesometro
 
         FunzioniComuni.ApreVisGriglia("Elenco fatture - registro iva " + RIvaX.Value)
         VisGriglia.GrigliaMov.Db = db
-        Dim zst = "select * from zTmpGrElencoRegistrazioniIva "
         VisGriglia.TabellaPerAprireConDoppioClick.Text = "TmpGrElencoRegistrazioniIva"
-        VisGriglia.GrigliaMov.ZRecordSource = zst
+        VisGriglia.GrigliaMov.ZRecordSource = "select * from zTmpGrElencoRegistrazioniIva "
         VisGriglia.GrigliaMov.zValoreIniziale = Nothing
         VisGriglia.GrigliaMov.McRefresh1(False)
         VisGriglia.GrigliaMov.Visible = True
