@@ -78,7 +78,7 @@ Partial Public Class RegistrazioniPagamNew
                         If appo <> "" Then appo += vbNewLine
                         Dim NscNdi As Integer
                         Dim nscadenze As Integer
-                        Dim descrdescr As String = ""
+                        Dim DescrScad As String = ""
                         NscNdi = db.RicTabN("scadenze", "nsc", New Object() {"NL", TaRighePag.Field("NLscadenza").Value})
                         nscadenze = db.RicTabN("scadenze", "disc", New Object() {"NL", TaRighePag.Field("NLscadenza").Value})
 
@@ -86,9 +86,9 @@ Partial Public Class RegistrazioniPagamNew
                         ' of 1. For example, nsc 2 and disc 3 give "scad.2di3".
                         If NscNdi <> 0 And nscadenze <> 0 Then
                             If NscNdi = 1 And nscadenze = 1 Then
-                                descrdescr = ""
+                                DescrScad = ""
                             Else
-                                descrdescr = "scad." & NscNdi.ToString & "di" & nscadenze.ToString
+                                DescrScad = "scad." & NscNdi.ToString & "di" & nscadenze.ToString
                             End If
                         End If
                         DOToAnno = db.RicTabN("scadenze", "anno", New Object() {"NL", TaRighePag.Field("NLscadenza").Value})
@@ -100,7 +100,7 @@ Partial Public Class RegistrazioniPagamNew
                         Else
                             appo += "a saldo "
                         End If
-                        appo += descrdescr
+                        appo += DescrScad
                         appo += FunzioniComuni.Fat_NC(DOToAnno, NRgArti, db)
                         appo += db.RicTabN("articoli", "NDoc", New Object() {"anno", DOToAnno, "articolo", NRgArti})
                         appo += " del "
