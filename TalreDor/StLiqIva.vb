@@ -607,7 +607,7 @@ Public Class StLiqIva
         Dim RsIva As New Recordset
 
         Dim Etichetta As String
-        Dim TinibileLordo As Decimal
+        Dim TLordo As Decimal
         Dim TImponibile As Decimal
         Dim TIva As Decimal
         Dim TIvaNonDetraibile As Decimal
@@ -682,7 +682,7 @@ Public Class StLiqIva
             St.FineRiga()
 
             If DaEscludere = False Then
-                TinibileLordo = TinibileLordo + RsIva.Field("Stotlordo").Value
+                TLordo = TLordo + RsIva.Field("Stotlordo").Value
                 TImponibile = TImponibile + RsIva.Field("Simponibile").Value
                 ' Reverse-charge VAT is summed apart from ordinary VAT, but the TOTALI row prints
                 ' the two together.
@@ -701,7 +701,7 @@ Public Class StLiqIva
         If EscTitolo = True Then
             St.NuovaRiga()
             St.StCampo("CausaleDescrizione", "TOTALI")
-            St.StCampo("totlordo", TinibileLordo)
+            St.StCampo("totlordo", TLordo)
             St.StCampo("imponibile", TImponibile)
             St.StCampo("iva", TIva + TIvaNonDetraibile)
             St.StCampo("ivaind", TIvaDiffeita)
