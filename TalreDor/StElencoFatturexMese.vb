@@ -286,8 +286,8 @@ Public Class StElencoFatturexMese
 
     Private Sub RaggruppaPerCliente(RsTmpGrPerMese As Recordset, St As MpuRe2.Mpu)
         Dim SSql As String
-        Dim BaneGenQ(13, 2) As Decimal
-        Dim BaneGenP(13, 2) As Decimal
+        Dim TotGenQ(13, 2) As Decimal
+        Dim TotGenP(13, 2) As Decimal
         Dim RsTmpGrElencoRegistrazioniIva As New Recordset
 
         ' Amounts are summed per account, year and registration month. Only imponibile reaches the
@@ -316,7 +316,7 @@ Public Class StElencoFatturexMese
 
         CfpContoPrec = ""
         AnnoPrec = 0
-        Dim Båne(13, 2) As Decimal
+        Dim ImponibileMese(13, 2) As Decimal
         Do While RsTmpGrElencoRegistrazioniIva.NoMatch = False
 
 
@@ -335,7 +335,7 @@ Public Class StElencoFatturexMese
                     ' The rows arrive ordered by Cfp, Conto, Anno and month, so a group ends when
                     ' the Cfp+Conto key grows or the year rises. The same array is passed as both
                     ' Q and P, so the Q and P fields of a row always hold the same amounts.
-                    If CfpContoPrec > "" Then ScriveTabellaTmpGrPerMese(RsTmpGrPerMese, CfpContoPrec, AnnoPrec, Båne, Båne, BaneGenQ, BaneGenP)
+                    If CfpContoPrec > "" Then ScriveTabellaTmpGrPerMese(RsTmpGrPerMese, CfpContoPrec, AnnoPrec, ImponibileMese, ImponibileMese, TotGenQ, TotGenP)
 
                     CfpContoPrec = RsTmpGrElencoRegistrazioniIva.Field("Cfp").Value + RsTmpGrElencoRegistrazioniIva.Field("Conto").Value
                     AnnoPrec = RsTmpGrElencoRegistrazioniIva.Field("Anno").Value
@@ -343,10 +343,10 @@ Public Class StElencoFatturexMese
                     ' The accumulator is reused for every account and year, so it must be zeroed
                     ' before the new group's first month is added.
                     For Ki = 0 To 12
-                        Båne(Ki, 0) = 0   ' azzera il saldo per contobo
+                        ImponibileMese(Ki, 0) = 0   ' azzera il saldo per contobo
                     Next
                     For Ki = 0 To 12
-                        Båne(Ki, 1) = 0   ' azzera il saldo per contobo
+                        ImponibileMese(Ki, 1) = 0   ' azzera il saldo per contobo
                     Next
                 End If
                 ' ========================================================================================================================
@@ -363,12 +363,12 @@ Public Class StElencoFatturexMese
 
                 ' Mese comes from Month(Dtreg), so only indexes 1 to 12 are filled. Index 0 stays
                 ' zero and is never written out.
-                Båne(RsTmpGrElencoRegistrazioniIva.Field("Mese").Value, Colonna) = Båne(RsTmpGrElencoRegistrazioniIva.Field("Mese").Value, Colonna) + RsTmpGrElencoRegistrazioniIva.Field("SommaDiImponibile").Value
+                ImponibileMese(RsTmpGrElencoRegistrazioniIva.Field("Mese").Value, Colonna) = ImponibileMese(RsTmpGrElencoRegistrazioniIva.Field("Mese").Value, Colonna) + RsTmpGrElencoRegistrazioniIva.Field("SommaDiImponibile").Value
             End If
             RsTmpGrElencoRegistrazioniIva.MoveNext()
         Loop
         RsTmpGrElencoRegistrazioniIva.Dispose()
-        If CfpContoPrec > "" Then ScriveTabellaTmpGrPerMese(RsTmpGrPerMese, CfpContoPrec, AnnoPrec, Båne, Båne, BaneGenQ, BaneGenP)
+        If CfpContoPrec > "" Then ScriveTabellaTmpGrPerMese(RsTmpGrPerMese, CfpContoPrec, AnnoPrec, ImponibileMese, ImponibileMese, TotGenQ, TotGenP)
 
         ' ========================================================================================================================
         ' Scrive il totale generale
@@ -376,10 +376,10 @@ Public Class StElencoFatturexMese
         If AncheAnnoPrec2.Value = True Then
             ' The previous year's total row is written before the current year's. AspRiga 2 marks
             ' these rows as totals.
-            Totali(AnnoX.Value - 1, RsTmpGrPerMese, BaneGenQ, BaneGenP)
+            Totali(AnnoX.Value - 1, RsTmpGrPerMese, TotGenQ, TotGenP)
         End If
 
-        Totali(AnnoX.Value, RsTmpGrPerMese, BaneGenQ, BaneGenP)
+        Totali(AnnoX.Value, RsTmpGrPerMese, TotGenQ, TotGenP)
 
 
     End Sub
