@@ -297,8 +297,7 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
     End Sub
 
     Private Function SettaDescrizioneConNfatDtFat() As String
-        Dim valRieturn As String = ""
-        Return valRieturn
+        Return ""
     End Function
     ''' <summary>
     ''' Returns an empty string when the entry may be edited here. Otherwise it returns the reason,
