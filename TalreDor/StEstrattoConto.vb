@@ -226,7 +226,7 @@ Public Class StEstrattoConto
         Sql &= " Order by DataScad,NPROT,posi"
         RsScad.Open(db, Sql, False, "", Nothing, False, True, Nothing, 30)
         '
-        Dim Sost As Boolean = True
+        Dim PrimaRiga As Boolean = True
         Dim descrizione As String
         '
         While Not RsScad.NoMatch
@@ -257,7 +257,7 @@ Public Class StEstrattoConto
                     TotPeriodoPagato = TotPeriodoPagato + PagatoART + ArrATTSommaPAGATO
                 Else
                     '
-                    If Sost Then
+                    If PrimaRiga Then
                         St.NuovaRiga()
                         IntestaConto(rsAnagrafiche, St)
                         If TotPeriodoImporto <> 0 Or TotPeriodoPagato <> 0 Then
@@ -269,7 +269,7 @@ Public Class StEstrattoConto
                             St.FineRiga()
                         End If
                     End If
-                    Sost = False
+                    PrimaRiga = False
                     '
                     TotStampaImporto += ImportoART
                     TotStampaPagato = TotStampaPagato + PagatoART + ArrATTSommaPAGATO
@@ -322,7 +322,7 @@ Prossimo:
         End While
         ' Totals are written only when at least one row was printed. They add the prior period to
         ' the rows in range.
-        If Not Sost Then
+        If Not PrimaRiga Then
             St.StCampo("Totdescrizione", "totale scadenze al " + AaData.Value.date, "", False)
             St.StCampo("TotImporto", TotStampaImporto + TotPeriodoImporto, "", False)
             St.StCampo("TotPagato", TotStampaPagato + TotPeriodoPagato, "", False)
@@ -369,7 +369,7 @@ Prossimo:
         sql &= " Order by Dt,NPROT"
         RsFatt.Open(db, sql, False, "", Nothing, False, True, Nothing, 30)
         '
-        Dim Sost As Boolean = True
+        Dim PrimaRiga As Boolean = True
         While Not RsFatt.NoMatch
             If RsFatt.Field("Tiporiva").Value <> "04" Then
                 If AnchePagate.Value = False Then
@@ -398,7 +398,7 @@ Prossimo:
                     TotPeriodoPagato += PagatoART
                 Else
                     '
-                    If Sost Then
+                    If PrimaRiga Then
                         St.NuovaRiga()
                         IntestaConto(rsAnagrafiche, St)
                         If TotPeriodoImporto <> 0 Or TotPeriodoPagato <> 0 Then
@@ -410,7 +410,7 @@ Prossimo:
                             St.FineRiga()
                         End If
                     End If
-                    Sost = False
+                    PrimaRiga = False
                     '
                     Dim ImportoART As Decimal = RsFatt("IMPORTO").Value
                     Dim PagatoART As Decimal = RsFatt("sommadiImportoPAGATO").Value + RsFatt("sommadiARROT").Value
@@ -466,7 +466,7 @@ Prossimo:
 Prossimo:
             RsFatt.MoveNext()
         End While
-        If Not Sost Then
+        If Not PrimaRiga Then
             St.StCampo("Totdescrizione", "totale fatture non scadenziate", "", False)
             St.StCampo("TotImporto", TotStampaImporto + TotPeriodoImporto, "", False)
             St.StCampo("TotPagato", TotStampaPagato + TotPeriodoPagato, "", False)
@@ -496,13 +496,13 @@ Prossimo:
         sql &= " Order by Dt"
         rsAntPra.Open(db, sql, False, "", Nothing, False, False, Nothing, 30)
         '
-        Dim Sost As Boolean = True
+        Dim PrimaRiga As Boolean = True
         While Not rsAntPra.NoMatch
-            If Sost Then
+            If PrimaRiga Then
                 St.NuovaRiga()
                 IntestaConto(rsAnagrafiche, St)
             End If
-            Sost = False
+            PrimaRiga = False
             '
             Dim PagatoART As Decimal = rsAntPra("impodare").Value - rsAntPra("impoavere").Value
             TotPerConto += PagatoART
@@ -528,7 +528,7 @@ Prossimo:
         End While
         rsAntPra.Dispose()
         ' The closing line carries only TotPagato. No amount or balance total applies to advances.
-        If Not Sost Then
+        If Not PrimaRiga Then
             St.StCampo("Totdescrizione", "totale anticipi non ancora attribuiti a fatture", "", False)
             St.StCampo("TotPagato", TotPerConto, "", False)
             St.FineRiga()
