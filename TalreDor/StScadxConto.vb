@@ -257,15 +257,15 @@ Public Class StScadxConto
                 ' come out equal.
                 If ImpoPagatoArr = AbbuoniOk Then GoTo Succ
             End If
-            Dim BB As Integer
-            BB = 1
+            Dim Segno As Integer
+            Segno = 1
             ' Passive (AP = "P") amounts change sign, so receivables and payables can be netted in
             ' one total. Example: a passive instalment of 100 with 40 paid gives Importo -100,
             ' ImportoOk -40 and DaPagare -60.
-            If RsScad.Field("AP").Value = "P" Then BB = -1
-            Importo = RsScad.Field("IMPORTO").Value * BB
-            ImportoOk = RsScad.Field("sommadiImportoPAGATO").Value * BB '(si ripete)
-            ImportoArrot = RsScad.Field("sommadiARROT").Value * BB
+            If RsScad.Field("AP").Value = "P" Then Segno = -1
+            Importo = RsScad.Field("IMPORTO").Value * Segno
+            ImportoOk = RsScad.Field("sommadiImportoPAGATO").Value * Segno '(si ripete)
+            ImportoArrot = RsScad.Field("sommadiARROT").Value * Segno
             ' Rows before DaData add to the prior-period totals only in date order. In name order
             ' they are dropped entirely, so they appear neither as a line nor in the final total.
             If RsScad.Field("datascad").Value < DaData.Value Then
@@ -837,14 +837,14 @@ Succ:
                 VerficaSeFatturaPagataNuovo(RsScad.Field("NART").Value, vn, db, ImpoPagatoArr, AbbuoniOk, False)
                 If ImpoPagatoArr = AbbuoniOk Then GoTo Succ
             End If
-            ' BB is reassigned on every row, so a -1 left from a passive row never carries over to
+            ' Segno is reassigned on every row, so a -1 left from a passive row never carries over to
             ' the next one.
-            Dim BB As Integer
-            BB = 1
-            If RsScad.Field("AP").Value = "P" Then BB = -1
-            Importo = RsScad.Field("IMPORTO").Value * BB
-            ImportoOk = RsScad.Field("sommadiImportoPAGATO").Value * BB '(si ripete)
-            ImportoArrot = RsScad.Field("sommadiARROT").Value * BB
+            Dim Segno As Integer
+            Segno = 1
+            If RsScad.Field("AP").Value = "P" Then Segno = -1
+            Importo = RsScad.Field("IMPORTO").Value * Segno
+            ImportoOk = RsScad.Field("sommadiImportoPAGATO").Value * Segno '(si ripete)
+            ImportoArrot = RsScad.Field("sommadiARROT").Value * Segno
             If RsScad.Field("datascad").Value < DaData.Value Then
                 TotImpoPre += Importo
                 TotImpoOkPre += ImportoOk + ImportoArrot
