@@ -870,7 +870,7 @@ Public Class StArticoli
                 SqlM = SqlM & " ORDER BY POSI"
                 Dim Rp As New Recordset
                 Rp.Open(db, SqlM, , , )
-                Dim EE As Boolean = False
+                Dim TestataScritta As Boolean = False
                 While Not Rp.NoMatch
 
                     SbilancioEpex += Rp("Dare").Value
@@ -881,9 +881,9 @@ Public Class StArticoli
 
                     Riga.NuovaRiga()
 
-                    ' EE stays False until the first account line, so number, date, register,
+                    ' TestataScritta stays False until the first account line, so number, date, register,
                     ' protocol and description are written only once per registration.
-                    If Not EE Then
+                    If Not TestataScritta Then
                         rRiga = rRiga + 1
                         Riga.StCampo("NRiga", rRiga, "")
 
@@ -931,7 +931,7 @@ Public Class StArticoli
                         End If
 
                         Riga.StCampo("CauDescr", Testata, "")
-                        EE = True
+                        TestataScritta = True
                     End If
 
                     DescrAux = Rp("Conto").Value + " " + Rp("Nome").Value
