@@ -308,137 +308,137 @@ Partial Public Class StRegistriIvaN
         Dim CodIva = RsTmpRivaDettaglio("codiva").Value
 
 
-        x(StringaCsv, ("1"))    'codice SIA?
-        x(StringaCsv, ("59"))   'Codice SIA?
-        x(StringaCsv, (RifSez)) 'Rif. sezionale
+        AggiungeCampoCsv(StringaCsv, ("1"))    'codice SIA?
+        AggiungeCampoCsv(StringaCsv, ("59"))   'Codice SIA?
+        AggiungeCampoCsv(StringaCsv, (RifSez)) 'Rif. sezionale
 
-        x(StringaCsv, RsArticoli("NPROT").Value)            'NPROT Numero protocollo interno
-        x(StringaCsv, RsArticoli("anno").Value.ToString)    'Anno
-        x(StringaCsv, MeseTrim.Value)                       'Mese o trimestre
+        AggiungeCampoCsv(StringaCsv, RsArticoli("NPROT").Value)            'NPROT Numero protocollo interno
+        AggiungeCampoCsv(StringaCsv, RsArticoli("anno").Value.ToString)    'Anno
+        AggiungeCampoCsv(StringaCsv, MeseTrim.Value)                       'Mese o trimestre
 
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
         'codice iva
-        x(StringaCsv, RsTmpRivaDettaglio("codiva").Value)
+        AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("codiva").Value)
         'codice attivita
-        x(StringaCsv, CodAttivitaDitta)
+        AggiungeCampoCsv(StringaCsv, CodAttivitaDitta)
         'codice attivita esercitata dal cliente/fornit.
-        x(StringaCsv, CodAttivita)
-        x(StringaCsv, "")
-        x(StringaCsv, "")
-        x(StringaCsv, CodFiscDitta)
-        x(StringaCsv, Tipo)
+        AggiungeCampoCsv(StringaCsv, CodAttivita)
+        AggiungeCampoCsv(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, CodFiscDitta)
+        AggiungeCampoCsv(StringaCsv, Tipo)
         '3 filler
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
 
         'data registrazione
-        x(StringaCsv, Ge.DtToString(RsArticoli("dt").Value))
+        AggiungeCampoCsv(StringaCsv, Ge.DtToString(RsArticoli("dt").Value))
         'data documento
-        x(StringaCsv, Ge.DtToString(RsArticoli("dtdoc").Value))
+        AggiungeCampoCsv(StringaCsv, Ge.DtToString(RsArticoli("dtdoc").Value))
         'filler
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
 
         ' Both branches write 10 fields, with the account block at a different position. Keep the
         ' widths equal or the later columns shift.
         Select Case TipoRiva
             Case "01"  'se Fattura
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, RsArticoli("cfp").Value & RsArticoli("conto").Value)        'codice conto
-                x(StringaCsv, RagSoc1)
-                x(StringaCsv, PIVA)
-                x(StringaCsv, CODFISC)
-                x(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, RsArticoli("cfp").Value & RsArticoli("conto").Value)        'codice conto
+                AggiungeCampoCsv(StringaCsv, RagSoc1)
+                AggiungeCampoCsv(StringaCsv, PIVA)
+                AggiungeCampoCsv(StringaCsv, CODFISC)
+                AggiungeCampoCsv(StringaCsv, "")
 
             Case "03"  'se Nota di credito
-                x(StringaCsv, RsArticoli("cfp").Value & RsArticoli("conto").Value)        'codice conto
-                x(StringaCsv, RagSoc1)
-                x(StringaCsv, PIVA)
-                x(StringaCsv, CODFISC)
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
-                x(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, RsArticoli("cfp").Value & RsArticoli("conto").Value)        'codice conto
+                AggiungeCampoCsv(StringaCsv, RagSoc1)
+                AggiungeCampoCsv(StringaCsv, PIVA)
+                AggiungeCampoCsv(StringaCsv, CODFISC)
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
+                AggiungeCampoCsv(StringaCsv, "")
         End Select
 
         'N documento fattura/nota di credito
-        x(StringaCsv, RsArticoli("Ndoc").Value)
-        x(StringaCsv, DescrizioneIva)
+        AggiungeCampoCsv(StringaCsv, RsArticoli("Ndoc").Value)
+        AggiungeCampoCsv(StringaCsv, DescrizioneIva)
         'percentuale iva
-        x(StringaCsv, PercIva)
-        x(StringaCsv, Tipo2)
-        x(StringaCsv, "")
-        x(StringaCsv, "EUR")
+        AggiungeCampoCsv(StringaCsv, PercIva)
+        AggiungeCampoCsv(StringaCsv, Tipo2)
+        AggiungeCampoCsv(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "EUR")
         'Totale documento in riga
-        x(StringaCsv, RsTmpRivaDettaglio("totlordo").Value.ToString)
+        AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("totlordo").Value.ToString)
         'Totale documento in riga non rettificabile
-        x(StringaCsv, 0)
+        AggiungeCampoCsv(StringaCsv, 0)
         'Imponibile in Euro
-        x(StringaCsv, RsTmpRivaDettaglio("imponibile").Value.ToString)
+        AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("imponibile").Value.ToString)
         'Imponibile in Euro non rettificabile
-        x(StringaCsv, 0)
+        AggiungeCampoCsv(StringaCsv, 0)
         'Imposta in Euro
-        x(StringaCsv, RsTmpRivaDettaglio("iva").Value)
+        AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("iva").Value)
         'Imposta in Euro non rettificabile
-        x(StringaCsv, 0)
+        AggiungeCampoCsv(StringaCsv, 0)
 
         ' Invoices write 12 fields here and credit notes 14, so columns after this block sit at
         ' different positions for the two types.
         Select Case TipoRiva
             Case "01"
-                x(StringaCsv, 0)    'imponibile non agevolab. indetr a credito
-                x(StringaCsv, 0)    'imponibile non agevolab. indetr a debito
-                x(StringaCsv, 0)    'imponibile non agevolab. indetr. non rettif. credito
-                x(StringaCsv, 0)    'imponibile non agevolab. indetr. non rettif. debito
-                x(StringaCsv, 0)    'imponibile non agevolab. totalmente detr.
-                x(StringaCsv, 0)    'imponibile non agevolab. totalmente indetr.
-                x(StringaCsv, RsTmpRivaDettaglio("iva").Value) 'Imps Totalmente indetr.
-                x(StringaCsv, 0)    'Imposta stampa non rettif. totalmente indetr.
-                x(StringaCsv, RsTmpRivaDettaglio("iva").Value)    'Imposta totalmente detraibile
-                x(StringaCsv, 0)    'Imposta stampa non rettif.totalmente detr.
-                x(StringaCsv, 0)    'Imposta parzialmente indetr. a credito
-                x(StringaCsv, 0)    'Imposta parzialmente indetr. a debito
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. indetr a credito
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. indetr a debito
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. indetr. non rettif. credito
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. indetr. non rettif. debito
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. totalmente detr.
+                AggiungeCampoCsv(StringaCsv, 0)    'imponibile non agevolab. totalmente indetr.
+                AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("iva").Value) 'Imps Totalmente indetr.
+                AggiungeCampoCsv(StringaCsv, 0)    'Imposta stampa non rettif. totalmente indetr.
+                AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("iva").Value)    'Imposta totalmente detraibile
+                AggiungeCampoCsv(StringaCsv, 0)    'Imposta stampa non rettif.totalmente detr.
+                AggiungeCampoCsv(StringaCsv, 0)    'Imposta parzialmente indetr. a credito
+                AggiungeCampoCsv(StringaCsv, 0)    'Imposta parzialmente indetr. a debito
             Case "03"
                 'Caso in cui la formula iva preveda detraibilità completa.
-                x(StringaCsv, RsTmpRivaDettaglio("iva").Value + RsTmpRivaDettaglio("ivaind").Value)
-                x(StringaCsv, 0)
-                x(StringaCsv, RsTmpRivaDettaglio("iva").Value)
-                x(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("iva").Value + RsTmpRivaDettaglio("ivaind").Value)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("iva").Value)
+                AggiungeCampoCsv(StringaCsv, 0)
                 'Caso in cui la formula iva preveda indetraibilità completa.
-                x(StringaCsv, RsTmpRivaDettaglio("ivaind").Value)
-                x(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, RsTmpRivaDettaglio("ivaind").Value)
+                AggiungeCampoCsv(StringaCsv, 0)
                 'Caso in cui la formula iva preveda indetraibilità parziale.
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
                 'Casi in cui la formula iva preveda la detraibilità differita.
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
-                x(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
+                AggiungeCampoCsv(StringaCsv, 0)
         End Select
         'PERCENTUALE AGEVOLAZIONE (non lo trova nell'esempio come scorporare la perc agevolazione)
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
         ''CODICE ESENZIONE IVA
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
         'CODICE ARTICOLO PRODOTTO/SERVIZIO
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
         'CODICE ESENZIONE DOGANALE
-        x(StringaCsv, "")
+        AggiungeCampoCsv(StringaCsv, "")
         'NUMERO LINEA DI DETTAGLIO ARTICOLO
-        x(StringaCsv, "", True)
+        AggiungeCampoCsv(StringaCsv, "", True)
 
 
         'Fine riga!
     End Sub
 
     'è uguale alla sub della soluz. OLD
-    Private Sub x(ByRef StringaCsv As String, ByVal Valore As String, Optional UltimaColonna As Boolean = False)
+    Private Sub AggiungeCampoCsv(ByRef StringaCsv As String, ByVal Valore As String, Optional UltimaColonna As Boolean = False)
         ' Values are appended as they are, with no quoting. A semicolon or line break inside a
         ' value would split it into extra columns.
         StringaCsv &= Valore
