@@ -843,21 +843,21 @@ LABEL_SoggettoEsteroECliente:
         End If
         ' Company header line: 15 fields, each ending in ";". These are the marker DITTA, two
         ' empty fields, country IT, VAT number, fiscal code, company name and eight empty fields.
-        StringaFileCsv += X("DITTA")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("IT")
-        StringaFileCsv += X(piva)
-        StringaFileCsv += X(codfisc)
-        StringaFileCsv += X(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""))
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
-        StringaFileCsv += X("")
+        StringaFileCsv += CampoCsv("DITTA")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("IT")
+        StringaFileCsv += CampoCsv(piva)
+        StringaFileCsv += CampoCsv(codfisc)
+        StringaFileCsv += CampoCsv(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""))
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
+        StringaFileCsv += CampoCsv("")
         StringaFileCsv += vbNewLine
 
         Dim RsTmpGrDatiFatture As Recordset = New Recordset
@@ -871,61 +871,61 @@ LABEL_SoggettoEsteroECliente:
 
             ' Only cfp "C" (written as DTE) and "F" (written as DTR) produce a type field.
             If RsTmpGrDatiFatture.Field("CFP").Value = "C" Then
-                StringaFileCsv += X("DTE")
+                StringaFileCsv += CampoCsv("DTE")
             End If
             If RsTmpGrDatiFatture.Field("CFP").Value = "F" Then
-                StringaFileCsv += X("DTR")
+                StringaFileCsv += CampoCsv("DTR")
             End If
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("IdPaese").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("piva").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("codfisc").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("ragsoc").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("nome").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("cognome").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("IdPaese").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("piva").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("codfisc").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("ragsoc").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("nome").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("cognome").Value)
 
             If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X(RsTmpGrDatiFatture.Field("indirizzo").Value)
+                StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("indirizzo").Value)
             Else
-                StringaFileCsv += X("")
-            End If
-
-
-            If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X("")
-            Else
-                StringaFileCsv += X("")
+                StringaFileCsv += CampoCsv("")
             End If
 
 
             If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X(RsTmpGrDatiFatture.Field("cap").Value)
+                StringaFileCsv += CampoCsv("")
             Else
-                StringaFileCsv += X("")
+                StringaFileCsv += CampoCsv("")
+            End If
+
+
+            If CkAncheDatiSede.Checked Then
+                StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("cap").Value)
+            Else
+                StringaFileCsv += CampoCsv("")
             End If
 
             If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X(RsTmpGrDatiFatture.Field("comune").Value)
+                StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("comune").Value)
             Else
-                StringaFileCsv += X("")
+                StringaFileCsv += CampoCsv("")
             End If
 
             If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X(RsTmpGrDatiFatture.Field("prov").Value)
+                StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("prov").Value)
             Else
-                StringaFileCsv += X("")
+                StringaFileCsv += CampoCsv("")
             End If
 
             If CkAncheDatiSede.Checked Then
-                StringaFileCsv += X(RsTmpGrDatiFatture.Field("siglanazione").Value)
+                StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("siglanazione").Value)
             Else
-                StringaFileCsv += X("")
+                StringaFileCsv += CampoCsv("")
             End If
 
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("tipodoc").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("tipodoc").Value)
 
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("dtdoc").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("dtreg").Value)
-            StringaFileCsv += X(RsTmpGrDatiFatture.Field("ndoc").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("dtdoc").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("dtreg").Value)
+            StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("ndoc").Value)
 
             ScriveSuCsvDatiImponibile(RsTmpGrDatiFatture, StringaFileCsv)
 
@@ -970,17 +970,17 @@ LABEL_SoggettoEsteroECliente:
     ''' </summary>
     Private Sub ScriveSuCsvDatiImponibile(ByVal RsTmpGrDatiFatture As Recordset, ByRef StringaFileCsv As String)
 
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("Imponibile").Value)
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("ALIQ").Value)
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("Natura").Value)
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("Iva").Value)
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("Detraibile").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("Imponibile").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("ALIQ").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("Natura").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("Iva").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("Detraibile").Value)
         If RsTmpGrDatiFatture.Field("Deducibile").Value = False Then
-            StringaFileCsv += X("")
+            StringaFileCsv += CampoCsv("")
         Else
-            StringaFileCsv += X("X")
+            StringaFileCsv += CampoCsv("X")
         End If
-        StringaFileCsv += X(RsTmpGrDatiFatture.Field("EsigibilitaIVA").Value)
+        StringaFileCsv += CampoCsv(RsTmpGrDatiFatture.Field("EsigibilitaIVA").Value)
 
     End Sub
 
@@ -989,7 +989,7 @@ LABEL_SoggettoEsteroECliente:
     ''' ConvValoreInStringa with argument 2. A ";" inside a value only raises a message; the value
     ''' is still written.
     ''' </summary>
-    Private Function X(ByVal Valore As Object) As String
+    Private Function CampoCsv(ByVal Valore As Object) As String
         Dim Str = Ge.ConvValoreInStringa(Valore, 2)
 
         If InStr(Str, ";") Then
