@@ -26,7 +26,7 @@ Partial Public Class RegistrazioniPagamNew
   Private Sub PApri_Click(sender As System.Object, e As System.EventArgs) Handles PApri.Click
     If db.TestLockTabella("Select * from articoli where " & Ge.Cw("Articolo", "=", ArticoloX.Value) & _
                           " And " & Ge.Cw("anno", AnnoX.Value)) Then
-      MsgBox("Registrazione già aperta da altro utente", 64)
+      MsgBox("Registrazione già aperta da altro utente", MsgBoxStyle.Information)
       Exit Sub
     End If
     NuovoDoc = False
