@@ -277,8 +277,8 @@ Partial Public Class StRegistriIvaN
             End If
             ' Totals collect every group, including those whose lines were not printed because
             ' they summed to zero.
-            SDare = CDec(SDare) + CDec(Rs!SImpoDare.Value)
-            SAvere = CDec(SAvere) + CDec(Rs!SImpoAvere.Value)
+            SDare = SDare + CDec(Rs!SImpoDare.Value)
+            SAvere = SAvere + CDec(Rs!SImpoAvere.Value)
             Rs.MoveNext
         End While
         Rs.Dispose()
