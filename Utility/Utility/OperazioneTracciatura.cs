@@ -1,8 +1,7 @@
 namespace Utility
 {
     /// <summary>
-    /// The kind of operation of a tracking record (FunzioniComuni.Track). Start counts on Inizio
-    /// being 1.
+    /// The kind of operation of a tracking record (FunzioniComuni.Track).
     /// </summary>
     public enum OperazioneTracciatura
     {
