@@ -178,19 +178,19 @@ Partial Public Class InvioRicezione
                         If atmp <> "" Then
                             Dim as1() As String = CommonExtend.Split(tmpList.ListaFatture.Item(i).zFR_Filename, ".")
                             Dim nomeelaborato As String
-                            Dim appo1 As Object ' nome senza estensione
-                            Dim appo2 As Object ' estensione tipo .xml.p7m
+                            Dim PrimaEstensione As Object ' tipo .xml
+                            Dim SecondaEstensione As Object ' tipo .p7m, dopo .xml
                             If as1.Length >= 3 Then
                                 nomeelaborato = String.Join(".", as1, 0, as1.Length - 2)
-                                appo1 = "." + as1(as1.Length - 2)
-                                appo2 = "." + as1(as1.Length - 1)
+                                PrimaEstensione = "." + as1(as1.Length - 2)
+                                SecondaEstensione = "." + as1(as1.Length - 1)
                             End If
                             If as1.Length < 3 Then
                                 nomeelaborato = String.Join(".", as1, 0, as1.Length - 1)
-                                appo1 = "." + as1(as1.Length - 1)
+                                PrimaEstensione = "." + as1(as1.Length - 1)
                             End If
                             Dim NomeFileConId As Object
-                            NomeFileConId = nomeelaborato + "_" + tmpList.ListaFatture.Item(i).zFR_id + appo1 + "" + appo2
+                            NomeFileConId = nomeelaborato + "_" + tmpList.ListaFatture.Item(i).zFR_id + PrimaEstensione + "" + SecondaEstensione
                             Dim rseAppo4 As New Recordset
                             ' The result of the first lookup is discarded here, so the status and
                             ' Articolo reflect only the searches below.
