@@ -121,7 +121,7 @@ Public Class FrmScaricoXX
         ' The Scarico <> 0 test means a lot with nothing unloaded is never refused here. Example:
         ' carico 10, scarico 10 is refused; carico 10, scarico 4 is accepted.
         If RsSelezLotti.Field("Scarico").Value <> 0 AndAlso RsSelezLotti.Field("Scarico").Value >= RsSelezLotti.Field("Carico").Value Then
-            MsgBox("Lotto " + RsSelezLotti.Field("LOTTO").Value + " già totalmente scaricato", 64)
+            MsgBox("Lotto " + RsSelezLotti.Field("LOTTO").Value + " già totalmente scaricato", MsgBoxStyle.Information)
             RsSelezLotti.Dispose() : Exit Sub
         End If
 

@@ -84,7 +84,7 @@ Public Class FrmSeltaRegCont
 		Rs.Open(GrigliaRegCont.Db, "Select * from Q_MovPerRicon where " & Ge.Cw("IdMov", "=", ID), False, "", Nothing, False, False, Nothing, 30)
 
 		If Rs.NoMatch Then
-			MsgBox("Non trovo la registrazione contabile", 0 + 16)
+			MsgBox("Non trovo la registrazione contabile", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical)
 			Rs.Dispose()
 			Exit Sub
 		End If
