@@ -25,6 +25,19 @@ Partial Module FunzioniComuni
       MsgBox(ex.Message)
     End Try
   End Sub
+  ''' <summary>
+  ''' The save of a table form: writes the form's fields into Rs, updates and commits, and releases
+  ''' the table's lock whether or not that succeeded; an error goes on to the caller.
+  ''' </summary>
+  Public Sub SalvaRecordTabella(Rs As Recordset, db As Mdb, Frm As Form, Tabe As String)
+    Try
+      Rs.AggiornaDati(Frm)
+      Rs.Update()
+      db.TransactionCommit()
+    Finally
+      db.UnLockTabella(Tabe)
+    End Try
+  End Sub
   Public Sub TabellaAllaGriglia(Frm As Object, TitoloGriglia As String, TabellaPerAprireConDoppioClick As String, StringaSql As String, db As MdbSQL.Mdb)
 
     ' Frm is late-bound and must expose Cursor. An exception before the last line leaves the wait

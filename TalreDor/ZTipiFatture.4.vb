@@ -228,15 +228,7 @@ Partial Public Class zTipiFatture
                 Exit Sub
             End If
         End If
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato Tipo documento per Fatture, ddt, ordini e movimentazione magazzino " + cod.Value, MsgBoxStyle.Information)
         ' Rt1 is emptied first, so the following assignment is always a change of value even when

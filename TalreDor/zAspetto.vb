@@ -161,15 +161,7 @@ Public Class zAspetto
             End If
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
 
         MsgBox("Salvato Aspetto esteriore dei beni " + Cod.Value, vbInformation)

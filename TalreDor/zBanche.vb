@@ -199,15 +199,7 @@ Public Class zBanche
                     Exit Sub
                 End If
             End If
-            Try
-                TaInte.AggiornaDati(Me)
-                TaInte.Update()
-                db.TransactionCommit()
-            Catch
-                db.UnLockTabella(Tabe)
-                Throw
-            End Try
-            db.UnLockTabella(Tabe)
+            SalvaRecordTabella(TaInte, db, Me, Tabe)
             TaInte.Dispose()
             MsgBox("Salvato CODICE BANCA " + Cod.Value, MsgBoxStyle.Information)
             ' Cleared first, so the next line is a real change of value even when the code was not

@@ -172,15 +172,7 @@ Public Class zCategorieCespiti
                 End If
             End If
         End If
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato CATEGORIA CESPITI " + Cod.Value, MsgBoxStyle.Information)
         ' Clearing first means the next assignment is a change even when the saved code equals the

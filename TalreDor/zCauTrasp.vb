@@ -186,15 +186,7 @@ Public Class zCauTrasp
             End If
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
 
         TaInte.Dispose()
 

@@ -255,17 +255,7 @@ Public Class zCodiciCee
             End If
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
 
         TaInte.Dispose()
         MsgBox("Salvato " & Scritta & " " & Cod.Value, vbInformation)

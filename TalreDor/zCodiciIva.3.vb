@@ -278,18 +278,9 @@ Partial Public Class zCodiciIva
                 End If
             End If
             '*** aggiorniamo
-            Try
-                TaInte.AggiornaDati(Me)
-                ' The row is written inside the transaction, committed, and only then is the lock
-                ' released.
-                TaInte.Update()
-                db.TransactionCommit()
-            Catch
-                db.UnLockTabella(Tabe)
-                Throw
-            End Try
-
-            db.UnLockTabella(Tabe)
+            ' The row is written inside the transaction, committed, and only then is the lock
+            ' released.
+            SalvaRecordTabella(TaInte, db, Me, Tabe)
             TaInte.Dispose()
             MsgBox("Salvato CODICE IVA " + Cod.Value, MsgBoxStyle.Information)
             '*** invece che richiamare è molto più facile ripetere la ricerca

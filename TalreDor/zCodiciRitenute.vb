@@ -174,15 +174,7 @@ Public Class zCodiciRitenute
             If IntegritaReferenziale() Then db.UnLockTabella(Tabe) : Cod.Focus() : Exit Sub
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " + Scritta + " " + Cod.Value, MsgBoxStyle.Information)
         ' Clearing first means the second assignment always changes the value, even when it equals

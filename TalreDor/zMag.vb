@@ -165,15 +165,7 @@ Public Class zMag
             End If
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato MAGAZZINO " + Cod.Value, MsgBoxStyle.Information)
         Rt1.Value = ""

@@ -190,15 +190,7 @@ Public Class zMastri
         TaAnag.Dispose()
 
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " + Scritta + " " + Cod.Value, MsgBoxStyle.Information)
         ' Clearing Rt1 first makes the next assignment a change even when the same code was

@@ -366,16 +366,7 @@ Public Class zRegistriIva
         End If
 
         ' Copies the form into the record before Update. The commit comes before the unlock.
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " & Scritta & " " & Cod.Value, MsgBoxStyle.Information)
         ' Clearing first means the code is assigned afresh even if Rt1 already held it.

@@ -156,16 +156,7 @@ Public Class zVettori
             End If
         End If
 
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
 
         TaInte.Dispose()
         MsgBox("Salvato Vettore " & Cod.Value, MsgBoxStyle.Information)

@@ -306,15 +306,7 @@ Public Class zzConti
             End If
         End If
         ' The record is written and committed before the lock is released.
-        Try
-            TaInte.AggiornaDati(Me)
-            TaInte.Update()
-            db.TransactionCommit()
-        Catch
-            db.UnLockTabella(Tabe)
-            Throw
-        End Try
-        db.UnLockTabella(Tabe)
+        SalvaRecordTabella(TaInte, db, Me, Tabe)
         TaInte.Dispose()
         MsgBox("Salvato " & Scritta & " " & Cod.Value, MsgBoxStyle.Information)
         Rt1.Value = ""
