@@ -27,6 +27,22 @@ Public Class ComunicazioniTests
         Anteprima.Close()
     End Function
 
+    ' The control on a shown form, after importing the CSV file Nome with the DITTA line and these
+    ' DTE lines.
+    Private Function ImportaCsv(Nome As String, ParamArray Dte() As String) As ComunFattureDll
+        Dim Csv As String = Path.Combine(Path.GetTempPath(), Nome)
+        File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf & String.Concat(Dte.Select(Function(Riga) Riga & vbCrLf)))
+        Dim F As New Form, C As New ComunFattureDll
+        F.Controls.Add(C)
+        F.Show()
+        Dim T As Timer = Rispondi(F)
+        C.OptDTEx.Checked = True
+        C.NomeFileCsvDaTalreDor.Text = Csv
+        C.pImportaCsv_Click(Nothing, Nothing)
+        T.Stop()
+        Return C
+    End Function
+
     <Fact>
     Public Sub ComunFatture_CsvDiDueFatture_DiventaIlFileXml()
         Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt prova.CSV")
@@ -84,35 +100,16 @@ Public Class ComunicazioniTests
 
     <Fact>
     Public Sub ComunFatture_CsvConEstensioneMinuscola_SiImporta()
-        Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt minuscolo.csv")
-        File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf &
-            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;" & vbCrLf)
-        Dim F As New Form, C As New ComunFattureDll
-        F.Controls.Add(C)
-        F.Show()
-        Dim T As Timer = Rispondi(F)
-        C.OptDTEx.Checked = True
-        C.NomeFileCsvDaTalreDor.Text = Csv
-        C.pImportaCsv_Click(Nothing, Nothing)
-        T.Stop()
+        Dim C As ComunFattureDll = ImportaCsv("TrasmFatt minuscolo.csv", "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;")
         Assert.EndsWith("TrasmFatt minuscolo", CStr(CType(C.Controls.Find("Descrizione", True)(0), iDatiX).Value))
-        F.Close()
+        C.FindForm().Close()
     End Sub
 
     <Fact>
     Public Sub ComunFatture_EliminaRigaConGrigliaOrdinata_TogliLaRigaAperta()
-        Dim Csv As String = Path.Combine(Path.GetTempPath(), "TrasmFatt due.CSV")
-        File.WriteAllText(Csv, "DITTA;;;IT;01234567897;;Ditta Prova srl;;;;;;;;;" & vbCrLf &
-            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;" & vbCrLf &
-            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-16;2018-01-16;2;500.00;22.00;;110.00;0.00;;I;" & vbCrLf)
-        Dim F As New Form, C As New ComunFattureDll
-        F.Controls.Add(C)
-        F.Show()
-        Dim T As Timer = Rispondi(F)
-        C.OptDTEx.Checked = True
-        C.NomeFileCsvDaTalreDor.Text = Csv
-        C.pImportaCsv_Click(Nothing, Nothing)
-        T.Stop()
+        Dim C As ComunFattureDll = ImportaCsv("TrasmFatt due.CSV",
+            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-15;2018-01-15;1;1000.00;22.00;;220.00;0.00;;I;",
+            "DTE;IT;12345678903;;Bianchi srl;;;;;;;;;TD01;2018-01-16;2018-01-16;2;500.00;22.00;;110.00;0.00;;I;")
         CType(C.Controls.Find("pDatiFatture", True)(0), Button).PerformClick()
         Dim Grd As DataGridView = CType(C.Controls.Find("GrRighe", True)(0), DataGridView)
         Dim Righe As Object() = Grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray
@@ -123,7 +120,7 @@ Public Class ComunicazioniTests
         GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grd, {New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
         CType(C.Controls.Find("pEliminaRiga", True)(0), Button).PerformClick()
         Assert.Equal({Righe(0)}, Grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
-        F.Close()
+        C.FindForm().Close()
     End Sub
 
     <Fact>

@@ -12,17 +12,15 @@ Public Class ImportaDaAccessTests
         Me.D = D
     End Sub
 
-    ' L'archivio (letto con mdbtools: qui finti come in FormeTests, con quel che mdbtools dà di una
-    ' tabella) diventa la ditta sul server: la tabella con le sue righe, i booleani come -1 e 0, date e
-    ' decimali come erano; l'archivio Access è rinominato.
-    <Fact>
-    Public Sub ArchivioAccess_DiventaLaDittaSulServer()
-        Dim Nome As String = D.Nome & "V", Mdb As String = Path.Combine(D.Archivi, Nome & ".DIT", "WinCoge.accdb")
+    ' Un archivio WinCoge.accdb nella cartella NOME.DIT, letto con mdbtools finti come in FormeTests
+    ' (con quel che mdbtools dà della tabella: le sue colonne e le sue righe), importato come la ditta
+    ' Nome; torna quel che Sql legge dalla ditta creata, che poi è eliminata.
+    Private Function ImportaArchivio(Nome As String, Tabella As String, Colonne As String, Righe As String, Sql As String) As DataTable
+        Dim Mdb As String = Path.Combine(D.Archivi, Nome & ".DIT", "WinCoge.accdb")
         Directory.CreateDirectory(Mdb & ".d")
         File.WriteAllText(Mdb, "")
-        File.WriteAllText(Mdb & ".d/Clienti.schema", "CREATE TABLE [Clienti]" & vbLf & " (" & vbLf & vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Attivo]" & vbTab & "Boolean, " & vbLf &
-                          vbTab & "[DataIns]" & vbTab & "DateTime, " & vbLf & vbTab & "[Saldo]" & vbTab & "Currency, " & vbLf & vbTab & "[Nome]" & vbTab & "Text (50)" & vbLf & ");" & vbLf)
-        File.WriteAllText(Mdb & ".d/Clienti.csv", "ID,Attivo,DataIns,Saldo,Nome" & vbLf & "7,1,2019-03-15 00:00:00,1234.5600,""Rossi Mario""" & vbLf & "9,0,2020-11-30 00:00:00,-7.1000,""Bianchi Srl""" & vbLf)
+        File.WriteAllText(Mdb & ".d/" & Tabella & ".schema", "CREATE TABLE [" & Tabella & "]" & vbLf & " (" & vbLf & Colonne & vbLf & ");" & vbLf)
+        File.WriteAllText(Mdb & ".d/" & Tabella & ".csv", Righe)
         Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools"), Percorso As String = Environment.GetEnvironmentVariable("PATH")
         Directory.CreateDirectory(Strumenti)
         For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
@@ -38,11 +36,22 @@ Public Class ImportaDaAccessTests
         Environment.SetEnvironmentVariable("PATH", Percorso)
         Dim T As New DataTable
         Using Cn As New SqlClient.SqlConnection(Ditta.Server & ";Initial Catalog=" & Nome & ".DIT")
-            Call New SqlClient.SqlDataAdapter("select * from Clienti order by ID", Cn).Fill(T)
+            Call New SqlClient.SqlDataAdapter(Sql, Cn).Fill(T)
         End Using
         D.Db.Execute("DROP DATABASE [" & Nome & ".DIT]", True)
+        Return T
+    End Function
+
+    ' L'archivio diventa la ditta sul server: la tabella con le sue righe, i booleani come -1 e 0, date
+    ' e decimali come erano; l'archivio Access è rinominato.
+    <Fact>
+    Public Sub ArchivioAccess_DiventaLaDittaSulServer()
+        Dim T As DataTable = ImportaArchivio(D.Nome & "V", "Clienti", vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Attivo]" & vbTab & "Boolean, " & vbLf &
+                                             vbTab & "[DataIns]" & vbTab & "DateTime, " & vbLf & vbTab & "[Saldo]" & vbTab & "Currency, " & vbLf & vbTab & "[Nome]" & vbTab & "Text (50)",
+                                             "ID,Attivo,DataIns,Saldo,Nome" & vbLf & "7,1,2019-03-15 00:00:00,1234.5600,""Rossi Mario""" & vbLf & "9,0,2020-11-30 00:00:00,-7.1000,""Bianchi Srl""" & vbLf,
+                                             "select * from Clienti order by ID")
         Assert.Equal({"1 -1 15/03/2019 00:00:00 1234,56 Rossi Mario", "2 0 30/11/2020 00:00:00 -7,10 Bianchi Srl"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
-        Assert.True(File.Exists(Path.Combine(D.Archivi, Nome & ".DIT", "WinCogeACCESS.accdb")))
+        Assert.True(File.Exists(Path.Combine(D.Archivi, D.Nome & "V.DIT", "WinCogeACCESS.accdb")))
         Assert.DoesNotContain(D.Messaggi, Function(M) M.StartsWith("Impossibile aprire il database destinazione"))
         Assert.Empty(D.Errori)
     End Sub
@@ -50,29 +59,8 @@ Public Class ImportaDaAccessTests
     ' Un'ora nella data e un campo Single arrivano sul server come erano.
     <Fact>
     Public Sub ArchivioAccess_OraESingle_ArrivanoSulServer()
-        Dim Nome As String = D.Nome & "O", Mdb As String = Path.Combine(D.Archivi, Nome & ".DIT", "WinCoge.accdb")
-        Directory.CreateDirectory(Mdb & ".d")
-        File.WriteAllText(Mdb, "")
-        File.WriteAllText(Mdb & ".d/Note.schema", "CREATE TABLE [Note]" & vbLf & " (" & vbLf & vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Quando]" & vbTab & "DateTime, " & vbLf & vbTab & "[Peso]" & vbTab & "Single" & vbLf & ");" & vbLf)
-        File.WriteAllText(Mdb & ".d/Note.csv", "ID,Quando,Peso" & vbLf & "4,2019-03-15 10:30:00,2.5" & vbLf)
-        Dim Strumenti As String = Path.Combine(D.Archivi, "mdbtools"), Percorso As String = Environment.GetEnvironmentVariable("PATH")
-        Directory.CreateDirectory(Strumenti)
-        For Each Strumento In {"mdb-tables", "mdb-schema", "mdb-export"}
-            File.WriteAllText(Path.Combine(Strumenti, Strumento), "#!/bin/sh" & vbLf & "eval f=\${$(($# - 1))}; eval t=\${$#}; [ $(basename $0) = mdb-tables ] && f=$t" & vbLf & "[ -f ""$f"" ] || { echo File not found >&2; exit 1; }" & vbLf &
-                              "case $(basename $0) in mdb-tables) cd ""$f.d"" && ls *.csv | sed 's/.csv$//';; mdb-schema) cat ""$f.d/$2.schema"";; mdb-export) cat ""$f.d/$t.csv"";; esac" & vbLf)
-        Next
-        Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Percorso)
-        Using F As New ConfrDb.ImportaDaAccessFrm
-            F.ImportaSingoloArchivio(D.Archivi, Nome, Ditta.Server)
-            F.Show()
-        End Using
-        Environment.SetEnvironmentVariable("PATH", Percorso)
-        Dim T As New DataTable
-        Using Cn As New SqlClient.SqlConnection(Ditta.Server & ";Initial Catalog=" & Nome & ".DIT")
-            Call New SqlClient.SqlDataAdapter("select Quando, Peso from Note", Cn).Fill(T)
-        End Using
-        D.Db.Execute("DROP DATABASE [" & Nome & ".DIT]", True)
+        Dim T As DataTable = ImportaArchivio(D.Nome & "O", "Note", vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Quando]" & vbTab & "DateTime, " & vbLf & vbTab & "[Peso]" & vbTab & "Single",
+                                             "ID,Quando,Peso" & vbLf & "4,2019-03-15 10:30:00,2.5" & vbLf, "select Quando, Peso from Note")
         Assert.Equal({"15/03/2019 10:30:00 2,5"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
         Assert.Empty(D.Errori)
     End Sub
