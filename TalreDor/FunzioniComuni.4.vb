@@ -378,6 +378,7 @@ Partial Module FunzioniComuni
     ''' Returns True when there is a problem (zero number or duplicate), the opposite of the other
     ''' checks here. A duplicate on a new document returns True even when the user accepts the
     ''' proposed number, so the caller has to stop or check again.
+    ''' Whenever it returns True, it has released the articoli lock that the caller holds.
     ''' </summary>
     Public Function VerificaProtGiaEsistente(ByVal Nuovodoc As Boolean, ByVal Annox As Integer,
                                        ByVal TipoDocx As String, ByVal Rivax As String,
@@ -389,6 +390,7 @@ Partial Module FunzioniComuni
         Dim ErrProtGiaEsite As String
 
         If Nprot.Value = 0 Then
+            db.UnLockTabella("articoli")
             MsgBox(ErrProtGiaEsite & "Impossibile forzare numero di protocollo = 0", MsgBoxStyle.Information)
             Ris = True
         End If

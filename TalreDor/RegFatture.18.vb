@@ -454,7 +454,6 @@ Partial Public Class RegFatture
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
                 NDoc.Value = AggiungeTipoDocAlNdoc(NDoc.Value, TipoDocX.Value, db)
-                db.unLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return False
             End If
@@ -472,7 +471,6 @@ Partial Public Class RegFatture
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
                 NDoc.Value = AggiungeTipoDocAlNdoc(NDoc.Value, TipoDocX.Value, db)
-                db.unLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return False
             End If

@@ -111,7 +111,6 @@ Partial Public Class RegistrazManualeScadenze
         End If
 
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, RIvaX.Value, "", NProt, Est, TaInte, db) Then
-            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If

@@ -407,8 +407,6 @@ Partial Public Class RegistrazioniIva
                     NDoc.Value = NProt.Value.ToString
                 End If
                 NDoc.Value = SettaPrefissoSuffisso(NDoc.Value, RIvaX.Value, AnnoX.Value, db)
-
-                db.UnLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Return 0
 

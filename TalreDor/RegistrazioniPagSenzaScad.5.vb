@@ -326,7 +326,6 @@ Partial Public Class RegistrazioniPagSenzaScad
         End If
 
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, "", RIvaX.Value, NProt, Est, TaInte, db) = True Then
-            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If

@@ -143,7 +143,6 @@ Partial Public Class RegistrazioniPagamNew
                 End If
 
                 If FunzioniComuni.VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, RIvaX.Value, "", NProt, Est, TaInte, db) Then
-                    db.UnLockTabella("articoli")
                     TabControlInserimentoDati.ActivatePage(TabDati1)
                     Exit Sub
                 End If

@@ -161,7 +161,6 @@ Partial Public Class RegistrazioniPrimaNotaPiuScad
                 Exit Sub
             End If
             If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, RIvaX.Value, "", NProt, Est, TaInte, db) = True Then
-                db.UnLockTabella("articoli")
                 TabControlInserimentoDati.ActivatePage(TabDati1)
                 Exit Sub
             End If

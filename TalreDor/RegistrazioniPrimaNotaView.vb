@@ -87,7 +87,6 @@ Partial Public Class RegistrazioniPrimaNota
 
         'Controlla se il num Protocollo non è gia esistente
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, RIvaX.Value, "", NProt, Est, TaInte, db) = True Then
-            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If

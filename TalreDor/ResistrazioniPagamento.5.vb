@@ -343,7 +343,6 @@ Partial Public Class ResistrazioniPagamento
             Exit Sub
         End If
         If VerificaProtGiaEsistente(NuovoDoc, AnnoX.Value, "", RIvaX.Value, NProt, Est, TaInte, db) Then
-            db.UnLockTabella("articoli")
             TabControlInserimentoDati.ActivatePage(TabDati1)
             Exit Sub
         End If
