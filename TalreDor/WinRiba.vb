@@ -205,7 +205,7 @@ Public Class WinRiba
     ''' Left-pads n with zeros to nmax digits: (5, 7) gives "0000005". A number already longer than
     ''' nmax is returned whole, not cut.
     ''' </summary>
-    Function inseriscizeriprimadelnumero(ByVal n As Integer, ByVal nmax As Integer) As String
+    Function inseriscizeriprimadelnumero(ByVal n As Long, ByVal nmax As Integer) As String
         Dim numeroTesto As String
         Dim lungned As Integer
         Dim i As Integer
@@ -587,7 +587,7 @@ Public Class WinRiba
 
         testa_f = testa_f & inseriscizeriprimadelnumero(NumRiba, 7)
         ' The batch total is written in cents, padded with zeros to 15 digits.
-        testa_f = testa_f & Format(Math.Round(imptot * 100), "000000000000000")
+        testa_f = testa_f & inseriscizeriprimadelnumero(imptot * 100, 15)
         testa_f = testa_f & inseriscizeriprimadelnumero(0, 15)
         ' Record count for the whole file: seven records per due date (14, 20, 30, 40, 50, 51, 70)
         ' plus the IB header and this EF trailer. With 3 selected due dates this is 7*3+2 = 23,

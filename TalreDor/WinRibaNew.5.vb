@@ -716,7 +716,7 @@ Partial Public Class WinRibaNew
                     StrFileXmlBonif += creaspazisetroppocorta(Ge.ReadINIfile(db, "DatiDitta", "PaRagSoc", ""), 26)
                     StrFileXmlBonif += inseriscizeriprimadelnumero(nPagam, 7)
                     ' The total is written in cents, padded with zeros to 15 digits.
-                    StrFileXmlBonif += Format(Math.Round(TotImportoRib * 100), "000000000000000")
+                    StrFileXmlBonif += inseriscizeriprimadelnumero(CLng(TotImportoRib * 100), 15)
                     StrFileXmlBonif += inseriscizeriprimadelnumero(0, 15)
                     ' The record count is seven records per receipt (14, 20, 30, 40, 50, 51, 70)
                     ' plus the IB and EF records. For example, 3 receipts give 7*3+2 = 23.

@@ -158,7 +158,7 @@ Partial Public Class WinRibaNew
     ''' For example n = 42, nmax = 5 gives "00042"; when n already has nmax digits or more it is
     ''' returned as is.
     ''' </summary>
-    Function inseriscizeriprimadelnumero(n As Integer, nmax As Integer) As String
+    Function inseriscizeriprimadelnumero(n As Long, nmax As Integer) As String
         'inserisce degli zeri all'inizio del numero n finchè nn arriva alle nmax cifre 
         'serve per poter generare riferimenti di 17 caratteri
         Dim stringa As String = n.ToString
