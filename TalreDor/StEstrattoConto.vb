@@ -414,16 +414,13 @@ Prossimo:
                     '
                     Dim ImportoART As Decimal = RsFatt("IMPORTO").Value
                     Dim PagatoART As Decimal = RsFatt("sommadiImportoPAGATO").Value + RsFatt("sommadiARROT").Value
-                    Dim ArrotART As Decimal = RsFatt("sommadiARROT").Value
                     If RsFatt("NotaVar").Value = "1" Then
                         ImportoART = -ImportoART
                         PagatoART = -PagatoART
-                        ArrotART = -ArrotART
                     End If
                     If tiporiga = "03" Or tiporiga = "05" Then
                         ImportoART = -ImportoART
                         PagatoART = -PagatoART
-                        ArrotART = -ArrotART
                     End If
                     '
                     TotStampaImporto += ImportoART

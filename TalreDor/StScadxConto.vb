@@ -1027,16 +1027,13 @@ Succ:
                 PrecPrecedenti = False
                 Dim Importo As Decimal = RsArt.Field("IMPORTO").Value
                 Dim ImportoOk As Decimal = RsArt.Field("sommadiImportoPAGATO").Value + RsArt.Field("sommadiARROT").Value
-                Dim ImportoArrot As Decimal = RsArt.Field("sommadiARROT").Value
                 If RsArt.Field("NotaVar").Value = "1" Then
                     Importo = Decimal.Multiply(Importo, Decimal.MinusOne)
                     ImportoOk = Decimal.Multiply(ImportoOk, Decimal.MinusOne)
-                    ImportoArrot = Decimal.Multiply(ImportoArrot, Decimal.MinusOne)
                 End If
                 If Ti = "03" Or Ti = "05" Then
                     Importo = Decimal.Multiply(Importo, Decimal.MinusOne)
                     ImportoOk = Decimal.Multiply(ImportoOk, Decimal.MinusOne)
-                    ImportoArrot = Decimal.Multiply(ImportoArrot, Decimal.MinusOne)
                 End If
                 TotImpo += Importo
                 TotImpoOk += ImportoOk
