@@ -207,14 +207,7 @@ Partial Public Class zCodiciRiga
         rec = New Recordset
 
 
-        Str = "select * from Codiciriga "
-        ' The code range includes both ends, DaProdotto and AaProdotto.
-        Str = Str & " WHERE " & Ge.Cw("Cod", ">=", DaProdotto.Value) & " And " & Ge.Cw("Cod", "<=", AaProdotto.Value)
-        If SoloCategoriaMag.Value <> "" Then
-            Str = Str & " and " & Ge.Cw("CategoriaMag", "=", SoloCategoriaMag.Value)
-        End If
-        Str = Str & " order by cod"
-        rec.Open(db, Str, False, "", Nothing, False, True, Nothing, 30)
+        rec.Open(db, SqlCodiciFiltrati(), False, "", Nothing, False, True, Nothing, 30)
 
 
         Do While rec.NoMatch = False
@@ -245,6 +238,20 @@ Partial Public Class zCodiciRiga
 
     End Sub
 
+    ''' <summary>
+    ''' The rows of Codiciriga in the code range and category set in the filter fields, by code.
+    ''' </summary>
+    Private Function SqlCodiciFiltrati() As String
+        Dim Str As String = "select * from Codiciriga "
+        ' The code range includes both ends, DaProdotto and AaProdotto.
+        Str = Str & " WHERE " & Ge.Cw("Cod", ">=", DaProdotto.Value) & " And " & Ge.Cw("Cod", "<=", AaProdotto.Value)
+        If SoloCategoriaMag.Value <> "" Then
+            Str = Str & " and " & Ge.Cw("CategoriaMag", "=", SoloCategoriaMag.Value)
+        End If
+        Str = Str & " order by cod"
+        Return Str
+    End Function
+
     Private Sub pRipristina_Click(sender As Object, e As EventArgs) Handles pRipristina.Click
         Dim rec As Recordset
         Dim Str As String
@@ -260,13 +267,7 @@ Partial Public Class zCodiciRiga
         rec = New Recordset
         ' The restore covers the code range and category currently set in the filter fields, as
         ' the variation does.
-        Str = "select * from Codiciriga "
-        Str = Str & " WHERE " & Ge.Cw("Cod", ">=", DaProdotto.Value) & " And " & Ge.Cw("Cod", "<=", AaProdotto.Value)
-        If SoloCategoriaMag.Value <> "" Then
-            Str = Str & " and " & Ge.Cw("CategoriaMag", "=", SoloCategoriaMag.Value)
-        End If
-        Str = Str & " order by cod"
-        rec.Open(db, Str, False, "", Nothing, False, True, Nothing, 30)
+        rec.Open(db, SqlCodiciFiltrati(), False, "", Nothing, False, True, Nothing, 30)
 
 
         Do While rec.NoMatch = False
