@@ -151,11 +151,7 @@ Partial Public Class RegistrazioniIva
 
         ' When no row codes are found, LabelRighi is emptied. LostFocus clears it
         ' only when CodIva is empty.
-        If CodR <> "" Then
-            LabelRighi.Text = CodR & ""
-        Else
-            LabelRighi.Text = ""
-        End If
+        LabelRighi.Text = CodR
     End Sub
 #End Region
 

@@ -165,8 +165,6 @@ Partial Public Class RegistrazioniIva
                 Call TaMov1.Open(db, "Select * from movimenti where " & Ge.Cw("Articolo", "=", ArticoloPagamento.Value))
                 If VerifSeRicon(TaMov1, db) Then
                     PagamentoRiconciliato = True
-                    PConferma.Enabled = False
-                    PElimina.Enabled = False
                 End If
                 TaMov1.Dispose()
             End If
