@@ -107,12 +107,10 @@ Partial Public Class zCespiti
             SalvaReport(Rep, "Eliminazione automatica quote ammortamento " & AnnoEliminAut.Value.ToString, True)
 
             Rt1.Value = ""
-            TabControlInserimentoDati.Visible = True
 
 
-        Else
-            TabControlInserimentoDati.Visible = True
         End If
+        TabControlInserimentoDati.Visible = True
 
     End Sub
 
