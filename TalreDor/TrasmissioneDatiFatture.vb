@@ -122,8 +122,8 @@ Public Class TrasmissioneDatiFatture
 
         ' apertura file di log
         Dim LogNF As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\LogTrasmissioneDatiFatture" & ".txt"
-        ' The log in My Documents is overwritten on each run. Fi must stay open until 689, because
-        ' every check function called from RiempieGriglia writes to it.
+        ' The log in My Documents is overwritten on each run. Fi stays open until the Finally
+        ' below, because every check function called from RiempieGriglia writes to it.
         Fi = New StreamWriter(LogNF, False)
         Try
 

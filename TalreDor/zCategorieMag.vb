@@ -89,7 +89,7 @@ Public Class zCategorieMag
 
             ' Keyx and Padre have nine slots, for levels 0 to 8. A category code that appears
             ' again inside its own branch would recurse without end, so recursion stops at level 8
-            ' and warns.
+            ' and warns when that category still has children.
             If Liv < 8 Then
                 Liv += 1
                 Padre(Liv) = TagRoot
