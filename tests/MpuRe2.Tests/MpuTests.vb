@@ -102,12 +102,7 @@ Public Class MpuTests
         Assert.True(Anteprima.Visible)
         Assert.Equal(1, Pc.PageCount)
 
-        Dim Pdf As String = Path.Combine(Path.GetTempPath(), "MpuRe2Test.pdf")
-        Pc.Report.Export(New FastReport.Export.Pdf.PDFExport(), Pdf)
-        Anteprima.Close()
-        Dim Reader As New iTextSharp.text.pdf.PdfReader(Pdf)
-        Dim Testo As String = Text.Encoding.GetEncoding(1252).GetString(Reader.GetPageContent(1))
-        Reader.Close()
+        Dim Testo As String = TestoStampato(Anteprima)
         Assert.Contains("Rossi Mario " & 12.5D.ToString(), Testo)
         Assert.Contains("Bianchi Anna " & 12.5D.ToString(), Testo)
         Assert.Contains("Pagina 7", Testo)
