@@ -456,17 +456,7 @@ Public Property BTNNextText() As String
                     ' "3".
                     m_selectedPage.Controls.Item("Label1").Text = Mid(m_selectedPage.Name, Len(m_selectedPage.Name), 1)
                 End If
-                Dim TOP As Integer = 2
-                If _Caption <> "" Then
-                    ' / gives a Double that is rounded on assignment. With a caption 16 pixels
-                    ' high, TOP is 8 + 5 = 13. AltezzaCaption stays 0 until zFontCaption is set,
-                    ' which gives TOP = 5.
-                    TOP = (AltezzaCaption / 2) + 5
-                End If
-                ' The page is inset 2 pixels at the sides and stops above the footer. A 460 x 296
-                ' control with no caption and a 10-pixel footer gives a page at (2, 2) of size 456
-                ' x 283.
-                m_selectedPage.SetBounds(2, 0 + TOP, Me.Width - 4, Me.Height - 1 - TOP - FOOTER_AREA_HEIGHT)
+                PosizionaPagina()
                 m_selectedPage.Visible = True
                 m_selectedPage.BringToFront()
                 FocusFirstTabIndex(m_selectedPage)
@@ -584,12 +574,26 @@ Public Property BTNNextText() As String
         Mresize()
     End Sub
 
+    ''' <summary>
+    ''' Places the selected page below the caption and above the footer, on activation and on resize.
+    ''' </summary>
+    Private Sub PosizionaPagina()
+        Dim TOP As Integer = 2
+        If _Caption <> "" Then
+            ' / gives a Double that is rounded on assignment. With a caption 16 pixels
+            ' high, TOP is 8 + 5 = 13. AltezzaCaption stays 0 until zFontCaption is set,
+            ' which gives TOP = 5.
+            TOP = (AltezzaCaption / 2) + 5
+        End If
+        ' The page is inset 2 pixels at the sides and stops above the footer. A 460 x 296
+        ' control with no caption and a 10-pixel footer gives a page at (2, 2) of size 456
+        ' x 283.
+        m_selectedPage.SetBounds(2, 0 + TOP, Me.Width - 4, Me.Height - 1 - TOP - FOOTER_AREA_HEIGHT)
+    End Sub
+
     Private Sub Mresize()
         If Not (m_selectedPage) Is Nothing Then
-            Dim TOP As Integer = 2
-            ' The top offset here uses the same caption-height value as ActivatePage.
-            If _Caption <> "" Then TOP = (AltezzaCaption / 2) + 5
-            m_selectedPage.SetBounds(2, 0 + TOP, Me.Width - 4, Me.Height - 1 - TOP - FOOTER_AREA_HEIGHT)
+            PosizionaPagina()
         End If
 
         ' Offsets are measured from the bottom-right corner. On a control 460 wide, the back, next
