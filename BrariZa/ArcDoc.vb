@@ -145,8 +145,6 @@ Public Class ArcDoc
                         ArcDocByte = IO.File.ReadAllBytes(NomePdfTmp)
                         rs.Field("ByteArcDoc").Value = ArcDocByte
                         rs.Update()
-                    Catch ex As Exception
-                        Throw
                     Finally
                         rs.Dispose()
                     End Try
