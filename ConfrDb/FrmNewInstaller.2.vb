@@ -424,9 +424,9 @@ Partial Public Class FrmNewInstaller
     Private Sub HandleLocalInstance(dataSource As String, connectionString As String)
         Try
             ' The instance name is the part after the backslash, for example ".\SQLEXPRESS" gives
-            ' "SQLEXPRESS" and therefore the service "MSSQL$SQLEXPRESS".
-            Dim instanceName As String = If(dataSource.Contains("\"), dataSource.Split("\"c)(1), dataSource)
-            Dim serviceName As String = If(dataSource.Contains("\"), $"MSSQL${instanceName}", "MSSQLSERVER")
+            ' "SQLEXPRESS" and therefore the service "MSSQL$SQLEXPRESS"; a name without one is the
+            ' default instance, the service "MSSQLSERVER".
+            Dim serviceName As String = If(dataSource.Contains("\"), $"MSSQL${dataSource.Split("\"c)(1)}", "MSSQLSERVER")
             Using sc As New System.ServiceProcess.ServiceController(serviceName)
                 If sc.Status <> ServiceProcess.ServiceControllerStatus.Running Then
                     Try
