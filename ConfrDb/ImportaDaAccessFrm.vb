@@ -60,8 +60,10 @@ Public Class ImportaDaAccessFrm
                 StrConn = GetSetting("TalreDor", "Cartelle", "DbGenerico")
                 ' Each folder name, including ".DIT", becomes the name of its database.
                 StrConnDbDest = StrConn & ";Initial Catalog=" & FileIt(X).Name
-                ApreDb(DirArchivi, FileIt(X).Name)
-                VerificaTabelle()
+                If ApreDb(DirArchivi, FileIt(X).Name) Then
+                    VerificaTabelle()
+                    DbOrig.Close()
+                End If
                 DbDest.Close()
             End If
         Next
