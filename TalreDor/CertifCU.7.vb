@@ -182,13 +182,9 @@ Partial Public Class CertifCU
 
                     RigheIva = 0
                     RigheRit = 0
-                    ' Per VAT line, ImpFam holds the tiporiga 0 amounts in slots 1 to 3 and
-                    ' RitFam/ImpRitFam hold withholding rows in slots 1 and 2. Slot 0 is never
-                    ' used, and all slots restart at zero for each VAT line.
-                    Dim ImpFam(3) As Decimal
-                    ImpFam(1) = 0
-                    ImpFam(2) = 0
-                    ImpFam(3) = 0
+                    ' Per VAT line, RitFam/ImpRitFam hold the withholding rows from slot 1 on (slots 1
+                    ' and 2, grown when there are more). Slot 0 is never used, and all slots restart
+                    ' at zero for each VAT line.
                     Dim RitFam(2) As String
                     RitFam(1) = ""
                     RitFam(2) = ""
@@ -224,8 +220,6 @@ Partial Public Class CertifCU
                         If Aus.Field("tiporiga").Value = 0 Then
 
                             RigheIva = RigheIva + 1
-                            If RigheIva > UBound(ImpFam) Then ReDim Preserve ImpFam(RigheIva)
-                            ImpFam(RigheIva) = ImpRit
                         End If
 
                         If Aus.Field("tiporiga").Value = 3 Then
