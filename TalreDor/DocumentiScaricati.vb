@@ -228,9 +228,6 @@ Public Class DocumentiScaricati
     ''' </summary>
     Private Sub pConferma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pConferma.Click
         If TipoDocX.Value = "" Then MsgBox("Selezionare un tipo documento", MsgBoxStyle.Information) : Exit Sub
-        Dim d1 As Date
-        Dim dif As Long
-        d1 = Now
         Dim Sel As String = ""
         Cursor = Cursors.WaitCursor
         Dim GruppoDaModificare As String, Key As String
@@ -370,7 +367,6 @@ next1:
         End If
         Cursor = Cursors.Default
 
-        dif = DateDiff(DateInterval.Second, d1, Now)
         LabelArticolo.Text = ""
 
 
