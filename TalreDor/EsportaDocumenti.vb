@@ -667,11 +667,6 @@ Avanti:
                                 codaliva2 = "  "
                             End If
                         End If
-                        If NaturaIva = "N4" Then
-                            Aliquota = "1"
-                        ElseIf NaturaIva = "N2" Then
-                            Aliquota = "2"
-                        End If
                     End If
                     StringaFile = StringaFile + "20"                                                        '1)sottoportale
                     StringaFile = StringaFile + Ge.RiempieDiZeriSx(NRecord, 5)                             '2)progressivo record
