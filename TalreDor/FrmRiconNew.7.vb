@@ -536,18 +536,15 @@ esci:
 
         If Not rs2.NoMatch Then
             Do Until rs2.NoMatch
-                Dim IdMov As Long = 0
                 Dim IdRegCont As Long = rs2("Id").Value
                 rsCR.AddNew()
                 rsCR("IdMov").Value = IdRegCont
-                rsCR("IdRicon").Value = IdMov
+                rsCR("IdRicon").Value = 0
                 rsCR("AspRiga").Value = 6
                 rsCR.Update()
 
-                db.UpDtTabN("Ricon", "selezionato", "", {"ID", IdMov})
                 db.UpDtTabN("Movimenti", "selezionato", "", {"ID", rs2("Id").Value})
                 GrigliaRegCont.AggiornaRiga(IdRegCont)
-                GrigliaRicon.AggiornaRiga(IdMov)
                 rs2.MoveNext()
             Loop
             pRefreshRicon_Click(Nothing, Nothing)
