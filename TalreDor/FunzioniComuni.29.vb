@@ -22,7 +22,6 @@ Partial Module FunzioniComuni
         '    RsRicon:  movimento da ricondurre
         '    RsRiconColleg:  Registrazioni collegate
 
-        Dim EsitoRicerche As Integer = 0
         Dim RegContCollegata As String = ""
         Dim Trovato As Boolean = False
         Dim CollegAuto As String = ""
@@ -74,10 +73,10 @@ Partial Module FunzioniComuni
 
         Rs.Open(db, str)
 
-        EsitoRicerche += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
-                                     Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
+        CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+                                      Nreg, Posi, IdMov, Aspriga, nCollegTrovati)
         Rs.Dispose()
-        If EsitoRicerche = 0 Then
+        If Not Trovato Then
             '----provo all'indietro, cerco data precedente
             str = "Select * from Q_MovPerRicon "
 
@@ -95,8 +94,8 @@ Partial Module FunzioniComuni
 
             Rs.Open(db, str)
 
-            EsitoRicerche += If(CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
-                                         Nreg, Posi, IdMov, Aspriga, nCollegTrovati), -1, 0)
+            CercaRegistrazioneCollegabile(Rs, Trovato, CollegAuto, SplitPeriodico, StringheUguali, RegContCollegata, _
+                                          Nreg, Posi, IdMov, Aspriga, nCollegTrovati)
             Rs.Dispose()
         End If
 
