@@ -99,11 +99,10 @@ Public Class ImpostazioniUtenti
         End If
 
 
-        If NuovaRiga OrElse Me.U.Value <> TaRigheDB.Field("U").Value Then
-            If TaRigheDB.VerificaValoreDoppio("U", Me.U.Value, TaRigheDB.Field("U").Value) Then
-                MsgBox("utente già presente", MsgBoxStyle.Information)
-                Exit Sub
-            End If
+        ' VerificaValoreDoppio passes over a name that is the row's own.
+        If TaRigheDB.VerificaValoreDoppio("U", Me.U.Value, TaRigheDB.Field("U").Value) Then
+            MsgBox("utente già presente", MsgBoxStyle.Information)
+            Exit Sub
         End If
         If Me.Password.Text <> Me.Password2.Text Then
             MsgBox("le password immesse sono diverse", MsgBoxStyle.Information)
