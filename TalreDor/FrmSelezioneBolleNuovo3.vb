@@ -144,14 +144,10 @@ Public Class FrmSelezioneBolleNuovo3
         PrefreshNuovo_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub PrefreshNuovo_Click(sender As Object, e As EventArgs) Handles PrefreshNuovo.Click
-
-        Dim Dt1 As Date, Sql As String
-
-        Dt1 = Now
-
-        Cursor = Cursors.WaitCursor
-
+    ''' <summary>
+    ''' The temporary table of the selected documents' rows, for both refreshes.
+    ''' </summary>
+    Private Sub CreaTmpRighe()
         ' RiempieRsTmpRighe writes VarieUmx, and CreaFatturaDaDdt reads it, so this column list
         ' must keep it.
         db.CreaTabellaTmp("#RsTmpRighe", {
@@ -169,6 +165,17 @@ Public Class FrmSelezioneBolleNuovo3
             New Mdb.TabTemp("NlLottoScar", GetType(Long), 0),
             New Mdb.TabTemp("ArtLottoScar", GetType(Long), 0),
             New Mdb.TabTemp("VarieUmx", GetType(Decimal), 0)})
+    End Sub
+
+    Private Sub PrefreshNuovo_Click(sender As Object, e As EventArgs) Handles PrefreshNuovo.Click
+
+        Dim Dt1 As Date, Sql As String
+
+        Dt1 = Now
+
+        Cursor = Cursors.WaitCursor
+
+        CreaTmpRighe()
 
 
         Dim RsTmpRighe As New Recordset
@@ -327,21 +334,7 @@ Public Class FrmSelezioneBolleNuovo3
 
         Cursor = Cursors.WaitCursor
 
-        db.CreaTabellaTmp("#RsTmpRighe", {
-            New Mdb.TabTemp("Selezionato", GetType(String), 1),
-            New Mdb.TabTemp("NlRigaDocumento", GetType(Long), 1),
-            New Mdb.TabTemp("Articolo", GetType(Long), 0),
-            New Mdb.TabTemp("Posi", GetType(Long), 0),
-            New Mdb.TabTemp("Fatturato", GetType(Boolean), 0),
-            New Mdb.TabTemp("Saldo", GetType(Boolean), 0),
-            New Mdb.TabTemp("Q_gia_fatt", GetType(Decimal), 0),
-            New Mdb.TabTemp("Q_da_fatt", GetType(Decimal), 0),
-            New Mdb.TabTemp("Lotto", GetType(String), 12),
-            New Mdb.TabTemp("DtScad", GetType(Date), 0),
-            New Mdb.TabTemp("CdC", GetType(String), 12),
-            New Mdb.TabTemp("NlLottoScar", GetType(Long), 0),
-            New Mdb.TabTemp("ArtLottoScar", GetType(Long), 0),
-            New Mdb.TabTemp("VarieUmx", GetType(Decimal), 0)})
+        CreaTmpRighe()
 
 
         Dim RsTmpRighe As New Recordset
