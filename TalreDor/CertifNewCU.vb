@@ -669,13 +669,11 @@ Fine:
                     db.TransactionCommit()
                     Catch ex As Exception
                         db.TransactionRollback()
+                        Throw
+                    Finally
                         db.UnLockTabella("articoli")
                         Cursor = Cursors.Default
-                        Throw
                     End Try
-                    db.UnLockTabella("articoli")
-
-                    Cursor = Cursors.Default
 
                     MsgBox("CREATA REGISTRAZIONE CONTABILE PAGAMENTO RITENUTE" + vbLf + "N.Protocollo NI " + NProtX.ToString, MsgBoxStyle.Information)
                     ' The grid is cleared and the refresh rerun, so the withholdings just paid

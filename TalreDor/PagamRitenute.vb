@@ -304,12 +304,11 @@ Public Class PagamRitenute
             If TTC.Name <> "" Then TTC.Dispose()
             If TT1.Name <> "" Then TT1.Dispose()
             If TA.Name <> "" Then TA.Dispose()
+            Throw
+        Finally
             db.UnLockTabella("articoli")
             Cursor = Cursors.Default
-            Throw
         End Try
-        db.UnLockTabella("articoli")
-        Cursor = Cursors.Default
         MsgBox("CREATA REGISTRAZIONE CONTABILE PAGAMENTO RITENUTE" & vbLf & "N.Protocollo NI " & NProt.ToString, MsgBoxStyle.Information)
         GrigliaMov.ZRecordSource = "select * from TmpCertifRiten where 1=0 "
         GrigliaMov.McRefresh1()
