@@ -17,9 +17,7 @@ Module Modulo
             s = s.Replace(",", ".")
         End If
         If TypeOf Valore Is Byte() Then
-            Dim st As String = NomeCampo & " " & Operatore & Format(Valore, "G") & " "
             s = NomeCampo + " " + Operatore + "0x" + BitConverter.ToString(CType(Valore, Byte())).Replace("-", "") + " "
-            s = s.Replace(",", ".")
         End If
         If TypeOf Valore Is String Then
             ' Single quotes are doubled: O'Brien becomes 'O''Brien'.
