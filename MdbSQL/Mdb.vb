@@ -77,15 +77,8 @@ Public Class Mdb
             Sql = "SELECT count(*) FROM Lock with (NOLOCK) WHERE Tabella=@Tabella AND ( " & W & " )"
             CMD.CommandText = Sql
             CMD.Parameters.AddWithValue("@Tabella", T)
-            If CInt(CMD.ExecuteScalar()) > 0 Then
-                Cn.Close()
-                Return True
-            Else
-                Cn.Close()
-                Return False
-            End If
+            Return CInt(CMD.ExecuteScalar()) > 0
         Else
-            Cn.Close()
             Return False
         End If
         Finally
