@@ -213,13 +213,9 @@ Public Class RepProp
             Return _Co.Left
         End Get
         Set(ByVal value As Int32)
-            ' Only left also keeps a copy of its value. Top, Width and
-            ' Height go straight to _Co.
-            _left = value
             _Co.Left = value
         End Set
     End Property
-    Dim _left As Int32
 
     <Category(".Posizione")> Property Top() As Int32
         Get

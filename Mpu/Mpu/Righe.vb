@@ -117,11 +117,7 @@ Public Class Righe
         MyBrush.Dispose()
         BackBrush.Dispose()
 
-        If Selezionato Then
-            Dim pe As New Pen(Brushes.Blue, 1)
-            G.DrawRectangle(pe, r)
-            pe.Dispose()
-        End If
+        If Selezionato Then G.DrawRectangle(Pens.Blue, r)
 
         ' The guide sits MargineInferiore pixels above the bottom edge, e.g. Height 148 and margin
         ' 20 give y = 128.
