@@ -11,10 +11,6 @@ Public Class FrmDesigner
     Public Ds As New DataSet
     Private Fr As New Report
     Private ReportXML As String = ""
-    ' The handlers are kept so that closing removes the very delegates that Load added.
-    Private ApriH As FastReport.Design.OpenSaveReportEventHandler = AddressOf Apri
-    Private SalvaH As FastReport.Design.OpenSaveDialogEventHandler = AddressOf Salva
-    Private Salva1H As FastReport.Design.OpenSaveReportEventHandler = AddressOf Salva1
 
 
     Public Sub New()
@@ -84,9 +80,9 @@ Public Class FrmDesigner
         Dc1.Report = Fr
         ' These handlers go on FastReport's shared configuration, so they apply to every designer
         ' in the process.
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, ApriH
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, SalvaH
-        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, Salva1H
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, AddressOf Apri
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, AddressOf Salva
+        AddHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, AddressOf Salva1
 
         RiempieComboModelli()
 
@@ -298,9 +294,9 @@ Public Class FrmDesigner
         If e.Cancel Then
             Exit Sub
         End If
-        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, ApriH
-        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, SalvaH
-        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, Salva1H
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomOpenReport, AddressOf Apri
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveDialog, AddressOf Salva
+        RemoveHandler FastReport.Utils.Config.DesignerSettings.CustomSaveReport, AddressOf Salva1
         Dc1.Report.Clear()
         Dc1.Report.Dispose()
         Dc1.Dispose()
