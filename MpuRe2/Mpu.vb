@@ -157,10 +157,8 @@ Public Class Mpu
                 ' showing the error message is stored in its place.
                 If Not .Columns.Contains(NomeCampo) Then .Columns.Add(NomeCampo, Type.GetType("System.Byte[]"))
                 Try
-                    Dim fs As New FileStream(Valore, FileMode.Open)
-                    ' The array upper bound is fs.Length, so the buffer is one byte longer than
-                    ' the data read into it.
-                    Dim bytes(fs.Length) As Byte
+                    Dim fs As New FileStream(Valore, FileMode.Open, FileAccess.Read)
+                    Dim bytes(fs.Length - 1) As Byte
                     fs.Read(bytes, 0, fs.Length)
                     row.Item(NomeCampo) = bytes
                     fs.Close()
@@ -214,8 +212,8 @@ Public Class Mpu
                     .Rows.Add()
                 End If
                 Try
-                    Dim fs As New FileStream(PercorsoIMM, FileMode.Open)
-                    Dim bytes(fs.Length) As Byte
+                    Dim fs As New FileStream(PercorsoIMM, FileMode.Open, FileAccess.Read)
+                    Dim bytes(fs.Length - 1) As Byte
                     fs.Read(bytes, 0, fs.Length)
                     .Rows(0).Item("Immagine") = bytes
                     fs.Close()
