@@ -22,11 +22,14 @@ Public Class ImportaDaAccessFrm
     Public StrConnDbDest As String
 
     ''' <summary>
-    ''' The whole import runs synchronously inside Load. Show and Refresh are needed to paint the
-    ''' progress, because the UI thread gets no idle time until the import ends.
+    ''' The whole single import (ImportaSingoloArchivio) runs synchronously inside Load. Show and
+    ''' Refresh are needed to paint the progress, because the UI thread gets no idle time until the
+    ''' import ends. ImportaXXX sets no company: its Show only shows the form, and it imports each
+    ''' folder itself.
     ''' </summary>
     Private Sub ImportaDaAccessFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label1.Text = ""
+        If NomeDitta Is Nothing Then Exit Sub
         Me.Show()
         ProgressBar1.Value = 5
         Me.Refresh()

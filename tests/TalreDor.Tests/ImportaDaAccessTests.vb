@@ -14,9 +14,11 @@ Public Class ImportaDaAccessTests
 
     ' Un archivio WinCoge.accdb nella cartella NOME.DIT, letto con mdbtools finti come in FormeTests
     ' (con quel che mdbtools dà della tabella: le sue colonne e le sue righe), importato come la ditta
-    ' Nome; torna quel che Sql legge dalla ditta creata, che poi è eliminata.
-    Private Function ImportaArchivio(Nome As String, Tabella As String, Colonne As String, Righe As String, Sql As String) As DataTable
-        Dim Mdb As String = Path.Combine(D.Archivi, Nome & ".DIT", "WinCoge.accdb")
+    ' Nome (con Lotto, da ImportaXXX sulla cartella che lo contiene, col server letto da DbGenerico);
+    ' torna quel che Sql legge dalla ditta creata, che poi è eliminata.
+    Private Function ImportaArchivio(Nome As String, Tabella As String, Colonne As String, Righe As String, Sql As String, Optional Lotto As Boolean = False) As DataTable
+        Dim Cartella As String = If(Lotto, Path.Combine(D.Archivi, "Lotto"), D.Archivi)
+        Dim Mdb As String = Path.Combine(Cartella, Nome & ".DIT", "WinCoge.accdb")
         Directory.CreateDirectory(Mdb & ".d")
         File.WriteAllText(Mdb, "")
         File.WriteAllText(Mdb & ".d/" & Tabella & ".schema", "CREATE TABLE [" & Tabella & "]" & vbLf & " (" & vbLf & Colonne & vbLf & ");" & vbLf)
@@ -29,9 +31,16 @@ Public Class ImportaDaAccessTests
         Next
         Process.Start(New ProcessStartInfo("chmod", "+x mdb-tables mdb-schema mdb-export") With {.WorkingDirectory = Strumenti, .UseShellExecute = False}).WaitForExit()
         Environment.SetEnvironmentVariable("PATH", Strumenti & ":" & Percorso)
+        Dim DbGenerico As String = GetSetting("TalreDor", "Cartelle", "DbGenerico", "")
         Using F As New ConfrDb.ImportaDaAccessFrm
-            F.ImportaSingoloArchivio(D.Archivi, Nome, Ditta.Server)
-            F.Show()
+            If Lotto Then
+                SaveSetting("TalreDor", "Cartelle", "DbGenerico", Ditta.Server)
+                F.ImportaXXX(Cartella)
+                If DbGenerico = "" Then DeleteSetting("TalreDor", "Cartelle", "DbGenerico") Else SaveSetting("TalreDor", "Cartelle", "DbGenerico", DbGenerico)
+            Else
+                F.ImportaSingoloArchivio(D.Archivi, Nome, Ditta.Server)
+                F.Show()
+            End If
         End Using
         Environment.SetEnvironmentVariable("PATH", Percorso)
         Dim T As New DataTable
@@ -53,6 +62,17 @@ Public Class ImportaDaAccessTests
         Assert.Equal({"1 -1 15/03/2019 00:00:00 1234,56 Rossi Mario", "2 0 30/11/2020 00:00:00 -7,10 Bianchi Srl"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
         Assert.True(File.Exists(Path.Combine(D.Archivi, D.Nome & "V.DIT", "WinCogeACCESS.accdb")))
         Assert.DoesNotContain(D.Messaggi, Function(M) M.StartsWith("Impossibile aprire il database destinazione"))
+        Assert.Empty(D.Errori)
+    End Sub
+
+    ' L'importazione di tutte le ditte di una cartella (ImportaXXX, sul modulo appena creato) porta
+    ' l'archivio sul server, senza che il Load del modulo tenti un'importazione singola.
+    <Fact>
+    Public Sub ImportaXXX_PortaLArchivioSulServer()
+        Dim T As DataTable = ImportaArchivio(D.Nome & "L", "Note", vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Nome]" & vbTab & "Text (50)",
+                                             "ID,Nome" & vbLf & "3,""Verdi""" & vbLf, "select Nome from Note", Lotto:=True)
+        Assert.Equal({"Verdi"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
+        Assert.DoesNotContain(D.Messaggi, Function(M) M.StartsWith("Impossibile aprire"))
         Assert.Empty(D.Errori)
     End Sub
 
