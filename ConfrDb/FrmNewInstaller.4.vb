@@ -414,12 +414,12 @@ Partial Public Class FrmNewInstaller
 
     ''' <summary>
     ''' Each call opens and closes its own connection, so no session state is shared between
-    ''' statements. The command uses the default 30-second timeout, and that limit also applies to
-    ''' RESTORE.
+    ''' statements. The command has no timeout, so a RESTORE of a large backup runs to its end.
     ''' </summary>
     Private Shared Sub ExecNonQuery(ByVal sqlConn As String, ByVal sql As String)
         Using c As New SqlClient.SqlConnection(sqlConn)
             Using cmd As New SqlClient.SqlCommand(sql, c)
+                cmd.CommandTimeout = 0
                 c.Open()
                 cmd.ExecuteNonQuery()
             End Using
