@@ -203,11 +203,12 @@ Partial Public Class FrmNewInstaller
     Private Sub ApplyFirewallRules()
         Try
             WriteToLog("Apertura regole firewall SQL (TCP/UDP) su subnet locale...")
-            Dim tcpRuleArgs As String = "advfirewall firewall add rule name=SQLPortTCP dir=In protocol=tcp action=allow remoteip=localsubnet profile=any"
-            Dim udpRuleArgs As String = "advfirewall firewall add rule name=SQLPortUDP dir=In protocol=udp action=allow remoteip=localsubnet profile=any"
+            Dim tcpRuleArgs As String = $"advfirewall firewall add rule name=SQLPortTCP dir=In protocol=tcp service=MSSQL${DefaultInstanceName} action=allow remoteip=localsubnet profile=any"
+            Dim udpRuleArgs As String = "advfirewall firewall add rule name=SQLPortUDP dir=In protocol=udp localport=1434 action=allow remoteip=localsubnet profile=any"
             Dim exe As String = "netsh"
-            ' Both rules allow inbound traffic from the local subnet only. Each netsh call is
-            ' awaited so its exit code can be logged. An exception on the first call skips the
+            ' Both rules allow inbound traffic from the local subnet only: TCP to the instance's
+            ' service alone (its port is dynamic), UDP to the SQL Browser port 1434. Each netsh call
+            ' is awaited so its exit code can be logged. An exception on the first call skips the
             ' second, because the Try wraps the whole loop.
             For Each args In New String() {tcpRuleArgs, udpRuleArgs}
                 Dim psi As New ProcessStartInfo(exe, args)
