@@ -101,7 +101,7 @@ Public Class FrmErrore
         Dim Mail As New SmtpClient("posta.assistenza.example", 25)
 
         Try
-            Mail.Credentials = New System.Net.NetworkCredential("errori@assistenza.example", "PASSWORD_PLACEHOLDER")
+            Mail.Credentials = New System.Net.NetworkCredential("errori@assistenza.example", System.Configuration.ConfigurationManager.AppSettings("Errori.Password"))
             Email.Attachments.Add(New Attachment(Path.GetTempPath & "TI2.zip"))
             ' Timeout is in milliseconds, so it equals the zip size in bytes: a 2,000,000 byte
             ' file allows 2,000 seconds.
