@@ -1496,7 +1496,7 @@ DataErrata:
         Dim Msg As New Net.Mail.MailMessage()
         Dim mySmtpClient As SmtpClient = New SmtpClient("posta.assistenza.example", 25)
         Try
-            mySmtpClient.Credentials = New System.Net.NetworkCredential("errori@assistenza.example", "PASSWORD_PLACEHOLDER")
+            mySmtpClient.Credentials = New System.Net.NetworkCredential("errori@assistenza.example", System.Configuration.ConfigurationManager.AppSettings("Errori.Password"))
             Msg.Attachments.Add(New Net.Mail.Attachment(Path.GetTempPath() & "TI2.zip"))
             mySmtpClient.Timeout = New System.IO.FileInfo(Path.GetTempPath() & "TI2.zip").Length
             Msg.From = New MailAddress("errori@assistenza2.example")
