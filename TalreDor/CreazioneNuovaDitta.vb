@@ -190,7 +190,9 @@ Public Class CreazioneNuovaDitta
                       " STATS = 10"
                 db.Execute(cmd, True)
 
-                ' Prepare environment for command shell execution
+                ' Prepare environment for command shell execution; the setting found is put back
+                ' after the mkdir.
+                Dim XpCmdShellPrima As Integer = db.RicTabN("sys.configurations", "value_in_use", "name", "xp_cmdshell")
                 cmd = "EXEC sp_configure 'show advanced options', 1; RECONFIGURE; " &
                       "EXEC sp_configure 'xp_cmdshell', 1; RECONFIGURE;"
                 ' xp_cmdshell must be enabled before the mkdir below. RESTORE fails when the MOVE
@@ -200,6 +202,7 @@ Public Class CreazioneNuovaDitta
                 Dim directoryToCreate As String = "C:\TI2\" & DirNewDitta
                 cmd = "EXEC xp_cmdshell 'mkdir " & ControlChars.Quote & directoryToCreate & ControlChars.Quote & "'"
                 db.Execute(cmd, True)
+                If XpCmdShellPrima = 0 Then db.Execute("EXEC sp_configure 'xp_cmdshell', 0; RECONFIGURE;", True)
                 ' Restore DB
                 cmd = "RESTORE DATABASE [" & DirNewDitta & "] FROM " & _
                       "DISK = N'" & NomeBackupNewDitta & "' WITH FILE = 1," & _
