@@ -269,7 +269,7 @@ Partial Public Class Start
         Dim Psw As String = ""
         Psw = InputBox("psw", "TalreDor ver." + LabelVer.Text + ".1.2.7.B")
         Dim Mese As String = Month(Now)
-        If Psw = "<MAINTENANCE_PASSWORD>" Then
+        If String.Equals(Psw, System.Configuration.ConfigurationManager.AppSettings("ManutenzioneDataBase.Password")) Then
             Call ApreForm(UtilitaDataBase, Me, True, True)
         End If
     End Sub
