@@ -86,9 +86,17 @@ Public Class ChiusuraEconomici1
                     ' value plus one, so two sessions cannot take the same number.
                     db.LockTabella("articoli")
                     db.TransactionBegin()
-                    Dim risult As String = LeggeSaldi_e_CreaRegistrazioni(Me.EsercizioContabileDaData, Me.EsercizioContabileAaData, "ChiusEconomici")
-                    db.TransactionCommit()
-                    db.UnLockTabella("articoli")
+                    Dim risult As String
+                    Try
+                        risult = LeggeSaldi_e_CreaRegistrazioni(Me.EsercizioContabileDaData, Me.EsercizioContabileAaData, "ChiusEconomici")
+                        db.TransactionCommit()
+                    Catch ex As Exception
+                        db.TransactionRollback()
+                        Cursor = Cursors.Default
+                        Throw
+                    Finally
+                        db.UnLockTabella("articoli")
+                    End Try
                     Threading.Thread.Sleep(3000)
                     Cursor = Cursors.Default
                     MsgBox("CREATE REGISTRAZIONI CONTABILI CHIUSURA CONTI ECONOMICI al " & Ge.DtToString(DtRegChiusEconomici.Value) & vbLf &
