@@ -39,8 +39,8 @@ Partial Public Class RegistrazManualeScadenze
     End Sub
 
     Private Sub RegistrazManualeScadenze_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Recordsets and the connection are released only when the data tab is active. A result of
-        ' 1 from the prompt keeps the form open.
+        ' Recordsets are released only when the data tab is active, the connection on every close.
+        ' A result of 1 from the prompt keeps the form open.
         If TabControl1.SelectedIndex = 1 Then
             If MsgDocApertoX(TabInserimentoDati.zText, Me.Text) = 1 Then
                 e.Cancel = True
@@ -49,8 +49,8 @@ Partial Public Class RegistrazManualeScadenze
             TaInte.Dispose()
             TaRigheMov.Dispose()
             TaRigheScad.Dispose()
-            db.mClose()
         End If
+        db.mClose()
     End Sub
 
     Private Sub TabControl1_AfterSwitchPages(ByVal sender As Object, ByVal e As BrariZa.McTab.AfterSwitchPagesEventArgs) Handles TabControl1.AfterSwitchPages

@@ -289,7 +289,7 @@ Public Class RegistrazioniTests
 
     ' Contabilita' > inserimento manuale saldi apertura: la partita attiva di 150 del cliente diventa
     ' 150 in dare sul cliente e 150 in avere sulla contropartita (la finestra si apre senza dire
-    ' l'anno non esistente).
+    ' l'anno non esistente, e chiusa sulla prima pagina rilascia la connessione).
     <Fact>
     Public Sub SaldiApertura_PartitaAttiva_MovimentiConGliImporti()
         D.Messaggi.Clear()
@@ -304,7 +304,7 @@ Public Class RegistrazioniTests
             Chiama(F, "pConfermaRigaScad_Click", F, EventArgs.Empty)
             Chiama(F, "PConferma_Click", F, EventArgs.Empty)
             F.Close()
-            M(F, "db").mClose() ' la finestra chiusa sulla prima pagina lascia aperta la connessione
+            Assert.False(M(F, "db").Aperto)
         End Using
         Dim Rs As New MdbSQL.Recordset
         Rs.Open(D.Db, "select * from Movimenti where Articolo=" & D.Db.RicTabN("Articoli", "Articolo", "CausaleArt", "APE") & " order by Posi")
