@@ -39,7 +39,9 @@ Partial Public Class ImpostazioniVarie
         Dim cartelladelladitta = DbDitta.DirDittaCorrente
         Me.Label8.Text = "- salvarlo nella cartella:  " & cartelladelladitta
         Me.DatiDittaInt.Value = Ge.ReadINIfile(db, "DatiDitta", "DatiDittaint", "")
-        Me.PivaInt.Value = "IT " & Ge.ReadINIfile(db, "DatiDitta", "pivaint", "")
+        ' The save writes the field as shown, so a value stored with its IT prefix gets no second one.
+        Dim PivaSalvata As String = Ge.ReadINIfile(db, "DatiDitta", "pivaint", "")
+        Me.PivaInt.Value = If(Mid(PivaSalvata, 1, 2) = "IT", "", "IT ") & PivaSalvata
         Me.CodFiscInt.Value = Ge.ReadINIfile(db, "DatiDitta", "codfiscint", "")
         Me.AltroInt.Value = Ge.ReadINIfile(db, "DatiDitta", "AltroInt", "")
 

@@ -343,6 +343,23 @@ Public Class RegistrazioniTests
         Assert.DoesNotContain(D.Messaggi, Function(T) T.StartsWith("Impossibile trovare"))
     End Sub
 
+    ' Modifica intestazione documenti emessi, salvata, riaperta e salvata ancora: la partita IVA
+    ' resta con un solo prefisso IT.
+    <Fact>
+    Public Sub Intestazione_SalvataDueVolte_PartitaIvaConUnSoloIT()
+        D.Db.Execute("delete from INIfile where Sezione='DatiDitta' and Nome='PivaInt'", True)
+        D.Db.Execute("insert into INIfile (Sezione, Nome, Valore) values ('DatiDitta','PivaInt','07654321095')", True)
+        For I = 1 To 2
+            Using F As New TalreDor.ImpostazioniVarie
+                F.Show()
+                RispondeSi(F)
+                Chiama(F, "PSalvaIntestazDocumenti_Click", F, EventArgs.Empty)
+                F.Close()
+            End Using
+        Next
+        Assert.Equal({"IT 07654321095"}, D.Righe("select Valore from INIfile where Sezione='DatiDitta' and Nome='PivaInt'"))
+    End Sub
+
     ' Emissione fatture: la fattura C21 aperta col tipo C31 scelto dice di scegliere il suo tipo
     ' con la sua descrizione, C21 Fattura, non con quella del tipo scelto.
     <Fact>
