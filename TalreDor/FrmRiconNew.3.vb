@@ -92,7 +92,7 @@ Partial Public Class FrmRiconNew
                 Dim DtValuta As String = ""
 
                 ' A True result means the write failed. The loop stops and, below, the rows stored
-                ' under this file name are deleted.
+                ' under this file name for this account are deleted.
                 If ScriveMovimentoSutabellaRicon(DtgOraInizImport, rs, TipoImportRicon.Value, NomeFileDaBanca.Text, Riga, NumMov, 0, 0, _
                                                  DtMov, DtReg, Importo, TipoMovimento, CodiceAbi, CodiceCab, CodiceCc,
                                                  CausaleEsterna, Causale, DtValuta, AutorizzazioneN, Nf) Then
@@ -124,9 +124,10 @@ Partial Public Class FrmRiconNew
             rs.Dispose()
         Else
             rs.Dispose()
-            ' The delete matches on the file name alone, so it removes every Ricon row stored with
-            ' that name, including rows from an earlier import of the same file.
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            ' The delete matches on the file name and the account. The import refuses a name the
+            ' account already has, so only the rows of this import go; the same file imported
+            ' into another account keeps its rows.
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
 
         Nf &= vbCrLf & "lavoro eseguito"
@@ -266,7 +267,7 @@ Partial Public Class FrmRiconNew
             rs.Dispose()
         Else
             rs.Dispose()
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
 
         End If
         Nf &= vbCrLf & "lavoro eseguito"
@@ -536,7 +537,7 @@ FineFileCbi:
             rs.Dispose()
         Else
             rs.Dispose()
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
 
         Nf &= vbCrLf & "lavoro eseguito "

@@ -322,9 +322,9 @@ esceloop:
             tb2.Dispose()
         Else
             tb2.Dispose()
-            ' The rollback matches rows on NomeFileTxt through Ge.Cw, not on the rows written in
-            ' this run.
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            ' The rollback matches rows on NomeFileTxt and Conto. The import refuses a name the
+            ' account already has, so these are the rows written in this run.
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
         Log = Log & vbCrLf & "Movimenti importati: " & NumMovimentiImportati.ToString()
         Log = Log & vbCrLf & "Righe saltate: " & NumRigheSaltate.ToString()

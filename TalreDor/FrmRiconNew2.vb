@@ -152,7 +152,7 @@ Partial Public Class FrmRiconNew
             rs.Dispose()
         Else
             rs.Dispose()
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
         Rep = Rep & vbCrLf & "lavoro eseguito"
         AggiungiReportDateImportRicon(Rep, Dret, DUlt)
@@ -357,7 +357,7 @@ Partial Public Class FrmRiconNew
                 rs.Dispose()
             Else
                 rs.Dispose()
-                db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+                db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
             End If
             Rep = Rep & vbCrLf & "lavoro eseguito"
             AggiungiReportDateImportRicon(Rep, Dret, DUlt)
@@ -500,10 +500,10 @@ Partial Public Class FrmRiconNew
             rs.Dispose()
         Else
             rs.Dispose()
-            ' This removes every Ricon row whose NomeFileTxt equals this file name. That includes
-            ' rows written earlier in this run and rows from earlier imports of a file with the
-            ' same name.
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            ' This removes the Ricon rows of this account whose NomeFileTxt equals this file name:
+            ' the rows written earlier in this run, since the import refuses a name the account
+            ' already has. Rows of the same file in another account stay.
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
         Rep = Rep & vbCrLf & "lavoro eseguito"
         AggiungiReportDateImportRicon(Rep, Dret, DUlt)
@@ -653,7 +653,7 @@ Partial Public Class FrmRiconNew
             rs.Dispose()
         Else
             rs.Dispose()
-            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text), True)
+            db.Execute("Delete from Ricon where " & Ge.Cw("NomeFileTxt", "=", NomeFileDaBanca.Text) & " and " & Ge.Cw("Conto", "=", LbConto.Text), True)
         End If
         Rep = Rep & vbCrLf & "lavoro eseguito"
         AggiungiReportDateImportRicon(Rep, Dret, DUlt)

@@ -137,4 +137,27 @@ Public Class ImportazioniExcelTests
         F.Close()
         Assert.Equal({"Bonifico da Rossi 150,25"}, D.Righe("select descrmov, importo from Ricon where conto='01.012' and descrmov not like 'Saldo%'"))
     End Sub
+
+    ' Riconciliazione, un file col nome di uno già importato in un altro conto, e l'importazione (R000XLS
+    ' e RELI2) annullata al movimento già presente: si tolgono le righe scritte da questa, e quelle
+    ' dell'altro conto restano. Si toglievano tutte le righe col nome del file.
+    <Fact>
+    Public Sub Ricon_ImportazioneAnnullata_TieneLoStessoFileDiUnAltroConto()
+        D.Db.Execute("insert into Banche (Cod, Descrizione, Conto, Iban, TipoImportRicon) values ('BW', 'Banca tre', '01.013', 'IT60X0542811101000000123459', 'R000XLS')", True)
+        Dim Xls As String = Xlsx("banca3.xlsx", {"Data", "Descrizione", "Importo"}, {"01/03/2026", "Affitto", -500}, {"02/03/2026", "Bonifico da Rossi", 150})
+        Dim Csv As String = Path.Combine(D.Archivi, "eli2.csv")
+        File.WriteAllLines(Csv, {"Data;Valuta;Descrizione;Tipo;Divisa;Importo;Note;Id;Saldo", "02/03/2026;02/03/2026;Bonifico;BO;EUR;150;;;1000"})
+        D.Db.Execute("insert into Ricon (Conto, NomeFileTxt, DtReg, CauCbi, RifBanca, DescrMov, Importo) values ('01.099','" & Xls & "','2026-03-01','','','Xls prima',1), ('01.099','" & Csv & "','2026-03-01','','','Csv prima',1), " &
+                     "('01.013','vecchio','2026-03-02','','','Bonifico da Rossi',150), ('01.013','vecchio','2026-03-02','BO','','EUR Bonifico',150)", True)
+        Dim F As Form = Apre("RiconciliazioneBancariaToolStripMenuItem_Click", "FrmRiconNew")
+        M(F, "Banca").Value = "BW"
+        Chiama(M(F, "Banca"), "TrovaRecord", False)
+        For Each Importa In {({"ImportaDaFileXls", Xls}), ({"ImportaDaFileCsvELI2", Csv})}
+            M(F, "NomeFileDaBanca").Text = Importa(1)
+            Chiama(F, Importa(0))
+        Next
+        F.Close()
+        Assert.Equal({"Xls prima", "Csv prima"}, D.Righe("select descrmov from Ricon where conto='01.099' order by id"))
+        Assert.Equal({"vecchio", "vecchio"}, D.Righe("select nomefiletxt from Ricon where conto='01.013'"))
+    End Sub
 End Class
