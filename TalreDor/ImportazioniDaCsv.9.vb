@@ -81,15 +81,6 @@ Partial Public Class ImportazioniDaCsv
         ' Every Exit Sub inside this Try still runs the Finally, which restores the label and the
         ' cursor.
         Try
-            ' Deletion runs before the file is read. It is not undone if reading or importing
-            ' stops later.
-            If SvuoListino Then
-                LabelAvanzamento.Text = "Eliminazione righe listino in corso ..."
-                LabelAvanzamento.Refresh()
-                System.Windows.Forms.Application.DoEvents()
-                Log += EliminaRigheListino178547Xls(db, iCfp, CodListino)
-            End If
-
             LabelAvanzamento.Text = "Lettura file Excel in corso ..."
             LabelAvanzamento.Refresh()
             System.Windows.Forms.Application.DoEvents()
@@ -114,6 +105,15 @@ Partial Public Class ImportazioniDaCsv
             If Not CodiceRigaTrovato Then
                 MsgBox("Il foglio Excel deve contenere obbligatoriamente la colonna CodiceRiga", vbInformation)
                 Exit Sub
+            End If
+
+            ' Deletion runs once the file is read and has its CodiceRiga column, so a file that
+            ' cannot be imported leaves the list as it was.
+            If SvuoListino Then
+                LabelAvanzamento.Text = "Eliminazione righe listino in corso ..."
+                LabelAvanzamento.Refresh()
+                System.Windows.Forms.Application.DoEvents()
+                Log += EliminaRigheListino178547Xls(db, iCfp, CodListino)
             End If
 
             'apro il recordset sulla tabella delle righe per mappare i nomi delle colonne con gli 

@@ -160,4 +160,34 @@ Public Class ImportazioniExcelTests
         Assert.Equal({"Xls prima", "Csv prima"}, D.Righe("select descrmov from Ricon where conto='01.099' order by id"))
         Assert.Equal({"vecchio", "vecchio"}, D.Righe("select nomefiletxt from Ricon where conto='01.013'"))
     End Sub
+
+    ' Xls Listini, svuotando il listino, con un foglio senza la colonna CodiceRiga: l'importazione si
+    ' ferma e le righe del listino restano. Si toglievano prima di leggere il foglio.
+    <Fact>
+    Public Sub XlsListini_FoglioSenzaCodiceRiga_LeRigheDelListinoRestano()
+        D.Db.Execute("insert into Listini (Cfp, Cod, Descrizione) values ('C', 'LX', 'Listino prova')", True)
+        D.Db.Execute("insert into Listini_R (Cfp, Cod, Posi, CodiceRiga) values ('C', 'LX', 10, 'P1')", True)
+        Dim F As Form = Apre("ImportazioneAnagraficheToolStripMenuItem_Click", "ImportazioniDaCsv")
+        M(F, "FileCsv").Value = Xlsx("listino.xlsx", {"Codice", "Prezzo"}, {"P1", 5})
+        Dim Testi As New Queue(Of String)({"C", "LX"})
+        D.Risposte(GetType(Form)) = Sub(X)
+                                        X.Controls.OfType(Of TextBox).First.Text = Testi.Dequeue()
+                                        CType(X.AcceptButton, Button).PerformClick()
+                                    End Sub
+        ' Sì alla prima domanda, "Elimino le righe del listino?", che viene dopo le due InputBox.
+        Dim Si As EventHandler = Nothing
+        Si = Sub()
+                 Dim B As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.GetType().Name = "MessageBoxForm")
+                 If B Is Nothing Then Return
+                 RemoveHandler Application.Idle, Si
+                 B.DialogResult = DialogResult.Yes
+             End Sub
+        AddHandler Application.Idle, Si
+        D.Messaggi.Clear()
+        Chiama(F, "ImportListiniXls178547_Click", F, EventArgs.Empty)
+        D.Risposte.TryRemove(GetType(Form), Nothing)
+        F.Close()
+        Assert.StartsWith("Il foglio Excel deve contenere", D.Messaggi.Last)
+        Assert.Equal({"P1"}, D.Righe("select codiceriga from Listini_R where cfp='C' and cod='LX'"))
+    End Sub
 End Class
