@@ -626,7 +626,9 @@ Partial Public Class WinRibaNew
 
                             rsPag.Field("anno").Value = AnnoX.Value
                             rsPag.Field("articolo").Value = nArt
-                            rsPag.Field("importopagato").Value = rs.Field("importo").Value
+                            ' The row's importo is the group total; each due date is paid its own
+                            ' residual, the part pAvanti2 added to that total for it.
+                            rsPag.Field("importopagato").Value = db.RicTabN("R_zScadenzePerDistintaRiba", "Importo", "Nl", CLng(Val(nonnum(cou)))) - db.RicTabN("R_zScadenzePerDistintaRiba", "GiaPagato", "Nl", CLng(Val(nonnum(cou))))
                             rsPag.Field("arrot").Value = 0
                             rsPag.Field("saldo").Value = True
                             rsPag.Field("nlscadenza").Value = Val(nonnum(cou))
