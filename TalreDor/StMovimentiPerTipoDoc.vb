@@ -426,7 +426,8 @@ Public Class StMovimentiPerTipoDoc
             End If
 
             ' ContaDoc is the total of the current document and TotImporto the grand total. Both
-            ' keep summing in summary mode, but ChiudeDocumento writes rows only in detail mode.
+            ' keep summing in summary mode too, where ChiudeDocumento and the grand total row
+            ' below are the only rows that carry amounts.
             ContaDoc += ImportoP * VarXNota
             TotImporto += ImportoP * VarXNota
 
@@ -481,16 +482,14 @@ proxriga:
 
         ' A blank row, then the grand total row with AspRiga 2, the value detail-mode header rows
         ' get.
-        If OptDettaglioRighe.Checked Then
-            RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-            RsTmpGrRsMovimentiPerTipoDoc.Update()
-            RsTmpGrRsMovimentiPerTipoDoc.AddNew()
+        RsTmpGrRsMovimentiPerTipoDoc.AddNew()
+        RsTmpGrRsMovimentiPerTipoDoc.Update()
+        RsTmpGrRsMovimentiPerTipoDoc.AddNew()
 
-            RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
-            RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
-            RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
-            RsTmpGrRsMovimentiPerTipoDoc.Update()
-        End If
+        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+        RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
+        RsTmpGrRsMovimentiPerTipoDoc.Field("AspRiga").Value = 2
+        RsTmpGrRsMovimentiPerTipoDoc.Update()
 
     End Sub
 
@@ -546,15 +545,14 @@ proxriga:
     End Sub
 
     ''' <summary>
-    ''' Writes the per-document "Tot." row, and only in detail mode.
+    ''' Writes the per-document "Tot." row, in both modes: in summary mode the header row has no
+    ''' importo, so this row carries the document's amount.
     ''' </summary>
     Private Sub ChiudeDocumento(ByVal RsTmpGrRsMovimentiPerTipoDoc As Recordset, ByVal TotImporto As Decimal)
-        If OptDettaglioRighe.Checked Then
-            RsTmpGrRsMovimentiPerTipoDoc.AddNew()
-            RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
-            RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
-            RsTmpGrRsMovimentiPerTipoDoc.Update()
-        End If
+        RsTmpGrRsMovimentiPerTipoDoc.AddNew()
+        RsTmpGrRsMovimentiPerTipoDoc.Field("sconti").Value = "Tot."
+        RsTmpGrRsMovimentiPerTipoDoc.Field("importo").Value = TotImporto
+        RsTmpGrRsMovimentiPerTipoDoc.Update()
     End Sub
 
     ''' <summary>
@@ -952,8 +950,7 @@ proxriga:
 
         RsArt.Dispose()
 
-        ' This path writes the grand total in both modes; the row-based path writes it only in
-        ' detail mode.
+        ' This path writes the grand total in both modes, as the row-based path does.
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()
         RsTmpGrRsMovimentiPerTipoDoc.Update()
         RsTmpGrRsMovimentiPerTipoDoc.AddNew()

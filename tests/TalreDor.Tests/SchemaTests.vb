@@ -94,6 +94,18 @@ Public Class SchemaTests
         Assert.Contains("|-6,00|0,00|-6,00|", Stampa(New TalreDor.StMovimentiPerTipoDocTest, "pVisualizzaSuGrigliaNuovo_Click", "TipoDocX", "C21", "SiaCliCheFor", False, "CFP", "C", "DaConto", "C841", "AaConto", ""))
     End Sub
 
+    ' Movimenti per tipo documento letti per righe, senza il dettaglio delle righe: il Ddt DDT851 al
+    ' cliente C851, con una riga da 7,35, mostra il suo importo (e il totale), non solo le intestazioni.
+    <Fact>
+    Public Sub MovimentiPerTipoDoc_PerRigheSenzaDettaglio_MostraLImporto()
+        D.Db.Execute("insert into Articoli (Articolo, Anno, Dt, NProt, Est, Riva, TipoDoc, NDoc, DtDoc, Cfp, Conto, NotaVar) values (900851, 2026, '2026-03-05', 851, '', '', 'C31', 'DDT851', '2026-03-05', 'C', 'C851', '')", True)
+        D.Db.Execute("insert into Fatture (Articolo, Anno, TipoDoc, Nprot, Est) values (900851, 2026, 'C31', 851, '')", True)
+        D.Db.Execute("insert into Fatture_R (Articolo, Anno, Posi, Nl, TipoDoc, CodiceRiga, Descrizione, Um, Quantita, Prezzo, Importo, CS) values (900851, 2026, 1, 900851, 'C31', 'PX', 'Vite', 'NR', 3, 2.45, 7.35, 'S')", True)
+        Dim F As New TalreDor.StMovimentiPerTipoDoc
+        AddHandler F.Load, Sub() CType(M(F, "OptNoDettaglio"), RadioButton).Checked = True
+        Assert.Contains("|7,35|", Stampa(F, "pVisualizzaSuGriglia_Click", "AnnoX", 2026, "DaData", #1/1/2026#, "AaData", #12/31/2026#, "TipoDocX", "C31", "CFP", "C", "DaConto", "C851", "AaConto", ""))
+    End Sub
+
     ' Situazione ordini senza tipo documento: l'ordine cliente OC842 (10 pezzi) con il Ddt che ne
     ' consegna 4 mostra consegnati 4 e da consegnare 6 (da OrdiniScaricati, per la tipologia della riga).
     <Fact>
