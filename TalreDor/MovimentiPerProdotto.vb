@@ -245,6 +245,16 @@ Public Class MovimentiPerProdotto
                 RsTmpGrMovimentiPerProdotto!Importo.Value = RsTAdocumenti_DaConto!Importo.Value
                 ' nreg holds the document key from the movement row.
                 RsTmpGrMovimentiPerProdotto!nreg.Value = RsTAdocumenti_DaConto!articolo.Value
+                ' In print mode the same row, with the columns the grid shows, goes under the
+                ' product's row.
+                If SuGriglia = False Then
+                    St.NuovaRiga()
+                    St.StCampo("Data", Ge.DtToString(RsTmpGrMovimentiPerProdotto!dt.Value), "", False)
+                    For Each Campo As String In New String() {"Tipo", "NProt", "Descrizione", "Lotto", "Carico", "Scarico", "Giacenza", "EstremiLotti", "EstremiOrdini", "Prezzo", "Sconti", "Importo"}
+                        St.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
+                    Next
+                    St.FineRiga()
+                End If
                 RsTmpGrMovimentiPerProdotto.Update()
             End If
             RsTAdocumenti_DaConto.MoveNext()
@@ -269,6 +279,13 @@ Public Class MovimentiPerProdotto
         ' AspRiga 2 marks the product header row; movement and total rows leave it unset. The grid
         ' query selects aspriga.
         RsTmpGrMovimentiPerProdotto!AspRiga.Value = 2
+        ' In print mode the product opens a row of its own; its movements and totals go under it,
+        ' and ChiudeConto closes it.
+        If SuGriglia = False Then
+            st.NuovaRiga()
+            st.StCampo("Codice", RsCodiciRiga!cod.Value, "", False)
+            st.StCampo("Descrizione", RsTmpGrMovimentiPerProdotto!Descrizione.Value, "", False)
+        End If
         RsTmpGrMovimentiPerProdotto.Update()
 
         ' The previous-period row appears only when something moved between DataInizioMovMag and
@@ -279,6 +296,14 @@ Public Class MovimentiPerProdotto
             RsTmpGrMovimentiPerProdotto!Carico.Value = TotCarichiPrec
             RsTmpGrMovimentiPerProdotto!Scarico.Value = TotScarichiPrec
             RsTmpGrMovimentiPerProdotto!Giacenza.Value = TotCarichiPrec - TotScarichiPrec
+            If SuGriglia = False Then
+                st.NuovaRiga()
+                st.StCampo("Descrizione", "periodo precedente", "", False)
+                st.StCampo("Carico", TotCarichiPrec, "", False)
+                st.StCampo("Scarico", TotScarichiPrec, "", False)
+                st.StCampo("Giacenza", TotCarichiPrec - TotScarichiPrec, "", False)
+                st.FineRiga()
+            End If
             RsTmpGrMovimentiPerProdotto.Update()
         End If
     End Sub
@@ -295,6 +320,16 @@ Public Class MovimentiPerProdotto
         RsTmpGrMovimentiPerProdotto!Carico.Value = TotCarichi + TotCarichiPrec
         RsTmpGrMovimentiPerProdotto!Scarico.Value = TotScarichi + TotScarichiPrec
         RsTmpGrMovimentiPerProdotto!Giacenza.Value = (TotCarichi + TotCarichiPrec) - (TotScarichi + TotScarichiPrec)
+        If SuGriglia = False Then
+            St.NuovaRiga()
+            St.StCampo("Descrizione", "totali", "", False)
+            St.StCampo("Carico", TotCarichi + TotCarichiPrec, "", False)
+            St.StCampo("Scarico", TotScarichi + TotScarichiPrec, "", False)
+            St.StCampo("Giacenza", (TotCarichi + TotCarichiPrec) - (TotScarichi + TotScarichiPrec), "", False)
+            St.FineRiga()
+            ' Closes the product's row opened in IntestaConto.
+            St.FineRiga()
+        End If
         RsTmpGrMovimentiPerProdotto.Update()
         ' This blank row separates one product from the next.
         RsTmpGrMovimentiPerProdotto.AddNew()

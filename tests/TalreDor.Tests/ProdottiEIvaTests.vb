@@ -14,7 +14,7 @@ Public Class ProdottiEIvaTests
     End Sub
 
     ' Magazzino > movimenti per prodotto, Stampa: il prodotto PZ caricato da un Ddt fornitore si
-    ' stampa (anteprima col titolo), senza errori.
+    ' stampa (anteprima col titolo), col prodotto, il suo carico e i totali, senza errori.
     <Fact>
     Public Sub MovimentiPerProdotto_Stampa_ApreLAnteprima()
         D.Db.Execute("insert into CodiciRiga (Cod, Descrizione, Um, NoMovMag, Fisso) values ('PZ','Rondella','NR',0,0)", True)
@@ -28,6 +28,8 @@ Public Class ProdottiEIvaTests
         A.Close()
         F.Close()
         Assert.Contains("Movimenti per conto (partitari)", Testo)
+        Assert.Contains("Rondella", Testo)
+        Assert.Contains("totali", Testo)
         Assert.Empty(D.Errori)
     End Sub
 
