@@ -146,6 +146,7 @@ Public Class McTab
         Set(ByVal value As System.Windows.Forms.TabAlignment)
             ' Nothing is invalidated here; pages and tabs move to the new edge on the next resize
             ' or paint.
+            If value = System.Windows.Forms.TabAlignment.Left Or value = System.Windows.Forms.TabAlignment.Right Then Throw New ArgumentOutOfRangeException("zAlign", value, "McTab draws its tabs only at the Top or the Bottom.")
             _Align = value
         End Set
     End Property

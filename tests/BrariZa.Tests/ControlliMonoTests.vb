@@ -58,6 +58,18 @@ Public Class ControlliMonoTests
         F.Close()
     End Sub
 
+    ' McTab disegna le linguette solo in alto o in basso: Left è rifiutato e il controllo si
+    ' disegna senza errori.
+    <Fact>
+    Public Sub McTab_AllineamentoASinistra_RifiutatoEDisegnoSenzaErrori()
+        Dim F As New Form, T As New McTab
+        F.Controls.Add(T)
+        Assert.Throws(Of ArgumentOutOfRangeException)(Sub() T.zAlign = TabAlignment.Left)
+        F.Show()
+        Assert.Empty(Messaggi(Sub() T.Refresh()))
+        F.Close()
+    End Sub
+
     ' La tabella Tipi con il solo codice A1 (ID 1).
     Private Shared Function ApreTipi() As MdbSQL.Mdb
         Using C As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=master;User ID=sa;Password=x")
