@@ -273,8 +273,9 @@ Public Class McPdfCls
         Next
         If NonVi = False Then
             doc.Close()
-            tmpWriter.Close() : TmpFs.Close()
+            tmpWriter.Close()
         End If
+        TmpFs.Close()
         srcReader.Close()
         If NonVi = False Then
             FileCopy(Temp, File)

@@ -270,7 +270,8 @@ Public Class McPdfCls
 
         FileTmp = System.Environment.GetEnvironmentVariable("Temp") & "\ArcDoc2TmpDelete.pdf"
 
-        Writer = iTextSharp.text.pdf.PdfWriter.GetInstance(Document, New FileStream(FileTmp, FileMode.Create))
+        Dim TmpFs As New FileStream(FileTmp, FileMode.Create)
+        Writer = iTextSharp.text.pdf.PdfWriter.GetInstance(Document, TmpFs)
         Document.Open()
         cb = Writer.DirectContent
 
@@ -292,6 +293,7 @@ Public Class McPdfCls
             Document.Close()
             Writer.Close()
         End If
+        TmpFs.Close()
 
         Reader.Close()
 

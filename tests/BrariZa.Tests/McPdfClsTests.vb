@@ -50,6 +50,20 @@ Public Class McPdfClsTests
         Assert.Equal(2, Pagine(Doc))
     End Sub
 
+    ' Eliminata l'unica pagina, il file se ne va e il temporaneo resta libero per l'eliminazione
+    ' successiva.
+    <Fact>
+    Public Sub DeletePage_UnicaPagina_LiberaIlTemporaneo()
+        Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Environment.SetEnvironmentVariable("Temp", Dir)
+        Dim Uno = Crea(Path.Combine(Dir, "uno.pdf"), 1), Due = Crea(Path.Combine(Dir, "due.pdf"), 2)
+        Dim Pdf As New McPdfCls(New GeProva)
+        Pdf.DeletePage(1, Uno)
+        Assert.False(File.Exists(Uno))
+        Pdf.DeletePage(1, Due)
+        Assert.Equal(1, Pagine(Due))
+    End Sub
+
     <Fact>
     Public Sub ArcDoc_TrovaIlDocumentoArchiviatoDelRecord()
         Dim Dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
