@@ -250,7 +250,7 @@ End Class
 
 Friend Class RigheDesigner
     Inherits System.Windows.Forms.Design.ControlDesigner
-    Dim myControl As TranspControl
+    Dim myControl As Righe
 
 
     Protected Overrides Sub OnMouseDragMove(ByVal x As Integer, ByVal y As Integer)
