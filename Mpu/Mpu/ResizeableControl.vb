@@ -141,6 +141,7 @@ Public Class ResizeableControl
             End If
         End If
         g.DrawRectangle(Pens.Gold, 0, 0, mControl.Width - 1, mControl.Height - 1)
+        g.Dispose()
         ' The call is late-bound because repproperty is read only on TranspControl.
         With CType(ctrl, Object)
             Select Case (.GetType.Name)
