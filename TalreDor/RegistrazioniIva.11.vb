@@ -98,8 +98,8 @@ Partial Public Class RegistrazioniIva
                 ' A missing linked invoice only shows a message. NDocVal stays empty, DtDoc keeps
                 ' its previous value, and the import goes on.
                 Try
-                    NDocVal = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate.IdDocumento
-                    DtDoc.Value = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate.Data
+                    NDocVal = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate(0).IdDocumento
+                    DtDoc.Value = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate(0).Data
                 Catch ex As Exception
                     MsgBox("Manca numero fattura collegata o data fattura collegata (campi obbligatori per documenti tipo TD16->TD21)", MsgBoxStyle.Exclamation)
                 End Try

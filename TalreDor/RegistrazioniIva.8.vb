@@ -97,8 +97,8 @@ Partial Public Class RegistrazioniIva
                 DtDocRevChargeAutofattura.Value = FatEl.fatturaElettronicaBody.DatiGenerali.datiGeneraliDocumento.Data
                 QuadroRevChargeAutofattura.Value = TDocEff
                 Try
-                    NDFC = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate.IdDocumento
-                    DtDoc.Value = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate.Data
+                    NDFC = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate(0).IdDocumento
+                    DtDoc.Value = FatEl.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate(0).Data
                 Catch ex As Exception
                     MsgBox("Manca numero fattura collegata o data fattura collegata (campi obbligatori per documenti tipo TD16->TD21)", vbExclamation)
                 End Try

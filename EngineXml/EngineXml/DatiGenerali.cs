@@ -6,8 +6,8 @@ using System.Xml.Linq;
 namespace EngineXml
 {
     /// <summary>
-    /// Holds the general data. The list properties below are never assigned here, so they stay
-    /// null.
+    /// Holds the general data. The list properties below other than DatiFattureCollegate are never
+    /// assigned here, so they stay null.
     /// </summary>
     [Serializable]
     public class DatiGenerali
@@ -28,15 +28,14 @@ namespace EngineXml
                 XmlNodeList xmlNodeList2 = doc.SelectNodes(EngineXml.FatturaElettronicaConst.DatiGenerali + "/" + EngineXml.FatturaElettronicaConst.DatiFattureCollegate);
                 if (xmlNodeList2 != null && xmlNodeList2.Count > 0)
                 {
-                    // Each non-empty linked-invoice element replaces the previous one, so only the
-                    // last one remains.
+                    // Each non-empty linked-invoice element becomes its own entry, in document order.
                     foreach (XmlNode node in EngineXml.XmlUtils.ToListNode(xmlNodeList2))
                     {
                         if (node.ChildNodes != null && node.ChildNodes.Count > 0)
                         {
                             XmlDocument myXmlDocument2 = new XmlDocument();
                             myXmlDocument2.LoadXml(node.OuterXml);
-                            this.DatiFattureCollegate = new DatiFattureCollegate(myXmlDocument2);
+                            this.DatiFattureCollegate.Add(new DatiFattureCollegate(myXmlDocument2));
                         }
                     }
                 }
@@ -46,7 +45,7 @@ namespace EngineXml
         }
 
         public DatiGeneraliDocumento datiGeneraliDocumento { get; private set; }
-        public DatiFattureCollegate DatiFattureCollegate { get; private set; }
+        public List<EngineXml.DatiFattureCollegate> DatiFattureCollegate { get; private set; } = new List<EngineXml.DatiFattureCollegate>();
         public List<EngineXml.DatiOrdineAcquisto> datiOrdineAcquistos { get; private set; }
         public List<EngineXml.DatiContratto> datiContratto { get; private set; }
         public List<EngineXml.DatiConvenzione> datiConvenzione { get; private set; }

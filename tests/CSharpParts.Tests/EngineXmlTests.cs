@@ -21,6 +21,12 @@ namespace CSharpParts.Tests
             Assert.Equal("125/A", f.fatturaElettronicaBody.DatiGenerali.datiGeneraliDocumento.Numero);
             Assert.True(new iXML(File.ReadAllBytes(Fattura)).isEInvoice());
             Assert.False(new iXML(System.Text.Encoding.UTF8.GetBytes("<a>")).isEInvoice());
+
+            // A credit note for two invoices links both.
+            string collegate = "</DatiGeneraliDocumento><DatiFattureCollegate><IdDocumento>98</IdDocumento><Data>2024-01-10</Data></DatiFattureCollegate>" +
+                "<DatiFattureCollegate><IdDocumento>99</IdDocumento><Data>2024-02-12</Data></DatiFattureCollegate>";
+            var nota = new FatturaElettronica(null, File.ReadAllText(Fattura).Replace("</DatiGeneraliDocumento>", collegate));
+            Assert.Equal(new[] { "98 2024-01-10", "99 2024-02-12" }, nota.fatturaElettronicaBody.DatiGenerali.DatiFattureCollegate.Select(c => c.IdDocumento + " " + c.Data));
         }
 
         [Fact]
