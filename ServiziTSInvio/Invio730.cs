@@ -456,6 +456,7 @@ namespace ServiziTSInvio
 
         public void RichiediEsito()
         {
+            valEsito = null;
 
             try
             {
@@ -504,8 +505,8 @@ namespace ServiziTSInvio
                     valEsito = "Range di ricerca non valido";
                 }
 
-                // This sentinel text is how the branch above blocks the call. valEsito is not
-                // reset on entry, so it keeps its value from any earlier call.
+                // This sentinel text is how the branch above blocks the call. valEsito is reset
+                // on entry, so an earlier call's value does not block this one.
                 if(valEsito != "Range di ricerca non valido")
                 {
                     client.ClientCredentials.ClientCertificate.Certificate = cert730;
@@ -551,8 +552,8 @@ namespace ServiziTSInvio
                     catch (System.Security.Authentication.AuthenticationException ex)
                     {
                        Console.WriteLine("Errore durante l'autenticazione del certificato: " + ex.Message);
-                    // Only authentication failures set this message. Other exceptions leave the
-                    // earlier valEsito in place.
+                    // Only authentication failures set this message. Other exceptions leave
+                    // valEsito null.
                     valEsito = "è stato riscontrato un errore bloccante";
                     }
 

@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Linq;
 using Org.BouncyCastle.Asn1.X509;
 using Org.BouncyCastle.Crypto;
 using Org.BouncyCastle.Crypto.Encodings;
@@ -22,12 +23,16 @@ namespace CSharpParts.Tests
             "<esitoChiamata>0</esitoChiamata><protocollo>24031512345</protocollo><listaMessaggi><messaggio><codice>0</codice><descrizione>Inserimento eseguito</descrizione><tipo>I</tipo></messaggio></listaMessaggi>" +
             "</inserimentoDocumentoSpesaResponse></s:Body></s:Envelope>";
 
-        [Fact]
-        public void SendsTheExpenseAndKeepsTheProtocol()
+        private const string Esito = "<s:Envelope xmlns:s=\"http://schemas.xmlsoap.org/soap/envelope/\"><s:Body><datiOutput xmlns=\"http://esitoinviidatispesa730.sanita.finanze.it\">" +
+            "<esitoChiamata>0</esitoChiamata><descrizioneEsito>Trovati 1 invii</descrizioneEsito><esitiPositivi><protocollo>24031512345</protocollo><dataInvio>15-03-2024 10:00:00</dataInvio>" +
+            "<stato>ELABORATO</stato><descrizione>1 documenti accolti</descrizione></esitiPositivi></datiOutput></s:Body></s:Envelope>";
+
+        /// <summary>A self-signed certificate in a temporary file; its key pair in pair.</summary>
+        private static string Certificato(out AsymmetricCipherKeyPair pair)
         {
             var keys = new RsaKeyPairGenerator();
             keys.Init(new KeyGenerationParameters(new SecureRandom(), 1024));
-            AsymmetricCipherKeyPair pair = keys.GenerateKeyPair();
+            pair = keys.GenerateKeyPair();
             var gen = new X509V3CertificateGenerator();
             gen.SetSerialNumber(BigInteger.One);
             gen.SetIssuerDN(new X509Name("CN=Sanitel"));
@@ -37,7 +42,13 @@ namespace CSharpParts.Tests
             gen.SetPublicKey(pair.Public);
             string cer = Path.GetTempFileName();
             File.WriteAllBytes(cer, gen.Generate(new Asn1SignatureFactory("SHA256WITHRSA", pair.Private)).GetEncoded());
+            return cer;
+        }
 
+        [Fact]
+        public void SendsTheExpenseAndKeepsTheProtocol()
+        {
+            string cer = Certificato(out AsymmetricCipherKeyPair pair);
             string enc = Invio730.Encrypt("RSSMRA80A01H501U", cer);
             var rsa = new Pkcs1Encoding(new RsaEngine());
             rsa.Init(false, pair.Private);
@@ -58,6 +69,25 @@ namespace CSharpParts.Tests
                 Assert.Contains("<naturaIVA>N4</naturaIVA>", req);
                 Assert.Contains("<numDocumento>125</numDocumento>", req);
                 Assert.DoesNotContain("RSSMRA80A01H501U", req);
+            }
+            File.Delete(cer);
+        }
+
+        // A query with neither protocol nor dates is refused; one with a protocol, asked after it, is sent.
+        [Fact]
+        public void AsksTheOutcomeOfAProtocolAfterAnInvalidRange()
+        {
+            string cer = Certificato(out _);
+            using (var server = new LocalServer("http://127.0.0.1:18734/EsitoStatoInviiWEB/") { Reply = r => Esito })
+            {
+                var invio = new Invio730 { Username = "u", Password = "p", Pincode = "1234567890", PercorsoCert = cer };
+                invio.RichiediEsito();
+                Assert.Equal("Range di ricerca non valido", invio.ValoreEsito);
+                invio.Protocollo = "24031512345";
+                invio.RichiediEsito();
+                Assert.Equal("Ecco i risultati", invio.ValoreEsito);
+                Assert.Contains("<protocollo>24031512345</protocollo>", server.Requests.Single());
+                Assert.Contains("protocollo=24031512345", invio.StampaEsiti.Single());
             }
             File.Delete(cer);
         }
