@@ -120,21 +120,28 @@ Public Class ChiusuraPatrimoniali1
         ' one.
         db.LockTabella("articoli")
         db.TransactionBegin()
+        Try
 
-        ' Earlier automatic openings are deleted inside the same transaction before new ones are
-        ' created, so a rerun replaces them instead of adding duplicates.
-        EliminaArticoliAperturaAutomatica(NuovoEsercizioDaData.Value, NuovoEsercizioAaData.Value)
-        ' Openings are created before closings. Both read sums over DaData..AaData, so openings
-        ' dated outside that range do not change the closing pass.
-        StrTxtPrimaDiCreare = LeggeSaldi_e_CreaRegistrazioni(EsercizioContabileDaData, EsercizioContabileAaData, "ApertPatrimoniali") + " dei movimenti non iva"
-        StrTxtChiusDopoCreare = ""
+            ' Earlier automatic openings are deleted inside the same transaction before new ones are
+            ' created, so a rerun replaces them instead of adding duplicates.
+            EliminaArticoliAperturaAutomatica(NuovoEsercizioDaData.Value, NuovoEsercizioAaData.Value)
+            ' Openings are created before closings. Both read sums over DaData..AaData, so openings
+            ' dated outside that range do not change the closing pass.
+            StrTxtPrimaDiCreare = LeggeSaldi_e_CreaRegistrazioni(EsercizioContabileDaData, EsercizioContabileAaData, "ApertPatrimoniali") + " dei movimenti non iva"
+            StrTxtChiusDopoCreare = ""
 
-        If Definitivo.Value = True Then
-            StrTxtPrimaDiCreare = "- Apertura " + StrTxtPrimaDiCreare
-            StrTxtChiusDopoCreare = "- Chiusura " + LeggeSaldi_e_CreaRegistrazioni(EsercizioContabileDaData, EsercizioContabileAaData, "ChiusPatrimoniali") + " dei movimenti non iva"
-        End If
-        db.TransactionCommit()
-        db.UnLockTabella("articoli")
+            If Definitivo.Value = True Then
+                StrTxtPrimaDiCreare = "- Apertura " + StrTxtPrimaDiCreare
+                StrTxtChiusDopoCreare = "- Chiusura " + LeggeSaldi_e_CreaRegistrazioni(EsercizioContabileDaData, EsercizioContabileAaData, "ChiusPatrimoniali") + " dei movimenti non iva"
+            End If
+            db.TransactionCommit()
+        Catch ex As Exception
+            db.TransactionRollback()
+            Me.Cursor = Cursors.Default
+            Throw
+        Finally
+            db.UnLockTabella("articoli")
+        End Try
 
         System.Threading.Thread.Sleep(3000)
         Me.Cursor = Cursors.Default
