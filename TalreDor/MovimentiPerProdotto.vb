@@ -298,10 +298,9 @@ Public Class MovimentiPerProdotto
             RsTmpGrMovimentiPerProdotto!Giacenza.Value = TotCarichiPrec - TotScarichiPrec
             If SuGriglia = False Then
                 st.NuovaRiga()
-                st.StCampo("Descrizione", "periodo precedente", "", False)
-                st.StCampo("Carico", TotCarichiPrec, "", False)
-                st.StCampo("Scarico", TotScarichiPrec, "", False)
-                st.StCampo("Giacenza", TotCarichiPrec - TotScarichiPrec, "", False)
+                For Each Campo As String In New String() {"Descrizione", "Carico", "Scarico", "Giacenza"}
+                    st.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
+                Next
                 st.FineRiga()
             End If
             RsTmpGrMovimentiPerProdotto.Update()
@@ -322,10 +321,9 @@ Public Class MovimentiPerProdotto
         RsTmpGrMovimentiPerProdotto!Giacenza.Value = (TotCarichi + TotCarichiPrec) - (TotScarichi + TotScarichiPrec)
         If SuGriglia = False Then
             St.NuovaRiga()
-            St.StCampo("Descrizione", "totali", "", False)
-            St.StCampo("Carico", TotCarichi + TotCarichiPrec, "", False)
-            St.StCampo("Scarico", TotScarichi + TotScarichiPrec, "", False)
-            St.StCampo("Giacenza", (TotCarichi + TotCarichiPrec) - (TotScarichi + TotScarichiPrec), "", False)
+            For Each Campo As String In New String() {"Descrizione", "Carico", "Scarico", "Giacenza"}
+                St.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
+            Next
             St.FineRiga()
             ' Closes the product's row opened in IntestaConto.
             St.FineRiga()
