@@ -1595,7 +1595,6 @@ DataErrata:
             Else
                 S = "1"
             End If
-            S = Valore
 
         ElseIf Type Is GetType(System.DateTime) Then
             S = Format(Valore, "yyyy-MM-dd")

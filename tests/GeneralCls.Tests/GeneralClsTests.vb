@@ -59,4 +59,11 @@ Public Class GeneralClsTests
         Assert.False(Ge.CheckCodiceFiscale("RSSMRA85T10A562T", 0))
         Assert.False(Ge.CheckCodiceFiscale("RSSMRA85T10A562", 0))
     End Sub
+
+    <Fact>
+    Public Sub ConvValoreInStringa_BooleanZeroUno()
+        Dim Ge As New GeneralCls
+        Assert.Equal("1", Ge.ConvValoreInStringa(True))
+        Assert.Equal("0", Ge.ConvValoreInStringa(False))
+    End Sub
 End Class
