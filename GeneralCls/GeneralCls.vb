@@ -146,7 +146,7 @@ Public Class GeneralCls
         Dim myEncoder1 = System.Drawing.Imaging.Encoder.Compression
         Dim myEncoderParameters = New System.Drawing.Imaging.EncoderParameters(2)
         Dim myEncoderParameter = New System.Drawing.Imaging.EncoderParameter(myEncoder, Qualita)
-        Dim myEncoderParameter1 = New System.Drawing.Imaging.EncoderParameter(myEncoder, Compressione)
+        Dim myEncoderParameter1 = New System.Drawing.Imaging.EncoderParameter(myEncoder1, Compressione)
         myEncoderParameters.Param(0) = myEncoderParameter
         myEncoderParameters.Param(1) = myEncoderParameter1
         OriginalePerVisualizCol.Save(NomeDest, myImageCodecInfo, myEncoderParameters)
