@@ -645,7 +645,7 @@ namespace Utility
             List<string> userGroups = new List<string>();
 
             ManagementObjectSearcher searcher = new ManagementObjectSearcher(
-            new SelectQuery("WIN32_GroupUser", "Domain='" + Environment.MachineName + "'"));
+            new SelectQuery("WIN32_Group", "Domain='" + Environment.MachineName + "'"));
             try
             {
                 foreach (ManagementObject gp in searcher.Get())
