@@ -160,7 +160,7 @@ Public Class McTab
         End Get
     End Property
 
-    <DefaultValue(DockStyle.Fill)> _
+    <DefaultValue(DockStyle.None)> _
     <Category("Layout")> _
     <Description("Gets or sets which edge of the parent container a control is docked to.")> _
     Overloads Property Dock() As DockStyle

@@ -34,6 +34,13 @@ Public Class ControlliTests
         Assert.NotNull(B.Image)
     End Sub
 
+    ' McTab starts undocked, so a designer's Fill is written to the form.
+    <Fact>
+    Public Sub McTab_DockFill_SiSalvaNelDesigner()
+        Dim T As New McTab With {.Dock = DockStyle.Fill}
+        Assert.True(ComponentModel.TypeDescriptor.GetProperties(T)("Dock").ShouldSerializeValue(T))
+    End Sub
+
     <Fact>
     Public Sub Wizard_AvantiIndietroEConfermaSullUltimaPagina()
         Dim F As New Form, W As New Wizard
