@@ -72,15 +72,20 @@ Public Class RtCombo
                 ' value can match and T1 is cleared.
                 If Me.CMenu.Items.Count = 0 And Me.Db IsNot Nothing Then Me.McRefresh()
                 ' Prefix match on the code: the first Len(value) characters of each Tag are
-                ' compared, and the first hit wins. For example, "01" matches an item coded "0123"
-                ' if that item comes first. An empty value gets a length of 1, so it matches only
-                ' an item whose code is empty.
+                ' compared. An item whose code is the value itself wins; otherwise the first hit
+                ' does. For example, "01" matches an item coded "0123" only if no item is coded
+                ' "01". An empty value gets a length of 1, so it matches only an item whose code
+                ' is empty.
                 Lung = Len(value)
                 If Lung = 0 Then Lung = 1
 
                 Dim found As Boolean = False
+                Dim Esatto As Boolean = False
                 For i = 0 To Me.CMenu.Items.Count - 1
-                    If Microsoft.VisualBasic.Mid(Me.CMenu.Items(i).Tag, 1, Lung) = value Then
+                    If Me.CMenu.Items(i).Tag = value Then Esatto = True : Exit For
+                Next
+                For i = 0 To Me.CMenu.Items.Count - 1
+                    If Microsoft.VisualBasic.Mid(Me.CMenu.Items(i).Tag, 1, Lung) = value And (Not Esatto Or Me.CMenu.Items(i).Tag = value) Then
                         found = True
                         Me.T1.Text = Me.CMenu.Items(i).Text
                         Me.T1.Tag = Me.CMenu.Items(i).Tag

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports BrariZa
 Imports Xunit
 
-' Rt and GrigliaX read through MdbSQL from the SQL Server stand-in that tests/run starts.
+' Rt, RtCombo and GrigliaX read through MdbSQL from the SQL Server stand-in that tests/run starts.
 Public Class DatiTests
 
     Private Shared Function ApreDb() As MdbSQL.Mdb
@@ -38,6 +38,16 @@ Public Class DatiTests
         Assert.Equal(13.5D, G.Totale("Saldo"))
         G.Filtra("mm")
         Assert.Equal(1, Griglia.Rows.Count)
+        F.Close()
+    End Sub
+
+    ' RtCombo picks the item whose code is the value itself, not a longer code listed before it.
+    <Fact>
+    Public Sub Dati_RtComboSceglieIlCodiceEsatto()
+        Dim F As New Form, R As New RtCombo With {.Db = ApreDb(), .zRecordSource = "select Cod, Descrizione from Clienti union all select 'A12', 'Alfa2' order by Cod desc"}
+        F.Controls.Add(R)
+        R.Value = "A1"
+        Assert.Equal("A1", R.Value)
         F.Close()
     End Sub
 
