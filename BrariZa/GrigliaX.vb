@@ -1163,8 +1163,8 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         End Select
     End Sub
     ''' <summary>
-    ''' Sums a column over the visible rows. A value CDec cannot convert ends the loop, and the sum
-    ''' so far is returned.
+    ''' Sums a column over the visible rows; empty (null) cells are skipped. An unknown column or a
+    ''' value CDec cannot convert ends the loop with a message, and the sum so far is returned.
     ''' </summary>
     Function Totale(ByVal NomeColonna As String) As Decimal
 
@@ -1173,10 +1173,10 @@ Public Property zAdattaColonneAlTitolo() As Boolean
         Try
             Try
                 For Each R2 As DataGridViewRow In G1.Rows
-                    Totale += CDec(R2.Cells(NomeColonna).Value)
+                    If Not IsDBNull(R2.Cells(NomeColonna).Value) Then Totale += CDec(R2.Cells(NomeColonna).Value)
                 Next
             Catch ex As Exception
-
+                Throw
             End Try
         Catch ex As Exception
             MsgBox("GrigliaX 'Totale'" & vbCrLf & Err.Description)

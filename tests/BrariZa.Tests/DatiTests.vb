@@ -31,11 +31,13 @@ Public Class DatiTests
         Assert.Equal(2, Trovato)
         Assert.Equal("Beta", R.Controls("Label2").Text)
 
+        Db.Execute("UPDATE Clienti SET Saldo = NULL WHERE Cod = 'B2'")
         G.McRefresh1()
         G.PosizionaNew("C3", "Cod")
         Dim Griglia = CType(G.Controls.Find("G1", True)(0), DataGridView)
         Assert.Equal(3, Griglia.CurrentRow.Cells("ID").Value)
         Assert.Equal(13.5D, G.Totale("Saldo"))
+        Assert.Single(ControlliMonoTests.Messaggi(Sub() G.Totale("Sald")))
         G.Filtra("mm")
         Assert.Equal(1, Griglia.Rows.Count)
         F.Close()
