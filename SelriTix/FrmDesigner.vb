@@ -198,6 +198,9 @@ Public Class FrmDesigner
             If Rs1 IsNot Nothing AndAlso Rs1.mMdb IsNot Nothing Then Rs1.Dispose()
             db.mClose()
             MsgBox(ex.Message)
+            ' Nothing was saved: the design stays on screen, and the empty name cancels a close.
+            Modello = ""
+            Exit Sub
         End Try
         RiempieComboModelli()
         ComboModelli.SelectedItem = Modello
@@ -208,7 +211,8 @@ Public Class FrmDesigner
         If Fr.Designer.cmdSave.Enabled = True Then
             If MsgBox("Il report è stato modificato si vulo salvare?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Salva1()
-                ' An empty name after a Yes answer cancels the close, so the changes are not lost.
+                ' An empty name or a failed save after a Yes answer cancels the close, so the
+                ' changes are not lost.
                 If Modello = "" Then
                     e.Cancel = True
                 End If
