@@ -276,10 +276,9 @@ nessera431:
         End If
 
         Try
-            ' Without an explicit encoding this writes UTF-8 without a byte order mark. Widths are
-            ' counted in characters, so an accented letter takes two bytes and shifts every later
-            ' column of that record.
-            System.IO.File.WriteAllText(NomeCompleto, StringaFile)
+            ' Widths are counted in characters, so the file is written in the Windows code page
+            ' 1252, one byte a character: an accented letter keeps every later column in place.
+            System.IO.File.WriteAllText(NomeCompleto, StringaFile, System.Text.Encoding.GetEncoding(1252))
         Catch ex As Exception
             MsgBox("Impossibile scrivere il file " & NomeCompleto _
                       & vbCrLf & ex.Message, MsgBoxStyle.Critical)
