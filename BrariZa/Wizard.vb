@@ -171,10 +171,10 @@ Partial Public Class Wizard
     End Property
 
     ''' <summary>
-    ''' DefaultValue is Fill while the constructor sets None, so the designer writes Dock out
-    ''' whenever it is not Fill.
+    ''' DefaultValue is None, as the constructor sets it, so the designer writes Dock out
+    ''' whenever it is not None.
     ''' </summary>
-    <DefaultValue(DockStyle.Fill), _
+    <DefaultValue(DockStyle.None), _
  Category("Layout"), _
  Description("Gets or sets which edge of the parent container a control is docked to.")> _
  Public Overloads Property Dock() As DockStyle

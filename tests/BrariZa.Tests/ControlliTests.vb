@@ -34,11 +34,12 @@ Public Class ControlliTests
         Assert.NotNull(B.Image)
     End Sub
 
-    ' McTab starts undocked, so a designer's Fill is written to the form.
+    ' McTab and Wizard start undocked, so a designer's Fill is written to the form.
     <Fact>
-    Public Sub McTab_DockFill_SiSalvaNelDesigner()
-        Dim T As New McTab With {.Dock = DockStyle.Fill}
-        Assert.True(ComponentModel.TypeDescriptor.GetProperties(T)("Dock").ShouldSerializeValue(T))
+    Public Sub McTabEWizard_DockFill_SiSalvaNelDesigner()
+        For Each T As Control In {New McTab With {.Dock = DockStyle.Fill}, New Wizard With {.Dock = DockStyle.Fill}}
+            Assert.True(ComponentModel.TypeDescriptor.GetProperties(T)("Dock").ShouldSerializeValue(T))
+        Next
     End Sub
 
     <Fact>
