@@ -105,9 +105,9 @@ Partial Public Class CertifCU
             Me.Close()
             Exit Sub
         End If
-        ' The comparison is numeric, so a Codice Carica of "0" or "00" takes this branch and "1"
-        ' takes the other.
-        If CodCarica = 0 Then
+        ' The comparison is on the text, as in CreaRecordB: only "0" takes this branch, whose record
+        ' B leaves out the representative and the declarant; "00" or "1" takes the other.
+        If CodCarica = "0" Then
 
             ' MessaggioErrore is cleared again here, so whatever the earlier checks left in it
             ' never reaches the test below.

@@ -813,7 +813,7 @@ Fine:
             MsgBox("E' necessario impostare il campo 'Codice Carica' che si trova nelle impostazioni ditta ---> 'Dati CU''", MsgBoxStyle.OkOnly)
             Me.Close()
             Exit Sub
-        ElseIf CodiceCaricaSostituto = 0 Then
+        ElseIf CodiceCaricaSostituto = "0" Then
             ' Resetting MessaggioErrore throws away the results of the checks above. Only the
             ' checks in this branch, and the Sostituto check after it, decide whether the file is
             ' built.
