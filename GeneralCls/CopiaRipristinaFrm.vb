@@ -235,6 +235,9 @@ Public Class CopiaRipristinaFrm
                 DirectoryCopy(SourceDirArcDoc, DestDirArcDoc, True)
             End If
         Next
+        ' The MPU backup written above goes into the zip under TalreDor.
+        Directory.CreateDirectory(ArchiviDest & "TalreDor")
+        File.Copy(DirArchivi & "\TalreDor\backup.bak", ArchiviDest & "TalreDor\backup.bak", True)
 
         '************************************************************
         '**    CREA ZIP E SALVA NELLA CARTELLA DESTINAZIONE
@@ -242,7 +245,8 @@ Public Class CopiaRipristinaFrm
         Dim ZipFileName As String = NomeZipDaDitte(Ditte)
         Dim zip As New ZipFile(CartellaDestinazione & "\" & ZipFileName) With {.ParallelDeflateThreshold = -1}
         ' The folder's contents go to the zip root, so entries start with the company folder, e.g.
-        ' "ABCSRL.DIT/backup.bak". The restore looks for top-level *.dit folders in this layout.
+        ' "ABCSRL.DIT/backup.bak", or with TalreDor for MPU. The restore looks for top-level *.dit
+        ' folders in this layout.
         zip.AddDirectory(ArchiviDest)
         zip.Save()
 

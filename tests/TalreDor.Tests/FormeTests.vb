@@ -150,4 +150,16 @@ Public Class FormeTests
         Assert.True(Rs.NoMatch)
         Rs.Dispose()
     End Sub
+
+    ' Copia della ditta (CopiaRipristinaFrm): lo zip porta anche il backup di MPU, sempre incluso.
+    <Fact>
+    Public Sub CopiaDitta_LoZipPortaAncheIlBackupMpu()
+        Dim Dest As String = Path.Combine(D.Archivi, "Copie")
+        Directory.CreateDirectory(Dest)
+        Directory.CreateDirectory(Path.Combine(D.Archivi, "TalreDor"))
+        Call New GeneralCls.GeneralCls().Backup(D.Nome, Dest)
+        Using Z = Ionic.Zip.ZipFile.Read(Directory.GetFiles(Dest).Single())
+            Assert.Contains("TalreDor/backup.bak", Z.EntryFileNames)
+        End Using
+    End Sub
 End Class
