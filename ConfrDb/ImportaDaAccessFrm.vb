@@ -232,8 +232,8 @@ Public Class ImportaDaAccessFrm
             Case DAO.DataTypeEnum.dbText
                 FiSql &= "[NVARCHAR] (" & Rs.Fields(Fi.Name).Size.ToString & ") "
             Case DAO.DataTypeEnum.dbMemo
-                ' 4000 is the largest fixed NVARCHAR length.
-                FiSql &= "[NVARCHAR] (" & 4000.ToString & ") "
+                ' A memo can exceed 4000 characters, the largest fixed NVARCHAR length, so it takes max.
+                FiSql &= "[NVARCHAR] (max) "
             Case DAO.DataTypeEnum.dbCurrency, DAO.DataTypeEnum.dbDouble, DAO.DataTypeEnum.dbDecimal
                 ' Currency, Double and Decimal all become decimal(18,2), so SQL Server rounds
                 ' values to two decimals.

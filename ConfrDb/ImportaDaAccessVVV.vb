@@ -163,7 +163,7 @@ Public Class ImportaDaAccessVVV
     End Sub
     ''' <summary>
     ''' Maps DAO types: Byte to tinyint, Integer and Long to int, Text keeps its declared size, Memo
-    ''' becomes nvarchar(4000), Currency, Double and Decimal become decimal(18,2). Only ID is NOT
+    ''' becomes nvarchar(max), Currency, Double and Decimal become decimal(18,2). Only ID is NOT
     ''' NULL.
     ''' </summary>
     Public Function CreaSqlField(ByVal Fi As Field2, ByVal Rs As Recordset2) As String
@@ -185,7 +185,7 @@ Public Class ImportaDaAccessVVV
             Case 10
                 St += "[NVARCHAR] (" + Rs.Fields(Fi.Name).Size.ToString + ") "
             Case 12
-                St += "[NVARCHAR] (" + 4000.ToString + ") "
+                St += "[NVARCHAR] (max) "
             Case 5, 7, 20
                 St += "[Decimal] (" + 18.ToString + "," + 2.ToString + ") "
             Case 6
