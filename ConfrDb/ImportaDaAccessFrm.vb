@@ -186,14 +186,8 @@ Public Class ImportaDaAccessFrm
                         dr(FI.Name) = 0
                     End If
                 Else
-                    ' ID is created as IDENTITY, so this value only fills the row.
-                    ' SqlCommandBuilder leaves auto-increment columns out of its INSERT, and the
-                    ' server numbers the rows in read order instead of keeping the Access IDs.
-                    If FI.Name.ToUpper = "ID" Then
-                        dr(FI.Name) = 0
-                    Else
-                        dr(FI.Name) = FI.Value
-                    End If
+                    ' ID keeps its Access value, which the insert below writes into the IDENTITY column.
+                    dr(FI.Name) = FI.Value
                 End If
             Next
             Rs.MoveNext()
@@ -206,6 +200,16 @@ Public Class ImportaDaAccessFrm
         SCb.GetUpdateCommand().CommandTimeout = 360
         SCb.GetInsertCommand().CommandTimeout = 360
         da.UpdateCommand = SCb.GetUpdateCommand
+        ' SqlCommandBuilder leaves the IDENTITY column ID out of its INSERT, so a copy of it takes ID
+        ' too, under IDENTITY_INSERT: the rows keep their Access IDs, which other tables refer to.
+        da.InsertCommand = SCb.GetInsertCommand.Clone
+        da.InsertCommand.Parameters.Add("@ID", SqlDbType.Int, 0, "ID")
+        Dim Campi As String = "", Valori As String = ""
+        For Each P As SqlParameter In da.InsertCommand.Parameters
+            Campi &= ", [" & P.SourceColumn & "]"
+            Valori &= ", " & P.ParameterName
+        Next
+        da.InsertCommand.CommandText = "SET IDENTITY_INSERT [" & NomeTaOrig & "] ON; INSERT INTO [" & NomeTaOrig & "] (" & Mid(Campi, 3) & ") VALUES (" & Mid(Valori, 3) & "); SET IDENTITY_INSERT [" & NomeTaOrig & "] OFF"
         da.Update(dt)
 
     End Sub

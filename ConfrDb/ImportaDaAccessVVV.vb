@@ -144,12 +144,10 @@ Public Class ImportaDaAccessVVV
                         Else
                             rd(fc.Name) = 0
                         End If
-                    ElseIf fc.Name.ToUpper <> "ID" Then
-                        rd(fc.Name) = fc.Value
                     Else
-                        ' ID is an identity column, so the INSERT built by SqlCommandBuilder
-                        ' leaves it out and the server numbers the rows anew.
-                        rd(fc.Name) = 0
+                        ' ID keeps its Access value, which the INSERT below writes into the
+                        ' identity column.
+                        rd(fc.Name) = fc.Value
                     End If
                 Next
                 .MoveNext()
@@ -159,6 +157,17 @@ Public Class ImportaDaAccessVVV
         ' Every row is in Added state, so Update sends one INSERT per source record.
         Dim cb As New SqlCommandBuilder(DsDe)
         DsDe.UpdateCommand = cb.GetUpdateCommand
+        ' SqlCommandBuilder leaves the identity column ID out of its INSERT, so a copy of it takes ID
+        ' too, under IDENTITY_INSERT: the rows keep their Access IDs, which other tables refer to.
+        Dim Ta As String = "[" + NomeTaOrig.Replace("]", "]]") + "]"
+        DsDe.InsertCommand = cb.GetInsertCommand.Clone
+        DsDe.InsertCommand.Parameters.Add("@ID", SqlDbType.Int, 0, "ID")
+        Dim Campi As String = "", Valori As String = ""
+        For Each p As SqlParameter In DsDe.InsertCommand.Parameters
+            Campi += ", [" + p.SourceColumn.Replace("]", "]]") + "]"
+            Valori += ", " + p.ParameterName
+        Next
+        DsDe.InsertCommand.CommandText = "SET IDENTITY_INSERT " + Ta + " ON; INSERT INTO " + Ta + " (" + Mid(Campi, 3) + ") VALUES (" + Mid(Valori, 3) + "); SET IDENTITY_INSERT " + Ta + " OFF"
         DsDe.Update(td)
     End Sub
     ''' <summary>

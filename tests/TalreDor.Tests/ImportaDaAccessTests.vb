@@ -51,15 +51,15 @@ Public Class ImportaDaAccessTests
         Return T
     End Function
 
-    ' L'archivio diventa la ditta sul server: la tabella con le sue righe, i booleani come -1 e 0, date
-    ' e decimali come erano; l'archivio Access è rinominato.
+    ' L'archivio diventa la ditta sul server: la tabella con le sue righe e i loro ID, i booleani come
+    ' -1 e 0, date e decimali come erano; l'archivio Access è rinominato.
     <Fact>
     Public Sub ArchivioAccess_DiventaLaDittaSulServer()
         Dim T As DataTable = ImportaArchivio(D.Nome & "V", "Clienti", vbTab & "[ID]" & vbTab & "Long Integer, " & vbLf & vbTab & "[Attivo]" & vbTab & "Boolean, " & vbLf &
                                              vbTab & "[DataIns]" & vbTab & "DateTime, " & vbLf & vbTab & "[Saldo]" & vbTab & "Currency, " & vbLf & vbTab & "[Nome]" & vbTab & "Text (50)",
                                              "ID,Attivo,DataIns,Saldo,Nome" & vbLf & "7,1,2019-03-15 00:00:00,1234.5600,""Rossi Mario""" & vbLf & "9,0,2020-11-30 00:00:00,-7.1000,""Bianchi Srl""" & vbLf,
                                              "select * from Clienti order by ID")
-        Assert.Equal({"1 -1 15/03/2019 00:00:00 1234,56 Rossi Mario", "2 0 30/11/2020 00:00:00 -7,10 Bianchi Srl"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
+        Assert.Equal({"7 -1 15/03/2019 00:00:00 1234,56 Rossi Mario", "9 0 30/11/2020 00:00:00 -7,10 Bianchi Srl"}, T.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", R.ItemArray)))
         Assert.True(File.Exists(Path.Combine(D.Archivi, D.Nome & "V.DIT", "WinCogeACCESS.accdb")))
         Assert.DoesNotContain(D.Messaggi, Function(M) M.StartsWith("Impossibile aprire il database destinazione"))
         Assert.Empty(D.Errori)
