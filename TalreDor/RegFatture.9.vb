@@ -241,7 +241,7 @@ Partial Public Class RegFatture
             If TipoLogiaDoc = "c-DDT" Or TipoLogiaDoc = "c-FA" Then
                 ' Only c-DDT and c-FA documents take the account's destination marked as
                 ' predefined.
-                CodDest.Value = db.RicTabN("Anagrafiche_r", "CodDest", "cod", ContoInte.Value, "DestPredfDdt", True)
+                CodDest.Value = db.RicTabN("Anagrafiche_r", "CodDest", "cfp", CFPInte.Value, "cod", ContoInte.Value, "DestPredfDdt", True)
             End If
             ImpostaDescrPagamentoIbanbanca()
         End If

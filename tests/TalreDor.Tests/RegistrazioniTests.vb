@@ -401,4 +401,22 @@ Public Class RegistrazioniTests
         D.Db.Execute("delete from Articoli where Articolo in (900301, 900302)", True)
         Assert.Contains("Ultimo n.prot. 2019: 2", Testo)
     End Sub
+
+    ' Ddt C31 per il cliente 1: la destinazione predefinita del fornitore 1, di ugual codice, non
+    ' diventa la sua.
+    <Fact>
+    Public Sub RegFatture_DdtCliente_NonPrendeLaDestinazioneDelFornitore()
+        D.Db.Execute("insert into Anagrafiche_R (Cfp, Cod, CodDest, DestPredfDdt, RagSocB) values ('F','1','D9',-1,'Magazzino fornitore')", True)
+        Using F As New TalreDor.RegFatture
+            F.Show()
+            M(F, "TipoDocX").Value = "C31"
+            Chiama(F, "TipoDocX_Trovato", 0L, "", "")
+            Chiama(F, "PNuovo_Click", F, EventArgs.Empty)
+            M(F, "ContoInte").Value = "1"
+            Assert.Equal("", CStr(M(F, "CodDest").Value))
+            F.Close()
+        End Using
+        D.Db.Execute("delete from Anagrafiche_R where CodDest='D9'", True)
+    End Sub
+
 End Class
