@@ -123,16 +123,16 @@ Partial Module FunzioniComuni
                 TaRigheMov.AddNew()
                 TaRigheMov.Field("Posi").Value = xPos
                 TaRigheMov.Field("CFP").Value = "P"
-                If ep = False Then
-                    ' Reverse-charge VAT goes to the register's dedicated account, or to the
-                    ' normal VAT account if none is set.
-                    TaRigheMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIvarevch", "cod", Riva)
-                    If TaRigheMov.Field("Conto").Value = "" Then
-                        TaRigheMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", Riva)
-                    End If
-                Else
-                    ' Only the message is shown here, and the line is still written.
+                If ep = True Then
+                    ' Reverse-charge VAT is never suspended: the message is shown and the line
+                    ' takes the same account as without ep.
                     MsgBox("le fatt. rev charge non possono essere In sospensione iva")
+                End If
+                ' Reverse-charge VAT goes to the register's dedicated account, or to the
+                ' normal VAT account if none is set.
+                TaRigheMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIvarevch", "cod", Riva)
+                If TaRigheMov.Field("Conto").Value = "" Then
+                    TaRigheMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", Riva)
                 End If
 
                 DareAvereFattureN("IVA", NotaVar, IvaDC, TipoRiva, ImpoDare, ImpoAvere)

@@ -131,15 +131,14 @@ Partial Module FunzioniComuni
                 TaRigheMov.AddNew()
                 TaRigheMov("Posi").Value = Pos
                 TaRigheMov("CFP").Value = "P"
-                If ep = False Then
-                    ' Reverse charge account of the register, or the normal VAT account when that
-                    ' field is empty.
-                    TaRigheMov("Conto").Value = db.RicTabN("registriIva", "contoIvarevch", New Object() {"cod", Riva})
-                    If TaRigheMov("Conto").Value = "" Then
-                        TaRigheMov("Conto").Value = db.RicTabN("registriIva", "contoIva", New Object() {"cod", Riva})
-                    End If
-                Else
+                If ep = True Then
                     MsgBox("le fatt. rev charge non possono essere In sospensione iva")
+                End If
+                ' Reverse charge account of the register, or the normal VAT account when that
+                ' field is empty.
+                TaRigheMov("Conto").Value = db.RicTabN("registriIva", "contoIvarevch", New Object() {"cod", Riva})
+                If TaRigheMov("Conto").Value = "" Then
+                    TaRigheMov("Conto").Value = db.RicTabN("registriIva", "contoIva", New Object() {"cod", Riva})
                 End If
                 DareAvereFattureN("IVA", NotaVar, IvaRevch, TipoRiva, Impo, AvereRicalc)
                 TaRigheMov("impodare").Value = Impo

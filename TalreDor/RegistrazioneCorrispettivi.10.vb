@@ -236,11 +236,10 @@ Partial Public Class RegistrazioneCorrispettivi
                     TaMov.Field("Anno").Value = Anno.Value
                     TaMov.Field("Posi").Value = Posi
                     TaMov.Field("CFP").Value = "P"
-                    If ep.Value = False Then
-                        TaMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
-                    Else
+                    If ep.Value = True Then
                         MsgBox("le fatt. rev charge non possono essere In sospensione iva")
                     End If
+                    TaMov.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
                     FunzioniComuni.DareAvereFattureN("IVA", NotaVar.Value, Iva, TipoRegIva, ImpoDare, ImpoAvere)
                     TaMov.Field("impodare").Value = ImpoDare
                     TaMov.Field("impoavere").Value = ImpoAvere

@@ -122,11 +122,10 @@ Partial Public Class RegistrazioniIva
                     RiGm.Field("Anno").Value = Anno.Value
                     RiGm.Field("Posi").Value = Posi
                     RiGm.Field("CFP").Value = "P"
-                    If ep.Value = False Then
-                        RiGm.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
-                    Else
+                    If ep.Value = True Then
                         MsgBox("le fatt. rev charge non possono essere In sospensione iva")
                     End If
+                    RiGm.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
                     DareAvereFattureN("IVA", NotaVar.Value, RitIva, CodRevCharge, Dare, Avere)
                     RiGm.Field("impodare").Value = Dare
                     RiGm.Field("impoavere").Value = Avere

@@ -179,12 +179,10 @@ Partial Public Class RegistrazioniIva
                     MSMOVIMENTI.Field("Posi").Value = Posi
                     MSMOVIMENTI.Field("CFP").Value = "P"
 
-                    If ep.Value = False Then
-
-                        MSMOVIMENTI.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
-                    Else
+                    If ep.Value = True Then
                         MsgBox("le fatt. rev charge non possono essere In sospensione iva")
                     End If
+                    MSMOVIMENTI.Field("Conto").Value = db.RicTabN("registriIva", "contoIva", "cod", RivaRevCharge.Value)
                     FunzioniComuni.DareAvereFattureN("IVA", NotaVar.Value, TotIva + TotIvai, Natura, Dare, Avere)
                     MSMOVIMENTI.Field("impodare").Value = Dare
                     MSMOVIMENTI.Field("impoavere").Value = Avere

@@ -419,4 +419,21 @@ Public Class RegistrazioniTests
         D.Db.Execute("delete from Anagrafiche_R where CodDest='D9'", True)
     End Sub
 
+    ' Fattura d'acquisto in reverse charge con l'iva differita (ep): dopo l'avviso la riga dell'iva
+    ' va al conto iva del registro, non resta senza conto.
+    <Fact>
+    Public Sub RigheIva_ReverseChargeConIvaDifferita_RigaIvaColConto()
+        D.Db.Execute("update RegistriIva set ContoIva='2000' where Cod='A1'", True)
+        D.Db.Execute("insert into MovIva (Articolo, Posi, Imponibile, Iva, IvaInd, TotLordo, RevCh) values (900401, 1, 100, 22, 0, 122, -1)", True)
+        Dim Iva As New MdbSQL.Recordset, Mov As New MdbSQL.Recordset
+        Iva.Open(D.Db, "select * from MovIva where Articolo=900401")
+        Mov.Open(D.Db, "select * from Movimenti where Articolo=900401")
+        Chiama(Programma.GetType("TalreDor.FunzioniComuni"), "CreaRigheIvaCliFor_Nuovo", "A1", "03", "F", "1", True, "", 0D, "", Mov, Iva, D.Db, 900401L)
+        Iva.Dispose()
+        Mov.Dispose()
+        Dim Conti As String() = D.Righe("select Conto from Movimenti where Articolo=900401 and TipoRiga=4")
+        D.Db.Execute("delete from Movimenti where Articolo=900401", True)
+        D.Db.Execute("delete from MovIva where Articolo=900401", True)
+        Assert.Equal({"2000"}, Conti)
+    End Sub
 End Class
