@@ -250,9 +250,7 @@ Public Class MovimentiPerProdotto
                 If SuGriglia = False Then
                     St.NuovaRiga()
                     St.StCampo("Data", Ge.DtToString(RsTmpGrMovimentiPerProdotto!dt.Value), "", False)
-                    For Each Campo As String In New String() {"Tipo", "NProt", "Descrizione", "Lotto", "Carico", "Scarico", "Giacenza", "EstremiLotti", "EstremiOrdini", "Prezzo", "Sconti", "Importo"}
-                        St.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
-                    Next
+                    StampaCampi(St, RsTmpGrMovimentiPerProdotto, "Tipo", "NProt", "Descrizione", "Lotto", "Carico", "Scarico", "Giacenza", "EstremiLotti", "EstremiOrdini", "Prezzo", "Sconti", "Importo")
                     St.FineRiga()
                 End If
                 RsTmpGrMovimentiPerProdotto.Update()
@@ -298,15 +296,22 @@ Public Class MovimentiPerProdotto
             RsTmpGrMovimentiPerProdotto!Giacenza.Value = TotCarichiPrec - TotScarichiPrec
             If SuGriglia = False Then
                 st.NuovaRiga()
-                For Each Campo As String In New String() {"Descrizione", "Carico", "Scarico", "Giacenza"}
-                    st.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
-                Next
+                StampaCampi(st, RsTmpGrMovimentiPerProdotto, "Descrizione", "Carico", "Scarico", "Giacenza")
                 st.FineRiga()
             End If
             RsTmpGrMovimentiPerProdotto.Update()
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' Writes the named fields of the grid row just filled to the print's current row.
+    ''' </summary>
+    Private Sub StampaCampi(ByVal St As MpuRe2.Mpu, ByVal Rs As Recordset, ByVal ParamArray Campi() As String)
+        For Each Campo As String In Campi
+            St.StCampo(Campo, Rs.Field(Campo).Value, "", False)
+        Next
+    End Sub
 
     Private Sub ChiudeConto(ByVal RsCodiciRiga As MdbSQL.Recordset, ByVal RsTmpGrMovimentiPerProdotto As MdbSQL.Recordset, _
                             ByVal TotCarichiPrec As Decimal, ByVal TotScarichiPrec As Decimal, _
@@ -321,9 +326,7 @@ Public Class MovimentiPerProdotto
         RsTmpGrMovimentiPerProdotto!Giacenza.Value = (TotCarichi + TotCarichiPrec) - (TotScarichi + TotScarichiPrec)
         If SuGriglia = False Then
             St.NuovaRiga()
-            For Each Campo As String In New String() {"Descrizione", "Carico", "Scarico", "Giacenza"}
-                St.StCampo(Campo, RsTmpGrMovimentiPerProdotto.Field(Campo).Value, "", False)
-            Next
+            StampaCampi(St, RsTmpGrMovimentiPerProdotto, "Descrizione", "Carico", "Scarico", "Giacenza")
             St.FineRiga()
             ' Closes the product's row opened in IntestaConto.
             St.FineRiga()
